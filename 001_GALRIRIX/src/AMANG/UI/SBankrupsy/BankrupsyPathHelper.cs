@@ -1,0 +1,135 @@
+using System;
+using System.Collections.Generic;
+using System.Linq;
+using System.IO;
+using System.Reflection;
+
+namespace GALRIRIX.AMANG.UI.SBankrupsy
+{
+    public class BankrupsyPathHelper
+    {
+        private static string GetAssemblyPath()
+        {
+            var assemblyFolder = Path.GetDirectoryName(Assembly.GetExecutingAssembly().Location);
+            return assemblyFolder;
+        }
+
+        private static string GetHtmlSectionPath()
+        {
+            var htmlSectionPath = Path.Combine(GetAssemblyPath(), "html");
+
+            return htmlSectionPath;
+        }
+
+        private static string GetBankrupsySectopnPath()
+        {
+            var bankrupsySectionPath = Path.Combine(GetHtmlSectionPath(), "Bankrupsy");
+
+            return bankrupsySectionPath;
+        }
+
+        /// <summary>
+        /// Also creates the shared storage folder as a side effect before returning the report page
+        /// path inside the application folder.
+        /// </summary>
+        public static string GetFaIndexPath()
+        {
+            var userStoragePath = GetGalririxFaUserStoragePath();
+            Console.WriteLine(userStoragePath);
+
+            return Path.Combine(GetBankrupsySectopnPath(), @"index-fa.html");
+        }
+
+        private static string GetSrcFolderPath()
+        {
+           var currentDirectory = Directory.GetCurrentDirectory();
+
+            // Split takes the characters 's', 'r' and 'c' as separate separators, so the path is
+            // cut at the first of any of them, not at the "src" folder.
+            var pathArray = currentDirectory.Split(@"src".ToArray<char>());
+
+            Console.WriteLine(currentDirectory);
+
+            return Path.Combine(pathArray[0], @"src");
+        }
+
+        public static string GetMockIndexFilePath()
+        {
+            const string currentUrl = @"http://localhost:55785/";
+            const string indexPath = @"index.web.debug.html?edit=fa.REPORT_master_conc.conc_full_json";
+
+            return currentUrl + indexPath;
+        }
+
+        /// <summary>
+        /// Keys "gmat" and "prirost" are looked up by DocumentWriter; changing them silently stops
+        /// the image copy.
+        /// </summary>
+        public static Dictionary<string, string> GetImageFilesPath()
+        {
+            var bankrupsySectionPath = GetBankrupsySectopnPath();
+
+            var cssFolder = Path.Combine(bankrupsySectionPath, "css");
+            var cssImagesFolder = Path.Combine(cssFolder, "images");
+            var gmatImagePath = Path.Combine(cssImagesFolder, "gmat.png");
+            var prirostImagePath = Path.Combine(cssImagesFolder, "prirost.png");
+
+            var fileDictonary = new Dictionary<string, string> {{"gmat", gmatImagePath}, {"prirost", prirostImagePath}};
+
+            return fileDictonary;
+        }
+        #region User paths
+        /// <summary>
+        /// Goes two levels up from the Personal folder, e.g. C:\Users\Name\Documents to C:\Users,
+        /// to reach the users root.
+        /// </summary>
+        private static string GetUsersPath()
+        {
+            var userPath = Environment.GetFolderPath(Environment.SpecialFolder.Personal);
+            var di = new DirectoryInfo(userPath);
+            if (di.Parent != null)
+            {
+                // di.Parent.Parent can be null when Personal sits one level below a drive root,
+                // which throws here.
+                return di.Parent.Parent.FullName;
+            }
+
+            return string.Empty;
+        }
+
+        private static string GetPublicPath()
+        {
+            var commonUserFolder = GetUsersPath();
+            var publicPath = Path.Combine(commonUserFolder, "Public");
+
+            return publicPath;
+        }
+
+        private static string GetDocumentsPath()
+        {
+            var publicPath = GetPublicPath();
+
+            var documentPath = Path.Combine(publicPath, "Documents");
+
+            return documentPath;
+        }
+
+        /// <summary>
+        /// Target folder for the finished Word files under Public\Documents; created on first use.
+        /// </summary>
+        public static string GetGalririxFaUserStoragePath()
+        {
+            var documnetPath = GetDocumentsPath();
+
+            var galririxFaFolderPath = Path.Combine(documnetPath, "Рит Финанализ");
+
+            if (!Directory.Exists(galririxFaFolderPath))
+            {
+                Directory.CreateDirectory(galririxFaFolderPath);
+            }
+
+            return galririxFaFolderPath;
+        }
+        #endregion
+    }
+}

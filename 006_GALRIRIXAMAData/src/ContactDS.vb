@@ -1,0 +1,7 @@
+Partial Class ContactDS
+
+    Partial Class ContactDataTable
+
+    End Class
+
+End Class

@@ -1,0 +1,2 @@
+Partial Class DocumentGroupValuesDS
+End Class

@@ -1,0 +1,2 @@
+Partial Class ItemsForBiddingDS
+End Class

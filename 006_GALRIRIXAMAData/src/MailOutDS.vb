@@ -1,0 +1,2 @@
+Partial Class MailOutDS
+End Class
