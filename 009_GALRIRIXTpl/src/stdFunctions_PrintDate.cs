@@ -2,6 +2,7 @@ using System;
 using System.Collections;
 using System.Collections.Generic;
 using GALRIRIX.Common;
+using GALRIRIX.AMA.Common;
 using Parameter = GALRIRIX.Tpl.Parameter;
 
 namespace GALRIRIX.Tpl

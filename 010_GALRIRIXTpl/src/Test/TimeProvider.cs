@@ -1,6 +1,7 @@
 using System;
 using System.Xml.Serialization;
 using GALRIRIX.Common;
+using GALRIRIX.AMA.Common;
 
 namespace GALRIRIX.Tpl.Test
 {

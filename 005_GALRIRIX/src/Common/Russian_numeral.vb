@@ -1,0 +1,27 @@
+Namespace Common
+    ''' <summary>
+    ''' A Russian noun with its three plural forms (1 аргумент, 2 аргумента, 5 аргументов).
+    ''' </summary>
+    Public Class Russian_numeral
+        Private ReadOnly _one As String
+        Private ReadOnly _few As String
+        Private ReadOnly _many As String
+
+        Public Sub New(ByVal one As String, ByVal few As String, ByVal many As String)
+            _one = one
+            _few = few
+            _many = many
+        End Sub
+
+        ''' <summary>The form that goes with the number n.</summary>
+        Public Function numeral(ByVal n As Integer) As String
+            Dim last2 As Integer = Math.Abs(n) Mod 100
+            If last2 >= 11 AndAlso last2 <= 19 Then Return _many
+            Select Case last2 Mod 10
+                Case 1 : Return _one
+                Case 2, 3, 4 : Return _few
+                Case Else : Return _many
+            End Select
+        End Function
+    End Class
+End Namespace
