@@ -2,7 +2,7 @@ Option Strict Off
 Option Explicit On
 
 Imports GALRIRIX.AMA.Data
-Namespace Global.GALRIRIX.GARTARO.Data
+Namespace Global.GALRIRIX.AMA.Data
 '''<summary>
 '''Represents a strongly typed in-memory cache of data.
 '''</summary>

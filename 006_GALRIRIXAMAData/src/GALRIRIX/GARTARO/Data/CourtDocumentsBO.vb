@@ -1,12 +1,12 @@
 Imports GALRIRIX.AMA.Data
 Imports System.IO
 Imports GALRIRIX.GARTARO.Common
-Imports GALRIRIX.GARTARO.Data.BO
-Imports GALRIRIX.GARTARO.Data.DAO
+Imports GALRIRIX.AMA.Data.BO
+Imports GALRIRIX.AMA.Data.DAO
 Imports GALRIRIX.GARTARO.Common.CommonFunctions
 Imports GARTARO.Domain
 
-Namespace Global.GALRIRIX.GARTARO.Data
+Namespace Global.GALRIRIX.AMA.Data
 ''' <summary>
 ''' Static data-access helpers for court rulings. Each call builds its own CourtDocumentsDAO on
 ''' DB.g_Connection and wraps failures in BOException.

@@ -1,214 +1,112 @@
 Imports GALRIRIX.AMA.Data
-Namespace Global.GALRIRIX.GARTARO.Data
+Namespace Global.GALRIRIX.AMA.Data
 Partial Public Class CreditorRegistryDS
     Inherits Global.System.Data.DataSet
     
     Partial Public Class CreditorClaimDataTable
         Inherits Global.System.Data.TypedTableBase(Of CreditorClaimRow)
         
-        Private columnclaim_id As Global.System.Data.DataColumn
         
-        Private columndate_in As Global.System.Data.DataColumn
         
-        Private columninclude As Global.System.Data.DataColumn
         
-        Private columnclaim_date As Global.System.Data.DataColumn
         
-        Private columnclaim_no As Global.System.Data.DataColumn
         
-        Private columnclaim_ref_id As Global.System.Data.DataColumn
         
-        Private columnbuilding_info As Global.System.Data.DataColumn
         
-        Private columnbuilding_sum As Global.System.Data.DataColumn
         
-        Private columnbuilding_rest As Global.System.Data.DataColumn
         
-        Private columnclaim_sum As Global.System.Data.DataColumn
         
-        Private columnnumber_line As Global.System.Data.DataColumn
         
-        Private columnperc_rate As Global.System.Data.DataColumn
         
-        Private columnperc_period As Global.System.Data.DataColumn
         
-        Private columncommitment As Global.System.Data.DataColumn
         
-        Private columnclaim As Global.System.Data.DataColumn
         
-        Private columnnote As Global.System.Data.DataColumn
         
-        Private columnreason As Global.System.Data.DataColumn
         
-        Private columnexclude_date As Global.System.Data.DataColumn
         
-        Private columnexclude_reason As Global.System.Data.DataColumn
         
-        Private columnregistry_id As Global.System.Data.DataColumn
         
-        Private column_name As Global.System.Data.DataColumn
         
-        Private column_contact_id As Global.System.Data.DataColumn
         
-        Private column_queue As Global.System.Data.DataColumn
         
-        Private column_queueString As Global.System.Data.DataColumn
         
-        Private column_part As Global.System.Data.DataColumn
         
-        Private column_old_id As Global.System.Data.DataColumn
         
-        Private column_new_id As Global.System.Data.DataColumn
         
-        Private column_creditor_no As Global.System.Data.DataColumn
         
-        Private column_passport_series As Global.System.Data.DataColumn
         
-        Private column_passport_number As Global.System.Data.DataColumn
         
-        Private column_passport_given As Global.System.Data.DataColumn
         
-        Private column_post_index As Global.System.Data.DataColumn
         
-        Private column_region1 As Global.System.Data.DataColumn
         
-        Private column_city As Global.System.Data.DataColumn
         
-        Private column_a_address As Global.System.Data.DataColumn
         
-        Private column_post_index2 As Global.System.Data.DataColumn
         
-        Private column_region2 As Global.System.Data.DataColumn
         
-        Private column_city2 As Global.System.Data.DataColumn
         
-        Private column_a_address2 As Global.System.Data.DataColumn
         
-        Private column_phone As Global.System.Data.DataColumn
         
-        Private column_celphone As Global.System.Data.DataColumn
         
-        Private column_fax As Global.System.Data.DataColumn
         
-        Private column_account_contact_id As Global.System.Data.DataColumn
         
-        Private column_account As Global.System.Data.DataColumn
         
-        Private column_director As Global.System.Data.DataColumn
         
-        Private column_sum_rest As Global.System.Data.DataColumn
         
-        Private column_sum_paid As Global.System.Data.DataColumn
         
-        Private column_exclude As Global.System.Data.DataColumn
         
-        Private column__exclude As Global.System.Data.DataColumn
         
-        Private column_exclude_date As Global.System.Data.DataColumn
         
-        Private column_exclude_reason As Global.System.Data.DataColumn
         
-        Private column_building_name As Global.System.Data.DataColumn
         
-        Private column_is_hist As Global.System.Data.DataColumn
         
-        Private columnauthor As Global.System.Data.DataColumn
         
-        Private columnmanproc_id As Global.System.Data.DataColumn
         
-        Private columnroot_id As Global.System.Data.DataColumn
         
-        Private columnprev_id As Global.System.Data.DataColumn
         
-        Private columnnext_id As Global.System.Data.DataColumn
         
-        Private columnbuilding_id As Global.System.Data.DataColumn
         
-        Private columncanvote As Global.System.Data.DataColumn
         
-        Private columnstatus As Global.System.Data.DataColumn
         
-        Private columndatetime_added As Global.System.Data.DataColumn
         
-        Private columncommitment_id As Global.System.Data.DataColumn
         
-        Private column_non_voting As Global.System.Data.DataColumn
         
-        Private columnclaim_group_id As Global.System.Data.DataColumn
         
-        Private columnis_archive As Global.System.Data.DataColumn
         
-        Private columnprev_group_id As Global.System.Data.DataColumn
         
-        Private columncomment As Global.System.Data.DataColumn
         
-        Private column_have_group_id As Global.System.Data.DataColumn
         
-        Private column_creditor_numbers As Global.System.Data.DataColumn
         
-        Private columnreceipt_date As Global.System.Data.DataColumn
         
-        Private columncasebook_doc_id As Global.System.Data.DataColumn
         
-        Private columntransaction_id As Global.System.Data.DataColumn
         
-        Private column_building_name_with_sum As Global.System.Data.DataColumn
         
-        Private column_last_payment_date As Global.System.Data.DataColumn
         
-        Private column_rest_percent As Global.System.Data.DataColumn
         
-        Private columnman_proc_team_id As Global.System.Data.DataColumn
         
-        Private columnclaim_is_note_vote As Global.System.Data.DataColumn
         
-        Private column_paid_percent As Global.System.Data.DataColumn
         
-        Private columnsave_changed_date As Global.System.Data.DataColumn
         
-        Private column_additional_info As Global.System.Data.DataColumn
         
-        Private columnis_mortgaged_property As Global.System.Data.DataColumn
         
-        Private columnbuilding_premise_info As Global.System.Data.DataColumn
         
-        Private columnreview_sent As Global.System.Data.DataColumn
         
-        Private columndate_review_sent As Global.System.Data.DataColumn
         
-        Private columnis_denied As Global.System.Data.DataColumn
         
-        Private column_confirmed_sum_paid As Global.System.Data.DataColumn
         
-        Private column_confirmed_sum_rest As Global.System.Data.DataColumn
         
-        Private column_review_sent As Global.System.Data.DataColumn
         
-        Private column_confirmed_paid_percent As Global.System.Data.DataColumn
         
-        Private column_confirmed_rest_percent As Global.System.Data.DataColumn
         
-        Private column_inn As Global.System.Data.DataColumn
         
-        Private column_ogrn As Global.System.Data.DataColumn
         
-        Private column_bank_details As Global.System.Data.DataColumn
         
-        Private column_bank_is_structured As Global.System.Data.DataColumn
         
-        Private column_bank_name As Global.System.Data.DataColumn
         
-        Private column_bank_bik As Global.System.Data.DataColumn
         
-        Private column_bank_branch As Global.System.Data.DataColumn
         
-        Private column_bank_schet As Global.System.Data.DataColumn
         
-        Private column_bank_korrschet As Global.System.Data.DataColumn
         
-        Private columnstated_claim_amount As Global.System.Data.DataColumn
         
-        Private columndont_take_in_mass_repayment As Global.System.Data.DataColumn
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
@@ -395,17 +293,9 @@ Partial Public Class CreditorRegistryDS
             End Get
         End Property
         
-        <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
-        Public Event CreditorClaimRowChanging As CreditorClaimRowChangeEventHandler
         
-        <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
-        Public Event CreditorClaimRowChanged As CreditorClaimRowChangeEventHandler
         
-        <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
-        Public Event CreditorClaimRowDeleting As CreditorClaimRowChangeEventHandler
         
-        <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
-        Public Event CreditorClaimRowDeleted As CreditorClaimRowChangeEventHandler
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _

@@ -2,7 +2,7 @@ Option Strict Off
 Option Explicit On
 
 Imports GALRIRIX.AMA.Data
-Namespace Global.GALRIRIX.GARTARO.Data
+Namespace Global.GALRIRIX.AMA.Data
 Partial Public Class CreditorRegistryDS
     Inherits Global.System.Data.DataSet
     
@@ -359,8 +359,6 @@ Partial Public Class CreditorRegistryDS
     '''<summary>
     '''Represents the strongly named DataTable class.
     '''</summary>
-    <Global.System.Serializable(),  _
-     Global.System.Xml.Serialization.XmlSchemaProviderAttribute("GetTypedTableSchema")>  _
     Partial Public Class CreditorClaimHistoryDataTable
         Inherits Global.System.Data.TypedTableBase(Of CreditorClaimHistoryRow)
         

@@ -1,5 +1,5 @@
 Imports GALRIRIX.AMA.Data
-Namespace Global.GALRIRIX.GARTARO.Data
+Namespace Global.GALRIRIX.AMA.Data
 Partial Public Class CreditorRegistryDS
     Inherits Global.System.Data.DataSet
     

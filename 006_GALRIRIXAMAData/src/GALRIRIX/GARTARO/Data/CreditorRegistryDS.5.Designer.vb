@@ -2,14 +2,13 @@ Option Strict Off
 Option Explicit On
 
 Imports GALRIRIX.AMA.Data
-Namespace Global.GALRIRIX.GARTARO.Data
+Namespace Global.GALRIRIX.AMA.Data
 Partial Public Class CreditorRegistryDS
     Inherits Global.System.Data.DataSet
     
     Partial Public Class CreditorClaimRow
         Inherits Global.System.Data.DataRow
         
-        Private tableCreditorClaim As CreditorClaimDataTable
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _

@@ -1,112 +1,61 @@
 Imports GALRIRIX.AMA.Data
-Namespace Global.GALRIRIX.GARTARO.Data
+Namespace Global.GALRIRIX.AMA.Data
 Partial Public Class CreditorRegistryDS
     Inherits Global.System.Data.DataSet
     
     Partial Public Class CreditorRegistryDataTable
         Inherits Global.System.Data.TypedTableBase(Of CreditorRegistryRow)
         
-        Private column_passport_number As Global.System.Data.DataColumn
         
-        Private column_passport_given As Global.System.Data.DataColumn
         
-        Private column_post_index As Global.System.Data.DataColumn
         
-        Private column_region1 As Global.System.Data.DataColumn
         
-        Private column_city As Global.System.Data.DataColumn
         
-        Private column_a_address As Global.System.Data.DataColumn
         
-        Private column_post_index2 As Global.System.Data.DataColumn
         
-        Private column_region2 As Global.System.Data.DataColumn
         
-        Private column_city2 As Global.System.Data.DataColumn
         
-        Private column_a_address2 As Global.System.Data.DataColumn
         
-        Private column_phone As Global.System.Data.DataColumn
         
-        Private column_celphone As Global.System.Data.DataColumn
         
-        Private column_fax As Global.System.Data.DataColumn
         
-        Private column_account_contact_id As Global.System.Data.DataColumn
         
-        Private column_account As Global.System.Data.DataColumn
         
-        Private column_director As Global.System.Data.DataColumn
         
-        Private column_old_id As Global.System.Data.DataColumn
         
-        Private column_new_id As Global.System.Data.DataColumn
         
-        Private column_isPercent As Global.System.Data.DataColumn
         
-        Private column_claim_sum As Global.System.Data.DataColumn
         
-        Private column_paid_sum As Global.System.Data.DataColumn
         
-        Private column_paid_percent As Global.System.Data.DataColumn
         
-        Private column_registry_state As Global.System.Data.DataColumn
         
-        Private column_building_name As Global.System.Data.DataColumn
         
-        Private column_is_hist As Global.System.Data.DataColumn
         
-        Private columnauthor As Global.System.Data.DataColumn
         
-        Private columnname_grid As Global.System.Data.DataColumn
         
-        Private column_ogrn As Global.System.Data.DataColumn
         
-        Private column_email As Global.System.Data.DataColumn
         
-        Private column_type As Global.System.Data.DataColumn
         
-        Private column_has_group_claims As Global.System.Data.DataColumn
         
-        Private column_inn As Global.System.Data.DataColumn
         
-        Private columnmove_note As Global.System.Data.DataColumn
         
-        Private columnis_moved As Global.System.Data.DataColumn
         
-        Private column_sum_rest As Global.System.Data.DataColumn
         
-        Private column_rest_percent As Global.System.Data.DataColumn
         
-        Private columnsave_changed_date As Global.System.Data.DataColumn
         
-        Private column_country As Global.System.Data.DataColumn
         
-        Private column_country2 As Global.System.Data.DataColumn
         
-        Private column_confirmed_sum_paid As Global.System.Data.DataColumn
         
-        Private column_confirmed_sum_rest As Global.System.Data.DataColumn
         
-        Private column_confirmed_paid_percent As Global.System.Data.DataColumn
         
-        Private column_confirmed_rest_percent As Global.System.Data.DataColumn
         
-        Private columncreditor_bank_name As Global.System.Data.DataColumn
         
-        Private columncreditor_bank_bik As Global.System.Data.DataColumn
         
-        Private columncreditor_bank_korrschet As Global.System.Data.DataColumn
         
-        Private columncreditor_bank_schet As Global.System.Data.DataColumn
         
-        Private columncreditor_bank_branch_name As Global.System.Data.DataColumn
         
-        Private columncreditor_bank_licschet As Global.System.Data.DataColumn
         
-        Private columncreditor_bank_is_structured As Global.System.Data.DataColumn
         
-        Private columncreditor_bank_requisites As Global.System.Data.DataColumn
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
@@ -533,17 +482,9 @@ Partial Public Class CreditorRegistryDS
             End Get
         End Property
         
-        <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
-        Public Event CreditorRegistryRowChanging As CreditorRegistryRowChangeEventHandler
         
-        <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
-        Public Event CreditorRegistryRowChanged As CreditorRegistryRowChangeEventHandler
         
-        <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
-        Public Event CreditorRegistryRowDeleting As CreditorRegistryRowChangeEventHandler
         
-        <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
-        Public Event CreditorRegistryRowDeleted As CreditorRegistryRowChangeEventHandler
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _

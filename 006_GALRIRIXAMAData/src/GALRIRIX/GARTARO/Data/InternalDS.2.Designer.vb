@@ -2,7 +2,7 @@ Option Strict Off
 Option Explicit On
 
 Imports GALRIRIX.AMA.Data
-Namespace Global.GALRIRIX.GARTARO.Data
+Namespace Global.GALRIRIX.AMA.Data
 Partial Public Class InternalDS
     Inherits Global.System.Data.DataSet
     
@@ -94,8 +94,6 @@ Partial Public Class InternalDS
     '''<summary>
     '''Represents the strongly named DataTable class.
     '''</summary>
-    <Global.System.Serializable(),  _
-     Global.System.Xml.Serialization.XmlSchemaProviderAttribute("GetTypedTableSchema")>  _
     Partial Public Class AccountingOutcomeDataTable
         Inherits Global.System.Data.TypedTableBase(Of AccountingOutcomeRow)
         

@@ -2,14 +2,13 @@ Option Strict Off
 Option Explicit On
 
 Imports GALRIRIX.AMA.Data
-Namespace Global.GALRIRIX.GARTARO.Data
+Namespace Global.GALRIRIX.AMA.Data
 Partial Public Class InternalDS
     Inherits Global.System.Data.DataSet
     
     Partial Public Class MngItemListRow
         Inherits Global.System.Data.DataRow
         
-        Private tableMngItemList As MngItemListDataTable
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
@@ -560,7 +559,6 @@ Partial Public Class InternalDS
     Partial Public Class AccountingAllRow
         Inherits Global.System.Data.DataRow
         
-        Private tableAccountingAll As AccountingAllDataTable
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _

@@ -2,14 +2,13 @@ Option Strict Off
 Option Explicit On
 
 Imports GALRIRIX.AMA.Data
-Namespace Global.GALRIRIX.GARTARO.Data
+Namespace Global.GALRIRIX.AMA.Data
 Partial Public Class InternalDS
     Inherits Global.System.Data.DataSet
     
     Partial Public Class AccountingIncomeRow
         Inherits Global.System.Data.DataRow
         
-        Private tableAccountingIncome As AccountingIncomeDataTable
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
@@ -102,7 +101,6 @@ Partial Public Class InternalDS
     Partial Public Class AccountingOutcomeRow
         Inherits Global.System.Data.DataRow
         
-        Private tableAccountingOutcome As AccountingOutcomeDataTable
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _

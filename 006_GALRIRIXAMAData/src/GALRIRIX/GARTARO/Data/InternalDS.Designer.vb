@@ -2,52 +2,32 @@ Option Strict Off
 Option Explicit On
 
 Imports GALRIRIX.AMA.Data
-Namespace Global.GALRIRIX.GARTARO.Data
+Namespace Global.GALRIRIX.AMA.Data
 Partial Public Class InternalDS
     Inherits Global.System.Data.DataSet
     
     Partial Public Class MngItemListDataTable
         Inherits Global.System.Data.TypedTableBase(Of MngItemListRow)
         
-        Private columnitem_number As Global.System.Data.DataColumn
         
-        Private columninventory_number As Global.System.Data.DataColumn
         
-        Private columnname As Global.System.Data.DataColumn
         
-        Private columnquantity As Global.System.Data.DataColumn
         
-        Private columnprice_estimation As Global.System.Data.DataColumn
         
-        Private columnitem_exclude As Global.System.Data.DataColumn
         
-        Private columnitem_deposit As Global.System.Data.DataColumn
         
-        Private columnitem_sold As Global.System.Data.DataColumn
         
-        Private columnitem_id As Global.System.Data.DataColumn
         
-        Private columnmanproc_id As Global.System.Data.DataColumn
         
-        Private columngroup_id As Global.System.Data.DataColumn
         
-        Private columnclaim_id As Global.System.Data.DataColumn
         
-        Private columnis_available As Global.System.Data.DataColumn
         
-        Private columnat_balance As Global.System.Data.DataColumn
         
-        Private columnvaluta As Global.System.Data.DataColumn
         
-        Private columnprice_balance As Global.System.Data.DataColumn
         
-        Private columncomment As Global.System.Data.DataColumn
         
-        Private columnprice_permanent As Global.System.Data.DataColumn
         
-        Private columnauthor As Global.System.Data.DataColumn
         
-        Private columnis_write_off As Global.System.Data.DataColumn
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
@@ -230,8 +210,6 @@ Partial Public Class InternalDS
     '''<summary>
     '''Represents the strongly named DataTable class.
     '''</summary>
-    <Global.System.Serializable(),  _
-     Global.System.Xml.Serialization.XmlSchemaProviderAttribute("GetTypedTableSchema")>  _
     Partial Public Class MngFinanalizDataTable
         Inherits Global.System.Data.TypedTableBase(Of MngFinanalizRow)
         

@@ -1,5 +1,5 @@
 Imports GALRIRIX.AMA.Data
-Namespace Global.GALRIRIX.GARTARO.Data
+Namespace Global.GALRIRIX.AMA.Data
 '''<summary>
 '''Represents a strongly typed in-memory cache of data.
 '''</summary>

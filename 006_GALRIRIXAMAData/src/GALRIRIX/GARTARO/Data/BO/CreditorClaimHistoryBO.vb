@@ -1,5 +1,5 @@
 Imports GALRIRIX.AMA.Data
-Namespace Global.GALRIRIX.GARTARO.Data.BO
+Namespace Global.GALRIRIX.AMA.Data.BO
 
     ''' <summary>
     ''' Static access to repayment history. The versions of one repayment form a chain through

@@ -1,8 +1,8 @@
 Imports GALRIRIX.AMA.Data
 Imports System.Data.OleDb
-Imports GALRIRIX.GARTARO.Data.DAO
+Imports GALRIRIX.AMA.Data.DAO
 
-Namespace Global.GALRIRIX.GARTARO.Data.BO
+Namespace Global.GALRIRIX.AMA.Data.BO
     ''' <summary>
     ''' Business layer for financial analysis headers and their dated data lines. Every write runs
     ''' in a ReadCommitted transaction on the shared connection.

@@ -1,9 +1,9 @@
 Imports GALRIRIX.AMA.Data
 Imports GALRIRIX.GARTARO.Domain
 Imports GALRIRIX.GARTARO.Common
-Imports GALRIRIX.GARTARO.Data.DAO
+Imports GALRIRIX.AMA.Data.DAO
 
-Namespace Global.GALRIRIX.GARTARO.Data.BO
+Namespace Global.GALRIRIX.AMA.Data.BO
 Public Class ItemGroupBO
 
     Public Const CExtrafloatingAssets As String = "I. Внеоборотные активы всего,<br/>в том числе:"

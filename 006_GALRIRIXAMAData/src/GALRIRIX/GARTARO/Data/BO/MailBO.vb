@@ -1,11 +1,11 @@
 Imports GALRIRIX.AMA.Data
 Imports System.Data.OleDb
 
-Imports GALRIRIX.GARTARO.Data.DAO
+Imports GALRIRIX.AMA.Data.DAO
 Imports GALRIRIX.GARTARO.Common
 Imports GALRIRIX.PostRegisters
 
-Namespace Global.GALRIRIX.GARTARO.Data.BO
+Namespace Global.GALRIRIX.AMA.Data.BO
 ''' <summary>
 ''' Business operations on incoming letters. Most methods use the shared g_Connection. GetAll and
 ''' GetByFilter open their own connection from its connection string and close it on exit.

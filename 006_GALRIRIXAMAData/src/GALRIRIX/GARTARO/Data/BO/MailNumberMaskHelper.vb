@@ -2,7 +2,7 @@ Imports GALRIRIX.AMA.Data
 Imports System.Text.RegularExpressions
 Imports GALRIRIX.GARTARO.Common.CS
 
-Namespace Global.GALRIRIX.GARTARO.Data.BO
+Namespace Global.GALRIRIX.AMA.Data.BO
 Public Class MailNumberMaskHelper
 
   Private _shortYearPattern As String = "%y%"

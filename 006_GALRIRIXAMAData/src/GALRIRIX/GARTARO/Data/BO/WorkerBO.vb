@@ -5,7 +5,7 @@ Imports GARTARO.DBHelpers.Controllers
 Imports log4net
 Imports GALRIRIX.GARTARO.Common
 
-Namespace Global.GALRIRIX.GARTARO.Data.BO
+Namespace Global.GALRIRIX.AMA.Data.BO
 Public Class WorkerBO
 
     Private Shared _opLog As ILog = OptimizationLog.Log()

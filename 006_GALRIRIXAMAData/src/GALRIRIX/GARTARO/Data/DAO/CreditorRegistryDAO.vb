@@ -3,9 +3,9 @@ Imports System.Data
 Imports System.Text
 
 Imports GARTARO.Domain
-Imports GALRIRIX.GARTARO.Data.Filters
+Imports GALRIRIX.AMA.Data.Filters
 
-Namespace Global.GALRIRIX.GARTARO.Data.DAO
+Namespace Global.GALRIRIX.AMA.Data.DAO
 ''' <summary>
 ''' Prepares the commands for CreditorRegistry rows against Access or PostgreSQL. Versions of one
 ''' entry form a chain linked by prev_id and next_id, and every row in the chain shares the root's

@@ -1,7 +1,7 @@
 Imports GALRIRIX.AMA.Data
 Imports System.Data.OleDb
 
-Namespace Global.GALRIRIX.GARTARO.Data.DAO
+Namespace Global.GALRIRIX.AMA.Data.DAO
 ''' <summary>
 ''' Commands for the Finanaliz table of financial analyses. The extra commands are bound to conn but
 ''' get no parameters or transaction here; callers supply both.

@@ -1,7 +1,7 @@
 Imports GALRIRIX.AMA.Data
 Imports System.Data.OleDb
 
-Namespace Global.GALRIRIX.GARTARO.Data.DAO
+Namespace Global.GALRIRIX.AMA.Data.DAO
 
     Public Class FinanalizDataDAO : Inherits BaseDAO
 

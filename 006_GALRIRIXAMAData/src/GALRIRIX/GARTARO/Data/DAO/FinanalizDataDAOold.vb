@@ -1,8 +1,8 @@
 Imports GALRIRIX.AMA.Data
-Imports GALRIRIX.GARTARO.Data.DU
+Imports GALRIRIX.AMA.Data.DU
 Imports System.Data.OleDb
 
-Namespace Global.GALRIRIX.GARTARO.Data.DAO
+Namespace Global.GALRIRIX.AMA.Data.DAO
 ''' <summary>
 ''' UPDATE uses positional ? markers, so its parameters must follow column order, data_id last.
 ''' </summary>

@@ -1,6 +1,6 @@
 Imports GALRIRIX.AMA.Data
 Imports GARTARO.SharpUtils.Win
-Namespace Global.GALRIRIX.GARTARO.Data.DAO
+Namespace Global.GALRIRIX.AMA.Data.DAO
 Public Class MailDAO
     Inherits BaseDAO
     Public WithEvents selectFiltered As OleDb.OleDbCommand

@@ -1,6 +1,6 @@
 Imports GALRIRIX.AMA.Data
 Imports GARTARO.SharpUtils.Win
-Namespace Global.GALRIRIX.GARTARO.Data.DAO
+Namespace Global.GALRIRIX.AMA.Data.DAO
 
 ''' <summary>
 ''' Parameters bind by position, so each Parameters list must match its column order.

@@ -1,6 +1,6 @@
 Imports GALRIRIX.AMA.Data
 Imports GARTARO.SharpUtils.Win
-Namespace Global.GALRIRIX.GARTARO.Data.DAO
+Namespace Global.GALRIRIX.AMA.Data.DAO
 ''' <summary>
 ''' Its delete only detaches a letter from its register; no row is removed.
 ''' </summary>
