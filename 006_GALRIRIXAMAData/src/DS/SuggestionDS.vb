@@ -1,0 +1,44 @@
+Option Strict Off
+Option Explicit On
+
+'''<summary>Typed DataSet of the Suggestion table.</summary>
+Public Class SuggestionDS
+    Inherits DataSet
+
+    Public Sub New()
+        MyBase.New("SuggestionDS")
+        Me.Tables.Add(New SuggestionDataTable())
+    End Sub
+
+    Public ReadOnly Property Suggestion() As SuggestionDataTable
+        Get
+            Return CType(Me.Tables("Suggestion"), SuggestionDataTable)
+        End Get
+    End Property
+
+    Public Class SuggestionDataTable
+        Inherits TypedDataTable(Of SuggestionRow)
+
+        Public Sub New()
+            MyBase.New("Suggestion")
+            AddColumns(GetType(Boolean), "custom")
+            AddColumns(GetType(Guid), "id_suggestion")
+        End Sub
+
+        Public Function NewSuggestionRow() As SuggestionRow
+            Return CType(Me.NewRow(), SuggestionRow)
+        End Function
+
+        Protected Overrides Function NewRowFromBuilder(ByVal builder As DataRowBuilder) As DataRow
+            Return New SuggestionRow(builder)
+        End Function
+    End Class
+
+    Public Class SuggestionRow
+        Inherits TypedDataRow
+
+        Friend Sub New(ByVal rb As DataRowBuilder)
+            MyBase.New(rb)
+        End Sub
+    End Class
+End Class
