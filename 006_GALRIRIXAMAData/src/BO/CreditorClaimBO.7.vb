@@ -97,7 +97,7 @@ Namespace BO
                     Dim claimGroupId As Guid = claim_row.claim_group_id
                     Dim claimId As Guid = claim_row.claim_id
                     'проверяем, если один из корешков элементов группы в истории, то все в истории
-                    anyHistorys = claimGroupHistoryDS.CreditorClaimHistory.Any(Function(ch) ch.claim_group_id = claimGroupId AndAlso ch.claim_id = claimId)
+                    anyHistorys = claimGroupHistoryDS.CreditorClaimHistory.Any(Function(ch) ch._claim_group_id = claimGroupId AndAlso ch.claim_id = claimId)
                     If anyHistorys Then
                         claim_row._is_hist = True
                         Continue For

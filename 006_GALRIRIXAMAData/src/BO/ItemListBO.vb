@@ -918,7 +918,7 @@ Namespace BO
             ' the result is 0.
             If FinanalizRows.Length > 0 Then
                 Dim FinanalizRecord As FinanalizDS.FinanalizRow = FinanalizRows(0)
-                Dim FinanalizDsDataDS As FInanalizDataNbDS = FinanalizDataBO.GetList(FinanalizRecord.finanaliz_id)
+                Dim FinanalizDsDataDS As FInanalizDataNbDS = FA.FinanalizDataBO.GetList(FinanalizRecord.finanaliz_id)
 
                 If FinanalizDsDataDS.FinanalizDataNb.Rows.Count = 0 Then
                     Return 0
