@@ -27,7 +27,7 @@ Partial Class FormPromptParam
         Me.txtParam = New System.Windows.Forms.TextBox
         Me.btnOK = New System.Windows.Forms.Button
         Me.btnCancel = New System.Windows.Forms.Button
-        Me.dtPicker = New Global.GALRIRIX.AMA.Common.DatePicker
+        Me.dtPicker = New Global.GALRIRIX.GARTARO.Common.DatePicker
         Me.cbNonVoting = New System.Windows.Forms.CheckBox
         Me.tipValidation = New System.Windows.Forms.ToolTip(Me.components)
         Me.SuspendLayout()
@@ -113,7 +113,7 @@ Partial Class FormPromptParam
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents dtPicker As GALRIRIX.AMA.Common.DatePicker
+    Friend WithEvents dtPicker As GALRIRIX.GARTARO.Common.DatePicker
     Friend WithEvents tipValidation As System.Windows.Forms.ToolTip
     Public WithEvents cbNonVoting As System.Windows.Forms.CheckBox
 End Class

@@ -32,7 +32,7 @@ Public Class OptimizationLog
     Private Shared Sub Init()
 
         Dim hierarchy As Hierarchy = CType(LogManager.GetRepository(), Hierarchy)
-        Dim mainLogger As Logger = hierarchy.LoggerFactory.CreateLogger(OptimizationLogName)
+        Dim mainLogger As Logger = hierarchy.LoggerFactory.CreateLogger(hierarchy, OptimizationLogName)
         mainLogger.Hierarchy = hierarchy
         Dim mainAppender As IAppender = CreateFileAppender(log_file_path)
         ' The setting is read only on first use, so changing it later does not attach or detach

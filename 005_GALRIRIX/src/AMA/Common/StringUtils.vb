@@ -560,11 +560,11 @@ Namespace AMA.Common
                         Case Domain.Declension.Padezh.Nominative
                             resultText = Сущ.Именительный
                         Case Domain.Declension.Padezh.Dative
-                            resultText = Сущ.Творительный
+                            resultText = Сущ.Дательный
                         Case Domain.Declension.Padezh.Genitive
                             resultText = Сущ.Родительный
                         Case Domain.Declension.Padezh.Instrumental
-                            resultText = Сущ.Дательный
+                            resultText = Сущ.Творительный
                         Case Domain.Declension.Padezh.AblativeWithoutPreposition
                             resultText = Сущ.ПредложныйБезПредлога
                         Case Domain.Declension.Padezh.Accusative
@@ -625,7 +625,7 @@ Namespace AMA.Common
         ''' <param name="text">Текст, в котором выделяются слова</param>
         ''' <param name="words">Список выделенных слов, не требующих склонения</param>
         Private Shared Sub ВыделитьСлова(ByRef text As String, ByRef words As List(Of String))
-            Dim did As New Domain.NameDeclension.VerbsDictionary.DictionaryIndeclinableWords()
+            Dim did As New DictionaryIndeclinableWords()
             ' Matches a straight-quoted fragment, a «…» fragment, or a word that starts with a
             ' Cyrillic letter. The quoted alternatives are lazy, so each stops at the nearest
             ' closing quote.
@@ -797,7 +797,7 @@ Namespace AMA.Common
             Dim s As New System.Text.StringBuilder
             ' The new form lists the parts from street up to region and leaves out subject and
             ' home. The old form goes from subject down to apartment.
-            If Settings.Settings.Instance.ANewPostAddressForm Then
+            If Settings.Instance.ANewPostAddressForm Then
                 If Not String.IsNullOrEmpty(street) Then
                     s.Append(street)
                 End If
