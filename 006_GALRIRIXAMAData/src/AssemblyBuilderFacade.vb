@@ -68,7 +68,7 @@ Public Class AssemblyBuilderFacade
 	End Function
 
 	#Region "Standart assembly construction filling operations "
-	Protected Overrides ReadOnly Property LoadRegistryTotalsCalculator() As AMA.Common.IRegistryTotalsCalculator
+	Protected Overrides ReadOnly Property LoadRegistryTotalsCalculator() As IRegistryTotalsCalculator
 		Get
 			Return New AMA.Data.RegistryBuildingTotalsCalculator(New RegistryTotalsArgs(Me.Assembly.manproc_id))
 		End Get

@@ -1,4 +1,5 @@
 Imports log4net
+Imports Util = GALRIRIX.AMA.Common.Util
 Imports System
 Imports GALRIRIX.AMA.Common
 Imports GALRIRIX.AMA.Data.BO

@@ -11,6 +11,7 @@ Public Module DbCommandExtension
 #Region "METHODS"
 
     ''' <summary> Создаем адаптер заданного типа </summary>
+    <Runtime.CompilerServices.Extension()>
     Public Function GetAdapter(ByVal conn As IDbConnection) As IDbDataAdapter
         Dim dbAdapter As IDbDataAdapter
         ' Exact type match, so a class derived from OleDbConnection or NpgsqlConnection, or
@@ -29,6 +30,7 @@ Public Module DbCommandExtension
         Return dbAdapter
     End Function
 
+    <Runtime.CompilerServices.Extension()>
     Public Sub AddParameterWithValue(ByVal command As IDbCommand, ByVal parameterName As String, ByVal parameterValue As Object, ByVal dbType As DbType)
         Dim dbParameter As IDbDataParameter = command.CreateParameter()
         dbParameter.ParameterName = parameterName
@@ -42,8 +44,9 @@ Public Module DbCommandExtension
         FixCommandByParameter(command, dbParameter)
     End Sub
 
-    Public Sub AddParameterWithoutValue(ByVal command As IDbCommand, ByVal parameterName As String, ByVal dbType As DbType, ByVal size As Integer, _
-    ByVal sourceColumn As String)
+    <Runtime.CompilerServices.Extension()>
+    Public Sub AddParameterWithoutValue(ByVal command As IDbCommand, ByVal parameterName As String, ByVal dbType As DbType, Optional ByVal size As Integer = 0, _
+    Optional ByVal sourceColumn As String = "")
 
         Dim dbParameter As IDbDataParameter = command.CreateParameter()
         dbParameter.ParameterName = parameterName
@@ -55,6 +58,7 @@ Public Module DbCommandExtension
         FixCommandByParameter(command, dbParameter)
     End Sub
 
+   <Runtime.CompilerServices.Extension()>
    Public Sub AddParameterWithoutValue(ByVal command As IDbCommand, ByVal dbType As DbType, ByVal parameterName As String, ByVal size As Integer, _
    ByVal sourceColumn As String)
         Dim dbParameter As IDbDataParameter = command.CreateParameter()
@@ -69,6 +73,7 @@ Public Module DbCommandExtension
     ''' <summary>
     ''' No DbType is set, so the provider infers the type from the value.
     ''' </summary>
+    <Runtime.CompilerServices.Extension()>
     Public Sub AddWithValue(ByVal command As IDbCommand, ByVal parameterName As String, ByVal parameterValue As Object)
         Dim dbParameter As IDbDataParameter = command.CreateParameter()
         dbParameter.Value = parameterValue
@@ -77,6 +82,7 @@ Public Module DbCommandExtension
         FixCommandByParameter(command, dbParameter)
     End Sub
 
+    <Runtime.CompilerServices.Extension()>
     Public Sub AddWithValue(ByVal command As IDbCommand, ByVal parameterName As String, ByVal dbType As DbType, ByVal size As Integer, _
     ByVal direction As ParameterDirection, ByVal nullable As Boolean, ByVal precision As Byte, ByVal scale As Byte, ByVal sourceColumn As String, _
     ByVal srcVersion As DataRowVersion, ByVal parameterValue As Object)
@@ -102,6 +108,7 @@ Public Module DbCommandExtension
         FixCommandByParameter(command, dbParameter)
     End Sub
 
+    <Runtime.CompilerServices.Extension()>
     Public Sub AddParameterWithoutValue(ByVal command As IDbCommand, ByVal parameterName As String, ByVal dbType As DbType, _
 ByVal size As Integer, ByVal direction As ParameterDirection, ByVal nullable As Boolean, ByVal precision As Byte, ByVal _
 scale As Byte, ByVal sourceColumn As String, ByVal srcVersion As DataRowVersion)
@@ -123,6 +130,7 @@ scale As Byte, ByVal sourceColumn As String, ByVal srcVersion As DataRowVersion)
     ''' <summary>
     ''' Применяется в типизированных DataView для Update
     ''' </summary>
+    <Runtime.CompilerServices.Extension()>
     Public Function Update(ByVal adapter As IDataAdapter, ByVal table As DataTable) As Integer
         Dim retValue As Integer
         ' The provider is taken from the global connection, not from the adapter. An adapter
@@ -138,6 +146,7 @@ scale As Byte, ByVal sourceColumn As String, ByVal srcVersion As DataRowVersion)
         Return retValue
     End Function
 
+    <Runtime.CompilerServices.Extension()>
     Public Function Update(ByVal adapter As IDataAdapter, ByVal rows As DataRow()) As Integer
         Dim retValue As Integer
         ' Here the provider comes from DB.GConnectionType; the adapter must match it.
@@ -152,6 +161,7 @@ scale As Byte, ByVal sourceColumn As String, ByVal srcVersion As DataRowVersion)
         Return retValue
     End Function
 
+    <Runtime.CompilerServices.Extension()>
     Public Function Update(ByVal adapter As IDataAdapter, ByVal ds As DataSet, ByVal srcTable As String) As Integer
         Dim retValue As Integer
         Select Case DB.GetConnectionType(DB.g_Connection)
@@ -166,8 +176,19 @@ scale As Byte, ByVal sourceColumn As String, ByVal srcVersion As DataRowVersion)
     End Function
 
     ''' <summary>
+    ''' Adds the mappings in order, as DataTableMappingCollection.AddRange does.
+    ''' </summary>
+    <Runtime.CompilerServices.Extension()>
+    Public Sub AddRange(ByVal mappings As ITableMappingCollection, ByVal values As System.Data.Common.DataTableMapping())
+        For Each mapping In values
+            mappings.Add(mapping)
+        Next
+    End Sub
+
+    ''' <summary>
     ''' Заполняем набор данных
     ''' </summary>
+    <Runtime.CompilerServices.Extension()>
     Public Sub FillDataTable(ByVal adapter As IDbDataAdapter, ByVal ds As DataSet, ByVal startRecord As Integer, ByVal maxRecord As Integer, ByVal srcTable As String)
         ' As in DbDataAdapter.Fill, startRecord is zero-based and a maxRecord of 0 loads every
         ' row after it.

@@ -2,6 +2,6 @@
 ''' Claim totals as of ToDate; Double sums can carry rounding error.
 ''' </summary>
 Public Interface IRegistryTotalsCalculator
-    Function GetTotalClaimSumOneCreditor(ByVal CreditorId As Guid, ByVal ToDate As DateTime) As Double
-    Function GetTotalClaimSumAllCreditor(ByVal ToDate As DateTime) As Double
+    Function GetTotalClaimSumOneCreditor(ByVal CreditorId As Guid, ByVal ToDate As DateTime, Optional ByVal repr_status As Long = -1) As Double
+    Function GetTotalClaimSumAllCreditor(ByVal ToDate As DateTime, Optional ByVal repr_status As Long = -1) As Double
 End Interface

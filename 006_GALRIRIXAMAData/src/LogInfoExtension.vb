@@ -5,18 +5,21 @@ Imports GALRIRIX.AMA.Domain.Logs
 ''' </summary>
 Public Module LogInfoExtension
 
+    <Runtime.CompilerServices.Extension()>
     Public Sub AddNewLogRow(logDS As LogsDS, logInfo As LogInfo)
         Dim logRow As LogsDS.LogsRow = logDS.Logs.NewLogsRow()
         FillData(logRow, logInfo)
         logDS.Logs.AddLogsRow(logRow)
     End Sub
 
+    <Runtime.CompilerServices.Extension()>
     Public Sub AddNewLogRow(logDS As LogsDS, manProcId As Guid, userId As Guid, actionText As String, sectionText As String, description As String, tableName As String, Optional ByVal recordId As Guid = Nothing, Optional ByVal logId As Guid = Nothing, Optional ByVal dateChange As DateTime = Nothing, Optional ByVal filePath As String = "")
         Dim logRow As LogsDS.LogsRow = logDS.Logs.NewLogsRow()
         FillData(logRow, manProcId, userId, actionText, sectionText, description, tableName, recordId, logId, dateChange, filePath)
         logDS.Logs.AddLogsRow(logRow)
     End Sub
 
+    <Runtime.CompilerServices.Extension()>
     Public Sub FillData(logRow As LogsDS.LogsRow, logInfo As LogInfo)
         ' This copies LogInfo as is and applies no defaults here. A LogInfo not built by
         ' GetLogInfo can therefore carry Guid.Empty or DateTime.MinValue into the row.
@@ -32,6 +35,7 @@ Public Module LogInfoExtension
         logRow.file_path = logInfo.FilePath
     End Sub
 
+    <Runtime.CompilerServices.Extension()>
     Public Sub FillData(logRow As LogsDS.LogsRow, manProcId As Guid, userId As Guid, actionText As String, sectionText As String, description As String, tableName As String, Optional ByVal recordId As Guid = Nothing, Optional ByVal logId As Guid = Nothing, Optional ByVal dateChange As DateTime = Nothing, Optional ByVal filePath As String = "")
         ' This applies the same defaults as LogsController.GetLogInfo: Guid.Empty gets a new id,
         ' and DateTime.MinValue becomes the current local time.

@@ -628,7 +628,7 @@ Public Class RegistryTotalsCalculator
     End Sub
 
     Public Function GetTotalClaimSumOneCreditor(ByVal CreditorId As Guid,
-                                                ByVal ToDate As DateTime) As Double _
+                                                ByVal ToDate As DateTime, Optional ByVal repr_status As Long = -1) As Double _
         Implements IRegistryTotalsCalculator.GetTotalClaimSumOneCreditor
 
         _opLog.Warn("Начали подсчитывать общую сумму требований для одного кредитора GetTotalClaimSumOneCreditor")
@@ -640,7 +640,7 @@ Public Class RegistryTotalsCalculator
         Return result
     End Function
 
-    Public Function GetTotalClaimSumAllCreditor(ByVal ToDate As DateTime) As Double Implements _
+    Public Function GetTotalClaimSumAllCreditor(ByVal ToDate As DateTime, Optional ByVal repr_status As Long = -1) As Double Implements _
         IRegistryTotalsCalculator.GetTotalClaimSumAllCreditor
         Return GetTotalClaimSumAllCreditor(ToDate, Guid.Empty)
     End Function

@@ -1,4 +1,5 @@
 Imports log4net
+Imports Util = GALRIRIX.AMA.Common.Util
 Imports GALRIRIX.AMA.Common
 Imports GALRIRIX.AMA.Data.DAO
 Imports System.Data.OleDb

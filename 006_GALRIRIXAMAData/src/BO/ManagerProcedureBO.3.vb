@@ -256,7 +256,7 @@ Partial Public Class ManagerProcedureBO
   Private Shared Sub DuplicateDeptorProperty(ByVal OldManProcID As Guid, ByVal NewManProcID As Guid, ByVal dao As DAO.ManagerProcedureDAO, ByVal local_trans As IDbTransaction)
     Dim dept_property_dao As New DAO.DeptorsPropertyDAO(DB.g_Connection)
     Dim dept_property_ds As New DeptorsPropertyDS
-    dept_property_dao.oleDBDA.SelectCommand = dept_property_dao.SelectAllCommand()  'команда выборки объектов на ГЗ
+    dept_property_dao.oleDBDA.SelectCommand = dept_property_dao.SelectAllCommand  'команда выборки объектов на ГЗ
     dept_property_dao.oleDBDA.SelectCommand.Transaction = local_trans
     dept_property_dao.oleDBDA.SelectCommand.AddWithValue("@manproc_id", DBCommon.DBValue(OldManProcID))
     dept_property_dao.oleDBDA.Fill(dept_property_ds)
@@ -430,7 +430,7 @@ Partial Public Class ManagerProcedureBO
     ' дублирование имущества должников
     Dim property_dao As DAO.DeptorsPropertyDAO = New DAO.DeptorsPropertyDAO(DB.g_Connection)
     Dim property_ds As New DeptorsPropertyDS
-    property_dao.oleDBDA.SelectCommand = property_dao.SelectAllCommand() 'команда выборки объектов на ГЗ
+    property_dao.oleDBDA.SelectCommand = property_dao.SelectAllCommand 'команда выборки объектов на ГЗ
     property_dao.oleDBDA.SelectCommand.Transaction = local_trans
     property_dao.oleDBDA.SelectCommand.AddWithValue("@manproc_id", DBCommon.DBValue(OldManProcID))
     property_dao.oleDBDA.Fill(property_ds)

@@ -400,6 +400,7 @@ LIMIT {limit}
         ''' <summary>
         ''' Neither dictionary is changed if either one is Nothing.
         ''' </summary>
+        <Runtime.CompilerServices.Extension()>
         Public Sub AddRange(dictionaryToAdd As Dictionary(Of Guid, Guid),
                             addedValues As Dictionary(Of Guid, Guid))
             If dictionaryToAdd Is Nothing OrElse addedValues Is Nothing Then

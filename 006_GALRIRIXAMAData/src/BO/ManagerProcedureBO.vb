@@ -1,4 +1,5 @@
 Imports log4net
+Imports Util = GALRIRIX.AMA.Common.Util
 Imports AMA.Domain
 Imports GALRIRIX.AMA.Data.DAO
 Imports GALRIRIX.AMA.Data.DAO.ManagerProcedure
@@ -463,8 +464,8 @@ Namespace BO
             Dim transaction As IDbTransaction = Nothing
             Try
                 Dim dao As New ManagerProcedureDAO(DB.g_Connection)
-                Dim mailOutDAO As New Mail.MailOutDAO(DB.g_Connection)
-                Dim mailOtherDAO As New Mail.MailOtherDAO(DB.g_Connection)
+                Dim mailOutDAO As New Data.DAO.Mail.MailOutDAO(DB.g_Connection)
+                Dim mailOtherDAO As New Data.DAO.Mail.MailOtherDAO(DB.g_Connection)
                 If tr Is Nothing Then
                     transaction = DB.g_Connection.BeginTransaction(IsolationLevel.ReadCommitted)
                 Else

@@ -256,7 +256,7 @@ Namespace BO
         Public Shared Function SafeGetContractAmount(ByVal row As ManagerProcedureTeamDS.ManagerProcedureTeamRow) As String
             Dim res As String = String.Empty
             ' договор
-            If row.Ispayment_typeNull() OrElse (Not row.Ispayment_typeNull() AndAlso row.payment_type = BO.DBCommon.PaymentType.FixedSum) Then
+            If row.Ispayment_typeNull() OrElse (Not row.Ispayment_typeNull() AndAlso row.payment_type = DBCommon.PaymentType.FixedSum) Then
                 ' Amounts of zero or below give an empty string rather than a formatted zero.
                 If row.amount > 0 Then
                     ' Two decimals are always printed, with the ru-RU comma as the decimal
@@ -274,16 +274,16 @@ Namespace BO
                 End If
 
                 Return res
-            ElseIf (Not row.Ispayment_typeNull() AndAlso row.payment_type = BO.DBCommon.PaymentType.HourlyPay) Then
+            ElseIf (Not row.Ispayment_typeNull() AndAlso row.payment_type = DBCommon.PaymentType.HourlyPay) Then
                 If row.amount > 0 Then
                     res = CDbl(row.amount).ToString("# ### ### ### ###.00", System.Globalization.CultureInfo.CreateSpecificCulture("ru-RU"))
                     res = res + " руб./час"
                 End If
                 Return res
-            ElseIf (Not row.Ispayment_typeNull() AndAlso row.payment_type = BO.DBCommon.PaymentType.FromCompletedWork) Then
+            ElseIf (Not row.Ispayment_typeNull() AndAlso row.payment_type = DBCommon.PaymentType.FromCompletedWork) Then
                 Return "В зависимости от выполненных работ, согласно актам"
-            ElseIf (Not row.Ispayment_typeNull() AndAlso row.payment_type = BO.DBCommon.PaymentType.FreeOfCharge) Then
-                Return CodeAndDescriptionAttribute.GetDescription(BO.DBCommon.PaymentType.FreeOfCharge)
+            ElseIf (Not row.Ispayment_typeNull() AndAlso row.payment_type = DBCommon.PaymentType.FreeOfCharge) Then
+                Return CodeAndDescriptionAttribute.GetDescription(DBCommon.PaymentType.FreeOfCharge)
             Else
                 ' Any other payment type falls back to the services wording.
                 Return "В зависимости от оказанных услуг, согласно актам"
@@ -326,7 +326,7 @@ Namespace BO
             ElseIf Not String.IsNullOrEmpty(typePayment) AndAlso typePayment = DBCommon.PaymentTypeName(DBCommon.PaymentType.FromCompletedWork) Then
                 resultStr = "В зависимости от выполненных работ, согласно актам"
             ElseIf Not String.IsNullOrEmpty(typePayment) AndAlso typePayment = DBCommon.PaymentTypeName(DBCommon.PaymentType.FreeOfCharge) Then
-                resultStr = CodeAndDescriptionAttribute.GetDescription(BO.DBCommon.PaymentType.FreeOfCharge)
+                resultStr = CodeAndDescriptionAttribute.GetDescription(DBCommon.PaymentType.FreeOfCharge)
             Else
                 resultStr = "В зависимости от оказанных услуг, согласно актам"
             End If
@@ -452,7 +452,7 @@ Namespace BO
 
                 Dim ds As New ManagerProcedureTeamDS()
                 teamDao.oleDBDA.SelectCommand = teamDao.SelectAllCommand
-                teamDao.oleDBDA.SelectCommand.AddWithValue("@manproc_id", BO.DBCommon.DBValue(manproc_id))
+                teamDao.oleDBDA.SelectCommand.AddWithValue("@manproc_id", DBCommon.DBValue(manproc_id))
                 teamDao.oleDBDA.Fill(ds)
 
                 Return ds
@@ -469,7 +469,7 @@ Namespace BO
             Try
                 Dim ds As New ManagerProcedureTeamDS()
                 teamDao.oleDBDA.SelectCommand = teamDao.SelectCommand
-                teamDao.oleDBDA.SelectCommand.AddWithValue("@team_id", BO.DBCommon.DBValue(team_id))
+                teamDao.oleDBDA.SelectCommand.AddWithValue("@team_id", DBCommon.DBValue(team_id))
                 teamDao.oleDBDA.Fill(ds)
 
                 Return ds

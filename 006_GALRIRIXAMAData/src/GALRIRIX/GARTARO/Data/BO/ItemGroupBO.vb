@@ -1,3 +1,4 @@
+Imports Util = GALRIRIX.AMA.Common.Util
 Imports GALRIRIX.AMA.Data
 Imports GALRIRIX.GARTARO.Domain
 Imports GALRIRIX.GARTARO.Common
