@@ -7,7 +7,7 @@ Namespace FO
     Public Class ContactTypeFO
         Inherits BaseFO
 
-        Public Shared T As New AMA.Common.CS.DataMap.TableDList(AMA.Data.AMADataMap.DatabaseDescription, Nothing, "ContactType", "ContactType", "Тип контрагента")
+        Public Shared T As New AMA.Common.CS.DataMap.TableDList(AMADataMap.DatabaseDescription, Nothing, "ContactType", "ContactType", "Тип контрагента")
         ''' <summary>
         ''' Despite its name, this field maps the type_id primary key column.
         ''' </summary>
@@ -58,7 +58,7 @@ Namespace FO
         Private notesFilter As Global.AMA.Filters.Core.NamedCustomDBFilter
         Private mailCountFilter As Global.AMA.Filters.Core.NamedCustomDBFilter
 
-        Public Shared T As New AMA.Common.CS.DataMap.TableDList(AMA.Data.AMADataMap.DatabaseDescription, Nothing, "MailRegistry", "MailRegistry", "Почтовые реестры")
+        Public Shared T As New AMA.Common.CS.DataMap.TableDList(AMADataMap.DatabaseDescription, Nothing, "MailRegistry", "MailRegistry", "Почтовые реестры")
         Public Shared f_mail_id As AMA.Common.CS.DataMap.UFieldD = New AMA.Common.CS.DataMap.PKGuidFieldD(T, "registry_id")
         Public Shared f_registry_number As New AMA.Common.CS.DataMap.UFieldD(T, "registry_number", SqlDbType.Text, 0)
         Public Shared f_registry_name As New AMA.Common.CS.DataMap.UFieldD(T, "registry_name", SqlDbType.Text, 0)

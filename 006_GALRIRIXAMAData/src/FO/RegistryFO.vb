@@ -7,7 +7,7 @@ Namespace FO
     Public Class RegistryCurFO
         Inherits BaseFO
 
-        Public Shared T As New AMA.Common.CS.DataMap.TableDList(AMA.Data.AMADataMap.DatabaseDescription, Nothing, "RegistryCur", "RegistryCur", "Реестр текущих требований")
+        Public Shared T As New AMA.Common.CS.DataMap.TableDList(AMADataMap.DatabaseDescription, Nothing, "RegistryCur", "RegistryCur", "Реестр текущих требований")
         Public Shared f_claim_id As AMA.Common.CS.DataMap.UFieldD = New AMA.Common.CS.DataMap.PKGuidFieldD(T, "claim_id")
         Public Shared f_queue As New AMA.Common.CS.DataMap.UFieldD(T, "filter_queue", SqlDbType.SmallInt, 16)
         Private Shared _instanse As RegistryCurFO = Nothing
@@ -88,7 +88,7 @@ Namespace FO
     Public Class RegistryFO
         Inherits BaseFO
 
-        Public Shared T As New AMA.Common.CS.DataMap.TableDList(AMA.Data.AMADataMap.DatabaseDescription, Nothing, "Registry", "Registry", "Реестр")
+        Public Shared T As New AMA.Common.CS.DataMap.TableDList(AMADataMap.DatabaseDescription, Nothing, "Registry", "Registry", "Реестр")
         Public Shared f_claim_id As AMA.Common.CS.DataMap.UFieldD = New AMA.Common.CS.DataMap.PKGuidFieldD(T, "claim_id")
         Public Shared f_queue As New AMA.Common.CS.DataMap.UFieldD(T, "filter_queue", SqlDbType.SmallInt, 16)
         Public Shared f_part As New AMA.Common.CS.DataMap.UFieldD(T, "filter_part", SqlDbType.SmallInt, 16)
