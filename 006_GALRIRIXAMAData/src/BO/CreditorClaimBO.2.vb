@@ -173,7 +173,7 @@ Namespace BO
             ' The debtor lookup runs only when rows exist, and it expects the procedure to be
             ' found.
             If ds.CreditorClaim.Count > 0 Then
-                Dim isBuilder As Boolean = Domain.DeptorBO.IsBuilder(ManagerProcedureBO.GetByManProcId(ManProcID).ManagerProcedure(0).deptor_id, Nothing)
+                Dim isBuilder As Boolean = DeptorBO.IsBuilder(ManagerProcedureBO.GetByManProcId(ManProcID).ManagerProcedure(0).deptor_id, Nothing)
                 For Each c In ds.CreditorClaim
                     c._queueString = CreditorQueueName2(c._queue, c._part, isBuilder, Domain.Declension.Padezh.VoprosIsportitelj)
 
@@ -252,7 +252,7 @@ Namespace BO
                 Throw New BOException("Произошла ошибка при получении всех требований реестра кредиторов", ex)
             End Try
             If dsTmp.CreditorClaim.Count > 0 Then
-                Dim isBuilder As Boolean = Domain.DeptorBO.IsBuilder(ManagerProcedureBO.GetByManProcId(manprocId).ManagerProcedure(0).deptor_id, Nothing)
+                Dim isBuilder As Boolean = DeptorBO.IsBuilder(ManagerProcedureBO.GetByManProcId(manprocId).ManagerProcedure(0).deptor_id, Nothing)
                 ' The sort key is real queue, then part, then date_in with a missing date first as
                 ' DateTime.MinValue, then name. This runs outside the Try, so an unknown queue
                 ' surfaces as ArgumentException rather than BOException.
