@@ -208,7 +208,7 @@ Partial Public Class CreditorClaimBO
     Public Shared Function GetIncludeClaimsCount(ByVal manProcId As Guid) As Long
         ' Opens its own connection from configuration rather than using g_Connection, so the query
         ' runs outside any transaction held on g_Connection.
-        Using conn As IDbConnection = DBHelpers.DbConnectionUtils.GetAndOpenConnectionByConfig
+        Using conn As IDbConnection = Global.AMA.DBHelpers.DbConnectionUtils.GetAndOpenConnectionByConfig
             Using cmd As IDbCommand = conn.CreateCommand()
                 ' Ungrouped claims are counted one by one, and each claim group is counted once.
                 ' For example, 3 ungrouped claims plus 5 claims in 2 groups give 3 + 2 = 5. Only
@@ -244,7 +244,7 @@ FROM (
     End Function
 
     Public Shared Function GetRefuseClaimsCount(ByVal manProcId As Guid) As Long
-        Using conn As IDbConnection = DBHelpers.DbConnectionUtils.GetAndOpenConnectionByConfig
+        Using conn As IDbConnection = Global.AMA.DBHelpers.DbConnectionUtils.GetAndOpenConnectionByConfig
             Using cmd As IDbCommand = conn.CreateCommand()
                 ' Counts the same way as GetIncludeClaimsCount, but for denied claims without an
                 ' exclusion date. UNION ALL keeps both counts even when they are equal.
