@@ -1,5 +1,6 @@
 Imports AMA.Domain
 Imports GALRIRIX.AMA.Domain.CreditorMeetings
+Imports GALRIRIX.AMA.Domain.Appointments
 Imports Newtonsoft.Json
 
 Namespace BO

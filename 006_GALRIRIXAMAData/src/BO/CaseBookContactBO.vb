@@ -1,4 +1,5 @@
 Imports AMA.Domain
+Imports GALRIRIX.AMA.Domain.Claims
 Imports GALRIRIX.AMA.Data.BO
 
 Namespace BO
