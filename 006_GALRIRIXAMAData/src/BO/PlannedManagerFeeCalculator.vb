@@ -1,5 +1,6 @@
 Imports GALRIRIX.AMA.Data.DAO
 Imports GALRIRIX.AMA.Common.CS
+Imports GALRIRIX.Common
 
 Namespace BO
 
