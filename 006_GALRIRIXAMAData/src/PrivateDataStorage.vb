@@ -312,7 +312,7 @@ Friend Class SupportKeyGen
 
         s = String.Format("D{0} {1} {2} {3} M{4} Y{5}", CStr(Day), LastName.ToUpper, FirstName.ToUpper, MiddleName.ToUpper, CStr(Month), CStr(Year))
 
-        Dim Crc32 As New ICSharpCode.SharpZipLib.Checksums.Crc32
+        Dim Crc32 As New ICSharpCode.SharpZipLib.Checksum.Crc32
         Crc32.Update(System.Text.Encoding.Default.GetBytes(s))
 
         Return (Crc32.Value.ToString.PadLeft(10, "0"c))
