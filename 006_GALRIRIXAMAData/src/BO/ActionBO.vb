@@ -66,12 +66,12 @@ Namespace BO
                 Dim dao As New DAO.ActionStatusDAO(If(tr IsNot Nothing, tr.Connection, DB.g_Connection))
                 Dim ds As New ActionStatusDS
                 For Each action As ActionDS.ActionRow In actions.Action
-                    Dim row = ds.ActionStatus.NewActionStatusRow()
+                    Dim row = CType(ds.ActionStatus.NewRow(), ActionStatusDS.ActionStatusRow)
                     row.manproc_id = manprocId
                     row.action_id = action.action_id
                     row.done_action = False
                     row.deadline_modified = False
-                    ds.ActionStatus.AddActionStatusRow(row)
+                    ds.ActionStatus.Rows.Add(row)
                 Next
                 dao.oleDBDA.InsertCommand.Transaction = tr
                 DbCommandExtension.Update(dao.oleDBDA, ds.ActionStatus)

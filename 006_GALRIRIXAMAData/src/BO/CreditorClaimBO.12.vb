@@ -28,7 +28,7 @@ Namespace BO
 
             ' This runs outside the Try, so a failure to read the manager is not wrapped in the
             ' move error.
-            Dim managerName As String = AMA.ManagerBO.GetManagerName(AMA.ManagerProcedureBO.GetByManProcId(manProcID).ManagerProcedure(0).manager_id, True, Nothing, False, Nothing)
+            Dim managerName As String = ManagerBO.GetManagerName(ManagerProcedureBO.GetByManProcId(manProcID).ManagerProcedure(0).manager_id, True, Nothing, False, Nothing)
             Dim managerSignature As String = String.Format("{0}{1}", "________", managerName)
 
             Try

@@ -146,22 +146,22 @@ Namespace BO
                 userDao.oleDBDA.SelectCommand = userDao.SelectAllCommand
                 userDao.oleDBDA.SelectCommand.Transaction = tr
                 userDao.oleDBDA.Fill(users)
-                Dim user = users.User.FirstOrDefault(Function(u) Not u.Ismanager_idNull AndAlso u.manager_id = managerId)
+                Dim user = users.User.Cast(Of UserDS.UserRow)().FirstOrDefault(Function(u) Not u.IsNull("manager_id") AndAlso CType(u("manager_id"), Guid) = managerId)
                 If user Is Nothing Then
                     Dim login = lastName
                     Dim n = 1
-                    While users.User.Any(Function(u) String.Equals(u.login, login, StringComparison.OrdinalIgnoreCase))
+                    While users.User.Cast(Of UserDS.UserRow)().Any(Function(u) String.Equals(u.login, login, StringComparison.OrdinalIgnoreCase))
                         n += 1
                         login = lastName & n.ToString()
                     End While
                     user = users.User.NewUserRow()
                     user.user_id = Guid.NewGuid()
                     user.login = login
-                    user.password = String.Empty
-                    user.fullname = StringUtils.FullName(firstName, middleName, lastName)
-                    user.manager_id = managerId
+                    user("password") = String.Empty
+                    user("fullname") = StringUtils.FullName(firstName, middleName, lastName)
+                    user("manager_id") = managerId
                     user.accesslevel = CShort(DBCommon.EnterpriseAccessLevels.Manager)
-                    users.User.AddUserRow(user)
+                    users.User.Rows.Add(user)
                     userDao.oleDBDA.InsertCommand.Transaction = tr
                     DbCommandExtension.Update(userDao.oleDBDA, users.User)
                 End If

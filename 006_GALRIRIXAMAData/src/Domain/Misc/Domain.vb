@@ -148,7 +148,7 @@ Namespace Global.GALRIRIX.AMA.Domain.ControlPerson
 
     ''' <summary>A controlling person laid out for the request package documents.</summary>
     Public Class ПакетЗапросовДанныеОКДЛ
-        Public Property id As Guid
+        Public Property id As Integer
         Public Property фамилия As String
         Public Property имя As String
         Public Property отчество As String
