@@ -124,8 +124,8 @@ Namespace BO
                 End If
 
                 Dim instanceNumber As Integer = 0
-                Dim deptorId = AMA.ManagerProcedureBO.GetByManProcId(manProcID).ManagerProcedure.Item(0).deptor_id
-                Dim isBuilder = AMA.DeptorBO.IsBuilder(deptorId, Nothing)
+                Dim deptorId = ManagerProcedureBO.GetByManProcId(manProcID).ManagerProcedure.Item(0).deptor_id
+                Dim isBuilder = DeptorBO.IsBuilder(deptorId, Nothing)
 
                 instanceNumber = GetCreditorTableNumberByQueueAndPart(queueTo, partTo, isBuilder)
 

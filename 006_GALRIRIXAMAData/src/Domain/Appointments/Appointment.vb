@@ -14,7 +14,7 @@ Namespace Global.GALRIRIX.AMA.Domain.Appointments
     ''' </summary>
     Public Class Appointment
         Public Property ID As Guid
-        Public Property ManProcID As Guid
+        Public Property ManProcID As Guid?
         Public Property RefID As Guid
         Public Property DebtorID As Guid
         Public Property Debtor As String
