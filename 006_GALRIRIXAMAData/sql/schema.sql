@@ -754,7 +754,8 @@ CREATE TABLE finanaliz (
   name varchar(255),
   refinancing_rate double precision,
   step integer,
-  unit varchar(50)
+  unit varchar(50),
+  bankrupsy_json text
 );
 
 CREATE TABLE finanaliz_data (
@@ -1460,3 +1461,69 @@ SELECT c.*,
                  || CASE WHEN coalesce(c.middlename, '') = '' THEN '' ELSE ' ' || c.middlename END
             ELSE c.lastname END AS name
 FROM contact c;
+
+-- The financial-analysis report page saves its report JSON (BankrupsyJson) with the analysis.
+COMMENT ON COLUMN finanaliz.bankrupsy_json IS 'bankruptcy-report JSON of this financial analysis';
+
+-- System rows. A system id is the enum value in the first group of a GUID, as
+-- DBCommon.GetGuid builds it: value 1 -> {00000001-0000-0000-0000-000000000000}.
+CREATE FUNCTION pg_temp.sys_id(integer) RETURNS uuid
+  LANGUAGE sql AS $$ SELECT (lpad(to_hex($1), 8, '0') || '-0000-0000-0000-000000000000')::uuid $$;
+
+-- DBCommon.ContactType: Person 1, Bank 2, Company 3, SelfControl 4.
+INSERT INTO contacttype (type_id, name, person, company, bank, selfcontrol) VALUES
+  (pg_temp.sys_id(1), 'Физическое лицо', true, false, false, false),
+  (pg_temp.sys_id(2), 'Банк', false, true, true, false),
+  (pg_temp.sys_id(3), 'Юридическое лицо', false, true, false, false),
+  (pg_temp.sys_id(4), 'СРО', false, true, false, true);
+
+-- DBCommon.ManagerProcedureType: N 1, NN 2, OD 3, ODN 4, KP 5, KPN 6, RD 7, RI 8, VU 9,
+-- VUN 10, UD 11, KDL 12, KDLNK 13, KDP 14, KDV 15.
+INSERT INTO procedurelist (procedure_id, name, readablename, shortname, padezh_name, managertitle, padezh_managertitle, custom) VALUES
+  (pg_temp.sys_id(1), 'Наблюдение', 'Наблюдение', 'Н', 'наблюдения', 'Временный управляющий', 'временного управляющего', false),
+  (pg_temp.sys_id(2), 'Наблюдение (НН)', 'Наблюдение', 'НН', 'наблюдения', 'Временный управляющий', 'временного управляющего', false),
+  (pg_temp.sys_id(3), 'Финансовое оздоровление', 'Финансовое оздоровление', 'ФО', 'финансового оздоровления', 'Административный управляющий', 'административного управляющего', false),
+  (pg_temp.sys_id(4), 'Финансовое оздоровление (ФОН)', 'Финансовое оздоровление', 'ФОН', 'финансового оздоровления', 'Административный управляющий', 'административного управляющего', false),
+  (pg_temp.sys_id(5), 'Конкурсное производство', 'Конкурсное производство', 'КП', 'конкурсного производства', 'Конкурсный управляющий', 'конкурсного управляющего', false),
+  (pg_temp.sys_id(6), 'Конкурсное производство (КПН)', 'Конкурсное производство', 'КПН', 'конкурсного производства', 'Конкурсный управляющий', 'конкурсного управляющего', false),
+  (pg_temp.sys_id(7), 'Реструктуризация долгов гражданина', 'Реструктуризация долгов', 'РД', 'реструктуризации долгов', 'Финансовый управляющий', 'финансового управляющего', false),
+  (pg_temp.sys_id(8), 'Реализация имущества гражданина', 'Реализация имущества', 'РИ', 'реализации имущества', 'Финансовый управляющий', 'финансового управляющего', false),
+  (pg_temp.sys_id(9), 'Внешнее управление', 'Внешнее управление', 'ВУ', 'внешнего управления', 'Внешний управляющий', 'внешнего управляющего', false),
+  (pg_temp.sys_id(10), 'Внешнее управление (ВУН)', 'Внешнее управление', 'ВУН', 'внешнего управления', 'Внешний управляющий', 'внешнего управляющего', false),
+  (pg_temp.sys_id(11), 'Реализация имущества умершего гражданина', 'Реализация имущества умершего', 'УД', 'реализации имущества', 'Финансовый управляющий', 'финансового управляющего', false),
+  (pg_temp.sys_id(12), 'Процедура КДЛ', 'Процедура КДЛ', 'КДЛ', 'процедуры КДЛ', 'Управляющий', 'управляющего', false),
+  (pg_temp.sys_id(13), 'Процедура КДЛНК', 'Процедура КДЛНК', 'КДЛНК', 'процедуры КДЛНК', 'Управляющий', 'управляющего', false),
+  (pg_temp.sys_id(14), 'Процедура КДП', 'Процедура КДП', 'КДП', 'процедуры КДП', 'Управляющий', 'управляющего', false),
+  (pg_temp.sys_id(15), 'Процедура КДВ', 'Процедура КДВ', 'КДВ', 'процедуры КДВ', 'Управляющий', 'управляющего', false);
+
+-- DBCommon.SystemItemGroups (group_type 1 non-current, 2 current assets): Buildings 1,
+-- LandPlot 2, InsulatedSpace 3, Constructions 4, IncomplConstr 5, OS 6, Transport 7,
+-- Equipment 8, Others 9, IntangibleAssets 10, ExtrafloatingOthers 11, CashAssets 12,
+-- DeptorsDebt 13, Resources 14, NDS 15, FinishedProduct 16, FloatingOthers 17.
+INSERT INTO itemgroup (group_id, name, group_type, kind, iscustom, showall, is_personal_property_group) VALUES
+  (pg_temp.sys_id(1), 'Здания', 1, 0, false, false, false),
+  (pg_temp.sys_id(2), 'Земельные участки', 1, 0, false, false, false),
+  (pg_temp.sys_id(3), 'Обособленные помещения', 1, 0, false, false, false),
+  (pg_temp.sys_id(4), 'Сооружения', 1, 0, false, false, false),
+  (pg_temp.sys_id(5), 'Объекты незавершённого строительства', 1, 0, false, false, false),
+  (pg_temp.sys_id(6), 'Основные средства', 1, 0, false, false, false),
+  (pg_temp.sys_id(7), 'Транспортные средства', 1, 0, false, false, false),
+  (pg_temp.sys_id(8), 'Оборудование', 1, 0, false, false, false),
+  (pg_temp.sys_id(9), 'Прочее', 1, 0, false, false, false),
+  (pg_temp.sys_id(10), 'Нематериальные активы', 1, 0, false, false, false),
+  (pg_temp.sys_id(11), 'Прочие внеоборотные активы', 1, 0, false, false, false),
+  (pg_temp.sys_id(12), 'Денежные средства', 2, 0, false, false, false),
+  (pg_temp.sys_id(13), 'Дебиторская задолженность', 2, 0, false, false, false),
+  (pg_temp.sys_id(14), 'Запасы', 2, 0, false, false, false),
+  (pg_temp.sys_id(15), 'НДС по приобретённым ценностям', 2, 0, false, false, false),
+  (pg_temp.sys_id(16), 'Готовая продукция', 2, 0, false, false, false),
+  (pg_temp.sys_id(17), 'Прочие оборотные активы', 2, 0, false, false, false);
+
+-- Document groups named by fixed GUIDs (DocumentGroupBO, DocumentGroupValuesDAO).
+INSERT INTO documentgroup (documentgroup_id, name, visible) VALUES
+  (pg_temp.sys_id(1), 'Документы', true),
+  (pg_temp.sys_id(10), 'Собрание кредиторов', true),
+  (pg_temp.sys_id(13), 'Собрание кредиторов (повторное)', true),
+  (pg_temp.sys_id(14), 'Собрание участников строительства', true),
+  (pg_temp.sys_id(15), 'Участники строительства', true),
+  (pg_temp.sys_id(17), 'Комитет кредиторов', true);
