@@ -734,7 +734,11 @@ CREATE TABLE efrsbdemand (
   item_type smallint,
   manager_procedure_id uuid,
   message_arbitral_decree_type smallint,
-  message_type smallint
+  message_type smallint,
+  item_id uuid,
+  message_number varchar(50),
+  message_date timestamp,
+  message_efrsb_identity text
 );
 
 CREATE TABLE filterstorage (
@@ -1496,11 +1500,15 @@ INSERT INTO procedurelist (procedure_id, name, readablename, shortname, padezh_n
   (pg_temp.sys_id(14), 'Процедура КДП', 'Процедура КДП', 'КДП', 'процедуры КДП', 'Управляющий', 'управляющего', false),
   (pg_temp.sys_id(15), 'Процедура КДВ', 'Процедура КДВ', 'КДВ', 'процедуры КДВ', 'Управляющий', 'управляющего', false);
 
+-- Item groups. DBCommon.GroupIDShowAll {00000000-0000-0000-0000-000000000001} is the "all
+-- property" row: it sorts first, and ItemGroupBO.GetGroupTree drops the first row. Then
 -- DBCommon.SystemItemGroups (group_type 1 non-current, 2 current assets): Buildings 1,
 -- LandPlot 2, InsulatedSpace 3, Constructions 4, IncomplConstr 5, OS 6, Transport 7,
 -- Equipment 8, Others 9, IntangibleAssets 10, ExtrafloatingOthers 11, CashAssets 12,
--- DeptorsDebt 13, Resources 14, NDS 15, FinishedProduct 16, FloatingOthers 17.
+-- DeptorsDebt 13, Resources 14, NDS 15, FinishedProduct 16, FloatingOthers 17 (AssetsTotals
+-- treats 12 and 15, the money groups, apart).
 INSERT INTO itemgroup (group_id, name, group_type, kind, iscustom, showall, is_personal_property_group) VALUES
+  ('00000000-0000-0000-0000-000000000001', 'Всё имущество', 0, 0, false, true, false),
   (pg_temp.sys_id(1), 'Здания', 1, 0, false, false, false),
   (pg_temp.sys_id(2), 'Земельные участки', 1, 0, false, false, false),
   (pg_temp.sys_id(3), 'Обособленные помещения', 1, 0, false, false, false),
@@ -1527,3 +1535,14 @@ INSERT INTO documentgroup (documentgroup_id, name, visible) VALUES
   (pg_temp.sys_id(14), 'Собрание участников строительства', true),
   (pg_temp.sys_id(15), 'Участники строительства', true),
   (pg_temp.sys_id(17), 'Комитет кредиторов', true);
+
+-- Letterhead layouts (HeaderBO, Header.document_id joins Document): DBCommon.HeaderDocumentId
+-- WithoutHeader 200, HeaderId1 201 ... HeaderId6 206.
+INSERT INTO document (document_id, name, custom) VALUES
+  (pg_temp.sys_id(200), 'Без заголовка', false),
+  (pg_temp.sys_id(201), 'Заголовок 1', false),
+  (pg_temp.sys_id(202), 'Заголовок 2', false),
+  (pg_temp.sys_id(203), 'Заголовок 3', false),
+  (pg_temp.sys_id(204), 'Заголовок 4', false),
+  (pg_temp.sys_id(205), 'Заголовок 5', false),
+  (pg_temp.sys_id(206), 'Заголовок 6', false);
