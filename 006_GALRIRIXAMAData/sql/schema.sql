@@ -10,6 +10,21 @@ CREATE FUNCTION isnumeric(text) RETURNS boolean
 CREATE FUNCTION clng(text) RETURNS bigint
   LANGUAGE sql IMMUTABLE AS $$ SELECT round(trim($1)::numeric)::bigint $$;
 
+-- An Access Yes/No column holds no Null: a Null written to it is stored as No. The code reads
+-- such columns without null checks, so every table with boolean columns gets this trigger.
+CREATE FUNCTION access_yes_no() RETURNS trigger LANGUAGE plpgsql AS $$
+DECLARE
+  j jsonb := to_jsonb(NEW);
+  k text;
+BEGIN
+  FOR k IN SELECT attname FROM pg_attribute
+           WHERE attrelid = TG_RELID AND atttypid = 'boolean'::regtype AND attnum > 0 AND NOT attisdropped LOOP
+    IF j -> k = 'null'::jsonb THEN j := jsonb_set(j, ARRAY[k], 'false'); END IF;
+  END LOOP;
+  NEW := jsonb_populate_record(NEW, j);
+  RETURN NEW;
+END $$;
+
 CREATE TABLE acap_statement (
   manproc_id uuid
 );
@@ -1468,6 +1483,15 @@ FROM contact c;
 
 -- The financial-analysis report page saves its report JSON (BankrupsyJson) with the analysis.
 COMMENT ON COLUMN finanaliz.bankrupsy_json IS 'bankruptcy-report JSON of this financial analysis';
+
+DO $$
+DECLARE t regclass;
+BEGIN
+  FOR t IN SELECT DISTINCT attrelid::regclass FROM pg_attribute a JOIN pg_class c ON c.oid = a.attrelid
+           WHERE c.relkind = 'r' AND c.relnamespace = 'public'::regnamespace AND a.atttypid = 'boolean'::regtype LOOP
+    EXECUTE format('CREATE TRIGGER access_yes_no BEFORE INSERT OR UPDATE ON %s FOR EACH ROW EXECUTE FUNCTION access_yes_no()', t);
+  END LOOP;
+END $$;
 
 -- System rows. A system id is the enum value in the first group of a GUID, as
 -- DBCommon.GetGuid builds it: value 1 -> {00000001-0000-0000-0000-000000000000}.
