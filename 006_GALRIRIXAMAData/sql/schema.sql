@@ -1505,51 +1505,50 @@ INSERT INTO contacttype (type_id, name, person, company, bank, selfcontrol) VALU
   (pg_temp.sys_id(3), 'Юридическое лицо', false, true, false, false),
   (pg_temp.sys_id(4), 'СРО', false, true, false, true);
 
--- DBCommon.ManagerProcedureType: N 1, NN 2, OD 3, ODN 4, KP 5, KPN 6, RD 7, RI 8, VU 9,
--- VUN 10, UD 11, KDL 12, KDLNK 13, KDP 14, KDV 15.
+-- DBCommon.ManagerProcedureType: N 1, OD 2, VU 3, KP 4, RD 5, RI 6, UD 7, NN 8, ODN 9,
+-- VUN 10, KPN 11, KDL 12, KDLNK 13, KDP 14, KDV 15.
 INSERT INTO procedurelist (procedure_id, name, readablename, shortname, padezh_name, managertitle, padezh_managertitle, custom) VALUES
   (pg_temp.sys_id(1), 'Наблюдение', 'Наблюдение', 'Н', 'наблюдения', 'Временный управляющий', 'временного управляющего', false),
-  (pg_temp.sys_id(2), 'Наблюдение (НН)', 'Наблюдение', 'НН', 'наблюдения', 'Временный управляющий', 'временного управляющего', false),
-  (pg_temp.sys_id(3), 'Финансовое оздоровление', 'Финансовое оздоровление', 'ФО', 'финансового оздоровления', 'Административный управляющий', 'административного управляющего', false),
-  (pg_temp.sys_id(4), 'Финансовое оздоровление (ФОН)', 'Финансовое оздоровление', 'ФОН', 'финансового оздоровления', 'Административный управляющий', 'административного управляющего', false),
-  (pg_temp.sys_id(5), 'Конкурсное производство', 'Конкурсное производство', 'КП', 'конкурсного производства', 'Конкурсный управляющий', 'конкурсного управляющего', false),
-  (pg_temp.sys_id(6), 'Конкурсное производство (КПН)', 'Конкурсное производство', 'КПН', 'конкурсного производства', 'Конкурсный управляющий', 'конкурсного управляющего', false),
-  (pg_temp.sys_id(7), 'Реструктуризация долгов гражданина', 'Реструктуризация долгов', 'РД', 'реструктуризации долгов', 'Финансовый управляющий', 'финансового управляющего', false),
-  (pg_temp.sys_id(8), 'Реализация имущества гражданина', 'Реализация имущества', 'РИ', 'реализации имущества', 'Финансовый управляющий', 'финансового управляющего', false),
-  (pg_temp.sys_id(9), 'Внешнее управление', 'Внешнее управление', 'ВУ', 'внешнего управления', 'Внешний управляющий', 'внешнего управляющего', false),
+  (pg_temp.sys_id(8), 'Наблюдение (НН)', 'Наблюдение', 'НН', 'наблюдения', 'Временный управляющий', 'временного управляющего', false),
+  (pg_temp.sys_id(2), 'Финансовое оздоровление', 'Финансовое оздоровление', 'ФО', 'финансового оздоровления', 'Административный управляющий', 'административного управляющего', false),
+  (pg_temp.sys_id(9), 'Финансовое оздоровление (ФОН)', 'Финансовое оздоровление', 'ФОН', 'финансового оздоровления', 'Административный управляющий', 'административного управляющего', false),
+  (pg_temp.sys_id(4), 'Конкурсное производство', 'Конкурсное производство', 'КП', 'конкурсного производства', 'Конкурсный управляющий', 'конкурсного управляющего', false),
+  (pg_temp.sys_id(11), 'Конкурсное производство (КПН)', 'Конкурсное производство', 'КПН', 'конкурсного производства', 'Конкурсный управляющий', 'конкурсного управляющего', false),
+  (pg_temp.sys_id(5), 'Реструктуризация долгов гражданина', 'Реструктуризация долгов', 'РД', 'реструктуризации долгов', 'Финансовый управляющий', 'финансового управляющего', false),
+  (pg_temp.sys_id(6), 'Реализация имущества гражданина', 'Реализация имущества', 'РИ', 'реализации имущества', 'Финансовый управляющий', 'финансового управляющего', false),
+  (pg_temp.sys_id(3), 'Внешнее управление', 'Внешнее управление', 'ВУ', 'внешнего управления', 'Внешний управляющий', 'внешнего управляющего', false),
   (pg_temp.sys_id(10), 'Внешнее управление (ВУН)', 'Внешнее управление', 'ВУН', 'внешнего управления', 'Внешний управляющий', 'внешнего управляющего', false),
-  (pg_temp.sys_id(11), 'Реализация имущества умершего гражданина', 'Реализация имущества умершего', 'УД', 'реализации имущества', 'Финансовый управляющий', 'финансового управляющего', false),
+  (pg_temp.sys_id(7), 'Реализация имущества умершего гражданина', 'Реализация имущества умершего', 'УД', 'реализации имущества', 'Финансовый управляющий', 'финансового управляющего', false),
   (pg_temp.sys_id(12), 'Процедура КДЛ', 'Процедура КДЛ', 'КДЛ', 'процедуры КДЛ', 'Управляющий', 'управляющего', false),
   (pg_temp.sys_id(13), 'Процедура КДЛНК', 'Процедура КДЛНК', 'КДЛНК', 'процедуры КДЛНК', 'Управляющий', 'управляющего', false),
   (pg_temp.sys_id(14), 'Процедура КДП', 'Процедура КДП', 'КДП', 'процедуры КДП', 'Управляющий', 'управляющего', false),
   (pg_temp.sys_id(15), 'Процедура КДВ', 'Процедура КДВ', 'КДВ', 'процедуры КДВ', 'Управляющий', 'управляющего', false);
 
--- Item groups. DBCommon.GroupIDShowAll {00000000-0000-0000-0000-000000000001} is the "all
--- property" row: it sorts first, and ItemGroupBO.GetGroupTree drops the first row. Then
--- DBCommon.SystemItemGroups (group_type 1 non-current, 2 current assets): Buildings 1,
--- LandPlot 2, InsulatedSpace 3, Constructions 4, IncomplConstr 5, OS 6, Transport 7,
--- Equipment 8, Others 9, IntangibleAssets 10, ExtrafloatingOthers 11, CashAssets 12,
--- DeptorsDebt 13, Resources 14, NDS 15, FinishedProduct 16, FloatingOthers 17 (AssetsTotals
--- treats 12 and 15, the money groups, apart).
+-- Item groups: DBCommon.GroupIDShowAll 1, the "all property" row (it sorts first, and
+-- ItemGroupBO.GetGroupTree drops the first row), then DBCommon.SystemItemGroups (kind =
+-- AssetsType: 1 non-current, 2 current): Buildings 2, Constructions 3, InsulatedSpace 4,
+-- LandPlot 5, IncomplConstr 6, Transport 7, Equipment 8, OS 9, IntangibleAssets 10,
+-- Others 11, DeptorsDebt 12, Resources 13, FinishedProduct 14, CashAssets 15, NDS 16,
+-- FloatingOthers 17, ExtrafloatingOthers 18.
 INSERT INTO itemgroup (group_id, name, group_type, kind, iscustom, showall, is_personal_property_group) VALUES
-  ('00000000-0000-0000-0000-000000000001', 'Всё имущество', 0, 0, false, true, false),
-  (pg_temp.sys_id(1), 'Здания', 1, 0, false, false, false),
-  (pg_temp.sys_id(2), 'Земельные участки', 1, 0, false, false, false),
-  (pg_temp.sys_id(3), 'Обособленные помещения', 1, 0, false, false, false),
-  (pg_temp.sys_id(4), 'Сооружения', 1, 0, false, false, false),
-  (pg_temp.sys_id(5), 'Объекты незавершённого строительства', 1, 0, false, false, false),
-  (pg_temp.sys_id(6), 'Основные средства', 1, 0, false, false, false),
-  (pg_temp.sys_id(7), 'Транспортные средства', 1, 0, false, false, false),
-  (pg_temp.sys_id(8), 'Оборудование', 1, 0, false, false, false),
-  (pg_temp.sys_id(9), 'Прочее', 1, 0, false, false, false),
-  (pg_temp.sys_id(10), 'Нематериальные активы', 1, 0, false, false, false),
-  (pg_temp.sys_id(11), 'Прочие внеоборотные активы', 1, 0, false, false, false),
-  (pg_temp.sys_id(12), 'Денежные средства', 2, 0, false, false, false),
-  (pg_temp.sys_id(13), 'Дебиторская задолженность', 2, 0, false, false, false),
-  (pg_temp.sys_id(14), 'Запасы', 2, 0, false, false, false),
-  (pg_temp.sys_id(15), 'НДС по приобретённым ценностям', 2, 0, false, false, false),
-  (pg_temp.sys_id(16), 'Готовая продукция', 2, 0, false, false, false),
-  (pg_temp.sys_id(17), 'Прочие оборотные активы', 2, 0, false, false, false);
+  (pg_temp.sys_id(1), 'Всё имущество', 0, 0, false, true, false),
+  (pg_temp.sys_id(2), 'Здания', 0, 1, false, false, false),
+  (pg_temp.sys_id(5), 'Земельные участки', 0, 1, false, false, false),
+  (pg_temp.sys_id(4), 'Обособленные помещения', 0, 1, false, false, false),
+  (pg_temp.sys_id(3), 'Сооружения', 0, 1, false, false, false),
+  (pg_temp.sys_id(6), 'Объекты незавершённого строительства', 0, 1, false, false, false),
+  (pg_temp.sys_id(9), 'Основные средства', 0, 1, false, false, false),
+  (pg_temp.sys_id(7), 'Транспортные средства', 0, 1, false, false, false),
+  (pg_temp.sys_id(8), 'Оборудование', 0, 1, false, false, false),
+  (pg_temp.sys_id(11), 'Прочее', 0, 1, false, false, false),
+  (pg_temp.sys_id(10), 'Нематериальные активы', 0, 1, false, false, false),
+  (pg_temp.sys_id(18), 'Прочие внеоборотные активы', 0, 1, false, false, false),
+  (pg_temp.sys_id(15), 'Денежные средства', 0, 2, false, false, false),
+  (pg_temp.sys_id(12), 'Дебиторская задолженность', 0, 2, false, false, false),
+  (pg_temp.sys_id(13), 'Запасы', 0, 2, false, false, false),
+  (pg_temp.sys_id(16), 'НДС по приобретённым ценностям', 0, 2, false, false, false),
+  (pg_temp.sys_id(14), 'Готовая продукция', 0, 2, false, false, false),
+  (pg_temp.sys_id(17), 'Прочие оборотные активы', 0, 2, false, false, false);
 
 -- Document groups named by fixed GUIDs (DocumentGroupBO, DocumentGroupValuesDAO).
 INSERT INTO documentgroup (documentgroup_id, name, visible) VALUES
@@ -1561,12 +1560,12 @@ INSERT INTO documentgroup (documentgroup_id, name, visible) VALUES
   (pg_temp.sys_id(17), 'Комитет кредиторов', true);
 
 -- Letterhead layouts (HeaderBO, Header.document_id joins Document): DBCommon.HeaderDocumentId
--- WithoutHeader 200, HeaderId1 201 ... HeaderId6 206.
+-- WithoutHeader 1, HeaderId1 2 ... HeaderId6 7.
 INSERT INTO document (document_id, name, custom) VALUES
-  (pg_temp.sys_id(200), 'Без заголовка', false),
-  (pg_temp.sys_id(201), 'Заголовок 1', false),
-  (pg_temp.sys_id(202), 'Заголовок 2', false),
-  (pg_temp.sys_id(203), 'Заголовок 3', false),
-  (pg_temp.sys_id(204), 'Заголовок 4', false),
-  (pg_temp.sys_id(205), 'Заголовок 5', false),
-  (pg_temp.sys_id(206), 'Заголовок 6', false);
+  (pg_temp.sys_id(1), 'Без заголовка', false),
+  (pg_temp.sys_id(2), 'Заголовок 1', false),
+  (pg_temp.sys_id(3), 'Заголовок 2', false),
+  (pg_temp.sys_id(4), 'Заголовок 3', false),
+  (pg_temp.sys_id(5), 'Заголовок 4', false),
+  (pg_temp.sys_id(6), 'Заголовок 5', false),
+  (pg_temp.sys_id(7), 'Заголовок 6', false);
