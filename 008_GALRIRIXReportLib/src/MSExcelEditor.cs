@@ -281,9 +281,10 @@ namespace GALRIRIX.ReportLib
 			{
 				if(_excelApp != null)
 				{
-					// The active book is marked as saved so Quit does not raise a save prompt.
-					// Errors are swallowed, including when no workbook is active.
-					_excelApp.ActiveWorkbook.Saved = true;
+					// The active book, if any, is marked as saved so Quit does not raise a save
+					// prompt.
+					if(_excelApp.ActiveWorkbook != null)
+						_excelApp.ActiveWorkbook.Saved = true;
 					_excelApp.Quit();
 					Disjoin();
 				}

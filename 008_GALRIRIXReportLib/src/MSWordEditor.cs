@@ -770,10 +770,10 @@ namespace GALRIRIX.ReportLib
 
 					_log.DebugFormat("Inserting file {0}...", fname);
 		
-					// A missing file stops all remaining file inserts, not just this one. The
-					// finally block still removes this field.
+					// A missing file skips this insert only. The finally block still removes
+					// this field.
 					if (!File.Exists(fname))
-						return;
+						continue;
 		
 						// загрузить 'данные' формы
 					string htmlname = Document._GenTmpName("html", "html");

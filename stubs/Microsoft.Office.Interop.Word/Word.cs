@@ -157,7 +157,7 @@ namespace Microsoft.Office.Interop.Word
             if (Template is string)
             {
                 var src = Document.Load(_app, Path.GetFullPath((string)Template));
-                d.Replace(new Range(d, 0, d.Text.Length), src, 0);
+                d.Replace(new Range(d, 0, d.Text.Length), src);
             }
             if (_app.Visible) d.Shown();
             return d;
@@ -273,10 +273,10 @@ namespace Microsoft.Office.Interop.Word
         }
 
         /// <summary>Replaces r with the content of another document, bringing its fields, bookmarks, rows and pictures.</summary>
-        internal void Replace(Range r, Document src, int dropTail)
+        internal void Replace(Range r, Document src)
         {
             int at = r.Start;
-            Replace(r, src.Text.Substring(0, src.Text.Length - dropTail));
+            Replace(r, src.Text);
             Func<Range, Range> move = x => new Range(this, at + Math.Min(x.Start, r.End - at), at + Math.Min(x.End, r.End - at));
             foreach (Field f in src.FieldList) FieldList.Add(new Field(this, move(f.Whole)));
             foreach (var b in src.BookmarkList) BookmarkList[b.Key] = move(b.Value);
@@ -478,11 +478,10 @@ namespace Microsoft.Office.Interop.Word
 
         public InlineShapes InlineShapes { get { return new InlineShapes(this); } }
 
-        /// <summary>Puts the content of a file in place of this range (the final paragraph mark of the file is left out).</summary>
+        /// <summary>Puts the whole content of a file in place of this range.</summary>
         public void InsertFile(string FileName, ref object Range, ref object ConfirmConversions, ref object Link, ref object Attachment)
         {
-            var src = Document.Load(Doc.Application, Path.GetFullPath(FileName));
-            Doc.Replace(this, src, src.Text.EndsWith("\r") ? 1 : 0);
+            Doc.Replace(this, Document.Load(Doc.Application, Path.GetFullPath(FileName)));
         }
     }
 

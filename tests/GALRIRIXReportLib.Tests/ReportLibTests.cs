@@ -1,0 +1,187 @@
+using System;
+using System.Collections;
+using System.Collections.Generic;
+using System.IO;
+using System.Linq;
+using System.Windows.Forms;
+using System.Xml;
+using GALRIRIX.ReportLib;
+using Xunit;
+using Word = Microsoft.Office.Interop.Word;
+
+public class ReportLibTests : IDisposable
+{
+    // Templates are in the Word stand-in's plain mark-up: {code|result} is a field, [#X]…[/X] a bookmark, |a|b| a table row.
+    const string Blank =
+        "Должник: {MERGEFIELD AMA.DEBTOR \\* MERGEFORMAT|«AMA.DEBTOR»}, {MERGEFIELD AMA.DEBTOR \\* MERGEFORMAT|«AMA.DEBTOR»}\n" +
+        "Дата: {MERGEFIELD AMA.ПОЛЬЗОВАТЕЛЬСКИЙ_ПАРАМЕТР.DATE \\* MERGEFORMAT|«Дата начала»}\n" +
+        "[#CREDITORS]|[CREDITOR_NAME]|[CREDITOR_SUM]|\n" +
+        "[/CREDITORS]Приложения:\n{MERGEFIELD ШАБЛОН NONE.XSL \\* MERGEFORMAT|«ШАБЛОН»}\n{MERGEFIELD ШАБЛОН LIST.XSL \\* MERGEFORMAT|«ШАБЛОН»}\n" +
+        "{MERGEFIELD OTHER \\* MERGEFORMAT|«OTHER»}\n";
+
+    readonly string _dir = Path.Combine(Path.GetTempPath(), "rl" + Guid.NewGuid().ToString("N"));
+
+    public ReportLibTests()
+    {
+        Directory.CreateDirectory(_dir);
+        File.WriteAllText(P("blank.dot"), Blank);
+        Config.TheInstance.TplDir = _dir + Path.DirectorySeparatorChar;
+    }
+
+    public void Dispose() { Directory.Delete(_dir, true); }
+
+    string P(string name) { return Path.Combine(_dir, name); }
+
+    class Editor : MSWordEditor
+    {
+        public Word.Document Doc { get { return _wordDoc; } }
+    }
+
+    [Fact] // R1: the engine fills the fields (every copy) and the simple table, and saves the copy of the blank
+    public void R1_FillTemplateFieldsAndTable()
+    {
+        var doc = new Doc { Blank = "blank.dot" };
+        doc.Add(new Elem("DEBTOR", "ООО Ромашка"));
+        var table = new Elem("CREDITORS", null);
+        table.Children.Add(new Elem("CREDITOR", null, new Attr("NAME", "Иванов"), new Attr("SUM", 100)));
+        table.Children.Add(new Elem("CREDITOR", null, new Attr("NAME", "Петров"), new Attr("SUM", 250)));
+        doc.Add(table);
+        var engine = new WordEngine();
+        engine.Initialize(doc, new Controller());
+        engine.Generate(P("out.doc"), false);
+        string text = File.ReadAllText(P("out.doc"));
+        Assert.Contains("Должник: ООО Ромашка, ООО Ромашка\n", text);
+        Assert.Contains("|Иванов|100|\n|Петров|250|\n", text);
+        Assert.DoesNotContain("[CREDITOR_NAME]", text);
+    }
+
+    [Fact] // R2: program fields by key (or full name), file inserts as ШАБЛОН:FILE, custom parameters by full name
+    public void R2_ListTemplateFields()
+    {
+        var keys = new ArrayList();
+        var custom = new List<CustomParam>();
+        var ed = new MSWordEditor();
+        ed.ScanAllFields(P("blank.dot"), keys, custom, false);
+        ed.Quit();
+        Assert.Equal(new object[] { "DEBTOR", "ПОЛЬЗОВАТЕЛЬСКИЙ_ПАРАМЕТР", "ШАБЛОН:NONE.XSL", "ШАБЛОН:LIST.XSL" }, keys.ToArray());
+        var p = Assert.Single(custom);
+        Assert.Equal("AMA.ПОЛЬЗОВАТЕЛЬСКИЙ_ПАРАМЕТР.DATE.ДАТА_НАЧАЛА", p.FullName);
+        Assert.Equal("Дата начала", p.Name);
+    }
+
+    [Fact] // R3: the template opens in a shown Word and the hook hears the user's save
+    public void R3_OpenTemplateForEditingHooked()
+    {
+        var ed = new Editor();
+        var saved = new List<string>();
+        ed.EditTemplateHooked(P("blank.dot"), (Word.Document d, ref bool ui, ref bool cancel) => saved.Add(d.FullName));
+        Assert.True(ed.Doc.Application.Visible);
+        ed.Doc.Save();
+        Assert.Equal(new[] { P("blank.dot") }, saved);
+        ed.Quit();
+    }
+
+    [Fact] // R4: generated HTML becomes a .doc (Word) and an .xls (Excel) at the destination
+    public void R4_HtmlToDocAndXls()
+    {
+        File.WriteAllText(P("t.html"), "<html><body><p>Отчёт</p><table><tr><td>A</td><td>1</td></tr></table></body></html>");
+        new MSWordEditor { ShowDocument = false }.OpenHtml(P("t.html"), P("t.doc"), "Отчёт");
+        Assert.Equal("Отчёт\nA\t1\t\n", File.ReadAllText(P("t.doc")));
+        new MSExcelEditor { ShowDocument = false }.OpenHtml(P("t.html"), P("t.xls"), "Отчёт");
+        Assert.Equal("A\t1\n", File.ReadAllText(P("t.xls")));
+    }
+
+    [Fact] // R5: names of the workbook are filled once each, by upper-case name
+    public void R5_FillExcelTemplateByNames()
+    {
+        File.WriteAllText(P("t.xlt"), "#NAME AMA.Debtor B1\nДолжник:\t\n");
+        var ed = new MSExcelEditor();
+        ed.OpenXLS(P("t.xlt"), "Книга", P("out.xls"));
+        ed.IndexCells();
+        Assert.Equal(new object[] { "Debtor" }, ed.ScanCells().ToArray());
+        ed.SetCell("AMA.DEBTOR", "ООО Ромашка");
+        ed.SetCell("AMA.DEBTOR", "второй раз");
+        ed.Save();
+        ed.Quit();
+        Assert.Equal("#NAME AMA.Debtor B1\nДолжник:\tООО Ромашка\n", File.ReadAllText(P("out.xls")));
+    }
+
+    [Fact] // a missing insert file skips that field only; the next ШАБЛОН field still gets its file
+    public void InsertFiles_MissingFileSkipsOnlyItsField()
+    {
+        File.WriteAllText(P("LIST.XSL"), "<xsl:stylesheet version='1.0' xmlns:xsl='http://www.w3.org/1999/XSL/Transform'><xsl:output method='html'/>" +
+            "<xsl:template match='/'><html><body><p>Список: <xsl:value-of select='/doc/item'/></p></body></html></xsl:template></xsl:stylesheet>");
+        var ed = new Editor();
+        ed.OpenDoc(P("blank.dot"), string.Empty, "Документ", P("out.doc"));
+        ed.IndexFields();
+        var xml = new XmlDocument();
+        xml.LoadXml("<doc><item>один</item></doc>");
+        ed.InsertFiles(xml);
+        string text = ed.Doc.Content.Text;
+        ed.Quit();
+        Assert.Contains("Список: один", text);
+        Assert.DoesNotContain("ШАБЛОН", text);
+    }
+
+    // The host's document data: the generation contracts of CommonInterfaces.cs, as small as the engine reads them.
+    class Attr : IAttribute
+    {
+        public Attr(string name, object value) { Name = name; Value = value; }
+        public string Name { get; }
+        public object Value { get; set; }
+        public object Tag { get; set; }
+        public void Eval(string val) { Value = val; }
+        public XmlElement ConvertToXmlElement(XmlDocument dom) { return null; }
+    }
+
+    class Elem : IElement
+    {
+        public readonly List<IElement> Children = new List<IElement>();
+        readonly List<IAttribute> _attrs;
+        public Elem(string name, string value, params IAttribute[] attrs) { Name = name; Value = value; _attrs = attrs.ToList(); }
+        public string Name { get; }
+        public string Value { get; set; }
+        public string Desc { get { return Name; } }
+        public ElementKind Kind { get; set; }
+        public bool HasAttributes() { return _attrs.Count > 0; }
+        public void CreateAttribute(IAttribute param) { _attrs.Add(param); }
+        public IAttribute CreateAttribute(string name, object tag) { var a = new Attr(name, null) { Tag = tag }; _attrs.Add(a); return a; }
+        public ICollection GetAttributes() { return _attrs; }
+        public bool HasChildElements() { return Children.Count > 0; }
+        public ICollection GetChildElements() { return Children; }
+        public void AppendChild(IElement elem) { Children.Add(elem); }
+        public void Eval(object context) { }
+        public XmlElement ConvertToXmlElement(XmlDocument dom) { var x = dom.CreateElement(Name); x.InnerText = Value ?? ""; return x; }
+    }
+
+    class Doc : IDocument
+    {
+        readonly List<IElement> _elems = new List<IElement>();
+        public string Id { get { return "test"; } }
+        public string Name { get { return "Документ"; } }
+        public string Engine { get { return "word"; } }
+        public string Blank { get; set; }
+        public string Form { get { return null; } }
+        public ArrayList ElementIdList { get { return new ArrayList(); } }
+        public object Context { get { return null; } }
+        public void Add(IElement elem) { _elems.Add(elem); }
+        public void AddElement(IElement elem) { _elems.Add(elem); }
+        public ICollection GetElements() { return _elems; }
+        public bool IsInteractive() { return false; }
+        public XmlDocument ConvertToXmlDom() { var d = new XmlDocument(); d.AppendChild(d.CreateElement("doc")); foreach (IElement e in _elems) d.DocumentElement.AppendChild(e.ConvertToXmlElement(d)); return d; }
+        public void WriteSkeleton(string fname) { }
+    }
+
+    class Controller : IGenerationController
+    {
+        public bool Interrupted;
+        public event GenerationEventHandler GenerationInit, GenerationUpdate;
+        public event EventHandler GenerationStep, GenerationFinish;
+        public void RegisterProcess(int nsteps) { }
+        public void UpdateProcess(int nsteps) { }
+        public bool IsInterrupted() { return Interrupted; }
+        public bool Generate() { return true; }
+        public bool Generate(Form parentForm) { return true; }
+        public void DoStep() { }
+    }
+}
