@@ -9,6 +9,7 @@ namespace GALRIRIX.Web {
     using System.Collections;
     using System.Collections.Specialized;
     using GALRIRIX.Common;
+    using GALRIRIX.AMA.Common;
 
     #endregion
 
@@ -73,6 +74,11 @@ namespace GALRIRIX.Web {
             _instance = new WebNews(webNewsInfo);
         }
 
+        /// <summary>CheckWebNews with the proxy port apart (0: none).</summary>
+        public IList CheckWebNews(bool useProxy, string proxyServer, int proxyPort, string proxyLogin, string proxyPassword, ref int lastNumber) {
+            return CheckWebNews(useProxy, proxyPort > 0 ? proxyServer + ":" + proxyPort : proxyServer, proxyLogin, proxyPassword, ref lastNumber);
+        }
+
         /// <summary>
         /// Читает XML формата новостей с заданного URL и возвращает список сообщений WebNew
         /// </summary>
@@ -117,6 +123,9 @@ namespace GALRIRIX.Web {
                 // in that order inside each message. Only the exact text "true" marks a message
                 // important; "True" or "1" give false.
                 news.Add(new WebNew(xtr.ReadElementString(NODE_MESSAGE_TITLE), xtr.ReadElementString(NODE_MESSAGE_BODY), xtr.ReadElementString(NODE_MESSAGE_IMPORTANT) == "true"));
+                // Optional, in this order: is_voting ("true" marks a vote) and active_to (a date).
+                if (xtr.IsStartElement(NODE_MESSAGE_VOTING)) ((WebNew)news[news.Count - 1]).IsVoting = xtr.ReadElementString() == "true";
+                if (xtr.IsStartElement(NODE_MESSAGE_ACTIVE_TO)) ((WebNew)news[news.Count - 1]).ActiveTo = xtr.ReadElementString();
                 xtr.ReadEndElement();
             }
             xtr.ReadEndElement();
@@ -229,6 +238,8 @@ namespace GALRIRIX.Web {
         private static string NODE_MESSAGE_BODY = "body";
         private static string NODE_MESSAGE_TITLE = "title";
         private static string NODE_MESSAGE_IMPORTANT = "important";
+        private static string NODE_MESSAGE_VOTING = "is_voting";
+        private static string NODE_MESSAGE_ACTIVE_TO = "active_to";
 
         //ключ в реестре, отвечающий за последнее прочитанное сообщение
         private static string _lastMessNumRegKey = string.Format(@"SOFTWARE\{0}\{1}\{2}", 
@@ -513,6 +524,12 @@ namespace GALRIRIX.Web {
                 return _isImportant;
             }
         }
+
+        /// <summary>Whether the message is a vote.</summary>
+        public bool IsVoting { get; set; }
+
+        /// <summary>Date up to which the message is shown, as the server wrote it; "" when none.</summary>
+        public string ActiveTo { get; set; } = string.Empty;
  
         #endregion
     }

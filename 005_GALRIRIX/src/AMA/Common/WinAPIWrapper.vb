@@ -47,6 +47,8 @@ Namespace AMA.Common
 		End Function
 
 		Public Shared Sub ShellExecute(ByVal FileName As String)
+			' Mono on Linux hands no file or address to the desktop; xdg-open does there.
+			If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", """" & FileName & """") : Return
 			Process.Start(New ProcessStartInfo(FileName) With {.UseShellExecute = True})
 		End Sub
 
