@@ -7,7 +7,8 @@
 // Files it reads and writes (.doc/.dot, any name) are UTF-8 text in a small plain mark-up:
 //   a line is a paragraph;  {MERGEFIELD NAME \* MERGEFORMAT|«NAME»} is a field (code|result);
 //   [#NAME] … [/NAME] is a bookmark;  a line |cell|cell| is a table row;  [@base64@] is a picture.
-// HTML files are read as text (paragraphs, table cells by tabs); wdFormatHTML and wdFormatText write HTML and text.
+// HTML and RTF files are read as text (paragraphs, table cells by tabs); wdFormatHTML, wdFormatText and wdFormatPDF
+// write HTML, text and a plain PDF.
 // `CreateObject("Word.Application")` finds ApplicationClass by its ProgId.
 using System;
 using System.Collections;
@@ -299,6 +300,8 @@ namespace Microsoft.Office.Interop.Word
             string ext = Path.GetExtension(path).ToLowerInvariant();
             if (ext == ".htm" || ext == ".html" || Regex.IsMatch(text, @"^\s*<(!doctype\s+)?html", RegexOptions.IgnoreCase))
                 return new Document(app, FromHtml(text)) { _format = WdSaveFormat.wdFormatHTML };
+            if (text.StartsWith(@"{\rtf"))
+                return new Document(app, FromRtf(Encoding.GetEncoding(1251).GetString(bytes))) { _format = WdSaveFormat.wdFormatRTF };
             return FromMarkup(app, text);
         }
 
@@ -311,6 +314,18 @@ namespace Microsoft.Office.Interop.Word
             s = WebUtility.HtmlDecode(Regex.Replace(s, @"<[^>]*>", ""));
             s = Regex.Replace(Regex.Replace(s, @" *\t *", "\t"), @" *\r[ \r]*", "\r").Trim(' ', '\r');
             return s + "\r";
+        }
+
+        /// <summary>The text of an RTF file: paragraphs, cells by tabs, \'hh and \uN characters; groups marked \* and font/colour tables left out.</summary>
+        private static string FromRtf(string rtf)
+        {
+            string s = Regex.Replace(rtf.Replace("\r", "").Replace("\n", ""), @"\{\\(\*|fonttbl|colortbl|stylesheet|info)[^{}]*(\{[^{}]*(\{[^{}]*\}[^{}]*)*\}[^{}]*)*\}", "");
+            s = Regex.Replace(s, @"\\(par|line|row)\b ?", "\r");
+            s = Regex.Replace(s, @"\\cell\b ?", "\t");
+            s = Regex.Replace(s, @"\\'([0-9a-fA-F]{2})", m => Encoding.GetEncoding(1251).GetString(new[] { Convert.ToByte(m.Groups[1].Value, 16) }));
+            s = Regex.Replace(s, @"\\u(-?\d+) ?\??", m => ((char)(short)int.Parse(m.Groups[1].Value)).ToString());
+            s = Regex.Replace(s, @"\\([{}\\])|\\[a-z]+-?\d* ?|[{}]", m => m.Groups[1].Value);
+            return s.TrimEnd('\r') + "\r";
         }
 
         private static Document FromMarkup(Application app, string text)
@@ -385,6 +400,7 @@ namespace Microsoft.Office.Interop.Word
                 case WdSaveFormat.wdFormatText: body = PlainText().Replace("\r", Environment.NewLine); break;
                 case WdSaveFormat.wdFormatHTML:
                 case WdSaveFormat.wdFormatFilteredHTML: body = ToHtml(); break;
+                case WdSaveFormat.wdFormatPDF: File.WriteAllBytes(path, ToPdf()); Saved = true; return;
                 default: throw new COMException("The Word stand-in does not write format " + format);
             }
             File.WriteAllText(path, body, new UTF8Encoding(false));
@@ -430,6 +446,33 @@ namespace Microsoft.Office.Interop.Word
                 else if (c != '\a') sb.Append(c);
             }
             return sb.ToString();
+        }
+
+        /// <summary>A plain PDF: the text in Courier, 60 lines a page (characters outside Latin-1 become '?').</summary>
+        private byte[] ToPdf()
+        {
+            var lines = PlainText().Replace('\t', ' ').TrimEnd('\r').Split('\r').SelectMany(l => l.Length == 0 ? new[] { "" }
+                : Enumerable.Range(0, (l.Length + 89) / 90).Select(i => l.Substring(i * 90, Math.Min(90, l.Length - i * 90)))).ToList();
+            var pages = Enumerable.Range(0, Math.Max(1, (lines.Count + 59) / 60)).Select(p => lines.Skip(p * 60).Take(60)).ToList();
+            var objs = new List<string> { "<< /Type /Catalog /Pages 2 0 R >>", null, "<< /Type /Font /Subtype /Type1 /BaseFont /Courier /Encoding /WinAnsiEncoding >>" };
+            var kids = new List<string>();
+            foreach (var page in pages)
+            {
+                string text = "BT /F1 10 Tf 40 800 Td 12 TL " + string.Concat(page.Select(l =>
+                    "(" + new string(l.Select(c => c > 255 ? '?' : c).ToArray()).Replace("\\", "\\\\").Replace("(", "\\(").Replace(")", "\\)") + ") ' ")) + "ET";
+                objs.Add("<< /Length " + Encoding.GetEncoding(28591).GetByteCount(text) + " >>\nstream\n" + text + "\nendstream");
+                objs.Add("<< /Type /Page /Parent 2 0 R /MediaBox [0 0 595 842] /Resources << /Font << /F1 3 0 R >> >> /Contents " + (objs.Count) + " 0 R >>");
+                kids.Add(objs.Count + " 0 R");
+            }
+            objs[1] = "<< /Type /Pages /Kids [" + string.Join(" ", kids) + "] /Count " + kids.Count + " >>";
+            var pdf = new StringBuilder("%PDF-1.4\n");
+            var offsets = new List<int>();
+            for (int i = 0; i < objs.Count; i++) { offsets.Add(pdf.Length); pdf.Append(i + 1).Append(" 0 obj\n").Append(objs[i]).Append("\nendobj\n"); }
+            int xref = pdf.Length;
+            pdf.Append("xref\n0 ").Append(objs.Count + 1).Append("\n0000000000 65535 f \n");
+            foreach (int o in offsets) pdf.Append(o.ToString("D10")).Append(" 00000 n \n");
+            pdf.Append("trailer\n<< /Size ").Append(objs.Count + 1).Append(" /Root 1 0 R >>\nstartxref\n").Append(xref).Append("\n%%EOF\n");
+            return Encoding.GetEncoding(28591).GetBytes(pdf.ToString());
         }
 
         private static string Html(string s) { return s.Replace("&", "&amp;").Replace("<", "&lt;").Replace(">", "&gt;"); }
