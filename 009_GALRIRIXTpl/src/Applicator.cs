@@ -124,7 +124,7 @@ namespace GALRIRIX.Tpl
             }
             catch (Exception ex)
             {
-                Log.Add(new LogItem("В процессе применения шаблона документа возникла ошибка", ex));
+                ((ILog)Log).Add(new LogItem("В процессе применения шаблона документа возникла ошибка", ex));
             }
         }
 
@@ -188,6 +188,13 @@ namespace GALRIRIX.Tpl
         {
             Process prc = new Process();
             prc.StartInfo.FileName = file_path;
+            // Mono cannot shell-open a document on Linux; there xdg-open is the shell.
+            if (Environment.OSVersion.Platform == PlatformID.Unix)
+            {
+                prc.StartInfo.FileName = "xdg-open";
+                prc.StartInfo.Arguments = "\"" + file_path.Replace('\\', '/') + "\"";
+                prc.StartInfo.UseShellExecute = false;
+            }
             prc.Start();
         }
 

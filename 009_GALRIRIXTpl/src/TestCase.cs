@@ -13,7 +13,7 @@ namespace GALRIRIX.Tpl
     {
         #region ITestCase Members
         public string Name { get; set; }
-        public Parameter.IParameter Parameters { get; set; }
+        public IParameter Parameters { get; set; }
         public string EtalonResult { get; set; }
         public string ResultPath { get; set; }
 

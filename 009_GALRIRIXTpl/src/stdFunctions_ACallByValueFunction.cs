@@ -1,5 +1,5 @@
 using System.Collections.Generic;
-using Applicator = GALRIRIX.Tpl.Parameter.Expression.IApplicator;
+using IApplicator = GALRIRIX.Tpl.Parameter.Expression.IApplicator;
 
 using Parameter = GALRIRIX.Tpl.Parameter;
 using IExpression = GALRIRIX.Tpl.Parameter.IExpression;
@@ -15,7 +15,7 @@ namespace GALRIRIX.Tpl
         public abstract class ACallByValueFunction : IFunction, ICallByValueFunction
         {
 			public abstract IParameter Invoke(IDictionary<string, IParameter> arguments);
-			IParameter IFunction.Invoke(Applicator applicator, IContext cx, IDictionary<string, IExpression> arguments)
+			IParameter IFunction.Invoke(IApplicator applicator, IContext cx, IDictionary<string, IExpression> arguments)
 			{
 				IDictionary<string, IParameter> invoke_arguments = null;
 				// Null arguments stay null, and CheckArguments treats that as zero arguments.

@@ -1,6 +1,6 @@
 using GALRIRIX.Tpl.Parameter.Expression;
 using System.Collections.Generic;
-using Applicator = GALRIRIX.Tpl.Parameter.Expression.IApplicator;
+using IApplicator = GALRIRIX.Tpl.Parameter.Expression.IApplicator;
 using Parameter = GALRIRIX.Tpl.Parameter;
 using IExpression = GALRIRIX.Tpl.Parameter.IExpression;
 
@@ -17,7 +17,7 @@ namespace GALRIRIX.Tpl
         {
             private IDictionary<string, IFunction> m_Functions;
 
-            IParameter IFunction.Invoke(Applicator applicator, IContext cx, IDictionary<string, IExpression> arguments)
+            IParameter IFunction.Invoke(IApplicator applicator, IContext cx, IDictionary<string, IExpression> arguments)
             {
                 foreach (var p in arguments.Values)
                 {

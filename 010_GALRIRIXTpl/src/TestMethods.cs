@@ -145,12 +145,19 @@ namespace GALRIRIX.Tpl
         ShowMessage("Документы НЕ совпадают..");
       }
 
+      return DoXpsTest(rtf_path, icd_path, dir_path, ShowMessage);
+    }
 
+    /// <summary>
+    /// The page (XPS) half of a check, kept apart so that the text half runs where WPF is absent.
+    /// </summary>
+    private static Test.State DoXpsTest(String rtf_path, String icd_path, String dir_path, Action<String> ShowMessage)
+    {
       Size size = XpsUtil.Instance.GetDefaultPrinterDefaultPageAlbumSize();
 
       XpsUtil util = XpsUtil.Create();
 
-      util.WritingProgressChanged += delegate(Object s, WritingProgressChangedEventArgs e)
+      util.WritingProgressChanged += delegate(object s, WritingProgressChangedEventArgs e)
       {
         if (WritingProgressChangeLevel.FixedPageWritingProgress == e.WritingLevel)
           ShowMessage("     страница " + e.Number);
@@ -186,7 +193,7 @@ namespace GALRIRIX.Tpl
       ShowMessage("Сравниваем растровые страницы результата с эталонными..");
       Test.Checkings cs = new Test.Checkings();
 
-      cs.CheckXpsPage += delegate(Object s, WritingProgressChangedEventArgs e)
+      cs.CheckXpsPage += delegate(object s, WritingProgressChangedEventArgs e)
       {
         if (WritingProgressChangeLevel.FixedPageWritingProgress == e.WritingLevel)
           ShowMessage("     страница " + e.Number);
@@ -269,8 +276,9 @@ namespace GALRIRIX.Tpl
       }
 
       // Always touched, even with no new result, so the reference is newer than template and data
-      // and is no longer Deprecated.
-      File.SetLastWriteTimeUtc(etalon_path, DateTime.UtcNow);
+      // and is no longer Deprecated; a reference that was never made is left absent.
+      if (File.Exists(etalon_path))
+        File.SetLastWriteTimeUtc(etalon_path, DateTime.UtcNow);
     }
   }
 }

@@ -1,8 +1,6 @@
 using System.Collections.Generic;
 using System.Windows.Forms;
 using log4net;
-using GALRIRIX.Commons;
-using GALRIRIX.Commons.Collections;
 
 
 namespace GALRIRIX.Tpl.Fragment

@@ -86,19 +86,20 @@ namespace GALRIRIX
 
             string package_path = package.BuildPackagePath();
             string passport_path = Path.Combine(package_path, "info.xml");
+            if (File.Exists(passport_path)) passport.Description = Tpl.Passport.ReadFromXmlFile(passport_path).Description;
 
             passport.WriteToXmlFile(passport_path);
         }
 
         /// <summary>
-        /// Reloads the expected result from the test case's directory and returns the current
-        /// result text; both files must exist.
+        /// Reloads the expected result from the test case's directory (null when there is none)
+        /// and returns the current result text, which must exist.
         /// </summary>
         public static string ReloadFiles(this Tpl.ITestCase tc)
         {
             var dir = Path.GetDirectoryName(tc.ResultPath);
             var from_etalon_file = Path.Combine(dir, "doc.etalon.rtf");
-            tc.EtalonResult = Tpl.Applicator.ReadAllText(from_etalon_file);
+            tc.EtalonResult = File.Exists(from_etalon_file) ? Tpl.Applicator.ReadAllText(from_etalon_file) : null;
             return Tpl.Applicator.ReadAllText(tc.ResultPath);
         }
 

@@ -39,7 +39,7 @@ namespace GALRIRIX.Tpl.UI
         {
             this.m_Package = package;
 
-            txtPath.Text = package.FilePath;
+            txtPath.Text = IPackageMembers.BuildBackupPath(package);
 
             //reload backups
             LoadBackups();
@@ -163,7 +163,11 @@ namespace GALRIRIX.Tpl.UI
 
             if (DialogResult.Yes == choice) 
             {
-                
+                // The current template is backed up first, so a restore can be undone.
+                IPackageMembers.SafeMakeBackup(m_Package);
+                File.Copy(file.FullName, m_Package.FilePath, true);
+                dgvBackups.Rows.Clear();
+                LoadBackups();
             }
         }
     }

@@ -189,8 +189,7 @@ namespace GALRIRIX.Tpl.UI
             {
                 // Only a file name is given, so the shell opens it with the program associated
                 // with its extension.
-                var process = new Process() {StartInfo = { FileName = source}};
-                process.Start();
+                Applicator.OpenFile(source);
             }
         }
 

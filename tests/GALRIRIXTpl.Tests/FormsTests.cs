@@ -1,0 +1,198 @@
+using System;
+using System.Collections.Generic;
+using System.IO;
+using System.Linq;
+using System.Reflection;
+using System.Windows.Forms;
+using GALRIRIX;
+using GALRIRIX.Tpl;
+using GALRIRIX.Tpl.UI;
+using Xunit;
+using Applicator = GALRIRIX.Tpl.Applicator;
+using Log = GALRIRIX.Tpl.UI.Log;
+using TestCases = GALRIRIX.Tpl.UI.TestCases;
+
+namespace GALRIRIXTpl.Tests
+{
+    // The editor program's windows, under Xvfb, on a copy of the sample package.
+    public class FormsTests
+    {
+        // Files opened "in their program" go to the shell stand-in, which notes them here.
+        static readonly string Opened = Path.GetTempFileName();
+
+        public FormsTests()
+        {
+            string shell = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../stubs/shell"));
+            if (!Environment.GetEnvironmentVariable("PATH").StartsWith(shell))
+                Environment.SetEnvironmentVariable("PATH", shell + ":" + Environment.GetEnvironmentVariable("PATH"));
+            Environment.SetEnvironmentVariable("SHELL_OPEN_LOG", Opened);
+        }
+
+        static void Click(Form form, string handler)
+        {
+            form.GetType().GetMethod(handler, BindingFlags.Instance | BindingFlags.NonPublic)
+                .Invoke(form, new object[] { null, null });
+        }
+
+        static T Find<T>(Form form, string name) where T : Control
+        {
+            return (T)form.Controls.Find(name, true).Single();
+        }
+
+        // Closes the next modal dialog of type T once it shows, and gives it to check.
+        static void WhenShown<T>(Action<T> check) where T : Form
+        {
+            var timer = new Timer() { Interval = 50 };
+            timer.Tick += delegate
+            {
+                T dialog = Application.OpenForms.OfType<T>().FirstOrDefault();
+                if (dialog == null) return;
+                timer.Stop();
+                check(dialog);
+                dialog.Close();
+            };
+            timer.Start();
+        }
+
+        static ITestCase Case1(IPackage package)
+        {
+            return package.TestCases.Default;
+        }
+
+        // T5: the editor shows the parameters, opens the template, and regenerates the result on a save.
+        [Fact]
+        public void T5_EditorShowsTreeAndRegeneratesOnSave()
+        {
+            string tpl = Sample.Copy();
+            var package = TemplatePackage.LoadFromFile(tpl);
+            using (var editor = new Editor())
+            {
+                editor.DataLoad(package);
+                var tree = Find<TreeView>(editor, "tvParameters");
+                Assert.Equal("FIO : Иванов Иван Иванович", tree.Nodes[0].Text);
+                Assert.Equal("Creditors [ 2 ]", tree.Nodes[3].Text);
+                Click(editor, "miShowFieldNameFirst_Click");
+                Assert.Equal("Иванов Иван Иванович ( FIO )", tree.Nodes[0].Text);
+
+                editor.Show();
+                Click(editor, "timer_Tick");
+
+                string edited = Path.Combine(Sample.Case1(tpl), "doc.result.edit.rtf");
+                Assert.True(File.Exists(edited));
+                Assert.Contains(@"\cf2 \'C8\'E2\'E0\'ED\'EE\'E2", File.ReadAllText(edited));
+                Assert.Single(package.GetBackups());
+                System.Threading.Thread.Sleep(500);
+                Assert.Contains(tpl, File.ReadAllText(Opened));
+                Assert.Contains(edited, File.ReadAllText(Opened));
+            }
+        }
+
+        // T6: the test cases dialog checks the current case and fixes an etalon.
+        [Fact]
+        public void T6_TestCasesChecksAndFixesEtalon()
+        {
+            var package = TemplatePackage.LoadFromFile(Sample.Copy());
+            using (var form = new TestCases())
+            {
+                form.DataLoad(package);
+                form.Show();
+                var grid = Find<DataGridView>(form, "dgvCases");
+                Assert.Equal("case1", grid.Rows[0].Cells[1].Value);
+
+                Click(form, "btnTest_Click");
+                Assert.Equal("ok", grid.Rows[0].Cells[0].Value);
+
+                File.WriteAllText(Case1(package).ResultPath, "new");
+                Click(form, "btnFixAll_Click");
+                Assert.Equal("new", File.ReadAllText(Path.Combine(Sample.Case1(package.FilePath), "doc.etalon.rtf")));
+                Assert.Equal(GALRIRIX.Tpl.Test.State.Ok, package.GetState(Case1(package)));
+            }
+        }
+
+        // A new case has no etalon yet: the check says so, and fixing makes its result the etalon.
+        [Fact]
+        public void NewCaseWithoutEtalonIsReportedAndFixed()
+        {
+            var package = TemplatePackage.LoadFromFile(Sample.Copy());
+            string etalon = Path.Combine(Sample.Case1(package.FilePath), "doc.etalon.rtf");
+            File.Delete(etalon);
+            var messages = new List<string>();
+
+            Assert.Equal(GALRIRIX.Tpl.Test.State.DifferentView, package.DoTest(Case1(package), messages.Add));
+            Assert.Contains("Эталон отсутствует ..", messages);
+            Case1(package).FixResults();
+            Assert.True(File.Exists(etalon));
+            Assert.Equal(GALRIRIX.Tpl.Test.State.Ok, package.DoTest(Case1(package), messages.Add));
+        }
+
+        // T7: the report form counts the errors and opens them in the Log dialog.
+        [Fact]
+        public void T7_ReportShowsErrorsInLogDialog()
+        {
+            var a = new Applicator();
+            a.txtTemplate = "#A#-#B#";
+            a.txtJsonParameters = "{}";
+            a.Apply(new GALRIRIX.Tpl.Parameter.Object(), Path.GetTempFileName());
+            using (var report = new Report())
+            {
+                report.DataLoad(a);
+                report.Show();
+                Assert.Equal("2 ошибки", Find<LinkLabel>(report, "linkErrors").Text);
+
+                int rows = -1;
+                WhenShown<Log>(log => rows = Find<DataGridView>(log, "dgvItems").Rows.Count);
+                Click(report, "linkErrors_LinkClicked");
+                Assert.Equal(2, rows);
+            }
+        }
+
+        // T8: the change log lists the backups and thins out equal neighbours.
+        [Fact]
+        public void T8_ChangeLogListsAndStripsBackups()
+        {
+            var package = TemplatePackage.LoadFromFile(Sample.Copy());
+            package.SafeMakeBackup();
+            string backups = package.BuildBackupPath();
+            File.Copy(Directory.GetFiles(backups).Single(), Path.Combine(backups, "b_copy.rtf"));
+            using (var form = new ChangeLog())
+            {
+                form.DataLoad(package);
+                form.Show();
+                Assert.Equal(2, Find<DataGridView>(form, "dgvBackups").Rows.Count);
+                Assert.StartsWith("2 резервных копии", Find<Label>(form, "lStatistic").Text);
+
+                Click(form, "btnStrip_Click");
+                Assert.Single(Directory.GetFiles(backups));
+            }
+        }
+
+        // T9: the progress window shows time-stamped messages.
+        [Fact]
+        public void T9_ProgressShowsMessages()
+        {
+            Progress.Start(null, "title", "first");
+            Progress.ShowMessage("case {0}", "c1");
+            var form = Application.OpenForms.OfType<Progress>().Single();
+            Assert.Equal("title", form.Text);
+            string[] lines = Find<TextBox>(form, "txtLog").Lines;
+            Assert.Equal(2, lines.Length);
+            Assert.EndsWith("    case c1", lines[1]);
+            Progress.CloseP();
+            Assert.Empty(Application.OpenForms.OfType<Progress>());
+        }
+
+        // T10: a result that differs from its etalon goes on to the page (XPS) comparison,
+        // which needs WPF and so stops here under Mono.
+        [Fact]
+        public void T10_DifferentResultGoesToPageCompare()
+        {
+            var package = TemplatePackage.LoadFromFile(Sample.Copy());
+            package.Content = package.Content.Replace("#FIO#", "#FIO#.");
+            var messages = new List<string>();
+            try { package.DoTest(Case1(package), messages.Add); }
+            catch (Exception e) when (Type.GetType("Mono.Runtime") != null) { Assert.IsNotType<Xunit.Sdk.XunitException>(e); }
+            Assert.Contains("Документы НЕ совпадают..", messages);
+            Assert.True(File.Exists(Case1(package).ResultPath));
+        }
+    }
+}
