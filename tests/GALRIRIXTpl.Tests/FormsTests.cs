@@ -22,9 +22,9 @@ namespace GALRIRIXTpl.Tests
 
         public FormsTests()
         {
-            string shell = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../stubs/shell"));
-            if (!Environment.GetEnvironmentVariable("PATH").StartsWith(shell))
-                Environment.SetEnvironmentVariable("PATH", shell + ":" + Environment.GetEnvironmentVariable("PATH"));
+            string stubs = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../stubs"));
+            if (!Environment.GetEnvironmentVariable("PATH").StartsWith(stubs))
+                Environment.SetEnvironmentVariable("PATH", stubs + "/shell:" + stubs + "/TortoiseMerge:" + Environment.GetEnvironmentVariable("PATH"));
             Environment.SetEnvironmentVariable("SHELL_OPEN_LOG", Opened);
         }
 
@@ -87,7 +87,7 @@ namespace GALRIRIXTpl.Tests
             }
         }
 
-        // T6: the test cases dialog checks the current case and fixes an etalon.
+        // T6: the test cases dialog checks the current case, compares result and etalon (Word, text) and fixes the etalon.
         [Fact]
         public void T6_TestCasesChecksAndFixesEtalon()
         {
@@ -103,6 +103,10 @@ namespace GALRIRIXTpl.Tests
                 Assert.Equal("ok", grid.Rows[0].Cells[0].Value);
 
                 File.WriteAllText(Case1(package).ResultPath, "new");
+                Click(form, "btnWordCompare_Click");
+                Click(form, "btnCompareText_Click");
+                System.Threading.Thread.Sleep(500);
+                Assert.Contains("doc.result.diff", File.ReadAllText(Opened));
                 Click(form, "btnFixAll_Click");
                 Assert.Equal("new", File.ReadAllText(Path.Combine(Sample.Case1(package.FilePath), "doc.etalon.rtf")));
                 Assert.Equal(GALRIRIX.Tpl.Test.State.Ok, package.GetState(Case1(package)));
