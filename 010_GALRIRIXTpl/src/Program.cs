@@ -18,7 +18,8 @@ namespace GALRIRIX.Tpl
       }
       Application.EnableVisualStyles();
       UI.Editor editor = new UI.Editor();
-      editor.DataLoad(TemplatePackage.LoadFromFile(args[0]));
+      // The package builds its backup and result paths from this one, so it must be full.
+      editor.DataLoad(TemplatePackage.LoadFromFile(System.IO.Path.GetFullPath(args[0])));
       Application.Run(editor);
     }
   }
