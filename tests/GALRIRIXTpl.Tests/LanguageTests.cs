@@ -91,6 +91,16 @@ namespace GALRIRIXTpl.Tests
             Assert.Equal(d + "|" + d, a.txtResult);
         }
 
+        // Colouring the marks of a template keeps the rest of it, escapes included.
+        [Fact]
+        public void ColorizeKeepsEscapes()
+        {
+            string tpl = "a##b#X#c]]d#L[e]#";
+            var w = new StringWriter();
+            Rtf.Colorize(tpl, Parser.Create_v0().Parse(tpl), w);
+            Assert.Equal(@"a##b#{\cf2 X}#c]]d#{\cf2 L}[e]{\cf2 }#", w.ToString());
+        }
+
         // The RTF writer escapes each value byte in cp1251; the RTF stripper reads marks with RTF codes in them.
         [Fact]
         public void RtfWriterEscapesAndStripperReadsMarks()

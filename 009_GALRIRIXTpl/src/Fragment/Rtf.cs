@@ -35,8 +35,12 @@ namespace GALRIRIX.Tpl.Fragment
     public static void Colorize(
       string tpl_text, IEnumerable<IFragment> fragments, TextWriter writer)
     {
+      int next = 0;
       foreach (IFragment f in fragments)
       {
+        // The second character of an escaped "##" or "]]" lies between fragments; it is kept.
+        if (f.StartPosition > next) writer.Write(tpl_text.Substring(next, f.StartPosition - next));
+        next = f.FinalPosition + 1;
         IMark m = f as IMark;
 
         if (m == null)
