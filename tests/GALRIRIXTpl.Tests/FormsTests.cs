@@ -96,11 +96,11 @@ namespace GALRIRIXTpl.Tests
             {
                 form.DataLoad(package);
                 form.Show();
-                var grid = Find<DataGridView>(form, "dgvCases");
-                Assert.Equal("case1", grid.Rows[0].Cells[1].Value);
+                var row = Find<DataGridView>(form, "dgvCases").CurrentRow;
+                Assert.Equal("case1", row.Cells[1].Value);
 
                 Click(form, "btnTest_Click");
-                Assert.Equal("ok", grid.Rows[0].Cells[0].Value);
+                Assert.Equal("ok", row.Cells[0].Value);
 
                 File.WriteAllText(Case1(package).ResultPath, "new");
                 Click(form, "btnWordCompare_Click");
