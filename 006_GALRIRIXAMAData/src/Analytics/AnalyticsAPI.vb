@@ -65,7 +65,7 @@ Namespace Global.GALRIRIX.AMA.Analytics.API
         End Property
 
         Private Function GetJson(Of T)(path As String) As T
-            Dim baseUrl = Settings.Instance.ALinkAnalytics.TrimEnd("/"c)
+            Dim baseUrl = Global.GALRIRIX.AMA.Common.Settings.Instance.ALinkAnalytics.TrimEnd("/"c)
             Using client As New WebClient()
                 client.Encoding = Encoding.UTF8
                 Return JsonConvert.DeserializeObject(Of T)(client.DownloadString(baseUrl & "/" & path))
@@ -121,11 +121,11 @@ Namespace Global.GALRIRIX.AMA.Analytics
         ''' </summary>
         Public Shared Function SaveRequestResult(name As String, access As String, typeDescription As String, content As String,
                                                  email As String, code As String, type As String, dateComplete As String) As String
-            Dim folder = Path.Combine(Settings.Instance.AConnectedFMRoot, FolderName, Util.NormalizeFileName(email))
+            Dim folder = Path.Combine(Global.GALRIRIX.AMA.Common.Settings.Instance.AConnectedFMRoot, FolderName, Global.GALRIRIX.AMA.Common.Util.NormalizeFileName(email))
             Directory.CreateDirectory(folder)
             Dim completed As Date
             If Not Date.TryParse(dateComplete, completed) Then completed = Date.Now
-            Dim fileName = Util.NormalizeFileName(String.Format("{0}_{1} {2}_{3:yyyyMMdd}.html", code, typeDescription, name, completed))
+            Dim fileName = Global.GALRIRIX.AMA.Common.Util.NormalizeFileName(String.Format("{0}_{1} {2}_{3:yyyyMMdd}.html", code, typeDescription, name, completed))
             Dim filePath = Path.Combine(folder, fileName)
             File.WriteAllText(filePath, content, Encoding.UTF8)
             Return filePath

@@ -11,7 +11,7 @@ Namespace Global.AMA.DBHelpers
         End Sub
 
         Public Shared Function GetConnectionTypeByConfig() As String
-            Return Settings.Instance.DBConnectionType
+            Return Global.GALRIRIX.AMA.Common.Settings.Instance.DBConnectionType
         End Function
 
         Public Shared Function IsDbPg() As Boolean
