@@ -1,6 +1,5 @@
 Imports GALRIRIX.AMA.Data.DAO
 Imports GALRIRIX.AMA.Common.CS
-Imports GALRIRIX.Common
 
 Namespace BO
 

@@ -1,7 +1,6 @@
 Imports GALRIRIX.AMA.Data
 Imports System.Text.RegularExpressions
 Imports GALRIRIX.GARTARO.Common.CS
-Imports GALRIRIX.Common
 
 Namespace Global.GALRIRIX.AMA.Data.BO
 Public Class MailNumberMaskHelper
