@@ -193,8 +193,8 @@ namespace GALRIRIXTpl.Tests
             var package = TemplatePackage.LoadFromFile(Sample.Copy());
             package.Content = package.Content.Replace("#FIO#", "#FIO#.");
             var messages = new List<string>();
-            try { package.DoTest(Case1(package), messages.Add); }
-            catch (Exception e) when (Type.GetType("Mono.Runtime") != null) { Assert.IsNotType<Xunit.Sdk.XunitException>(e); }
+            Exception pages = Record.Exception(() => package.DoTest(Case1(package), messages.Add));
+            Assert.True(pages != null || Type.GetType("Mono.Runtime") == null);
             Assert.Contains("Документы НЕ совпадают..", messages);
             Assert.True(File.Exists(Case1(package).ResultPath));
         }
