@@ -15,13 +15,7 @@ Namespace Common
 
         ''' <summary>The form that goes with the number n.</summary>
         Public Function numeral(ByVal n As Integer) As String
-            Dim last2 As Integer = Math.Abs(n) Mod 100
-            If last2 >= 11 AndAlso last2 <= 19 Then Return _many
-            Select Case last2 Mod 10
-                Case 1 : Return _one
-                Case 2, 3, 4 : Return _few
-                Case Else : Return _many
-            End Select
+            Return AMA.Common.StringUtils.GetWordEnding(n, _one, _few, _many)
         End Function
     End Class
 End Namespace

@@ -22,7 +22,7 @@ Namespace Common
         End Function
 
         Public Shared Function FormatCurrency(ByVal value As Decimal) As String
-            Return String.Format("{0:#,###,###,###,##0.00}", value)
+            Return AMA.Common.StringUtils.FormatCurrency(value)
         End Function
     End Class
 End Namespace

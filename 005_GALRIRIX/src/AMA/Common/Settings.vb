@@ -603,8 +603,8 @@ Public Class Settings
 		End If
 
 	    AppRegistryKey = ApplicationRegistryKey
-		ParseCommandArgs(Environment.GetCommandLineArgs)
 		RestoreMachineSettings()
+		ParseCommandArgs(Environment.GetCommandLineArgs)
 		RestoreSettings()
 
 		Me.SetABEDO()
@@ -968,7 +968,7 @@ Public Class Settings
 	''' <value>The user template example folder.</value>
 	Public ReadOnly Property UserTemplateExampleFolder() As String
 		Get
-			Dim tmpDir As String = System.IO.Path.Combine(GALRIRIX.AMA.Reports.CS.ReportLib.Config.TheInstance.TplDir, "custom")
+			Dim tmpDir As String = System.IO.Path.Combine(Global.GALRIRIX.ReportLib.Config.TheInstance.TplDir, "custom")
 			Return tmpDir
 		End Get
 	End Property
@@ -1482,7 +1482,7 @@ Public Class Settings
 
 			Me.AUseGoogleAnalitycs = .USEANALITYCS
 
-			GALRIRIX.AMA.Reports.CS.ReportLib.Config.TheInstance.TplCustomDir = System.IO.Path.Combine(Me.AConnectedFMRoot, APP_USERTEMPLATE_ROOT)
+			Global.GALRIRIX.ReportLib.Config.TheInstance.TplCustomDir = System.IO.Path.Combine(Me.AConnectedFMRoot, APP_USERTEMPLATE_ROOT)
 
 			PGDBApplicationName = $"AMA {PRODUCT_VERSION}"
 		End With

@@ -121,6 +121,9 @@ Namespace AMA.Common
             NewForm
             OldForm
             GlobalSettings
+            Full
+            [Short]
+            enFull = Full
         End Enum
 
         Public Shared Function Address(ByVal PostIndex As String, _

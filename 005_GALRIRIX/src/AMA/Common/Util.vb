@@ -31,7 +31,7 @@ Namespace AMA.Common
         End Function
 
         Public Shared Function FormatCurrency(ByVal value As Decimal) As String
-            Return String.Format("{0:#,###,###,###,##0.00}", value)
+            Return StringUtils.FormatCurrency(value)
         End Function
 
         Public Shared Function GetDate(ByVal value As Date, Optional ByVal format As DateFormat = DateFormat.DDMMYYYY) As String

@@ -27,7 +27,7 @@ Namespace AMA.Common
 		Public Shared Function HasSubfolders(ByVal FolderName As String) As Boolean
 			Dim findData As New WinAPI.WIN32_FIND_DATA
 			Dim handle As IntPtr = WinAPI.FindFirstFile(Path.Combine(FolderName, "*.*"), findData)
-			If Not handle.Equals(IntPtr.Zero) Then
+			If Not handle.Equals(New IntPtr(-1)) Then
 				Try
 					Do
 						' "." and ".." appear in every non-root folder, so they are skipped to

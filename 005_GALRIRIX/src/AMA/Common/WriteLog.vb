@@ -25,9 +25,11 @@ Namespace AMA.Common
 			If _fileName = String.Empty Then
 				_fileName = Path.Combine(Settings.Instance.TempFolder, Path.GetFileName(Path.GetTempFileName()))
 			End If
-			Dim writer As New StreamWriter(File.OpenWrite(_fileName), Encoding.Default)
-			' OpenWrite does not truncate, so the position moves to the end to append.
-			writer.BaseStream.Position = writer.BaseStream.Length
+			' OpenWrite does not truncate, so the position moves to the end to append. It moves
+			' before the writer is made, so an encoding with a preamble writes it only at the start.
+			Dim stream As FileStream = File.OpenWrite(_fileName)
+			stream.Position = stream.Length
+			Dim writer As New StreamWriter(stream, Encoding.Default)
 			writer.WriteLine(message)
 			writer.Close()
 			writer = Nothing

@@ -1217,7 +1217,7 @@ Namespace GARTARO.Common
                 ' The local part must start with a Latin letter or digit and may contain dots,
                 ' hyphens and underscores. The domain needs at least one label followed by a dot.
                 ' Other characters, including + and non-Latin letters, fail.
-                Dim validator As New Regex("^[A-Za-z0-9][A-Za-z0-9\.\-_]*[A-Za-z0-9]*@([A-Za-z0-9]+([A-Za-z0-9-]*[A-Za-z0-9]+)*\.)+[A-Za-z]*$")
+                Dim validator As New Regex("^[A-Za-z0-9][A-Za-z0-9\.\-_]*[A-Za-z0-9]*@([A-Za-z0-9]+([A-Za-z0-9-]*[A-Za-z0-9]+)*\.)+[A-Za-z]+$")
                 If validator.IsMatch(ctl.Text) Then
                     MarkValid(ctl)
                 Else

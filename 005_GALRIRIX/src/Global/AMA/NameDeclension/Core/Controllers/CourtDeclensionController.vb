@@ -48,11 +48,12 @@ Namespace Global.AMA.NameDeclension.Core.Controllers
 
         ''' <summary>
         ''' Court names in the nominative inside the original text, if they came through the
-        ''' word-by-word declension unchanged, are declined here as a whole.
+        ''' word-by-word declension unchanged, are declined here as a whole. Names in quotes
+        ''' (an organisation's own name) are left as they are.
         ''' </summary>
         Public Shared Function CourtCorrectionProcessing(ByVal original As String, ByVal text As String, ByVal p As Padezh) As String
-            For Each m As Match In Regex.Matches(original, NominativeCourt, RegexOptions.IgnoreCase)
-                text = text.Replace(m.Value, DeclineCourt(m, p))
+            For Each m As Match In Regex.Matches(original, """[^""]*""|«[^»]*»|" & NominativeCourt, RegexOptions.IgnoreCase)
+                If m.Groups(1).Success Then text = text.Replace(m.Value, DeclineCourt(m, p))
             Next
             Return text
         End Function

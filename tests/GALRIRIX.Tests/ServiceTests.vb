@@ -1,0 +1,50 @@
+Imports System.Diagnostics
+
+Public Class ServiceTests
+    Private Shared ReadOnly Root As String = FindRoot()
+
+    Private Shared Function FindRoot() As String
+        Dim dir As String = AppDomain.CurrentDomain.BaseDirectory
+        While Not IO.File.Exists(Path.Combine(dir, "GALRIRIX.sln"))
+            dir = Path.GetDirectoryName(dir.TrimEnd("/"c))
+        End While
+        Return dir
+    End Function
+
+    <Fact>
+    Public Sub C14_EGRUL_extract_is_fetched_saved_and_opened()
+        Dim server As Process = Process.Start(New ProcessStartInfo("python3", Path.Combine(Root, "stubs/analytics/server.py")) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Try
+            Settings.Instance.ALinkAnalytics = "http://127.0.0.1:" & server.StandardOutput.ReadLine()
+            Dim folder As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+
+            ' The saved page then goes to the desktop's browser; where none opens it, the error says so.
+            Dim openError As Exception = Record.Exception(Sub() Assert.True(ExtractFromEGRUL.GenerateExtract("7707083893", "", folder, "ООО ""Ромашка""")))
+            If openError IsNot Nothing Then Assert.Equal("Ошибка при открытии выписки в браузере", openError.Message)
+            Dim saved As String = Directory.GetFiles(Path.Combine(folder, "Выписки из ЕГРЮЛ")).Single()
+            Assert.StartsWith("001_Выписка из ЕГРЮЛ ООО _Ромашка_", Path.GetFileName(saved))
+            Assert.Contains("117997, г. Москва", IO.File.ReadAllText(saved))
+
+            Assert.False(ExtractFromEGRUL.GenerateExtract("", "1111111111111", folder, "Нет"))
+            Directory.Delete(folder, True)
+        Finally
+            server.Kill()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub C13_help_warns_when_the_help_file_is_missing()
+        Dim shown As String = Nothing
+        Dim timer As New Timer() With {.Interval = 300}
+        AddHandler timer.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                       shown = f.GetType().Name
+                                       f.Close()
+                                   Next
+                               End Sub
+        timer.Start()
+        HelpSystem.ShowDocBase(HelpNavigator.TableOfContents)
+        timer.Dispose()
+        Assert.Equal("MessageBoxForm", shown)
+    End Sub
+End Class

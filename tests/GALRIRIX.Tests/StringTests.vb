@@ -1,0 +1,58 @@
+Imports GALRIRIX.AMA.Domain.Declension
+
+Public Class StringTests
+    Public Sub New()
+        Settings.InitAndSetDefaultCulture()
+    End Sub
+
+    <Fact>
+    Public Sub C3_names_addresses_queues_and_organisation_forms()
+        Assert.Equal("Иванов И.П.", StringUtils.ShortName("Иван", "Петрович", "Иванов"))
+        Assert.Equal("Иванов Иван Петрович", StringUtils.FullName("Иван", "Петрович", "Иванов"))
+        Assert.Equal("123456, Московская обл., г. Подольск, ул. Ленина, д. 1", StringUtils.Address("123456", "Московская обл.", "г. Подольск", "ул. Ленина, д. 1"))
+        Assert.Equal("ООО «Ромашка»", StringUtils.GetOrganizationShortName("Общество с ограниченной ответственностью «Ромашка»"))
+        Assert.Contains("3", StringUtils.CreditorQueueName2(3, 1))
+    End Sub
+
+    <Fact>
+    Public Sub C4_court_names_are_declined_whole()
+        Assert.Equal("Арбитражного суда Московской области", StringUtils.GetTextToPadezh("Арбитражный суд Московской области", Padezh.Genitive))
+        Assert.Equal("Девятому арбитражному апелляционному суду", StringUtils.GetTextToPadezh("Девятый арбитражный апелляционный суд", Padezh.ДательныйПадеж))
+        Assert.Equal("Верховным судом", StringUtils.GetTextToPadezh("Верховный суд", Padezh.Творительный))
+        Assert.Equal("АС города Москвы", StringUtils.GetTextToPadezh("АС города Москвы", Padezh.Rodit))
+    End Sub
+
+    <Fact>
+    Public Sub Court_name_inside_a_text_is_declined_and_quoted_names_kept()
+        Assert.Equal("решение Арбитражного суда города Москвы", StringUtils.GetTextToPadezh("решение Арбитражного суда города Москвы", Padezh.Genitive))
+        Assert.Equal("ООО ""Высший суд""", StringUtils.GetTextToPadezh("ООО ""Высший суд""", Padezh.Genitive))
+    End Sub
+
+    <Fact>
+    Public Sub C5_numbers_amounts_dates_and_text()
+        Assert.Equal("1 234 руб. 50 коп.", StringUtils.FormatCurrencyRubKop(1234.5D))
+        Assert.Equal("1 234,50", Util.FormatCurrency(1234.5D))
+        Assert.Equal("XIV", StringUtils.ToRomanNumber(14))
+        Assert.Equal(New Date(2024, 3, 5), StringUtils.GetDateFromString("05.03.2024"))
+        Assert.Equal("112-233-445 95", StringUtils.FormatSnils("11223344595"))
+        Assert.Equal("11223344595", StringUtils.ClearSnilsFormat("112-233-445 95"))
+    End Sub
+
+    <Theory>
+    <InlineData(1, "аргумент")>
+    <InlineData(3, "аргумента")>
+    <InlineData(11, "аргументов")>
+    <InlineData(21, "аргумент")>
+    <InlineData(112, "аргументов")>
+    Public Sub Plural_forms_follow_the_last_digits(ByVal n As Integer, ByVal expected As String)
+        Assert.Equal(expected, New Russian_numeral("аргумент", "аргумента", "аргументов").numeral(n))
+    End Sub
+
+    <Fact>
+    Public Sub Gender_is_guessed_from_the_middle_name()
+        Dim male, female As Boolean
+        StringUtils.CheckGenderByMiddleName("Петровна", male, female)
+        Assert.True(female)
+        Assert.False(male)
+    End Sub
+End Class
