@@ -7,6 +7,8 @@
 #                  "name": "...", "date_start": "2024-01-31", "access": 0,
 #                  "email": "...", "result": "<html>…</html>"}]}
 # A request is "awaiting" until its result has been taken once.
+# GET /request/egrul/?inn=..&ogrn=.. (005's ExtractFromEGRUL) answers the result page of the egrul
+# request with that INN or OGRN, or "false".
 # Usage: analytics_server.py DATA.json PORT
 import json, sys
 from http.server import BaseHTTPRequestHandler, HTTPServer
@@ -31,6 +33,16 @@ class Handler(BaseHTTPRequestHandler):
     def do_GET(self):
         url = urlparse(self.path)
         q = {k: v[0] for k, v in parse_qs(url.query).items()}
+        if url.path.rstrip("/") == "/request/egrul":
+            found = [r for r in data["requests"] if r.get("type") == "egrul" and r.get("result") and
+                     ((q.get("inn") and r.get("inn") == q["inn"]) or (q.get("ogrn") and r.get("ogrn") == q["ogrn"]))]
+            raw = (found[0]["result"] if found else "false").encode("utf-8")
+            self.send_response(200)
+            self.send_header("Content-Type", "text/html; charset=utf-8")
+            self.send_header("Content-Length", str(len(raw)))
+            self.end_headers()
+            self.wfile.write(raw)
+            return
         parts = [p for p in url.path.split("/") if p][1:]  # after "api"
         body, code = None, 200
         if parts == ["account"]:

@@ -11,13 +11,33 @@ Public Class ServiceTests
         Return dir
     End Function
 
+    ''' <summary>Starts the analytics service stand-in on a free port of 127.0.0.1; returns its address.</summary>
+    Friend Shared Function StartAnalytics(ByVal data As String, ByRef server As Process) As String
+        Dim file As String = Path.GetTempFileName()
+        IO.File.WriteAllText(file, data)
+        Dim probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        probe.Start()
+        Dim port As Integer = CType(probe.LocalEndpoint, Net.IPEndPoint).Port
+        probe.Stop()
+        server = Process.Start(New ProcessStartInfo("python3", String.Format("""{0}"" ""{1}"" {2}", Path.Combine(Root, "stubs/Analytics/analytics_server.py"), file, port)) With {.UseShellExecute = False})
+        For i As Integer = 1 To 50
+            Try
+                Using c As New Net.Sockets.TcpClient("127.0.0.1", port)
+                End Using
+                Exit For
+            Catch ex As Net.Sockets.SocketException
+                Threading.Thread.Sleep(100)
+            End Try
+        Next
+        Return "http://127.0.0.1:" & port
+    End Function
+
     <Fact>
     Public Sub C14_EGRUL_extract_is_fetched_saved_and_opened()
-        Dim server As Process = Process.Start(New ProcessStartInfo("python3", Path.Combine(Root, "stubs/analytics/server.py")) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim server As Process = Nothing
+        Settings.Instance.ALinkAnalytics = StartAnalytics("{""account"": {""email"": ""m@a.ru"", ""id"": ""1""}, ""requests"": [{""code"": ""7"", ""type"": ""egrul"", ""inn"": ""7707083893"", ""ogrn"": ""1027700132195"", ""email"": ""m@a.ru"", ""result"": ""<html><body>ООО Ромашка, 117997, г. Москва</body></html>""}]}", server)
         Try
-            Settings.Instance.ALinkAnalytics = "http://127.0.0.1:" & server.StandardOutput.ReadLine()
             Dim folder As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
-
             ' The saved page then goes to the desktop's browser; where none opens it, the error says so.
             Dim openError As Exception = Record.Exception(Sub() Assert.True(ExtractFromEGRUL.GenerateExtract("7707083893", "", folder, "ООО ""Ромашка""")))
             If openError IsNot Nothing Then Assert.Equal("Ошибка при открытии выписки в браузере", openError.Message)

@@ -15,4 +15,47 @@ Public Class SettingsTests
         s.RestoreSettings()
         Assert.Equal("секрет", s.AProxyPassword)
     End Sub
+
+    <Fact>
+    Public Sub C2_database_settings_persist_in_the_settings_file()
+        Dim s As Settings = Settings.Instance
+        Dim before As String() = {s.DBConnectionType, s.PGDBServer, s.PGDBPort}
+        Try
+            s.SetDBType("PG")
+            s.SetDBServer("127.0.0.1")
+            s.SetDBPort("5433")
+            Dim file As New Xml.XmlDocument()
+            file.Load(AMASettingsProvider.SettingsFileName)
+            Assert.Equal("127.0.0.1", file.SelectSingleNode("/configuration/DBSERVER").InnerText)
+            Assert.Equal("5433", file.SelectSingleNode("/configuration/DBPORT").InnerText)
+            Assert.Equal("PG", s.DBConnectionType)
+            Assert.False(s.IsLocalDB)
+            Assert.Equal(s.AFMRoot, s.AConnectedFMRoot)
+            Assert.True(Directory.Exists(s.TempFolder))
+        Finally
+            s.SetDBType(before(0))
+            s.SetDBServer(before(1))
+            s.SetDBPort(before(2))
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Command_line_sets_the_start_mode_and_database_path()
+        Dim s As Settings = Settings.Instance
+        Dim path As String = s.ADBPath
+        s.ParseCommandArgs({"ama.exe", "/DB", "/tmp/other.mdb", "/DbAdmin"})
+        Assert.Equal("/tmp/other.mdb", s.ADBPath)
+        Assert.Equal(StartUpMode.DbAdmin, s.AStartUpMode)
+        s.ParseCommandArgs({"ama.exe", "/LicenceManager"})
+        Assert.Equal(StartUpMode.LicenceManager, s.AStartUpMode)
+        s.ADBPath = path
+    End Sub
+
+    <Fact>
+    Public Sub C10_optimization_log_writes_the_diagnostic_file()
+        Dim marker As String = "проверка " & Guid.NewGuid().ToString("N")
+        OptimizationLog.Log.Info(marker)
+        Dim file As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "EvvoTo", "AMA", "ama-diagnostic.log")
+        Assert.Contains(marker, IO.File.ReadAllText(file))
+    End Sub
 End Class
