@@ -21,4 +21,13 @@ Public Class ControlTests
             f.Close()
         End Using
     End Sub
+
+    <Fact>
+    Public Sub Link_date_keeps_its_date_when_the_text_holds_none()
+        Using link As New LinkDatePicker()
+            link.DateTimeVal = New Date(2024, 3, 5)
+            link.Text = "не дата"
+            Assert.Equal(New Date(2024, 3, 5), link.DateTimeVal)
+        End Using
+    End Sub
 End Class

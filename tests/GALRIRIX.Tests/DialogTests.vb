@@ -68,7 +68,9 @@ Public Class DialogTests
     Public Sub Log_viewer_shows_the_file_and_deletes_it_on_close()
         Dim file As String = Path.GetTempFileName()
         IO.File.WriteAllText(file, "строка журнала")
+        Dim closedRaised As Boolean = False
         Using f As New FormViewLog("Журнал", file)
+            AddHandler f.Closed, Sub() closedRaised = True
             AddHandler f.Shown, Sub()
                                     Assert.Equal("строка журнала", Find(Of TextBox)(f, "ctlText").Text)
                                     f.Close()
@@ -76,6 +78,7 @@ Public Class DialogTests
             f.ShowDialog()
         End Using
         Assert.False(IO.File.Exists(file))
+        Assert.True(closedRaised)
     End Sub
 
     <Fact>

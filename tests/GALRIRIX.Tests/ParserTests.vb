@@ -13,4 +13,10 @@ Public Class ParserTests
         Assert.Equal("", Parser.GetPostIndex("без индекса"))
         Assert.Equal("", Parser.GetAccount("нет счета"))
     End Sub
+
+    <Fact>
+    Public Sub First_number_after_the_sign_or_minus_one()
+        Assert.Equal(12L, Parser.GetFirstNumber("зал № 12, этаж 3"))
+        Assert.Equal(-1L, Parser.GetFirstNumber("зал без номера"))
+    End Sub
 End Class

@@ -55,4 +55,23 @@ Public Class StringTests
         Assert.True(female)
         Assert.False(male)
     End Sub
+
+    <Theory>
+    <InlineData(9, 5, "09 часов 05 минут")>
+    <InlineData(1, 21, "01 час 21 минута")>
+    <InlineData(22, 3, "22 часа 03 минуты")>
+    <InlineData(0, 0, "___ часов ___ минут")>
+    Public Sub Hours_and_minutes_agree_with_their_words(ByVal h As Integer, ByVal m As Integer, ByVal expected As String)
+        Assert.Equal(expected, StringUtils.HoursMinutes(New Date(2024, 1, 1, h, m, 0)))
+    End Sub
+
+    <Theory>
+    <InlineData("ООО «Ромашка»", "Общество с ограниченной ответственностью «Ромашка»")>
+    <InlineData("МИФНС России № 1", "МИФНС России № 1")>
+    <InlineData("НАО «Ромашка»", "НАО «Ромашка»")>
+    <InlineData("ЗАО «Лютик»", "Закрытое акционерное общество «Лютик»")>
+    <InlineData("Трудовой КПК", "Трудовой Кредитный Потребительский Кооператив")>
+    Public Sub Organisation_abbreviations_expand_as_whole_words(ByVal shortName As String, ByVal fullName As String)
+        Assert.Equal(fullName, StringUtils.GetOrganizationFullName(shortName))
+    End Sub
 End Class

@@ -55,6 +55,7 @@ Public Class FormViewLog
         If File.Exists(_fileName) Then
             File.Delete(_fileName)
         End If
+        MyBase.OnClosed(e)
     End Sub
 
     Private Sub mnuClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuClose.Click

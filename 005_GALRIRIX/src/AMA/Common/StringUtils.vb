@@ -506,12 +506,12 @@ Namespace AMA.Common
         ''' </returns>
         Public Shared Function HoursMinutes(ByVal datearg As Date) As String
             ' Exactly 00:00 prints the blank form, so a real midnight is never shown as a time.
-            ' Cyrillic letters are not format specifiers, so they are copied as text; 9:05 gives
-            ' "09 часов 05 минут" with the 24-hour HH.
+            ' The words agree with the numbers: 9:05 gives "09 часов 05 минут", 1:21 "01 час 21 минута".
             If datearg.Hour = 0 AndAlso datearg.Minute = 0 Then
                 Return EmtpyHoursMinutes()
             Else
-                Return datearg.ToString("HH часов mm минут")
+                Return String.Format("{0:00} {1} {2:00} {3}", datearg.Hour, GetWordEnding(datearg.Hour, "час", "часа", "часов"),
+                                     datearg.Minute, GetWordEnding(datearg.Minute, "минута", "минуты", "минут"))
             End If
         End Function
 
@@ -1038,12 +1038,12 @@ Namespace AMA.Common
             abbreviations.Add("КПКГ", "Кредитный Потребительский Кооператив Граждан")
             abbreviations.Add("КПК", "Кредитный Потребительский Кооператив")
 
-            ' The match is case-sensitive. Keys ending in a space match only an abbreviation
-            ' followed by a space. "ОАО ", "ПАО " and "ЗАО " come before "АО ", which they
-            ' contain, and "КПКГ" comes before "КПК". "УК", "КПКГ" and "КПК" have no trailing
-            ' space and can match inside a longer word.
+            ' The match is case-sensitive and takes whole words only. Keys ending in a space match
+            ' only an abbreviation followed by a space. "ОАО ", "ПАО " and "ЗАО " come before "АО ",
+            ' and "КПКГ" comes before "КПК".
             For Each abbreviation In abbreviations.Keys
-                Dim startIndex = shortOrganizationName.IndexOf(abbreviation)
+                Dim found As Match = Regex.Match(shortOrganizationName, "(?<!\w)" & Regex.Escape(abbreviation) & If(abbreviation.EndsWith(" "), "", "(?!\w)"))
+                Dim startIndex = If(found.Success, found.Index, -1)
                 If startIndex <> -1 Then
                     shortOrganizationName = shortOrganizationName.Remove(startIndex, abbreviation.Length)
                     shortOrganizationName = shortOrganizationName.Insert(startIndex, abbreviations(abbreviation))

@@ -84,8 +84,9 @@ Public Class LinkDatePicker
         End Get
         Set(ByVal value As String)
             ' The base text is never set directly. The date is parsed into DateTimeVal, whose
-            ' setter rebuilds the text.
-            Date.TryParseExact(value, DateFormat, m_cFormatProvider, m_tDateTimeStyle, DateTimeVal)
+            ' setter rebuilds the text; text that holds no date leaves the date as it was.
+            Dim parsed As Date
+            If Date.TryParseExact(value, DateFormat, m_cFormatProvider, m_tDateTimeStyle, parsed) Then DateTimeVal = parsed
         End Set
     End Property
 

@@ -377,9 +377,8 @@ Public Class Parser
         Dim val As String = pr.Match(text).Groups.Item("value").Value.Trim()
         Dim ret As Long = -1
 
-        ' TryParse writes to ret even when it fails, so a missing "№" number, or one too large for
-        ' Long, gives 0.
-        Long.TryParse(val, ret)
+        ' A missing "№" number, or one too large for Long, gives -1.
+        If Not Long.TryParse(val, ret) Then ret = -1
 
         Return ret
     End Function
