@@ -26,6 +26,8 @@ Public Class StringTests
     Public Sub Court_name_inside_a_text_is_declined_and_quoted_names_kept()
         Assert.Equal("решение Арбитражного суда города Москвы", StringUtils.GetTextToPadezh("решение Арбитражного суда города Москвы", Padezh.Genitive))
         Assert.Equal("ООО ""Высший суд""", StringUtils.GetTextToPadezh("ООО ""Высший суд""", Padezh.Genitive))
+        Assert.Equal("иск ООО ""Альфа"" в Арбитражный суд города Москвы", StringUtils.GetTextToPadezh("иск ООО ""Альфа"" в Арбитражный суд города Москвы", Padezh.Accusative))
+        Assert.Equal("жалоба ООО ""Альфа"" на решение Арбитражного суда города Москвы", StringUtils.GetTextToPadezh("жалоба ООО ""Альфа"" на решение Арбитражного суда города Москвы", Padezh.Nominative))
     End Sub
 
     <Fact>
