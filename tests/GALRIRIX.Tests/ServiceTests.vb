@@ -67,4 +67,17 @@ Public Class ServiceTests
         timer.Dispose()
         Assert.Equal("MessageBoxForm", shown)
     End Sub
+
+    <Fact>
+    Public Sub Access_check_answers_whether_the_address_answers()
+        Dim server As Process = Nothing
+        Dim url As String = StartAnalytics("{""account"": {""email"": """", ""id"": """"}, ""requests"": []}", server)
+        Try
+            Assert.True(Settings.VerifyingAccessLink(url & "/request/egrul/?inn=1"))
+            Assert.Equal("http://127.0.0.1:9/ama/", Settings.Instance.ServerLicenseUrl)
+            Assert.False(Settings.VerifyingAccessLink())
+        Finally
+            server.Kill()
+        End Try
+    End Sub
 End Class

@@ -435,6 +435,8 @@ Public Class Settings
 				"https://dlicense2.vendor.example/ama/"
 			}
 
+			' The app.config key ServerLicenseUrl, when given, names the server and nothing is probed.
+			If _ServerLicenseUrl = String.Empty Then _ServerLicenseUrl = If(Configuration.ConfigurationManager.AppSettings.Item("ServerLicenseUrl"), String.Empty)
 			If _ServerLicenseUrl = String.Empty Then
 				For Each item As String In ServerLicenseUrlMas
 					If VerifyingAccessLink(item & "?action=verifyingAccessLink") Then
