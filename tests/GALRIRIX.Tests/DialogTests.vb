@@ -97,4 +97,20 @@ Public Class DialogTests
         Assert.Equal(Sys.State.COMPLETE, proc.ProcArgs.State)
         Assert.Equal({1, 2, 3, 3}, steps)
     End Sub
+
+    <Fact>
+    Public Sub Error_window_shows_its_details_whole()
+        Using f As New FormError("Сбой", New Exception("x"))
+            Dim collapsed As Integer
+            AddHandler f.Shown, Sub()
+                                    collapsed = f.ClientSize.Height
+                                    Find(Of CheckBox)(f, "chkDetails").Checked = True
+                                    Assert.Equal(collapsed + 291, f.ClientSize.Height)
+                                    Find(Of CheckBox)(f, "chkDetails").Checked = False
+                                    Assert.Equal(collapsed, f.ClientSize.Height)
+                                    f.Close()
+                                End Sub
+            f.ShowDialog()
+        End Using
+    End Sub
 End Class

@@ -11,6 +11,7 @@ Public Class FormError
 #Region " Создание окна ошибок "
     Dim exError As Exception
     Dim sError As String
+    Dim detailsHeight As Integer
     ''' <summary>
     ''' ex must not be Nothing, because Load reads its InnerException and ToString.
     ''' </summary>
@@ -21,7 +22,8 @@ Public Class FormError
         Me.Text = "Ошибка — " & Application.ProductName
         ' The form collapses to pnlMain plus the 8-pixel padding, which hides pnlDetail. With a
         ' design client height of 427 and pnlMain at 128, the height drops by 291.
-        Me.Height = Me.Height - (Me.ClientSize.Height - 8 - pnlMain.Height)
+        detailsHeight = Me.ClientSize.Height - 8 - pnlMain.Height
+        Me.Height = Me.Height - detailsHeight
     End Sub
 #End Region
 
@@ -57,9 +59,9 @@ Public Class FormError
 
 #Region " Обеспечение анимации окна сведений "
     Private Sub chkDetails_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkDetails.CheckedChanged
-        ' Expanding and collapsing change the height by the same amount, so each pair of toggles
-        ' returns to the collapsed height.
-        Dim dY As Integer = pnlMain.Height * 2
+        ' Expanding gives back the height the constructor took away, so the details show whole;
+        ' collapsing takes it again.
+        Dim dY As Integer = detailsHeight
         If Not chkDetails.Checked Then dY = -dY
         Me.Height = Me.Height + dY
     End Sub
