@@ -76,4 +76,21 @@ Public Class StringTests
     Public Sub Organisation_abbreviations_expand_as_whole_words(ByVal shortName As String, ByVal fullName As String)
         Assert.Equal(fullName, StringUtils.GetOrganizationFullName(shortName))
     End Sub
+
+    <Fact>
+    Public Sub Envelope_address_in_both_forms_keeps_the_house()
+        Dim s As Settings = Settings.Instance
+        Dim form As Boolean = s.ANewPostAddressForm
+        Try
+            s.ANewPostAddressForm = True
+            Assert.Equal("ул. Ленина, д. 1, корп. 2, кв. 3, г. Подольск, Московская обл.",
+                         StringUtils.GetFullSROAddressForEnvelope("142100", "Россия", "Московская обл.", "г. Подольск", "ул. Ленина", "д. 1", "корп. 2", "кв. 3"))
+            Assert.Equal("Х", StringUtils.GetFullSROAddressForEnvelope("", "", "", "Х", "", "", "", ""))
+            s.ANewPostAddressForm = False
+            Assert.Equal("Россия, Московская обл., г. Подольск, ул. Ленина, д. 1, корп. 2, кв. 3",
+                         StringUtils.GetFullSROAddressForEnvelope("142100", "Россия", "Московская обл.", "г. Подольск", "ул. Ленина", "д. 1", "корп. 2", "кв. 3"))
+        Finally
+            s.ANewPostAddressForm = form
+        End Try
+    End Sub
 End Class

@@ -710,7 +710,7 @@ Namespace AMA.Common
             ' Every appended part ends with ", ", so a non-empty result always ends with it, and
             ' the last two characters are cut. For example, ("123456", "", "City", "Street 1")
             ' gives "123456, City, Street 1".
-            If res.Length > 0 Then
+            If res.Length > 1 Then
                 If res(res.Length - 2).ToString = "," Then
                     res = res.Remove(res.Length - 2, 2)
                 End If
@@ -798,11 +798,18 @@ Namespace AMA.Common
         Public Shared Function GetFullSROAddressForEnvelope(PostIndex As String, subject As String, region As String, _
                                                             city As String, street As String, home As String, housing As String, apartment As String) As String
             Dim s As New System.Text.StringBuilder
-            ' The new form lists the parts from street up to region and leaves out subject and
-            ' home. The old form goes from subject down to apartment.
+            ' The new form lists the parts from street up to region and leaves out subject. The old
+            ' form goes from subject down to apartment.
             If Settings.Instance.ANewPostAddressForm Then
                 If Not String.IsNullOrEmpty(street) Then
                     s.Append(street)
+                End If
+
+                If Not String.IsNullOrEmpty(home) Then
+                    If Not String.IsNullOrEmpty(s.ToString()) Then
+                        s.Append(", ")
+                    End If
+                    s.Append(home)
                 End If
 
                 If Not String.IsNullOrEmpty(housing) Then
@@ -864,7 +871,7 @@ Namespace AMA.Common
             ' Only the old form leaves a trailing ", " to cut; the new form inserts separators as
             ' it goes.
             Dim res As String = s.ToString
-            If res.Length > 0 Then
+            If res.Length > 1 Then
                 If res(res.Length - 2).ToString = "," Then
                     res = res.Remove(res.Length - 2, 2)
                 End If
