@@ -24,5 +24,10 @@ Namespace Common
         Public Shared Function ShowErrorBox(ByVal owner As IWin32Window, ByVal ex As Exception) As DialogResult
             Return ShowErrorBox(ex, owner)
         End Function
+
+        ''' <summary>Shows the error window (which logs the error) with no owner.</summary>
+        Public Shared Sub [Error](ByVal ex As Exception)
+            ShowErrorBox(ex, Nothing)
+        End Sub
     End Class
 End Namespace
