@@ -526,7 +526,7 @@ Namespace AMA.Common
         ''' Склоняет слово в зависимости от введенного падежа исп. морфер
         ''' </summary>
         ''' <param name="text">Текст для приведения в нужный падеж</param>
-        ''' <param name="p">Падеж (1 - Именительный, 2 - Родительный, 3 - Творительный)</param>
+        ''' <param name="p">Падеж (Именительный, Родительный, Дательный, Винительный, Творительный, Предложный без предлога)</param>
         ''' <returns>Строка после перевода в нужный падеж</returns>
         Public Shared Function GetTextToPadezh(ByVal text As String, ByVal p As Domain.Declension.Padezh) As String
 
