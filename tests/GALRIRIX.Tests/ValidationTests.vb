@@ -99,4 +99,18 @@ Public Class ValidationTests
     Public Sub Dates(ByVal text As String, ByVal valid As Boolean)
         Assert.Equal(valid, ValidationContext.DateIsValid(text))
     End Sub
+
+    <Theory>
+    <InlineData("01.01.1989", True)>
+    <InlineData("01.01.1991", False)>
+    <InlineData("01.01.99", False)>
+    <InlineData("01.01.89", True)>
+    Public Sub Latest_date_holds_for_both_year_forms(ByVal text As String, ByVal valid As Boolean)
+        Using tip As New ToolTip(), box As New MaskedTextBox()
+            box.Text = text
+            Dim context As New ValidationContext(tip)
+            context.ValidateDateMax(box, New Date(1990, 1, 1))
+            Assert.Equal(valid, context.Validated)
+        End Using
+    End Sub
 End Class

@@ -665,7 +665,7 @@ Namespace GARTARO.Common
                     Return
                 End If
                 Dim userDate As DateTime
-                If Date.TryParseExact(mtb.Text, "d.M.yyyy", Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, userDate) Then
+                If Date.TryParseExact(mtb.Text, New String() {"d.M.yyyy", "d.M.yy"}, Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, userDate) Then
                     ' A value equal to maxDateValue passes.
                     If userDate > maxDateValue Then
                         If msg Is Nothing Then
