@@ -120,4 +120,29 @@ Public Class DialogTests
             f.ShowDialog()
         End Using
     End Sub
+
+    <Fact>
+    Public Sub Progress_cancel_stops_the_procedure_and_a_failure_is_kept()
+        Dim proc As New Sys.ThreadProc(Sub(p)
+                                           While Not p.IsCanceled
+                                               Threading.Thread.Sleep(10)
+                                           End While
+                                       End Sub, True)
+        Using f As New FormProgress("Расчёт", proc)
+            AddHandler f.Shown, Sub()
+                                    proc.Start()
+                                    Find(Of Button)(f, "ButtonCancel").PerformClick()
+                                End Sub
+            f.ShowDialog()
+        End Using
+        Assert.Equal(Sys.State.CANCELED, proc.ProcArgs.State)
+
+        Dim failing As New Sys.ThreadProc(Sub(p) Throw New InvalidOperationException("сбой"), False)
+        Using f As New FormProgress("Расчёт", failing)
+            AddHandler f.Shown, Sub() failing.Start()
+            f.ShowDialog()
+        End Using
+        Assert.Equal(Sys.State.EXCEPTION, failing.ProcArgs.State)
+        Assert.Equal("сбой", failing.ThreadException.Message)
+    End Sub
 End Class
