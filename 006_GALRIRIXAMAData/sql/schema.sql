@@ -373,6 +373,7 @@ CREATE TABLE creditorclaim (
   include boolean DEFAULT false,
   is_archive boolean DEFAULT false,
   is_denied boolean DEFAULT false,
+  is_moved boolean DEFAULT false,
   is_mortgaged_property boolean DEFAULT false,
   man_proc_team_id uuid,
   next_id uuid,

@@ -239,7 +239,7 @@ Public Class BuildingRegistryData
 
                     ' set claim Nr.
                     If claim Is Nothing Then
-                        claim = CreditorClaimBO.GetById(claim_hist.claim_id, Nothing)
+                        claim = CreditorClaimBO.GetById(claim_hist.claim_id)
                     End If
                     claim_hist._claim_no = claim.claim_no
 
@@ -388,7 +388,7 @@ Public Class BuildingRegistryData
     Public Function GetClaimRows() As List(Of BuildingClaimRow)
         Dim result As New List(Of BuildingClaimRow)
 
-        Dim simple_claims As List(Of CreditorRegistryDS.CreditorClaimRow) = GetCreditorClaims.Where(Function(c As CreditorRegistryDS.CreditorClaimRow) c.Isclaim_group_idNull).ToList
+        Dim simple_claims As List(Of CreditorRegistryDS.CreditorClaimRow) = GetCreditorClaims.Cast(Of CreditorRegistryDS.CreditorClaimRow).Where(Function(c As CreditorRegistryDS.CreditorClaimRow) c.Isclaim_group_idNull).ToList
         For Each simple_claim As CreditorRegistryDS.CreditorClaimRow In simple_claims
             Dim next_id As Guid = Guid.Empty
             If Not simple_claim.Isnext_idNull Then

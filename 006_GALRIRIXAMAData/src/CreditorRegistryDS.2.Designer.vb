@@ -181,6 +181,8 @@ Partial Public Class CreditorRegistryDS
         
         Private columnis_denied As Global.System.Data.DataColumn
         
+        Private columnis_moved As Global.System.Data.DataColumn
+        
         Private column_confirmed_sum_paid As Global.System.Data.DataColumn
         
         Private column_confirmed_sum_rest As Global.System.Data.DataColumn

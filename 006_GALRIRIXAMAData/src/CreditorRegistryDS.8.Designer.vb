@@ -291,6 +291,19 @@ Partial Public Class CreditorRegistryDS
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Property is_moved() As Boolean
+            Get
+                If Me.IsNull(Me.tableCreditorClaim.is_movedColumn) Then
+                    Return false
+                Else
+                    Return CType(Me(Me.tableCreditorClaim.is_movedColumn),Boolean)
+                End If
+            End Get
+            Set
+                Me(Me.tableCreditorClaim.is_movedColumn) = value
+            End Set
+        End Property
+        
         Public Property is_denied() As Boolean
             Get
                 If Me.Isis_deniedNull Then

@@ -55,8 +55,8 @@ Public Class RegistryBuildingTotalsCalculator
         ' together.
         Dim sum As Double = Aggregate data As BuildingRegistryData In buildFacade.BuildingsRegistryData Into buildingsSum = Sum(GetSumClaimsByBuildings(data, arrCredId))
 
-        ' Only queues 3 and 10, parts 1 and 2, are added, and within them only claims flagged
-        ' party_building.
+        ' Only queues 3 and 10, parts 1 and 2, are added, and within them only claims tied to a
+        ' building (building_id set).
         sum += GetSumClaimsByCreditors(ToDate, 3, 1, arrCredId)
         sum += GetSumClaimsByCreditors(ToDate, 3, 2, arrCredId)
         sum += GetSumClaimsByCreditors(ToDate, 10, 1, arrCredId)
@@ -94,7 +94,7 @@ Public Class RegistryBuildingTotalsCalculator
         ' Получим список требований кредиторов.
         Dim claimRows = _regFacade.GetClaimsFromCache(queue, part, bydate)
         ' Только те требования, которые относятся к зданиям.
-        claimRows = claimRows.Where(Function(c) c.party_building)
+        claimRows = claimRows.Where(Function(c) Not c.Isbuilding_idNull)
 
         ' Получим изменения требований кредиторов.
         Dim claimHistoryRows = _regFacade.GetClaimHistoriesFromCache(queue, part, False, bydate)

@@ -850,7 +850,7 @@ Public Class RegistryFacade
         Return String.Format("{0}-{1}-{2}-{3}", name, QueueNo, Part, ToDate.ToShortDateString)
     End Function
     ''' <summary>
-    ''' For a debtor meeting, the result is the claimed sum minus the paid sum over root claims.
+    ''' For a creditors' meeting, the result is the claimed sum minus the paid sum over root claims.
     ''' For other meetings it is building_sum over claims that are not history copies. Both use
     ''' only root claims. A claim is treated as excluded when any of the given history rows
     ''' carries an exclusion date.
@@ -863,7 +863,7 @@ Public Class RegistryFacade
         claims = claims.Where(Function(c) Not excludedClaimIds.Contains(c.root_id))
         hists = GetRootHistories(hists).Where(Function(h) claims.Select(Function(c) c.root_id).Contains(h.claim_id))
 
-        If type = AssemblyType.Debtor Then
+        If type = AssemblyType.Creditors Then
             Return CDbl(claims.Sum(Function(c) c.claim_sum) - hists.Sum(Function(h) h.sum_paid))
         Else
             Return CDbl(claims.Where(Function(c) Not c._is_hist).Sum(Function(c) c.building_sum))

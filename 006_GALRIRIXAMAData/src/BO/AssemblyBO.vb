@@ -766,5 +766,23 @@ Namespace BO
         End Sub
 #End Region
 
+
+        ''' <summary>
+        ''' Registry rows of the creditors' meeting (queue 3, parts 1 and 2, root rows) dated on or before toDate.
+        ''' </summary>
+        Public Shared Function GetListCreditorsByDate(manProcId As Guid, toDate As Date) As IList(Of CreditorRegistryDS.CreditorRegistryRow)
+            Dim ds As New CreditorRegistryDS
+            CreditorRegistryBO.GetAllFirstSecondParts(manProcId, 3, ds, False)
+            Return ds.CreditorRegistry.Where(Function(r) r.Isdate_inNull OrElse r.date_in <= toDate).ToList()
+        End Function
+
+        ''' <summary>
+        ''' Registry rows of the builders' meeting (queues 3 and 10 parts 1 and 2, queue 100, root rows) dated on or before toDate.
+        ''' </summary>
+        Public Shared Function GetListCreditorsBuildingByDate(manProcId As Guid, toDate As Date) As IList(Of CreditorRegistryDS.CreditorRegistryRow)
+            Dim ds As New CreditorRegistryDS
+            CreditorRegistryBO.GetAllForBuildingAssembly(manProcId, ds, False)
+            Return ds.CreditorRegistry.Where(Function(r) r.Isdate_inNull OrElse r.date_in <= toDate).ToList()
+        End Function
     End Class
 End Namespace

@@ -303,6 +303,15 @@ Public Class AssemblyRepresentativeBO
 
     End Function
 
+
+    ''' <summary>
+    ''' A creditor votes at the builders' meeting when it stands in the registry of that meeting.
+    ''' </summary>
+    Public Shared Function GetIsCanvoteByCreditorByPartyBuilding(manprocId As Guid, contactId As Guid) As Boolean
+        Dim ds As New CreditorRegistryDS
+        CreditorRegistryBO.GetAllForBuildingAssembly(manprocId, ds, False)
+        Return ds.CreditorRegistry.Any(Function(r) r.contact_id = contactId)
+    End Function
 End Class
 
 End Namespace

@@ -120,6 +120,27 @@ Public Class CreditorBO
         End Try
     End Function
 
+    ''' <summary>
+    ''' Creditors of the basic register whose claims stand in the building participants' queue (10, parts 1 and 2).
+    ''' </summary>
+    Public Shared Function GetListForBuildingRegistryOfBasic(ByVal ManProcID As Guid, Optional ByVal IncludedOnly As Boolean = True) As ContactDS
+        Try
+            Dim ds As New ContactDS
+            Using cmd = DB.g_Connection.CreateCommand()
+                cmd.CommandText = "SELECT * FROM Contact C WHERE EXISTS(SELECT * FROM CreditorRegistry CR INNER JOIN CreditorClaim CC ON CC.registry_id=CR.registry_id " &
+                    "WHERE CR.manproc_id=@manproc_id AND CR.queue=10 AND (CR.part=1 OR CR.part=2) AND CR.contact_id=C.contact_id" & If(IncludedOnly, " AND CC.include=true)", ")")
+                cmd.AddWithValue("@manproc_id", ManProcID)
+                Dim da = DB.g_Connection.GetAdapter
+                da.SelectCommand = cmd
+                da.TableMappings.Add("Table", "Contact")
+                da.Fill(ds)
+            End Using
+            Return ds
+        Catch ex As Exception
+            Throw New BOException("Ошибка при получении списка кредиторов предприятия по основному реестру", ex)
+        End Try
+    End Function
+
     Public Shared Sub GetListInRegistry(ByVal manProcID As Guid, ByVal ds As CreditorRegistryDS)
         Dim dao As New CreditorDAO(DB.g_Connection)
         Try

@@ -19,6 +19,9 @@ Namespace BO
         Public Const QUEUE_PRIOR_LIQUIDATION_QUOTA As Integer = 50
 
 
+        ' Federal law 296-FZ of 30.12.2008, in force from 31.12.2008, set the order of current claims.
+        Private Shared ReadOnly dtFR_LAW As Date = New Date(2008, 12, 31)
+
         ''' <summary>
         ''' Numbers included claims with one running counter. Claims before dtFR_LAW come first,
         ''' ordered by claim_date, then the rest. Claims with include False get no number.

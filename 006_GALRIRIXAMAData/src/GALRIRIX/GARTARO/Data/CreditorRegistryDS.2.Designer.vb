@@ -148,6 +148,12 @@ Partial Public Class CreditorRegistryDS
             End Get
         End Property
         
+        Public ReadOnly Property is_movedColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnis_moved
+            End Get
+        End Property
+        
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
         Public ReadOnly Property _confirmed_sum_paidColumn() As Global.System.Data.DataColumn
@@ -524,6 +530,7 @@ Partial Public Class CreditorRegistryDS
             Me.columnreview_sent = MyBase.Columns("review_sent")
             Me.columndate_review_sent = MyBase.Columns("date_review_sent")
             Me.columnis_denied = MyBase.Columns("is_denied")
+            Me.columnis_moved = MyBase.Columns("is_moved")
             Me.column_confirmed_sum_paid = MyBase.Columns("_confirmed_sum_paid")
             Me.column_confirmed_sum_rest = MyBase.Columns("_confirmed_sum_rest")
             Me.column_review_sent = MyBase.Columns("_review_sent")

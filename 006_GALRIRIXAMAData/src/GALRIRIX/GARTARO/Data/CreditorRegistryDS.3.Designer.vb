@@ -184,6 +184,8 @@ Partial Public Class CreditorRegistryDS
             MyBase.Columns.Add(Me.columndate_review_sent)
             Me.columnis_denied = New Global.System.Data.DataColumn("is_denied", GetType(Boolean), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnis_denied)
+            Me.columnis_moved = New Global.System.Data.DataColumn("is_moved", GetType(Boolean), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnis_moved)
             Me.column_confirmed_sum_paid = New Global.System.Data.DataColumn("_confirmed_sum_paid", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.column_confirmed_sum_paid)
             Me.column_confirmed_sum_rest = New Global.System.Data.DataColumn("_confirmed_sum_rest", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
@@ -232,6 +234,7 @@ Partial Public Class CreditorRegistryDS
             Me.columnclaim_is_note_vote.DefaultValue = false
             Me.columnis_mortgaged_property.DefaultValue = false
             Me.columnis_denied.DefaultValue = false
+            Me.columnis_moved.DefaultValue = false
             Me.column_bank_is_structured.DefaultValue = false
             Me.columndont_take_in_mass_repayment.AllowDBNull = false
             Me.columndont_take_in_mass_repayment.DefaultValue = false
