@@ -509,7 +509,7 @@ Public Class RegistryTotalsCalculator
         Else
             claims = claimsByRootId.Where(Function(c) c.date_in <= dateIn)
         End If
-        Dim allRoots As List(Of CreditorRegistryDS.CreditorClaimRow) = RegistryFacade.GetRootClaims(claims)
+        Dim allRoots As List(Of CreditorRegistryDS.CreditorClaimRow) = RegistryFacade.GetRootClaims(claims).ToList()
         Dim claim As CreditorRegistryDS.CreditorClaimRow = allRoots.ElementAtOrDefault(0)
 
         ' With no root claim left after filtering, the balance is 0 and repayments are not
@@ -545,7 +545,7 @@ Public Class RegistryTotalsCalculator
             claims = claimsByRootId.Where(Function(c) c.Isdate_inNull OrElse c.date_in <= dateIn)
         End If
 
-        Dim allRoots As List(Of CreditorRegistryDS.CreditorClaimRow) = RegistryFacade.GetRootClaims(claims)
+        Dim allRoots As List(Of CreditorRegistryDS.CreditorClaimRow) = RegistryFacade.GetRootClaims(claims).ToList()
         Dim claim As CreditorRegistryDS.CreditorClaimRow = allRoots.ElementAtOrDefault(0)
 
         If claim Is Nothing Then Return decimal.Zero

@@ -1192,7 +1192,7 @@ PERCENTS_ONLY:
                 dao.selectNextNumberLineCommand.Transaction = tr
             End If
 
-            dao.selectNextNumberLineCommand.AddWithValue("@manproc_id ", ManProcID)
+            dao.selectNextNumberLineCommand.AddWithValue("@manproc_id", ManProcID)
             dao.selectNextNumberLineCommand.AddWithValue("@queue", DBCommon.DBValue(QueueNo))
             dao.selectNextNumberLineCommand.AddWithValue("@part", DBCommon.DBValue(Part))
 

@@ -372,7 +372,7 @@ Partial Public Class CreditorRegistryDS
                     ByVal next_id As Global.System.Guid,  _
                     ByVal building_id As Global.System.Guid,  _
                     ByVal canvote As Boolean,  _
-                    ByVal status As UShort,  _
+                    ByVal status As Short,  _
                     ByVal datetime_added As Date,  _
                     ByVal commitment_id As Global.System.Guid,  _
                     ByVal _non_voting As Boolean,  _

@@ -132,7 +132,7 @@ Partial Public Class CreditorRegistryDS
             MyBase.Columns.Add(Me.columnbuilding_id)
             Me.columncanvote = New Global.System.Data.DataColumn("canvote", GetType(Boolean), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columncanvote)
-            Me.columnstatus = New Global.System.Data.DataColumn("status", GetType(UShort), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnstatus = New Global.System.Data.DataColumn("status", GetType(Short), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnstatus)
             Me.columndatetime_added = New Global.System.Data.DataColumn("datetime_added", GetType(Date), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columndatetime_added)

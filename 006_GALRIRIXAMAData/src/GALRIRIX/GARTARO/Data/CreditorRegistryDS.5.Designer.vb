@@ -582,12 +582,12 @@ Partial Public Class CreditorRegistryDS
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
-        Public Property status() As UShort
+        Public Property status() As Short
             Get
                 If Me.IsstatusNull Then
-                    Return CType(0,UShort)
+                    Return CType(0,Short)
                 Else
-                    Return CType(Me(Me.tableCreditorClaim.statusColumn),UShort)
+                    Return CType(Me(Me.tableCreditorClaim.statusColumn),Short)
                 End If
             End Get
             Set
