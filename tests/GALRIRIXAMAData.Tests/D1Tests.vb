@@ -41,7 +41,7 @@ Public Class D1Tests
         ds.CreditorRegistry.AddCreditorRegistryRow(reg)
         Dim claim = CreditorClaimBO.NewCreditorClaimRow(ds)
         claim.registry_id = reg.registry_id : claim.claim_sum = sum : claim.include = True : claim.canvote = True
-        claim.date_in = DayIn : claim.claim_date = DayIn : claim.status = 0 : claim.claim_no = 1
+        claim.date_in = DayIn : claim.claim_date = DayIn : claim.claim_no = 1
         claim.number_line = CreditorClaimBO.GetNextNumberLine(manProcId, queue, part, Guid.Empty)
         If groupId <> Guid.Empty Then claim.claim_group_id = groupId
         ds.CreditorClaim.AddCreditorClaimRow(claim)
