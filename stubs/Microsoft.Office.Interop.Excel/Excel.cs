@@ -17,8 +17,8 @@ using System.Text.RegularExpressions;
 
 namespace Microsoft.Office.Interop.Excel
 {
-    public enum XlFileFormat { xlWorkbookNormal = -4143, xlHtml = 44, xlCurrentPlatformText = -4158 }
-    public enum XlSaveAsAccessMode { xlExclusive = 3, xlNoChange = 1, xlShared = 2 }
+    public enum XlFileFormat { xlWorkbookNormal = -4143 }
+    public enum XlSaveAsAccessMode { xlNoChange = 1 }
 
     public class Application
     {

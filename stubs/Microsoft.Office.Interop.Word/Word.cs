@@ -23,13 +23,13 @@ using System.Text.RegularExpressions;
 namespace Microsoft.Office.Interop.Word
 {
     public enum WdSaveFormat { wdFormatDocument = 0, wdFormatTemplate = 1, wdFormatText = 2, wdFormatRTF = 6, wdFormatHTML = 8, wdFormatFilteredHTML = 10, wdFormatPDF = 17 }
-    public enum WdViewType { wdNormalView = 1, wdOutlineView = 2, wdPrintView = 3, wdPageView = 3, wdPrintPreview = 4, wdMasterView = 5, wdWebView = 6 }
-    public enum WdFindWrap { wdFindStop = 0, wdFindContinue = 1, wdFindAsk = 2 }
-    public enum WdReplace { wdReplaceNone = 0, wdReplaceOne = 1, wdReplaceAll = 2 }
+    public enum WdViewType { wdNormalView = 1, wdPrintView = 3, wdPageView = 3 }
+    public enum WdFindWrap { wdFindStop = 0, wdFindContinue = 1 }
+    public enum WdReplace { wdReplaceNone = 0, wdReplaceAll = 2 }
     public enum WdFieldType { wdFieldEmpty = -1, wdFieldMergeField = 59 }
-    public enum WdAlertLevel { wdAlertsAll = -1, wdAlertsMessageBox = -2, wdAlertsNone = 0 }
-    public enum WdCompareDestination { wdCompareDestinationOriginal = 0, wdCompareDestinationRevised = 1, wdCompareDestinationNew = 2 }
-    public enum WdGranularity { wdGranularityCharLevel = 0, wdGranularityWordLevel = 1 }
+    public enum WdAlertLevel { wdAlertsAll = -1, wdAlertsNone = 0 }
+    public enum WdCompareDestination { wdCompareDestinationOriginal = 0 }
+    public enum WdGranularity { wdGranularityWordLevel = 1 }
 
     public delegate void ApplicationEvents2_DocumentBeforeSaveEventHandler(Document Doc, ref bool SaveAsUI, ref bool Cancel);
 
