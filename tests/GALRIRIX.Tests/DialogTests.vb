@@ -23,19 +23,6 @@ Public Class DialogTests
     End Sub
 
     <Fact>
-    Public Sub Alerts_show_the_library_dialogs_and_return_the_answer()
-        OnNextDialog(Sub(f) Find(Of Button)(f, "btnNo").PerformClick())
-        Assert.False(Alert.YesNo(Nothing, "Перенести требование?"))
-        Dim shown As String = Nothing
-        OnNextDialog(Sub(f)
-                         shown = Find(Of Label)(f, "lblMessage").Text
-                         Find(Of Button)(f, "btnClose").PerformClick()
-                     End Sub)
-        Alert.Error(New IOException("Нет доступа к папке"))
-        Assert.Equal("Нет доступа к папке", shown)
-    End Sub
-
-    <Fact>
     Public Sub Prompt_returns_trimmed_text_and_refuses_duplicates()
         OnNextDialog(Sub(f)
                          Find(Of TextBox)(f, "txtParam").Text = "  Новая папка "

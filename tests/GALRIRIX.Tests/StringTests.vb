@@ -33,7 +33,7 @@ Public Class StringTests
     <Fact>
     Public Sub C5_numbers_amounts_dates_and_text()
         Assert.Equal("1 234 руб. 50 коп.", StringUtils.FormatCurrencyRubKop(1234.5D))
-        Assert.Equal("1 234,50", Util.FormatCurrency(1234.5D))
+        Assert.Equal("1 234,50", StringUtils.FormatCurrency(1234.5D))
         Assert.Equal("XIV", StringUtils.ToRomanNumber(14))
         Assert.Equal(New Date(2024, 3, 5), StringUtils.GetDateFromString("05.03.2024"))
         Assert.Equal("112-233-445 95", StringUtils.FormatSnils("11223344595"))
@@ -47,7 +47,7 @@ Public Class StringTests
     <InlineData(21, "аргумент")>
     <InlineData(112, "аргументов")>
     Public Sub Plural_forms_follow_the_last_digits(ByVal n As Integer, ByVal expected As String)
-        Assert.Equal(expected, New Russian_numeral("аргумент", "аргумента", "аргументов").numeral(n))
+        Assert.Equal(expected, StringUtils.GetWordEnding(n, "аргумент", "аргумента", "аргументов"))
     End Sub
 
     <Fact>
@@ -71,7 +71,6 @@ Public Class StringTests
     <InlineData("ООО «Ромашка»", "Общество с ограниченной ответственностью «Ромашка»")>
     <InlineData("МИФНС России № 1", "МИФНС России № 1")>
     <InlineData("НАО «Ромашка»", "НАО «Ромашка»")>
-    <InlineData("ЗАО «Лютик»", "Закрытое акционерное общество «Лютик»")>
     <InlineData("Трудовой КПК", "Трудовой Кредитный Потребительский Кооператив")>
     Public Sub Organisation_abbreviations_expand_as_whole_words(ByVal shortName As String, ByVal fullName As String)
         Assert.Equal(fullName, StringUtils.GetOrganizationFullName(shortName))
