@@ -24,18 +24,6 @@ namespace GALRIRIXTpl.Tests
             }
         }
 
-        // Plain-text rendering of a template over a parameter tree.
-        static Applicator Plain(string template, IParameter data)
-        {
-            var a = new Applicator();
-            a.TemplateWriter = SimpleWriterToTemplate.Instance;
-            a.TextStripper = SimpleTextStripper.Instance;
-            a.InitFragmentStack();
-            a.txtTemplate = template;
-            a.Apply(data, Path.GetTempFileName());
-            return a;
-        }
-
         // T1: the sample template with its JSON data gives the shipped etalon.
         [Fact]
         public void T1_RendersRtfTemplateWithJson()
@@ -70,7 +58,7 @@ namespace GALRIRIXTpl.Tests
         [Fact]
         public void T3_SavesReportPackage()
         {
-            var a = Plain("#Missing#", new Object("A", new Terminal("x")));
+            var a = LanguageTests.Render("#Missing#", new Object("A", new Terminal("x")));
             string tgr = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") + ".tgr");
 
             a.SaveReport(tgr, "notes", (int)(Applicator.ReportOptions.IncludeTemplate | Applicator.ReportOptions.IncludeLog));

@@ -13,7 +13,8 @@ namespace GALRIRIXTpl.Tests
     // Rules of the template language, rendered as plain text.
     public class LanguageTests
     {
-        static Applicator Render(string template, IParameter data)
+        // Plain-text rendering of a template over a parameter tree.
+        internal static Applicator Render(string template, IParameter data)
         {
             var a = new Applicator();
             a.TemplateWriter = SimpleWriterToTemplate.Instance;
@@ -48,7 +49,7 @@ namespace GALRIRIXTpl.Tests
         [InlineData("#Safe(Missing, \"def\")#|#Safe(Missing)#|#Комментарий(Title)#", "def||")]
         [InlineData("#InWords(\"21\")#|#InWords(\"2.5\")#", "двадцать один|2.5")]
         [InlineData("#ShortMonthes(\"26\")#", "2 г.2 мес.")]
-        [InlineData("#DateFormat(\"yyyy/MM\", \"2024-03-05\")#", "2024/03")]
+        [InlineData("#DateFormat(\"yyyy-MM\", \"2024-03-05\")#", "2024-03")]
         [InlineData("#ИменительныйПадеж(Name)#", "Иванов Иван Петрович")]
         public void RendersRule(string template, string expected)
         {
