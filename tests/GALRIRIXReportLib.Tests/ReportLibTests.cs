@@ -3,7 +3,6 @@ using System.Collections;
 using System.Collections.Generic;
 using System.IO;
 using System.Linq;
-using System.Windows.Forms;
 using System.Xml;
 using GALRIRIX.ReportLib;
 using Xunit;
@@ -40,12 +39,12 @@ public class ReportLibTests : IDisposable
     [Fact] // R1: the engine fills the fields (every copy) and the simple table, and saves the copy of the blank
     public void R1_FillTemplateFieldsAndTable()
     {
-        var doc = new Doc { Blank = "blank.dot" };
-        doc.Add(new Elem("DEBTOR", "ООО Ромашка"));
+        var doc = new Doc("blank.dot");
+        doc.AddElement(new Elem("DEBTOR", "ООО Ромашка"));
         var table = new Elem("CREDITORS", null);
-        table.Children.Add(new Elem("CREDITOR", null, new Attr("NAME", "Иванов"), new Attr("SUM", 100)));
-        table.Children.Add(new Elem("CREDITOR", null, new Attr("NAME", "Петров"), new Attr("SUM", 250)));
-        doc.Add(table);
+        table.AppendChild(new Elem("CREDITOR", null, new Attr("NAME", "Иванов"), new Attr("SUM", 100)));
+        table.AppendChild(new Elem("CREDITOR", null, new Attr("NAME", "Петров"), new Attr("SUM", 250)));
+        doc.AddElement(table);
         var engine = new WordEngine();
         engine.Initialize(doc, new Controller());
         engine.Generate(P("out.doc"), false);
@@ -121,67 +120,5 @@ public class ReportLibTests : IDisposable
         ed.Quit();
         Assert.Contains("Список: один", text);
         Assert.DoesNotContain("ШАБЛОН", text);
-    }
-
-    // The host's document data: the generation contracts of CommonInterfaces.cs, as small as the engine reads them.
-    class Attr : IAttribute
-    {
-        public Attr(string name, object value) { Name = name; Value = value; }
-        public string Name { get; }
-        public object Value { get; set; }
-        public object Tag { get; set; }
-        public void Eval(string val) { Value = val; }
-        public XmlElement ConvertToXmlElement(XmlDocument dom) { return null; }
-    }
-
-    class Elem : IElement
-    {
-        public readonly List<IElement> Children = new List<IElement>();
-        readonly List<IAttribute> _attrs;
-        public Elem(string name, string value, params IAttribute[] attrs) { Name = name; Value = value; _attrs = attrs.ToList(); }
-        public string Name { get; }
-        public string Value { get; set; }
-        public string Desc { get { return Name; } }
-        public ElementKind Kind { get; set; }
-        public bool HasAttributes() { return _attrs.Count > 0; }
-        public void CreateAttribute(IAttribute param) { _attrs.Add(param); }
-        public IAttribute CreateAttribute(string name, object tag) { var a = new Attr(name, null) { Tag = tag }; _attrs.Add(a); return a; }
-        public ICollection GetAttributes() { return _attrs; }
-        public bool HasChildElements() { return Children.Count > 0; }
-        public ICollection GetChildElements() { return Children; }
-        public void AppendChild(IElement elem) { Children.Add(elem); }
-        public void Eval(object context) { }
-        public XmlElement ConvertToXmlElement(XmlDocument dom) { var x = dom.CreateElement(Name); x.InnerText = Value ?? ""; return x; }
-    }
-
-    class Doc : IDocument
-    {
-        readonly List<IElement> _elems = new List<IElement>();
-        public string Id { get { return "test"; } }
-        public string Name { get { return "Документ"; } }
-        public string Engine { get { return "word"; } }
-        public string Blank { get; set; }
-        public string Form { get { return null; } }
-        public ArrayList ElementIdList { get { return new ArrayList(); } }
-        public object Context { get { return null; } }
-        public void Add(IElement elem) { _elems.Add(elem); }
-        public void AddElement(IElement elem) { _elems.Add(elem); }
-        public ICollection GetElements() { return _elems; }
-        public bool IsInteractive() { return false; }
-        public XmlDocument ConvertToXmlDom() { var d = new XmlDocument(); d.AppendChild(d.CreateElement("doc")); foreach (IElement e in _elems) d.DocumentElement.AppendChild(e.ConvertToXmlElement(d)); return d; }
-        public void WriteSkeleton(string fname) { }
-    }
-
-    class Controller : IGenerationController
-    {
-        public bool Interrupted;
-        public event GenerationEventHandler GenerationInit, GenerationUpdate;
-        public event EventHandler GenerationStep, GenerationFinish;
-        public void RegisterProcess(int nsteps) { }
-        public void UpdateProcess(int nsteps) { }
-        public bool IsInterrupted() { return Interrupted; }
-        public bool Generate() { return true; }
-        public bool Generate(Form parentForm) { return true; }
-        public void DoStep() { }
     }
 }
