@@ -66,7 +66,7 @@ namespace GALRIRIX.UIKernel
 
         public void SetContent(string content)
         {
-            
+            ReportContent = content;
         }
 
         public virtual void CreateOrEdit()

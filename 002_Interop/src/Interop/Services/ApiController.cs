@@ -2,6 +2,7 @@ using System;
 using System.IO;
 using System.Text;
 using System.Net;
+using System.Configuration;
 using log4net;
 namespace Interop.Services
 {
@@ -13,6 +14,9 @@ namespace Interop.Services
     {
         private String _url;
 
+        /// <summary>The stats gateway, from appSettings "StatsGatewayUrl".</summary>
+        private static readonly string BaseAddress = ConfigurationManager.AppSettings["StatsGatewayUrl"] ?? "https://stats-gateway.example";
+
         private HttpWebRequest _request;
 
         private ILog _log = LogManager.GetLogger(typeof (ApiController));
@@ -22,7 +26,7 @@ namespace Interop.Services
             try
             {
                 // The tax number is inserted into the query string as given, with no escaping.
-                _url = String.Format("https://stats-gateway.example/api.php?action=rosstat&inn={0}&auth_token=YOUR_AUTH_TOKEN", query);
+                _url = String.Format(BaseAddress + "/api.php?action=rosstat&inn={0}&auth_token=YOUR_AUTH_TOKEN", query);
                 _log.InfoFormat("Запрашиваю данные из таблицы Росстата по ИНН {0}",query);
                 // Only the request object is built here; no network call is made until
                 // GetResponse.
@@ -44,7 +48,7 @@ namespace Interop.Services
 				string jsonResponse = string.Empty;
 				string token = "YOUR_AUTH_TOKEN";
 			 
-				HttpWebRequest request = (HttpWebRequest)WebRequest.Create(string.Format("https://stats-gateway.example/api.php?action=rosstat-averages&okved={0}&inn={1}&auth_token={2}", okved, inn, token));
+				HttpWebRequest request = (HttpWebRequest)WebRequest.Create(string.Format(BaseAddress + "/api.php?action=rosstat-averages&okved={0}&inn={1}&auth_token={2}", okved, inn, token));
 			 
 				// Non-success status codes surface as a WebException from GetResponse; nothing
 				// here catches or logs them.

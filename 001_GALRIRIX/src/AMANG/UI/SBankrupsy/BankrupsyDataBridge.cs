@@ -72,7 +72,8 @@ namespace GALRIRIX.AMANG.UI.SBankrupsy
                 // "null".
                 _reportContent = ss.Serialize(generatedJsonDict);
             }
-            
+            ReportContent = _reportContent;
+
             return _reportContent;
         }
 
@@ -234,10 +235,9 @@ namespace GALRIRIX.AMANG.UI.SBankrupsy
 
         private static Суд FillCourtData()
         {
-            // The court address is taken from SroPlace, the same field used for the SRO address.
             var сourt = new Суд
                             {
-                                Адрес = FavVariables.SroPlace,
+                                Адрес = FavVariables.ArbitrationCourtPlace,
                                 Наименование = FavVariables.ArbitrationCourtName
                             };
 

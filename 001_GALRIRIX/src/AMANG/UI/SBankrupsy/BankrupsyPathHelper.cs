@@ -87,10 +87,8 @@ namespace GALRIRIX.AMANG.UI.SBankrupsy
         {
             var userPath = Environment.GetFolderPath(Environment.SpecialFolder.Personal);
             var di = new DirectoryInfo(userPath);
-            if (di.Parent != null)
+            if (di.Parent?.Parent != null)
             {
-                // di.Parent.Parent can be null when Personal sits one level below a drive root,
-                // which throws here.
                 return di.Parent.Parent.FullName;
             }
 
@@ -99,8 +97,8 @@ namespace GALRIRIX.AMANG.UI.SBankrupsy
 
         private static string GetPublicPath()
         {
-            var commonUserFolder = GetUsersPath();
-            var publicPath = Path.Combine(commonUserFolder, "Public");
+            // %Public% where the system sets it (Windows), as FaSettings' storage folder does.
+            var publicPath = Environment.GetEnvironmentVariable("Public") ?? Path.Combine(GetUsersPath(), "Public");
 
             return publicPath;
         }
@@ -121,7 +119,7 @@ namespace GALRIRIX.AMANG.UI.SBankrupsy
         {
             var documnetPath = GetDocumentsPath();
 
-            var galririxFaFolderPath = Path.Combine(documnetPath, "Рит Финанализ");
+            var galririxFaFolderPath = Path.Combine(documnetPath, "Ixralio Финанализ");
 
             if (!Directory.Exists(galririxFaFolderPath))
             {

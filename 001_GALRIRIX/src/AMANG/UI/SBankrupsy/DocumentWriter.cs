@@ -7,7 +7,7 @@ using System.Text.RegularExpressions;
 using log4net;
 using GALRIRIX.BLL;
 using GALRIRIX.UIKernel;
-using Word;
+using Microsoft.Office.Interop.Word;
 
 namespace GALRIRIX.AMANG.UI.SBankrupsy
 {
@@ -21,8 +21,7 @@ namespace GALRIRIX.AMANG.UI.SBankrupsy
 
         /// <summary>
         /// Writes the HTML to the temp folder and converts it with Word; the file name is unique
-        /// only by the current millisecond, so two saves in the same millisecond of different
-        /// seconds collide.
+        /// by the UTC ticks of the save.
         /// </summary>
         public static void WriteContentToHtmlFile(string content, CFinAnalysis finAnalysis)
         {
@@ -79,7 +78,8 @@ namespace GALRIRIX.AMANG.UI.SBankrupsy
         private static void WriteToFileListXml(string path, string filename)
         {
             string file = Path.Combine(path, "filelist.xml");
-            StreamWriter streamWriter = File.CreateText(file);
+            using (StreamWriter streamWriter = File.CreateText(file))
+            {
             streamWriter.WriteLine("<xml xmlns:o=\"urn:schemas-microsoft-com:office:office\">");
             // Word's companion folder expects this manifest; MainFile points one level up at the
             // HTML file named by filename.
@@ -93,8 +93,8 @@ namespace GALRIRIX.AMANG.UI.SBankrupsy
             streamWriter.WriteLine("<o:File HRef=\"gmat.png\"/>");
             streamWriter.WriteLine("<o:File HRef=\"prirost.png\"/>");
 
-            streamWriter.WriteLine("<xml/>");
-            streamWriter.Flush();
+            streamWriter.WriteLine("</xml>");
+            }
 
             CopyImageFilesToFilesFolder(path);
         }
@@ -175,9 +175,8 @@ namespace GALRIRIX.AMANG.UI.SBankrupsy
         {
             var result = string.Empty;
 
-            // Keeps only the characters in the class; the ranges А-я and A-z also let through a
-            // few punctuation marks and '|'.
-            var regex = new Regex(@"[0-9А-я|0-9A-z]");
+            // Keeps only letters (Ё/ё included) and digits.
+            var regex = new Regex(@"[0-9А-яЁёA-Za-z]");
             result = regex.Matches(path).Cast<Match>().Aggregate(result, (current, m) => current + m.Value);
 
             return result;
@@ -186,8 +185,7 @@ namespace GALRIRIX.AMANG.UI.SBankrupsy
         //For HTML + DOC generate
         private static string GetDocumentName(string namePart)
         {
-            // Millisecond is 0–999, e.g. "Company-457", not a full timestamp.
-            var milis = DateTime.UtcNow.Millisecond;
+            var milis = DateTime.UtcNow.Ticks;
 
             return string.Format("{0}-{1}", NameStringReplaser(namePart), milis);
         }

@@ -58,6 +58,9 @@ namespace Interop.Services.ReportScriptingContext
                 AppCursor.SetWait();
                 _reportName = string.Format("{0}_{1}", name, DateTime.Now.ToString());
                 _reportName = FileUtils.FixedFileName(_reportName, "_");
+                _workingDirectory = System.IO.Path.GetTempPath();
+                _filesFolderName = _reportName + "_files";
+                _filesDirectory = System.IO.Path.Combine(_workingDirectory, _filesFolderName);
                 _log.InfoFormat("Имя документа: {0}", _reportName);
                 _content = content;
                 _reportType = isAnnotation ? ReportTypes.Annotation : ReportTypes.Report;
@@ -73,12 +76,15 @@ namespace Interop.Services.ReportScriptingContext
                     _saver = new TrialSaver();
                 }
                 // The work runs on the BackgroundWorker while ProgressForm is shown modally.
-                // Exceptions thrown inside DoWork are not caught by the surrounding try;
-                // BackgroundWorker passes them to its completion event.
+                // Exceptions thrown inside DoWork reach the completion event and are logged there.
                 worker.DoWork += (o, ea) =>
                 {
                     _saver.Precounstruct(_filesDirectory, _workingDirectory, _reportName, _filesFolderName, _jsonForReport, _images, _content);
                     _saver.SaveReport(_reportType);
+                };
+                worker.RunWorkerCompleted += (o, ea) =>
+                {
+                    if (ea.Error != null) _log.ErrorFormat("Ошибка формирования отчета: {0}", ea.Error.Message);
                 };
                 var message = !isAnnotation ? "Формируем отчет..." : "Формируем аннотацию...";
                 (new ProgressForm(Application.Current.MainWindow, message, worker)).ShowDialog();

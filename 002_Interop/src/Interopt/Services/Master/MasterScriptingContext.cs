@@ -97,14 +97,19 @@ namespace Interopt.Services.Master
                 Description = "(поиск по «Пробили.ру»)",
             });
 
-            OnDataFeedProcessStartedEvent(typeof(MasterScriptingContext), new ProcessEventArgs());
+            OnDataFeedProcessStartedEvent?.Invoke(typeof(MasterScriptingContext), new ProcessEventArgs());
             
             var rosstatLoader = new RosstatLoader();
             
             var амаLoader = new GartaroLoader();
 
            
-            var balancesByDate = new List<BalancesByDateModel>();
+            var balancesByDate = rosstatLoader.getLoadedItems(inn);
+            if (balancesByDate.Count > 0)
+            {
+                OnRosstatBalancesFindedEvent?.Invoke(typeof(RosstatLoader), new RosstatBalancesFindedEventArgs(balancesByDate));
+                rosstatLoader.Messages.ForEach(mess => FillMessagesDict("Росстат", mess));
+            }
            
             // Set before the loader runs, so the flag is already true while the loader and the
             // event handlers below execute.
@@ -115,7 +120,7 @@ namespace Interopt.Services.Master
             // messages. With no messages, the loaded items are not handed on at all.
             if (амаLoader.isMessageExists)
             {
-                OnGartaroObjecthasImportedEvent(typeof(RosstatLoader), new ObjectImportEventsArgs(gartaroItems));
+                OnGartaroObjecthasImportedEvent?.Invoke(typeof(GartaroLoader), new ObjectImportEventsArgs(gartaroItems));
                 амаLoader.Messages.ForEach(mess =>
                 {
                     FillMessagesDict("Объекты км", mess);
@@ -123,7 +128,7 @@ namespace Interopt.Services.Master
             }
             
            
-            OnDataFeedProcessStartedEvent(typeof(RosstatLoader), new ProcessEventArgs());
+            OnDataFeedHasCompleeted?.Invoke(typeof(MasterScriptingContext), new ProcessEventArgs());
 
             _log.Info("Завершен процесс анализа данных");
             

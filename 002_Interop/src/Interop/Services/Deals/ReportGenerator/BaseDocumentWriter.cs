@@ -116,7 +116,8 @@ namespace Interop.Services.Deals.ReportGenerator
 
         protected void WriteToFileListXml(string path, string filename)
         {
-            StreamWriter writer = File.CreateText(Path.Combine(path, "filelist.xml"));
+            using (StreamWriter writer = File.CreateText(Path.Combine(path, "filelist.xml")))
+            {
             writer.WriteLine("<xml xmlns:o=\"urn:schemas-microsoft-com:office:office\">");
             writer.WriteLine("<o:MainFile HRef=\"../" + filename + ".html\"/>");
             writer.WriteLine("<o:File HRef=\"colorschememapping.xml\"/>");
@@ -124,8 +125,8 @@ namespace Interop.Services.Deals.ReportGenerator
             writer.WriteLine("<o:File HRef=\"filelist.xml\"/>");
             writer.WriteLine("<o:File HRef=\"prirost.png\"/>");
             writer.WriteLine("<o:File HRef=\"gmat.png\"/>");
-            writer.WriteLine("<xml/>");
-            writer.Flush();
+            writer.WriteLine("</xml>");
+            }
         }
 
         /// <summary>
@@ -154,12 +155,9 @@ namespace Interop.Services.Deals.ReportGenerator
             return content.Replace(imgFallback2, replacerGma).Replace(imgFallback, replacerPrirost);
         }
 
-        /// <summary>
-        /// id is passed as a string, so the {0:0000} format does not pad it: "0" yields _x0000_i0.
-        /// </summary>
         private static string CreateShapeTagById(string imagePath, string id, double width = 0, double height = 0)
         {
-            return string.Format("<v:image id=\"_x0000_i{0:0000}\" ", id) +
+            return string.Format("<v:image id=\"_x0000_i{0:0000}\" ", int.Parse(id)) +
                     "type=\"#_x0000_t75\" o:title=\"img" + id + "\" src=\"" + imagePath + "\" style=\"" +
                         string.Format("width:{0}px; ", width) +
                         string.Format("height:{0}px; ", height) +
@@ -178,13 +176,12 @@ namespace Interop.Services.Deals.ReportGenerator
 
         /// <summary>
         /// Keeps only characters matched by the pattern and drops spaces and punctuation, e.g. "ООО
-        /// Ромашка, 2020" becomes "ОООРомашка2020". The A-z range also admits [ \ ] ^ _ `, and | is
-        /// matched as a literal character.
+        /// Ромашка, 2020" becomes "ОООРомашка2020". Ё and ё are kept.
         /// </summary>
         private string NameStringReplaser(string path)
         {
             var name = string.Empty;
-            var permittedCharacters = new Regex("[0-9А-я|0-9A-z]");
+            var permittedCharacters = new Regex("[0-9А-яЁёA-Za-z]");
             name = permittedCharacters.Matches(path).Cast<Match>().Aggregate(name, (current, m) => current + m.Value);
             return name;
         }

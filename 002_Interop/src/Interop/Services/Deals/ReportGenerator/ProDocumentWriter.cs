@@ -42,7 +42,7 @@ namespace Interop.Services.Deals.ReportGenerator
                 outputHtmlDocument.Close(ref missing, ref missing, ref missing);             
                 // The file list is written only after Word has saved its HTML, into the _files
                 // folder the HTML refers to.
-                WriteToFileListXml(this.FilesFolderPath, outputFile);
+                WriteToFileListXml(this.FilesFolderPath, this.DocumentName);
                 if (File.Exists(OutputFilePath))
                 {
                     File.Delete(OutputFilePath);
@@ -76,18 +76,16 @@ namespace Interop.Services.Deals.ReportGenerator
             }
             catch (Exception ex)
             {
-                this.log.ErrorFormat("Ошибка создания документа " + DocumentName + ": " + ex.Message);
+                this.log.ErrorFormat("Ошибка создания документа {0}: {1}", DocumentName, ex.Message);
                 throw;
             }
             finally
             {
-                // Word is quit and released only when a document was opened. If Open failed, the
-                // hidden Word instance is left running.
-                if (application != null && document != null)
+                if (application != null)
                 {
                     Word.Application application1 = application;
                     application1.Quit(ref missing, ref missing, ref missing);
-                    System.Runtime.InteropServices.Marshal.ReleaseComObject(document);
+                    if (document != null) System.Runtime.InteropServices.Marshal.ReleaseComObject(document);
                     System.Runtime.InteropServices.Marshal.ReleaseComObject(application);
                 }
                 application = null;

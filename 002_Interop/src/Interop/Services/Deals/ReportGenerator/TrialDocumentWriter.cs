@@ -61,15 +61,15 @@ namespace Interop.Services.Deals.ReportGenerator
             {
                 // Errors are logged at Debug level and swallowed, so the caller gets an empty path
                 // instead of an exception.
-                this.log.DebugFormat("Ошибка при формировании документа " + ex.Message);
+                this.log.DebugFormat("Ошибка при формировании документа {0}", ex.Message);
             }
             finally
             {
-                if (application != null && document != null)
+                if (application != null)
                 {
                     Word.Application application1 = application;
                     application1.Quit(ref missing, ref missing, ref missing);
-                    System.Runtime.InteropServices.Marshal.ReleaseComObject(document);
+                    if (document != null) System.Runtime.InteropServices.Marshal.ReleaseComObject(document);
                     System.Runtime.InteropServices.Marshal.ReleaseComObject(application);
                 }
                 application = null;

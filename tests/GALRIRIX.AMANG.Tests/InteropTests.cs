@@ -1,0 +1,106 @@
+using System;
+using System.Collections.Generic;
+using System.IO;
+using System.Linq;
+using System.Web.Script.Serialization;
+using GALRIRIX.AMANG.UI.SBankrupsy;
+using GALRIRIX.BLL;
+using Interop.Services;
+using Interopt.Services.Master;
+using Xunit;
+
+namespace GALRIRIX.AMANG.Tests
+{
+    // F4, F6, F7: the master bridge, the Rosstat client and the page paths; ratio rules.
+    [Collection("FA")]
+    public class InteropTests
+    {
+        public InteropTests() => TestEnv.Ready();
+
+        [Fact]
+        public void F4_StartCreationProcess_LoadsObjectsAndBalances_AndSignalsStartAndEnd()
+        {
+            var seen = new List<string>();
+            MasterScriptingContext.DataFeedHasStarted started = (s, a) => seen.Add("started");
+            MasterScriptingContext.DataFeedHasCompleeted completed = (s, a) => seen.Add("completed");
+            MasterScriptingContext.MassObjectsHasImported objects = (s, a) => seen.Add("objects " + a.GartaroObjects.Count);
+            MasterScriptingContext.OnDataFeedProcessStartedEvent += started;
+            MasterScriptingContext.OnDataFeedHasCompleeted += completed;
+            MasterScriptingContext.OnGartaroObjecthasImportedEvent += objects;
+            try
+            {
+                var last = new MasterScriptingContext().StartCreationProcess("7701234567");
+
+                Assert.Equal(new[] { "started", "objects 2", "completed" }, seen);
+                Assert.Contains("\"Date\":\"2023\"", last);
+                Assert.Equal("Найдены связанные объекты: 2", MasterScriptingContext.Statuses["Объекты км"].Title);
+            }
+            finally
+            {
+                MasterScriptingContext.OnDataFeedProcessStartedEvent -= started;
+                MasterScriptingContext.OnDataFeedHasCompleeted -= completed;
+                MasterScriptingContext.OnGartaroObjecthasImportedEvent -= objects;
+            }
+        }
+
+        [Fact]
+        public void F4_StartCreationProcess_WithoutSubscribersOrData_ReturnsEmpty()
+        {
+            Assert.Equal("", new MasterScriptingContext().StartCreationProcess("0000000000"));
+        }
+
+        [Fact]
+        public void F4_PageEditsTheCounterparty_AndRunsRequests()
+        {
+            var master = new MasterScriptingContext();
+            MasterScriptingContext.Counterparty.BalancesByDate = new List<GALRIRIX.FA.Interop.Services.Master.Models.BalancesByDateModel>
+                { new GALRIRIX.FA.Interop.Services.Master.Models.BalancesByDateModel { Date = "2023" } };
+            master.UpdateCurrentCounterparyPackage("{\"Inn\":\"7701234567\",\"BalancesByDate\":[]}");
+            master.saveFieldAsPackageByPropExternal("ООО \"Ромашка\"", "Name");
+            master.saveFieldAsPackageByPropExternal("x", "NoSuchField");
+
+            var model = new JavaScriptSerializer().Deserialize<Dictionary<string, object>>(master.getModelForApplication());
+            Assert.Equal("ООО \"Ромашка\"", model["Name"]);
+            Assert.Single(MasterScriptingContext.Counterparty.BalancesByDate);
+            Assert.Contains("1027700000001", master.makeRequestExternal("egrul", "{\"inn\":\"7701234567\"}"));
+            Assert.Equal("", master.makeRequestExternal("no-such-type", "{}"));
+        }
+
+        [Fact]
+        public void F6_ApiController_ReadsStatementsAndIndustryAverages()
+        {
+            Assert.Contains("\"balances\"", new ApiController("7701234567").GetResponse());
+            var averages = new JavaScriptSerializer().Deserialize<Dictionary<string, object>>(
+                new ApiController("7701234567").GetAveragesRequest("7701234567", "46.90"));
+            Assert.Equal(2, averages["count"]);
+            // latest 1500 of the two companies with OKVED 46.90: (5400 + 1000) / 2
+            Assert.Equal(3200m, Convert.ToDecimal(((Dictionary<string, object>)averages["values"])["1500"]));
+        }
+
+        [Fact]
+        public void F7_SectionPages_LieUnderTheAssemblyHtmlFolder()
+        {
+            var html = Path.Combine(Path.GetDirectoryName(typeof(InteropPathHelper).Assembly.Location), "html");
+            Assert.Equal(Path.Combine(html, "Master", "index.html"), InteropPathHelper.GetMasterIndexPath());
+            Assert.Equal(Path.Combine(html, "ReportGenerator", "index.doc.html"), InteropPathHelper.GetReportIndexPath());
+            Assert.Equal(Path.Combine(html, "Registration", "registration", "index.html"), InteropPathHelper.GetRegistrationIndexPath());
+            Assert.Equal(Path.Combine(html, "Bankrupsy", "index-fa.html"), BankrupsyPathHelper.GetFaIndexPath());
+            Assert.True(File.Exists(InteropPathHelper.GetImageFilesPath()["gmat"]));
+        }
+
+        [Fact]
+        public void Ratios_WithoutObligationsOrRevenue_AreZero()
+        {
+            var period = new CPeriod(new DateTime(2023, 6, 30), 3);
+            period.FactorValues[FCode._1250_Cash] = new CFactorValue { Value = 100 };
+            Assert.Equal(0m, period.КАбЛ);
+            Assert.Equal(0m, period.СПпТО);
+            Assert.True(period.StepIsQuarter);
+            Assert.Equal("2 кв. 2023", period.QuarterDate);
+            period.FactorValues[FCode._1500_ShortTermLiabilities] = new CFactorValue { Value = 600 };
+            period.FactorValues[FCode._2110_Revenue] = new CFactorValue { Value = 1200 };
+            Assert.Equal(0.17m, period.КАбЛ);
+            Assert.Equal(3m, period.СПпТО);
+        }
+    }
+}

@@ -1,0 +1,114 @@
+using System;
+using System.Collections.Generic;
+using System.IO;
+using System.Linq;
+using System.Web.Script.Serialization;
+using GALRIRIX.AMANG.UI.SBankrupsy;
+using GALRIRIX.BLL;
+using GALRIRIX.UIKernel;
+using Xunit;
+
+namespace GALRIRIX.AMANG.Tests
+{
+    // F1–F3: the conclusion report of 001 on a financial analysis read from the database.
+    [Collection("FA")]
+    public class ReportTests
+    {
+        private static readonly JavaScriptSerializer Json = new JavaScriptSerializer();
+
+        private static CFinAnalysis SetUp(string savedJson = null)
+        {
+            TestEnv.Ready();
+            var facade = Home.Instance.FinAnalizFacade;
+            var fa = facade.Get(TestEnv.FaId);
+            fa.BankrupsyJson = savedJson;
+            facade.Save(fa);
+            BankrupsyDataBridge.CFinAnalysis = fa;
+            BankrupsyDataBridge.Periods = facade.GetPeriods(fa);
+            BankrupsyDataBridge.FavVariables = new FinAnalysisVariables
+            {
+                Manager = "Иванов И. И.", TemporaryManagerApprovedDate = new DateTime(2023, 3, 1), TemporaryManagerApprovedNumber = "А40-1/2023",
+                Sro = "СРО", SroPlace = "адрес СРО", ArbitrationCourtName = "АС г. Москвы", ArbitrationCourtPlace = "адрес суда",
+                ArbitrationCourtNumber = "А40-1/2023", Place = "г. Москва", Date = new DateTime(2024, 2, 1)
+            };
+            return fa;
+        }
+
+        [Fact]
+        public void F1_FeelModel_BuildsTheReportFromTheStoredAnalysis()
+        {
+            SetUp();
+            var json = BankrupsyDataBridge.FeelModel();
+            var model = Json.Deserialize<BankrupsyModel>(json);
+
+            Assert.Equal(json, BankrupsyDataBridge.ReportContent);
+            Assert.Equal("7701234567", model.Должник.ИНН);
+            Assert.Equal("адрес суда", model.Суд.Адрес);
+            Assert.Equal("01.01.2021", model.ПериодИсследования.Начало);
+            Assert.Equal(new[] { "2021", "2022", "2023" }, model.ЕдиничныйПериод.Select(p => p.ОтчетнаяДата));
+            var last = model.ЕдиничныйПериод.Last();
+            // 2023: cash 120 + investments 100 over current obligations 5400 − reserves 100
+            Assert.Equal(0.04m, last.КАБЛ);
+            Assert.Equal(0.53m, last.КТЛ);
+            Assert.Equal(1.12m, last.ПОД);
+            Assert.Equal(5.68m, last.СПТО);
+            Assert.Equal(-1, model.ПризнакиПред.key);
+        }
+
+        [Fact]
+        public void F1_FeelModel_KeepsTheSavedConclusionsAndDeals()
+        {
+            var saved = "{\"ПризнакиПред\":{\"key\":2,\"val\":\"есть\"},\"ПризнакиФикт\":{\"key\":0,\"val\":\"нет\"}," +
+                        "\"Сделки\":[{\"КраткийКоммент\":\"займ\"}],\"Задолженность\":1}";
+            SetUp(saved);
+            var model = Json.Deserialize<BankrupsyModel>(BankrupsyDataBridge.FeelModel());
+
+            Assert.Equal(2, model.ПризнакиПред.key);
+            Assert.Equal("нет", model.ПризнакиФикт.val);
+            Assert.Equal("займ", model.Сделки.Single().КраткийКоммент);
+            Assert.Equal(26800m, model.Задолженность);
+        }
+
+        [Fact]
+        public void F2_HtmlBridge_ServesTheModel_KeepsPageContent_AndSavesTheReport()
+        {
+            var fa = SetUp();
+            var json = BankrupsyDataBridge.FeelModel();
+            var bridge = new HtmlBridge(json, fa);
+            Assert.Equal(json, bridge.GetContent());
+
+            var edited = json.Replace("\"key\":-1", "\"key\":1");
+            bridge.SetContent(edited);
+            Assert.Equal(edited, bridge.ReportContent);
+            bridge.SaveReportToDb(edited);
+            Assert.Equal(edited, Home.Instance.FinAnalizFacade.Get(fa.Id).BankrupsyJson);
+        }
+
+        [Fact]
+        public void F2_SaveReportToDb_OfAnUnknownAnalysis_KeepsTheJsonInMemoryOnly()
+        {
+            SetUp();
+            var ghost = new CFinAnalysis { Id = Guid.NewGuid(), Name = "нет в базе" };
+            BankrupsyDataBridge.CFinAnalysis = ghost;
+            new HtmlBridge("{}", ghost).SaveReportToDb("{\"a\":1}");
+
+            Assert.Equal("{\"a\":1}", ghost.BankrupsyJson);
+            Assert.Null(Home.Instance.FinAnalizFacade.Get(ghost.Id));
+        }
+
+        [Fact]
+        public void F3_GenerateReportContent_WritesAWordDocumentToTheStorageFolder()
+        {
+            var fa = SetUp();
+            var store = BankrupsyPathHelper.GetGalririxFaUserStoragePath();
+            var before = Directory.GetFiles(store);
+            new HtmlBridge("{}", fa).GenerateReportContent("<html><body><p>Заключение</p><img id=\"gma\" /><img id=\"prirost\" /></body></html>");
+
+            var doc = Directory.GetFiles(store).Except(before).Single();
+            Assert.StartsWith("АнализОООРомашка20212023-", Path.GetFileName(doc));
+            var filelist = Directory.GetFiles(Path.GetTempPath(), "filelist.xml", SearchOption.AllDirectories)
+                .Where(f => f.Contains("АнализОООРомашка")).OrderBy(File.GetLastWriteTimeUtc).Last();
+            Assert.EndsWith("</xml>", File.ReadAllText(filelist).TrimEnd());
+        }
+    }
+}

@@ -1,0 +1,59 @@
+using System;
+using System.Diagnostics;
+using System.IO;
+using System.Threading;
+
+namespace GALRIRIX.AMANG.Tests
+{
+    /// <summary>
+    /// What the host provides, set up once per run: the example database (setup-db.sh), the service
+    /// stand-in on 127.0.0.1:18766, the page pictures beside the assemblies, a user storage folder
+    /// and the file-opener stand-in on PATH.
+    /// </summary>
+    internal static class TestEnv
+    {
+        public static readonly string Root;
+        public static readonly string Work;
+        public static readonly string OpenedLog;
+        public static readonly Guid FaId = new Guid("f0000000-0000-0000-0000-000000000001");
+
+        static TestEnv()
+        {
+            var dir = AppDomain.CurrentDomain.BaseDirectory;
+            while (!File.Exists(Path.Combine(dir, "GALRIRIX.sln"))) dir = Path.GetDirectoryName(dir.TrimEnd('/'));
+            Root = dir;
+            Work = Path.Combine(Path.GetTempPath(), "fa-tests-" + Guid.NewGuid().ToString("N"));
+            Run("bash", Path.Combine(Root, "examples/FinAnalysis/setup-db.sh"));
+            var server = Process.Start(new ProcessStartInfo("python3", "\"" + Path.Combine(Root, "stubs/fa_servers.py") + "\" 18766 " + Process.GetCurrentProcess().Id)
+                { UseShellExecute = false, RedirectStandardOutput = true, RedirectStandardError = true });
+            AppDomain.CurrentDomain.ProcessExit += (s, e) => { try { server.Kill(); } catch { } };
+            Thread.Sleep(800);
+
+            foreach (var section in new[] { "Bankrupsy", "Deals" })
+            {
+                var images = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "html", section, "css", "images");
+                Directory.CreateDirectory(images);
+                foreach (var png in new[] { "gmat.png", "prirost.png" })
+                    using (var bmp = new System.Drawing.Bitmap(8, 8)) bmp.Save(Path.Combine(images, png));
+            }
+            var appData = Path.Combine(Work, "appdata");
+            Directory.CreateDirectory(Path.Combine(appData, "EvvoTo", "FA"));
+            Directory.CreateDirectory(Path.Combine(Work, "store"));
+            File.WriteAllText(Path.Combine(appData, "EvvoTo", "FA", "settings.config"),
+                "<settings><USPATH>" + Path.Combine(Work, "store") + "</USPATH></settings>");
+            Environment.SetEnvironmentVariable("APPDATA", appData);
+            Environment.SetEnvironmentVariable("Public", Path.Combine(Work, "Public"));
+            OpenedLog = Path.Combine(Work, "opened.log");
+            Environment.SetEnvironmentVariable("XDG_OPEN_LOG", OpenedLog);
+            Environment.SetEnvironmentVariable("PATH", Path.Combine(Root, "stubs/bin") + ":" + Environment.GetEnvironmentVariable("PATH"));
+        }
+
+        public static void Ready() { }
+
+        private static void Run(string file, string args)
+        {
+            using (var p = Process.Start(new ProcessStartInfo(file, "\"" + args + "\"") { UseShellExecute = false }))
+                p.WaitForExit();
+        }
+    }
+}
