@@ -36,8 +36,7 @@ namespace GALRIRIX.AMANG.Tests
             Assert.True(File.Exists(Path.Combine(TestEnv.Work, name + "_files", "c1.png")));
             saver.SaveReport(ReportTypes.Annotation);
 
-            var pdf = File.ReadAllLines(TestEnv.OpenedLog).Last();
-            Assert.Contains("Анализ_контрагентов_Аннотация_Отчет", pdf);
+            var pdf = TestEnv.Opened("Анализ_контрагентов_Аннотация_Отчет");
             Assert.EndsWith("_enc.pdf", pdf);
             Assert.Throws<PdfReaderException>(() => PdfReader.Open(pdf, PdfDocumentOpenMode.Modify));
             using (var doc = PdfReader.Open(pdf, PdfDocumentOpenMode.Import))
@@ -50,7 +49,7 @@ namespace GALRIRIX.AMANG.Tests
             new ProDocumentWriter("<html><head><style></style></head><body><img id=\"gma\" /><img id=\"prirost\" /></body></html>",
                 "Ёлка, ООО", ReportType.BankrupsyCheck).GenerateReport();
 
-            var doc = File.ReadAllLines(TestEnv.OpenedLog).Last();
+            var doc = TestEnv.Opened("Заключение_о_сделках_");
             Assert.Equal(FaSettings.Settings.Instance.USPATH, Path.GetDirectoryName(doc));
             Assert.StartsWith("Заключение_о_сделках_ЁлкаООО-", Path.GetFileName(doc));
         }

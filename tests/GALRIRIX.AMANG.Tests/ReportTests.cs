@@ -39,21 +39,24 @@ namespace GALRIRIX.AMANG.Tests
         {
             SetUp();
             var json = BankrupsyDataBridge.FeelModel();
-            var model = Json.Deserialize<BankrupsyModel>(json);
+            var model = Json.Deserialize<Dictionary<string, object>>(json);
 
             Assert.Equal(json, BankrupsyDataBridge.ReportContent);
-            Assert.Equal("7701234567", model.Должник.ИНН);
-            Assert.Equal("адрес суда", model.Суд.Адрес);
-            Assert.Equal("01.01.2021", model.ПериодИсследования.Начало);
-            Assert.Equal(new[] { "2021", "2022", "2023" }, model.ЕдиничныйПериод.Select(p => p.ОтчетнаяДата));
-            var last = model.ЕдиничныйПериод.Last();
+            Assert.Equal("7701234567", Section(model, "Должник")["ИНН"]);
+            Assert.Equal("адрес суда", Section(model, "Суд")["Адрес"]);
+            Assert.Equal("01.01.2021", Section(model, "ПериодИсследования")["Начало"]);
+            var periods = ((System.Collections.IEnumerable)model["ЕдиничныйПериод"]).Cast<Dictionary<string, object>>().ToList();
+            Assert.Equal(new[] { "2021", "2022", "2023" }, periods.Select(p => (string)p["ОтчетнаяДата"]));
+            var last = periods.Last();
             // 2023: cash 120 + investments 100 over current obligations 5400 − reserves 100
-            Assert.Equal(0.04m, last.КАБЛ);
-            Assert.Equal(0.53m, last.КТЛ);
-            Assert.Equal(1.12m, last.ПОД);
-            Assert.Equal(5.68m, last.СПТО);
-            Assert.Equal(-1, model.ПризнакиПред.key);
+            Assert.Equal(0.04m, Convert.ToDecimal(last["КАБЛ"]));
+            Assert.Equal(0.53m, Convert.ToDecimal(last["КТЛ"]));
+            Assert.Equal(1.12m, Convert.ToDecimal(last["ПОД"]));
+            Assert.Equal(5.68m, Convert.ToDecimal(last["СПТО"]));
+            Assert.Equal(-1, Section(model, "ПризнакиПред")["key"]);
         }
+
+        private static Dictionary<string, object> Section(Dictionary<string, object> model, string key) => (Dictionary<string, object>)model[key];
 
         [Fact]
         public void F1_FeelModel_KeepsTheSavedConclusionsAndDeals()
@@ -61,12 +64,12 @@ namespace GALRIRIX.AMANG.Tests
             var saved = "{\"ПризнакиПред\":{\"key\":2,\"val\":\"есть\"},\"ПризнакиФикт\":{\"key\":0,\"val\":\"нет\"}," +
                         "\"Сделки\":[{\"КраткийКоммент\":\"займ\"}],\"Задолженность\":1}";
             SetUp(saved);
-            var model = Json.Deserialize<BankrupsyModel>(BankrupsyDataBridge.FeelModel());
+            var model = Json.Deserialize<Dictionary<string, object>>(BankrupsyDataBridge.FeelModel());
 
-            Assert.Equal(2, model.ПризнакиПред.key);
-            Assert.Equal("нет", model.ПризнакиФикт.val);
-            Assert.Equal("займ", model.Сделки.Single().КраткийКоммент);
-            Assert.Equal(26800m, model.Задолженность);
+            Assert.Equal(2, Section(model, "ПризнакиПред")["key"]);
+            Assert.Equal("нет", Section(model, "ПризнакиФикт")["val"]);
+            Assert.Equal("займ", ((System.Collections.IEnumerable)model["Сделки"]).Cast<Dictionary<string, object>>().Single()["КраткийКоммент"]);
+            Assert.Equal(26800m, Convert.ToDecimal(model["Задолженность"]));
         }
 
         [Fact]

@@ -1,6 +1,7 @@
 using System;
 using System.Diagnostics;
 using System.IO;
+using System.Linq;
 using System.Threading;
 
 namespace GALRIRIX.AMANG.Tests
@@ -44,11 +45,22 @@ namespace GALRIRIX.AMANG.Tests
             Environment.SetEnvironmentVariable("APPDATA", appData);
             Environment.SetEnvironmentVariable("Public", Path.Combine(Work, "Public"));
             OpenedLog = Path.Combine(Work, "opened.log");
-            Environment.SetEnvironmentVariable("XDG_OPEN_LOG", OpenedLog);
-            Environment.SetEnvironmentVariable("PATH", Path.Combine(Root, "stubs/bin") + ":" + Environment.GetEnvironmentVariable("PATH"));
+            Environment.SetEnvironmentVariable("SHELL_OPEN_LOG", OpenedLog);
+            Environment.SetEnvironmentVariable("PATH", Path.Combine(Root, "stubs/shell") + ":" + Environment.GetEnvironmentVariable("PATH"));
         }
 
         public static void Ready() { }
+
+        /// <summary>The last path handed to the opener stand-in that fits; the opener runs apart, so this waits for it.</summary>
+        public static string Opened(string part)
+        {
+            for (var i = 0; i < 50; i++, Thread.Sleep(100))
+            {
+                var hit = File.Exists(OpenedLog) ? File.ReadAllLines(OpenedLog).LastOrDefault(l => l.Contains(part)) : null;
+                if (hit != null) return hit;
+            }
+            return null;
+        }
 
         private static void Run(string file, string args)
         {

@@ -77,6 +77,8 @@ namespace GALRIRIX.AMANG.UI.SBankrupsy
 
         private static void WriteToFileListXml(string path, string filename)
         {
+            // The companion folder is made here: its name in Word depends on Word's language.
+            Directory.CreateDirectory(path);
             string file = Path.Combine(path, "filelist.xml");
             using (StreamWriter streamWriter = File.CreateText(file))
             {
@@ -175,8 +177,8 @@ namespace GALRIRIX.AMANG.UI.SBankrupsy
         {
             var result = string.Empty;
 
-            // Keeps only letters (Ё/ё included) and digits.
-            var regex = new Regex(@"[0-9А-яЁёA-Za-z]");
+            // Keeps only letters (Ё/ё included), digits and _.
+            var regex = new Regex(@"[0-9А-яЁёA-Za-z_]");
             result = regex.Matches(path).Cast<Match>().Aggregate(result, (current, m) => current + m.Value);
 
             return result;

@@ -87,6 +87,8 @@ namespace Interop.Services.Deals.ReportGenerator
         {
             if (!string.IsNullOrEmpty(filePath) && File.Exists(filePath))
             {
+                // Mono's shell execute runs no opener for a file that exists; the desktop's opener is called by name.
+                if (Environment.OSVersion.Platform == PlatformID.Unix) { System.Diagnostics.Process.Start("xdg-open", "\"" + filePath + "\""); return; }
                 System.Diagnostics.Process.Start(filePath);
             }
         }
@@ -176,12 +178,12 @@ namespace Interop.Services.Deals.ReportGenerator
 
         /// <summary>
         /// Keeps only characters matched by the pattern and drops spaces and punctuation, e.g. "ООО
-        /// Ромашка, 2020" becomes "ОООРомашка2020". Ё and ё are kept.
+        /// Ромашка, 2020" becomes "ОООРомашка2020". Ё, ё and _ are kept.
         /// </summary>
         private string NameStringReplaser(string path)
         {
             var name = string.Empty;
-            var permittedCharacters = new Regex("[0-9А-яЁёA-Za-z]");
+            var permittedCharacters = new Regex("[0-9А-яЁёA-Za-z_]");
             name = permittedCharacters.Matches(path).Cast<Match>().Aggregate(name, (current, m) => current + m.Value);
             return name;
         }

@@ -69,8 +69,8 @@ namespace Interop.Services.Deals.ReportGenerator
                 {
                     Word.Application application1 = application;
                     application1.Quit(ref missing, ref missing, ref missing);
-                    if (document != null) System.Runtime.InteropServices.Marshal.ReleaseComObject(document);
-                    System.Runtime.InteropServices.Marshal.ReleaseComObject(application);
+                    if (document != null) Marshal.ReleaseComObject(document);
+                    Marshal.ReleaseComObject(application);
                 }
                 application = null;
             }
