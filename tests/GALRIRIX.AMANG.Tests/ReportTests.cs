@@ -109,9 +109,10 @@ namespace GALRIRIX.AMANG.Tests
 
             var doc = Directory.GetFiles(store).Except(before).Single();
             Assert.StartsWith("АнализОООРомашка20212023-", Path.GetFileName(doc));
-            var filelist = Directory.GetFiles(Path.GetTempPath(), "filelist.xml", SearchOption.AllDirectories)
-                .Where(f => f.Contains("АнализОООРомашка")).OrderBy(File.GetLastWriteTimeUtc).Last();
-            Assert.EndsWith("</xml>", File.ReadAllText(filelist).TrimEnd());
+            var filelist = Path.Combine(Path.GetTempPath(), Path.GetFileName(doc) + ".html.files", "filelist.xml");
+            var manifest = File.ReadAllText(filelist);
+            Assert.Contains("<o:MainFile HRef=\"../" + Path.GetFileName(doc) + ".html.html\"/>", manifest);
+            Assert.EndsWith("</xml>", manifest.TrimEnd());
         }
     }
 }

@@ -44,9 +44,7 @@ namespace GALRIRIX.AMANG.UI.SBankrupsy
         {
            var currentDirectory = Directory.GetCurrentDirectory();
 
-            // Split takes the characters 's', 'r' and 'c' as separate separators, so the path is
-            // cut at the first of any of them, not at the "src" folder.
-            var pathArray = currentDirectory.Split(@"src".ToArray<char>());
+            var pathArray = currentDirectory.Split(new[] { @"src" }, StringSplitOptions.None);
 
             Console.WriteLine(currentDirectory);
 

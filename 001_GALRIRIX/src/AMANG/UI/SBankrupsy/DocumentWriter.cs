@@ -84,7 +84,7 @@ namespace GALRIRIX.AMANG.UI.SBankrupsy
             {
             streamWriter.WriteLine("<xml xmlns:o=\"urn:schemas-microsoft-com:office:office\">");
             // Word's companion folder expects this manifest; MainFile points one level up at the
-            // HTML file named by filename.
+            // HTML file Word wrote (filename + ".html").
             streamWriter.WriteLine("<o:MainFile HRef=\"../" + filename + ".html\"/>");
             streamWriter.WriteLine("<o:File HRef=\"colorschememapping.xml\"/>");
             streamWriter.WriteLine("<o:File HRef=\"header.html\"/>");
@@ -138,7 +138,7 @@ namespace GALRIRIX.AMANG.UI.SBankrupsy
 
                 // The .files folder is combined with the temp path, but rawHtmlFilePath is already
                 // absolute, so Path.Combine returns it unchanged.
-                WriteToFileListXml(Path.Combine(GetTempFolderPath(), string.Format("{0}.files", rawHtmlFilePath)), _fileName);
+                WriteToFileListXml(Path.Combine(GetTempFolderPath(), string.Format("{0}.files", rawHtmlFilePath)), _fileName + ".html");
 
                 // Saved last so the .doc is produced from the document already written as HTML
                 // with its images.
