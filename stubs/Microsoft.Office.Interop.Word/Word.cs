@@ -52,6 +52,7 @@ namespace Microsoft.Office.Interop.Word
             get { return _visible; }
             set { _visible = value; if (value) foreach (Document d in Documents) d.Shown(); }
         }
+        public string Version { get { return "16.0"; } }
         public Document ActiveDocument { get { return Documents.Count > 0 ? Documents.Item(Documents.Count) : null; } }
         public Selection Selection { get { return ActiveDocument?.Selection; } }
         public void Activate() { }
