@@ -1559,13 +1559,13 @@ INSERT INTO documentgroup (documentgroup_id, name, visible) VALUES
   (pg_temp.sys_id(15), 'Участники строительства', true),
   (pg_temp.sys_id(17), 'Комитет кредиторов', true);
 
--- Letterhead layouts (HeaderBO, Header.document_id joins Document): DBCommon.HeaderDocumentId
--- WithoutHeader 1, HeaderId1 2 ... HeaderId6 7.
-INSERT INTO document (document_id, name, custom) VALUES
-  (pg_temp.sys_id(1), 'Без заголовка', false),
-  (pg_temp.sys_id(2), 'Заголовок 1', false),
-  (pg_temp.sys_id(3), 'Заголовок 2', false),
-  (pg_temp.sys_id(4), 'Заголовок 3', false),
-  (pg_temp.sys_id(5), 'Заголовок 4', false),
-  (pg_temp.sys_id(6), 'Заголовок 5', false),
-  (pg_temp.sys_id(7), 'Заголовок 6', false);
+-- Letterhead layouts, documents of type 0 (DocumentDAO.SelectHeadersCommand, HeaderBO):
+-- DBCommon.HeaderDocumentId WithoutHeader 1, HeaderId1 2 ... HeaderId6 7.
+INSERT INTO document (document_id, name, type, custom) VALUES
+  (pg_temp.sys_id(1), 'Без заголовка', 0, false),
+  (pg_temp.sys_id(2), 'Заголовок 1', 0, false),
+  (pg_temp.sys_id(3), 'Заголовок 2', 0, false),
+  (pg_temp.sys_id(4), 'Заголовок 3', 0, false),
+  (pg_temp.sys_id(5), 'Заголовок 4', 0, false),
+  (pg_temp.sys_id(6), 'Заголовок 5', 0, false),
+  (pg_temp.sys_id(7), 'Заголовок 6', 0, false);
