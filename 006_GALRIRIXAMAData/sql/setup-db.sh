@@ -6,6 +6,9 @@
 set -e
 export PGOPTIONS='-c client_min_messages=warning'
 here="$(cd "$(dirname "$0")" && pwd)"
+# One setup at a time on this machine (several working copies share the server).
+exec 9>/tmp/galririx-setup-db.lock
+flock 9
 pg_lsclusters -h 2>/dev/null | grep -q '^15 *main.*online' || pg_ctlcluster 15 main start
 if [ "$(id -u)" = 0 ]; then as_pg="runuser -u postgres --"; else as_pg="sudo -u postgres"; fi
 for i in 1 2 3 4 5 6 7 8 9 10; do $as_pg pg_isready -q && break; sleep 1; done
