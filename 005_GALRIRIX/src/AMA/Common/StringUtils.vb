@@ -121,6 +121,9 @@ Namespace AMA.Common
             NewForm
             OldForm
             GlobalSettings
+            Full
+            [Short]
+            enFull = Full
         End Enum
 
         Public Shared Function Address(ByVal PostIndex As String, _
@@ -503,12 +506,12 @@ Namespace AMA.Common
         ''' </returns>
         Public Shared Function HoursMinutes(ByVal datearg As Date) As String
             ' Exactly 00:00 prints the blank form, so a real midnight is never shown as a time.
-            ' Cyrillic letters are not format specifiers, so they are copied as text; 9:05 gives
-            ' "09 часов 05 минут" with the 24-hour HH.
+            ' The words agree with the numbers: 9:05 gives "09 часов 05 минут", 1:21 "01 час 21 минута".
             If datearg.Hour = 0 AndAlso datearg.Minute = 0 Then
                 Return EmtpyHoursMinutes()
             Else
-                Return datearg.ToString("HH часов mm минут")
+                Return String.Format("{0:00} {1} {2:00} {3}", datearg.Hour, GetWordEnding(datearg.Hour, "час", "часа", "часов"),
+                                     datearg.Minute, GetWordEnding(datearg.Minute, "минута", "минуты", "минут"))
             End If
         End Function
 
@@ -523,7 +526,7 @@ Namespace AMA.Common
         ''' Склоняет слово в зависимости от введенного падежа исп. морфер
         ''' </summary>
         ''' <param name="text">Текст для приведения в нужный падеж</param>
-        ''' <param name="p">Падеж (1 - Именительный, 2 - Родительный, 3 - Творительный)</param>
+        ''' <param name="p">Падеж (Именительный, Родительный, Дательный, Винительный, Творительный, Предложный без предлога)</param>
         ''' <returns>Строка после перевода в нужный падеж</returns>
         Public Shared Function GetTextToPadezh(ByVal text As String, ByVal p As Domain.Declension.Padezh) As String
 
@@ -707,7 +710,7 @@ Namespace AMA.Common
             ' Every appended part ends with ", ", so a non-empty result always ends with it, and
             ' the last two characters are cut. For example, ("123456", "", "City", "Street 1")
             ' gives "123456, City, Street 1".
-            If res.Length > 0 Then
+            If res.Length > 1 Then
                 If res(res.Length - 2).ToString = "," Then
                     res = res.Remove(res.Length - 2, 2)
                 End If
@@ -795,11 +798,18 @@ Namespace AMA.Common
         Public Shared Function GetFullSROAddressForEnvelope(PostIndex As String, subject As String, region As String, _
                                                             city As String, street As String, home As String, housing As String, apartment As String) As String
             Dim s As New System.Text.StringBuilder
-            ' The new form lists the parts from street up to region and leaves out subject and
-            ' home. The old form goes from subject down to apartment.
+            ' The new form lists the parts from street up to region and leaves out subject. The old
+            ' form goes from subject down to apartment.
             If Settings.Instance.ANewPostAddressForm Then
                 If Not String.IsNullOrEmpty(street) Then
                     s.Append(street)
+                End If
+
+                If Not String.IsNullOrEmpty(home) Then
+                    If Not String.IsNullOrEmpty(s.ToString()) Then
+                        s.Append(", ")
+                    End If
+                    s.Append(home)
                 End If
 
                 If Not String.IsNullOrEmpty(housing) Then
@@ -861,7 +871,7 @@ Namespace AMA.Common
             ' Only the old form leaves a trailing ", " to cut; the new form inserts separators as
             ' it goes.
             Dim res As String = s.ToString
-            If res.Length > 0 Then
+            If res.Length > 1 Then
                 If res(res.Length - 2).ToString = "," Then
                     res = res.Remove(res.Length - 2, 2)
                 End If
@@ -1035,12 +1045,12 @@ Namespace AMA.Common
             abbreviations.Add("КПКГ", "Кредитный Потребительский Кооператив Граждан")
             abbreviations.Add("КПК", "Кредитный Потребительский Кооператив")
 
-            ' The match is case-sensitive. Keys ending in a space match only an abbreviation
-            ' followed by a space. "ОАО ", "ПАО " and "ЗАО " come before "АО ", which they
-            ' contain, and "КПКГ" comes before "КПК". "УК", "КПКГ" and "КПК" have no trailing
-            ' space and can match inside a longer word.
+            ' The match is case-sensitive and takes whole words only. Keys ending in a space match
+            ' only an abbreviation followed by a space. "ОАО ", "ПАО " and "ЗАО " come before "АО ",
+            ' and "КПКГ" comes before "КПК".
             For Each abbreviation In abbreviations.Keys
-                Dim startIndex = shortOrganizationName.IndexOf(abbreviation)
+                Dim found As Match = Regex.Match(shortOrganizationName, "(?<!\w)" & Regex.Escape(abbreviation) & If(abbreviation.EndsWith(" "), "", "(?!\w)"))
+                Dim startIndex = If(found.Success, found.Index, -1)
                 If startIndex <> -1 Then
                     shortOrganizationName = shortOrganizationName.Remove(startIndex, abbreviation.Length)
                     shortOrganizationName = shortOrganizationName.Insert(startIndex, abbreviations(abbreviation))

@@ -665,7 +665,7 @@ Namespace GARTARO.Common
                     Return
                 End If
                 Dim userDate As DateTime
-                If Date.TryParseExact(mtb.Text, "d.M.yyyy", Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, userDate) Then
+                If Date.TryParseExact(mtb.Text, New String() {"d.M.yyyy", "d.M.yy"}, Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, userDate) Then
                     ' A value equal to maxDateValue passes.
                     If userDate > maxDateValue Then
                         If msg Is Nothing Then
@@ -1217,7 +1217,7 @@ Namespace GARTARO.Common
                 ' The local part must start with a Latin letter or digit and may contain dots,
                 ' hyphens and underscores. The domain needs at least one label followed by a dot.
                 ' Other characters, including + and non-Latin letters, fail.
-                Dim validator As New Regex("^[A-Za-z0-9][A-Za-z0-9\.\-_]*[A-Za-z0-9]*@([A-Za-z0-9]+([A-Za-z0-9-]*[A-Za-z0-9]+)*\.)+[A-Za-z]*$")
+                Dim validator As New Regex("^[A-Za-z0-9][A-Za-z0-9\.\-_]*[A-Za-z0-9]*@([A-Za-z0-9]+([A-Za-z0-9-]*[A-Za-z0-9]+)*\.)+[A-Za-z]+$")
                 If validator.IsMatch(ctl.Text) Then
                     MarkValid(ctl)
                 Else
