@@ -21,7 +21,8 @@ Public Class PersonalItemDS
 
         Public Sub New()
             MyBase.New("PersonalItem")
-            AddColumns(GetType(Guid), "item_id", "manproc_id", "sync_id")
+            AddColumns(GetType(Guid), "item_id", "manproc_id", "sync_id", "author")
+            AddColumns(GetType(String), "json")
         End Sub
 
         Public Function NewPersonalItemRow() As PersonalItemRow

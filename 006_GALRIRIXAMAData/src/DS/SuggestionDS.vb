@@ -22,6 +22,7 @@ Public Class SuggestionDS
         Public Sub New()
             MyBase.New("Suggestion")
             AddColumns(GetType(Boolean), "custom")
+            AddColumns(GetType(String), "suggestion_text")
             AddColumns(GetType(Guid), "id_suggestion")
         End Sub
 
