@@ -63,7 +63,7 @@ Public Class DocumentArchiveDAO
                                                              "@document_name, @type, " & _
                                                              "@document, @params, " & _
                                                              "@zipped_data)")
-        Me.RenameDocumentCommand = Me.CreateDbCommand("UPDATE [DocumentArchive] SET [document_name] = @doc_name WHERE [row_id] = @row_id")
+        Me.RenameDocumentCommand = Me.CreateDbCommand("UPDATE DocumentArchive SET document_name = @doc_name WHERE row_id = @row_id")
 
     End Sub
 
