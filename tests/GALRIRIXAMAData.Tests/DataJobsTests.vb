@@ -106,4 +106,48 @@ Public Class DataJobsTests
         Assert.Equal("обмен", got.Rows(0)("description"))
         Assert.True(CBool(got.Rows(0)("is_started_by_timer")))
     End Sub
+    <Fact>
+    Public Sub D13_NewAnalyticsRequestsOfTheAccountAreStoredOnce()
+        Dim email = "m" & Guid.NewGuid().ToString("N").Substring(0, 6) & "@a.ru"
+        Dim code = CInt(DateTime.Now.Ticks Mod 1000000000)
+        Dim data = "{""account"": {""email"": """ & email & """, ""id"": ""1""}, ""requests"": [{""code"": """ & code & """, ""type"": ""egrul"", ""status"": 1, ""inn"": ""7707083893"", ""ogrn"": ""1027700132195"", ""name"": ""ООО Ромашка"", ""date_start"": ""2024-01-31"", ""access"": 0, ""email"": """ & email & """}]}"
+        Dim server As Process = Nothing
+        GALRIRIX.AMA.Common.Settings.Instance.ALinkAnalytics = StartAnalytics(data, server)
+        Try
+            Dim userId = Guid.NewGuid()
+            AnalyticsQueryBO.CheckNewRequestsLight(userId, email)
+            AnalyticsQueryBO.CheckNewRequestsLight(userId, email)
+            Dim stored = AnalyticsQueryBO.GetByEmail(email).AnalyticsQuery
+            Assert.Equal(1, stored.Count)
+            Assert.Equal(code, stored(0).code)
+            Assert.Equal("7707083893", stored(0).inn)
+        Finally
+            server.Kill()
+        End Try
+    End Sub
+
+    ''' <summary>Starts the analytics service stand-in (stubs/Analytics) on a free port of 127.0.0.1.</summary>
+    Private Shared Function StartAnalytics(ByVal data As String, ByRef server As Process) As String
+        Dim dir As String = AppDomain.CurrentDomain.BaseDirectory
+        While Not IO.File.Exists(IO.Path.Combine(dir, "GALRIRIX.sln"))
+            dir = IO.Path.GetDirectoryName(dir.TrimEnd("/"c))
+        End While
+        Dim file As String = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(file, data)
+        Dim probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        probe.Start()
+        Dim port As Integer = CType(probe.LocalEndpoint, Net.IPEndPoint).Port
+        probe.Stop()
+        server = Process.Start(New ProcessStartInfo("python3", String.Format("""{0}"" ""{1}"" {2}", IO.Path.Combine(dir, "stubs/Analytics/analytics_server.py"), file, port)) With {.UseShellExecute = False})
+        For i As Integer = 1 To 50
+            Try
+                Using c As New Net.Sockets.TcpClient("127.0.0.1", port)
+                End Using
+                Exit For
+            Catch ex As Net.Sockets.SocketException
+                Threading.Thread.Sleep(100)
+            End Try
+        Next
+        Return "http://127.0.0.1:" & port
+    End Function
 End Class
