@@ -822,10 +822,10 @@ Public Class DeptorBO
             ' The postal address comes from the columns with suffix 2, and the legal address from
             ' the unsuffixed ones. Only the first row is used.
             If isGetPostAddress Then
-                Dim mailingAddress As String = Common.StringUtils.Address(drDeptor.post_index2, drDeptor.region2, drDeptor.city2, drDeptor.a_address2, 2)
+                Dim mailingAddress As String = Common.StringUtils.Address(drDeptor.post_index2, drDeptor.region2, drDeptor.city2, drDeptor.a_address2, Common.StringUtils.AddressForm.GlobalSettings)
                 Return mailingAddress
             End If
-            Dim juridicalAddress As String = Common.StringUtils.Address(drDeptor.post_index, drDeptor.region1, drDeptor.city, drDeptor.a_address, 2)
+            Dim juridicalAddress As String = Common.StringUtils.Address(drDeptor.post_index, drDeptor.region1, drDeptor.city, drDeptor.a_address, Common.StringUtils.AddressForm.GlobalSettings)
 
             Return juridicalAddress
         Else
@@ -871,7 +871,7 @@ Public Class DeptorBO
         Dim strInn As String = String.Empty
         ' At least one row is expected in dsIdentityDeptor, and only the first is described.
         With dsIdentityDeptor.Deptor(0)
-            strAddress = Common.StringUtils.Address(.post_index, .region1, .city, .a_address, 2)
+            strAddress = Common.StringUtils.Address(.post_index, .region1, .city, .a_address, Common.StringUtils.AddressForm.GlobalSettings)
 
             If Not .IsinnNull Then strInn = .inn
 
@@ -1225,9 +1225,9 @@ Public Class DeptorBO
                 .House = String.Empty,
                 .Building = String.Empty,
                 .Housing = String.Empty,
-                .AddressString = Common.StringUtils.Address(debtorRow.post_index, debtorRow.region1, debtorRow.city, debtorRow.a_address, 2)
+                .AddressString = Common.StringUtils.Address(debtorRow.post_index, debtorRow.region1, debtorRow.city, debtorRow.a_address, Common.StringUtils.AddressForm.GlobalSettings)
             },
-            .PostAddress = Common.StringUtils.Address(debtorRow.post_index2, debtorRow.region2, debtorRow.city2, debtorRow.a_address2, 2),
+            .PostAddress = Common.StringUtils.Address(debtorRow.post_index2, debtorRow.region2, debtorRow.city2, debtorRow.a_address2, Common.StringUtils.AddressForm.GlobalSettings),
             .PostRegion = GetDebtorRowItem(debtorRow, "id_region_fact"),
             .DirectorLastName = directorLastName,
             .DirectorFirstName = directorFirstName,
