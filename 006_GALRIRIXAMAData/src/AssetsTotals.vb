@@ -520,7 +520,7 @@ Public Class AssetsTotals
 
         ' Получаем список всех  упрощенных групп для текущего мероприятия, 
         ' с помощью сортировки kind, report_order_by расставляем их в нужном порядке
-        Dim ItGrList As ItemGroupDS = ItemGroupBO.GetList(ManProcID, Nothing)
+        Dim ItGrList As ItemGroupDS = ItemGroupBO.GetList(ManProcID)
         ' The returned list holds only top-level groups. Sub-groups are reached through
         ' SubGroup.
         Dim ParentAssetsTotalsList As IList = New ArrayList

@@ -158,12 +158,13 @@ Public Class DebtorBankCardBO
     Try
       Dim DAO As New DebtorBankCardDAO(DB.g_Connection)
       Using cmd As IDbCommand = DAO.selectMeasuresCommand
-        Dim reader As IDataReader = cmd.ExecuteReader
+        Using reader As IDataReader = cmd.ExecuteReader
         While reader.Read
           If Not reader.IsDBNull(0) AndAlso Not String.IsNullOrWhiteSpace(reader.GetString(0)) Then
             Yield reader.GetString(0)
           End If
         End While
+        End Using
       End Using
     Catch ex As Exception
       Throw New BOException("Ошибка при получении предпринятых мер в отношении карты", ex)
@@ -179,12 +180,13 @@ Public Class DebtorBankCardBO
       Dim DAO As New DebtorBankCardDAO(DB.g_Connection)
       Using cmd As IDbCommand = DAO.selectCardNumsCommand
         cmd.AddWithValue("@debtor_id", DBCommon.DBValue(debtorId))
-        Dim reader As IDataReader = cmd.ExecuteReader
+        Using reader As IDataReader = cmd.ExecuteReader
         While reader.Read
           If Not reader.IsDBNull(0) AndAlso Not String.IsNullOrWhiteSpace(reader.GetString(0)) Then
             Yield reader.GetString(0)
           End If
         End While
+        End Using
       End Using
     Catch ex As Exception
       Throw New BOException("Ошибка при получении списка карт должника", ex)

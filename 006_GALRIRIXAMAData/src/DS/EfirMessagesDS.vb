@@ -27,7 +27,7 @@ Public Class EfirMessagesDS
             AddColumns(GetType(String), "message_number", "message_type")
             AddColumns(GetType(DateTime), "publish_date")
             AddColumns(GetType(Integer), "revision")
-            AddColumns(GetType(Guid), "message_id")
+            AddColumns(GetType(Integer), "message_id")
         End Sub
 
         Public Function NewEfirMessagesRow() As EfirMessagesRow
@@ -77,11 +77,11 @@ Public Class EfirMessagesDS
             End Set
         End Property
 
-        Public Property message_id() As Guid
+        Public Property message_id() As Integer
             Get
-                Return GetValue(Of Guid)("message_id")
+                Return GetValue(Of Integer)("message_id")
             End Get
-            Set(ByVal value As Guid)
+            Set(ByVal value As Integer)
                 Me("message_id") = value
             End Set
         End Property

@@ -23,7 +23,7 @@ Public Class ItemGroupDS
             MyBase.New("ItemGroup")
             AddColumns(GetType(Guid), "author", "group_id")
             AddColumns(GetType(Boolean), "is_personal_property_group", "iscustom")
-            AddColumns(GetType(Integer), "kind")
+            AddColumns(GetType(Integer), "kind", "group_type")
             AddColumns(GetType(Guid), "manproc_id")
             AddColumns(GetType(String), "name")
             AddColumns(GetType(Guid), "parent_group_id")

@@ -153,7 +153,7 @@ Public Class MailInBO
     Public Shared Sub SetReplyForMailIn(ByVal manProcID As Guid, ByRef mailDs As MailDS)
         Try
             Dim mailOut = MailOutBO.SelectWithReply(manProcID, DB.g_Connection)
-            For Each mail In mailOut.MailOut
+            For Each mail As MailOutDS.MailOutRow In mailOut.MailOut
                 Dim mailInRow = mailDs.MailIn.FindBymail_id(mail.reply_id)
                 If mailInRow IsNot Nothing Then
                     Dim newReply = "№ " + mail.mail_number
