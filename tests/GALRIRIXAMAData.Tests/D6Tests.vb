@@ -46,4 +46,50 @@ Public Class D6Tests
         Assert.Equal(2, MailOtherBO.GetFiltered(mp).MailOther.Count)
     End Sub
 
+    Private Shared Function AddRegistry(manproc As Guid, number As String) As Guid
+        Dim ds As New MailRegistryDS
+        Dim row = MailRegistryBO.NewMailRegistryRow(ds)
+        row.manproc_id = manproc
+        row.registry_number = number
+        row.registry_name = "Реестр " & number
+        row.send_date = New Date(2024, 3, 4)
+        row.mail_count = 0
+        ds.MailRegistry.AddMailRegistryRow(row)
+        Return MailRegistryBO.Create(ds)
+    End Function
+
+    <Fact>
+    Public Sub PostalRegistriesAreNumberedCountedAndDeleted()
+        PD3Db.Open()
+        Dim mp = Guid.NewGuid()
+        Assert.Equal(1L, MailRegistryBO.GetNextRegistryNumber(mp))
+        AddRegistry(mp, "9")
+        Dim reg = AddRegistry(mp, "10")
+        Assert.Equal(11L, MailRegistryBO.GetNextRegistryNumber(mp))
+
+        MailRegistryBO.UpdateMailCountByRegistryId(mp, reg, 3)
+        Assert.Equal(3, MailRegistryBO.GetMailCountByRegistryId(mp, reg))
+        Assert.Equal(0, MailRegistryBO.GetMailCountByRegistryId(Guid.NewGuid(), reg))
+        Assert.Equal("Реестр 10", MailRegistryBO.GetById(mp, reg).MailRegistry(0).registry_name)
+
+        MailRegistryBO.Delete(reg, mp)
+        Assert.Equal(1, MailRegistryBO.GetByFilter(mp, String.Empty, Nothing).MailRegistry.Count)
+    End Sub
+
+    <Fact>
+    Public Sub InventoryOfAValuableLetterStartsWithTheLetterItself()
+        Dim ds As New MailOutDS
+        Dim letter = ds.MailOut.NewMailOutRow()
+        letter.sender = "ООО ""Ромашка"""
+        letter.sender_address = "г. Тверь, ул. Лесная, 1"
+        letter.document_name = "Уведомление о введении процедуры"
+        Dim inventory As New MailInventory(letter, "Конкурсный управляющий")
+        Assert.Equal("ООО ""Ромашка""", inventory.ToName)
+        Assert.Equal("г. Тверь, ул. Лесная, 1", inventory.ToAddress)
+        Assert.Equal({"Конкурсный управляющий"}, inventory.SenderList.Cast(Of String)().ToArray())
+        Dim item = DirectCast(inventory.Items(0), GALRIRIX.PostRegisters.IInventoryItem)
+        Assert.Equal("Уведомление о введении процедуры", item.Subject)
+        Assert.Equal(1, inventory.Items.Count)
+    End Sub
+
 End Class
