@@ -60,14 +60,14 @@ Namespace Global.GALRIRIX.AMA.Common.CS.DataMap
         End Function
 
         ''' <summary>
-        ''' The numeric value of the member whose code is given.
+        ''' The numeric value of the member whose code is given; -1 when no member has that code.
         ''' </summary>
         Public Shared Function GetValueByCode(enumType As Type, code As Object) As Integer
             Dim c = Convert.ToString(code)
             For Each m In Members(enumType)
                 If m.Value.Code = c Then Return Convert.ToInt32(m.Key)
             Next
-            Throw New ArgumentException(String.Format("Код «{0}» не найден в {1}", c, enumType.Name))
+            Return -1
         End Function
     End Class
 
