@@ -39,4 +39,16 @@ Public Class D9Tests
         Assert.Equal(1, DebtorBankCardBO.GetByDebtorId(debtor).DebtorBankCard.Count)
     End Sub
 
+    <Fact>
+    Public Sub AccountCategoriesAreKeptPerKindAndSortedByName()
+        PD3Db.Open()
+        Dim tag = Guid.NewGuid().ToString("N").Substring(0, 8)
+        Dim b = AccountCategoryBO.Create("Б " & tag, "I")
+        Dim a = AccountCategoryBO.Create("А " & tag, "I")
+        AccountCategoryBO.Create("В " & tag, "E")
+        Dim incomes = AccountCategoryBO.GetByType("I").AccountCategory.Where(Function(c) c.category_name.EndsWith(tag)).ToList()
+        Assert.Equal({a, b}, incomes.Select(Function(c) c.category_id).ToArray())
+        Assert.Single(AccountCategoryBO.GetByType("E").AccountCategory.Where(Function(c) c.category_name.EndsWith(tag)))
+    End Sub
+
 End Class
