@@ -1325,6 +1325,22 @@ Namespace BO
 		End Sub
 
 		''' <summary>
+		''' Whether entries of this type go to the Google calendar: the choice per type is kept on the
+		''' stored entries (SetSendToGoogleCalendarByTypes/ExcludingTypes), so a type is on when one of
+		''' its entries is flagged.
+		''' </summary>
+		Private Shared Function CheckSendToGoogle(type As AppointmentType, Optional ByVal tr As IDbTransaction = Nothing) As Boolean
+			Dim conn As IDbConnection = If(tr IsNot Nothing AndAlso tr.Connection IsNot Nothing, tr.Connection, DB.g_Connection)
+			Using cmd As IDbCommand = conn.CreateCommand()
+				cmd.CommandText = "SELECT COUNT(*) FROM Appointments WHERE type = @type AND send_to_google_calendar = @send_to_google_calendar"
+				cmd.AddWithValue("@type", CInt(type))
+				cmd.AddWithValue("@send_to_google_calendar", True)
+				If tr IsNot Nothing Then cmd.Transaction = tr
+				Return CLng(cmd.ExecuteScalar()) > 0
+			End Using
+		End Function
+
+		''' <summary>
 		''' filter goes into the SQL text as it is. The command uses tr's connection when tr has
 		''' one, otherwise DB.g_Connection, and is enlisted in tr only when tr is given. Using
 		''' disposes the command even when execution fails.

@@ -423,30 +423,31 @@ Namespace BO
             End Try
         End Sub
         Private Shared Sub InitWebNews(args As IList)
-            Dim wnInfo As New SharpUtils.WebNews.WebNewsInfo( _
-                "https://news.example/get_ama_news", "" _
+            Dim newsUrl As String = If(System.Configuration.ConfigurationManager.AppSettings("NewsUrl"), "https://news.example/get_ama_news")
+            Dim wnInfo As New Global.GALRIRIX.Web.WebNewsInfo( _
+                newsUrl, "" _
                     , "", args)
-            _log.DebugFormat("CheckNews. URL для проверки новостей {0}", "https://news.example/get_ama_news")
-            For Each item As SharpUtils.WebNews.WebNewsArgumentInfo In args
+            _log.DebugFormat("CheckNews. URL для проверки новостей {0}", newsUrl)
+            For Each item As Global.GALRIRIX.Web.WebNewsArgumentInfo In args
                 _log.DebugFormat("CheckNews. Аргумент {0} = {1}", item.Name, item.Value)
             Next
-            SharpUtils.WebNews.WebNews.Init(wnInfo)
+            Global.GALRIRIX.Web.WebNews.Init(wnInfo)
         End Sub
 
         Private Shared Function GetNewsArguments(edition As String, manager_id As Guid, conn As IDbConnection) As IList
             Dim args As New ArrayList()
-            args.Add(New SharpUtils.WebNews.WebNewsArgumentInfo("version", Common.Settings.Instance.PRODUCT_VERSION_FULL))
-            args.Add(New SharpUtils.WebNews.WebNewsArgumentInfo("edition", edition))
-            args.Add(New SharpUtils.WebNews.WebNewsArgumentInfo("last_message_num", Common.Settings.Instance.AAMANewsLastNumber.ToString()))
+            args.Add(New Global.GALRIRIX.Web.WebNewsArgumentInfo("version", Common.Settings.Instance.PRODUCT_VERSION_FULL))
+            args.Add(New Global.GALRIRIX.Web.WebNewsArgumentInfo("edition", edition))
+            args.Add(New Global.GALRIRIX.Web.WebNewsArgumentInfo("last_message_num", Common.Settings.Instance.AAMANewsLastNumber.ToString()))
             ' The machine name is URL-encoded before it is sent.
-            args.Add(New SharpUtils.WebNews.WebNewsArgumentInfo("pcname", System.Web.HttpUtility.UrlEncode(System.Environment.MachineName)))
+            args.Add(New Global.GALRIRIX.Web.WebNewsArgumentInfo("pcname", System.Web.HttpUtility.UrlEncode(System.Environment.MachineName)))
             ' fio_encoded = md5(lastname + " "+ firstname +" "+ middlename)
             Dim manager As ManagerDS.ManagerRow = ManagerBO.GetById(manager_id, conn).Manager(0)
             ' The name is sent only as an MD5 of "last first middle" in UTF-8. The manager must
             ' exist, because the first row is indexed directly.
             Dim ownerName As String = String.Format("{0} {1} {2}", manager.lastname, manager.firstname, manager.middlename)
             Dim fio_encoded As String = Common.Util.MD5SUM(System.Text.Encoding.UTF8.GetBytes(ownerName))
-            args.Add(New SharpUtils.WebNews.WebNewsArgumentInfo("contract_number", fio_encoded))
+            args.Add(New Global.GALRIRIX.Web.WebNewsArgumentInfo("contract_number", fio_encoded))
             Return args
         End Function
 
@@ -454,9 +455,9 @@ Namespace BO
             Dim resultingNews As New ArrayList()
             ' Tries a direct connection first. The proxy settings are used only when that returns
             ' no news.
-            resultingNews.AddRange(SharpUtils.WebNews.WebNews.Instance.CheckWebNews(False, String.Empty, 0, String.Empty, String.Empty, Common.Settings.Instance.AAMANewsLastNumber))
+            resultingNews.AddRange(Global.GALRIRIX.Web.WebNews.Instance.CheckWebNews(False, String.Empty, 0, String.Empty, String.Empty, Common.Settings.Instance.AAMANewsLastNumber))
             If resultingNews.Count = 0 Then
-                resultingNews.AddRange(SharpUtils.WebNews.WebNews.Instance.CheckWebNews(Common.Settings.Instance.AUseProxy, Common.Settings.Instance.AProxyServer, Common.Settings.Instance.AProxyPort, _
+                resultingNews.AddRange(Global.GALRIRIX.Web.WebNews.Instance.CheckWebNews(Common.Settings.Instance.AUseProxy, Common.Settings.Instance.AProxyServer, Common.Settings.Instance.AProxyPort, _
                                                                     Common.Settings.Instance.AProxyLogin, Common.Settings.Instance.AProxyPassword, Common.Settings.Instance.AAMANewsLastNumber))
             End If
             Return resultingNews
@@ -465,7 +466,7 @@ Namespace BO
             Dim dsMessages As New MessagesDS()
             Dim dsNews As New NewsDS()
             Dim newsBO As New NewsBO()
-            For Each news As SharpUtils.WebNews.WebNew In newNews
+            For Each news As Global.GALRIRIX.Web.WebNew In newNews
                 Dim newNewsRow As NewsDS.NewsRow = dsNews.News.NewNewsRow()
                 newNewsRow.news_id = System.Guid.NewGuid()
                 newNewsRow.content = news.Body.Trim()

@@ -245,7 +245,7 @@ Public Class CourtDocumentsBO
     Private Shared Function IsInFileStorage(courtDocumentsInfo As CourtDocInfo) As Boolean
         Dim fullPath As String = IO.Path.Combine(FileStorageBO.GetFolderByManProcId(courtDocumentsInfo.ManprocId, Nothing),
                                                  "Определения суда")
-        Dim withoutRootPath As String = fullPath.Replace(Settings.Instance.AConnectedFMRoot, "").TrimStart(System.IO.Path.DirectorySeparatorChar)
+        Dim withoutRootPath As String = fullPath.Replace(Common.Settings.Instance.AConnectedFMRoot, "").TrimStart(System.IO.Path.DirectorySeparatorChar)
         Dim courtDocFilePath = courtDocumentsInfo.FilePath
         If Not String.IsNullOrEmpty(courtDocumentsInfo.FilePath) AndAlso Path.GetPathRoot(courtDocFilePath) = CStr(Path.DirectorySeparatorChar) Then
             courtDocFilePath = courtDocFilePath.TrimStart(System.IO.Path.DirectorySeparatorChar)
