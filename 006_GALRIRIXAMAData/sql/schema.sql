@@ -1405,8 +1405,19 @@ CREATE TABLE prosecutionviolation (
 );
 
 CREATE TABLE report (
+  report_id serial,
   manproc_id uuid,
+  period_start_date timestamp,
   period_end_date timestamp,
+  report_date timestamp,
+  status varchar(20),
+  stored_date timestamp,
+  ready_date timestamp,
+  approve_date timestamp,
+  sent_date timestamp,
+  file_name text,
+  attachments text,
+  is_added_in_background_task boolean DEFAULT false,
   user_id uuid
 );
 

@@ -267,7 +267,7 @@ Public Class AnalyticsQueryBO
             Dim qdao As New AnalyticsQueryDAO(DB.g_Connection)
             Dim qds As New AnalyticsQueryDS()
             qdao.oleDBDA.SelectCommand = qdao.SelectCommandByCode
-            qdao.oleDBDA.SelectCommand.AddWithValue("@code", DBCommon.DBValue(code))
+            qdao.oleDBDA.SelectCommand.AddWithValue("@code", DBCommon.DBValue(CInt(code)))
             qdao.oleDBDA.Fill(qds)
             Return qds
         Catch ex As Exception

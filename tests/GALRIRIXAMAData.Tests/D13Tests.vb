@@ -1,0 +1,75 @@
+Imports System.IO
+Imports System.Net.Sockets
+Imports GALRIRIX.AMA.Data
+
+Public Class D13Tests
+
+    ''' <summary>Starts stubs/Analytics/analytics_server.py on a free local port over the given data file.</summary>
+    Private Shared Function StartAnalytics(json As String) As Tuple(Of Process, String)
+        Dim root = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", ".."))
+        Dim data = Path.GetTempFileName()
+        File.WriteAllText(data, json)
+        Dim listener As New TcpListener(Net.IPAddress.Loopback, 0)
+        listener.Start()
+        Dim port = CType(listener.LocalEndpoint, Net.IPEndPoint).Port
+        listener.Stop()
+        Dim server = Process.Start(New ProcessStartInfo("python3", String.Format("""{0}"" ""{1}"" {2}", Path.Combine(root, "stubs", "Analytics", "analytics_server.py"), data, port)) With {.UseShellExecute = False})
+        For i = 1 To 50
+            Try
+                Using c As New TcpClient("127.0.0.1", port)
+                End Using
+                Exit For
+            Catch ex As SocketException
+                Threading.Thread.Sleep(100)
+            End Try
+        Next
+        Return Tuple.Create(server, "http://127.0.0.1:" & port)
+    End Function
+
+    <Fact>
+    Public Sub NewAnalyticsRequestsOfTheAccountAreStoredOnce()
+        Pd4Db.Conn()
+        Dim service = StartAnalytics("{""account"": {""email"": ""au@example.ru"", ""id"": ""acc1""}, ""requests"": [" &
+            "{""code"": ""701"", ""type"": ""egrul"", ""status"": 1, ""inn"": ""7701234567"", ""ogrn"": ""1027700000000"", ""name"": ""ООО Ромашка"", ""date_start"": ""2024-01-31"", ""access"": 0, ""email"": ""au@example.ru"", ""result"": ""<html/>""}," &
+            "{""code"": ""702"", ""type"": ""egrul"", ""status"": 0, ""inn"": ""7709999999"", ""name"": ""Чужой"", ""date_start"": ""2024-02-01"", ""access"": 0, ""email"": ""other@example.ru""}]}")
+        Try
+            Global.GALRIRIX.AMA.Common.Settings.Instance.ALinkAnalytics = service.Item2
+            Dim user = Guid.NewGuid()
+            AnalyticsQueryBO.CheckNewRequests(user)
+            Dim stored = AnalyticsQueryBO.GetByEmail("au@example.ru").AnalyticsQuery.Cast(Of AnalyticsQueryDS.AnalyticsQueryRow)().Single()
+            Assert.Equal(701, stored.code)
+            Assert.Equal("7701234567", stored.inn)
+            Assert.Equal(user, stored.user_id_creator)
+            Assert.Equal(#1/31/2024#, stored.date_start)
+            Assert.Equal("au@example.ru", AnalyticsQueryBO.CurrentEmailForSearch)
+
+            ' The request is still awaited on the service: neither check stores it twice.
+            AnalyticsQueryBO.CheckNewRequests(user)
+            AnalyticsQueryBO.CheckNewRequestsLight(user, "au@example.ru")
+            Assert.Equal(1, AnalyticsQueryBO.GetByCode("701").AnalyticsQuery.Count)
+            Assert.Empty(AnalyticsQueryBO.GetByEmail("other@example.ru").AnalyticsQuery)
+        Finally
+            service.Item1.Kill()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub VotingIsActiveOnlyUntilItsDate()
+        Pd4Db.Conn()
+        Pd4Db.Exec("DELETE FROM news")
+        Dim ds As New NewsDS
+        Dim row = ds.News.NewNewsRow()
+        row.news_id = Guid.NewGuid()
+        row.title = "Голосование"
+        row.content = "Выберите вариант"
+        row.is_important = False
+        row.is_voting = True
+        row.active_to = Date.Today.AddDays(-1)
+        ds.News.AddNewsRow(row)
+        Call New NewsBO().Create(ds)
+        Assert.False(NewsBO.ExistActiveVoting())
+        Pd4Db.Exec("UPDATE news SET active_to = @p0", Date.Today.AddDays(1))
+        Assert.True(NewsBO.ExistActiveVoting())
+        Assert.Equal("Голосование", NewsBO.GetById(row.news_id).News.Cast(Of NewsDS.NewsRow)().Single().title)
+    End Sub
+End Class

@@ -1,0 +1,61 @@
+Imports GALRIRIX.AMA.Data
+Imports GALRIRIX.AMA.Data.BO
+Imports GALRIRIX.AMA.Domain.MassReport
+
+Public Class D16Tests
+
+    ''' <summary>A debtor (a person) and an open procedure of type "Н" with a case number; returns the procedure id.</summary>
+    Friend Shared Function NewProcedure(manager As Guid, Optional closed As Boolean = False) As Guid
+        Dim debtor = Guid.NewGuid(), manproc = Guid.NewGuid()
+        Pd4Db.Exec("INSERT INTO deptor (deptor_id, name, category, first_name, last_name, middle_name, inn) VALUES (@p0, 'Иванов Иван Иванович', 'Физическое лицо', 'Иван', 'Иванов', 'Иванович', '771234567890')", debtor)
+        Pd4Db.Exec("INSERT INTO managerprocedure (manproc_id, manager_id, deptor_id, procedure_id, closed, verdict_id) " &
+                   "SELECT @p0, @p1, @p2, procedure_id, @p3, 'А40-1/2024' FROM procedurelist WHERE shortname = 'Н'", manproc, manager, debtor, closed)
+        Return manproc
+    End Function
+
+    <Fact>
+    Public Sub NewProcedureGetsItsExchangeRowAllOffAndKeepsTheDataMartHash()
+        Pd4Db.Conn()
+        Dim manager = Guid.NewGuid()
+        Dim manproc = NewProcedure(manager)
+        DataExchangeBO.CreateNew(manproc)
+        Dim row = DataExchangeBO.GetByManprocId(manproc).DataExchange.Single()
+        Assert.False(row.is_use_data_mart)
+        Assert.Equal("А40-1/2024", row("_case_number"))
+        Assert.Empty(DataExchangeBO.GetDatamartProceduresGuids(manager))
+
+        DataExchangeBO.UpdateDataMartFileHash("0123456789abcdef0123456789abcdef", manproc)
+        Assert.Equal("0123456789abcdef0123456789abcdef", DataExchangeBO.GetByManprocId(manproc).DataExchange.Single().data_mart_xml_hash)
+    End Sub
+
+    <Fact>
+    Public Sub DataMartListHoldsOpenProceduresWithAPublishingFlagOnly()
+        Pd4Db.Conn()
+        Dim manager = Guid.NewGuid()
+        Dim open = NewProcedure(manager), closed = NewProcedure(manager, True), silent = NewProcedure(manager)
+        For Each id In {open, closed, silent}
+            DataExchangeBO.CreateNew(id)
+        Next
+        Pd4Db.Exec("UPDATE dataexchange SET send_km_for_bidding = true WHERE manproc_id IN (@p0, @p1)", open, closed)
+        Assert.Equal({open}, DataExchangeBO.GetDatamartProceduresGuids(manager).ToArray())
+        Assert.Equal(OutcomeSourceType.UnidefinedInfo, CType(DataExchangeBO.GetOutcomeSourceTypeByManprocID(open), OutcomeSourceType))
+    End Sub
+
+    <Fact>
+    Public Sub MassReportIsFoundByProcedureAndPeriodEnd()
+        Pd4Db.Conn()
+        Dim manproc = NewProcedure(Guid.NewGuid())
+        Dim user = Guid.NewGuid()
+        Pd4Db.Exec("INSERT INTO userlist (user_id, login) VALUES (@p0, 'ivanova')", user)
+        Pd4Db.Exec("INSERT INTO report (manproc_id, user_id, period_start_date, period_end_date, status, file_name) VALUES (@p0, @p1, @p2, @p3, 'Ready', 'отчет.docx')",
+                   manproc, user, #1/1/2024#, #3/31/2024#)
+        Dim report = MassReportBO.GetReportByCustomKey(manproc, #3/31/2024#, Pd4Db.Conn())
+        Assert.Equal(ReportStatus.Ready, report.Status)
+        Assert.Equal(manproc, report.ManProcId)
+        Assert.Equal("ivanova", report.Author)
+        Assert.Equal("отчет.docx", report.FileName)
+        Assert.Equal("Н", report.ProcedureShortName)
+        Assert.False(report.IsTooEarly)
+        Assert.Null(MassReportBO.GetReportByCustomKey(manproc, #6/30/2024#, Pd4Db.Conn()))
+    End Sub
+End Class
