@@ -26,7 +26,7 @@ Public Class ActionStatusDS
             AddColumns(GetType(DateTime), "done_date")
             AddColumns(GetType(Guid), "manproc_id")
             AddColumns(GetType(DateTime), "planned_date")
-            AddColumns(GetType(Boolean), "deadline_modified", "done_action")
+            AddColumns(GetType(Boolean), "deadline_modified", "done_action", "is_hided")
         End Sub
 
         Protected Overrides Function NewRowFromBuilder(ByVal builder As DataRowBuilder) As DataRow

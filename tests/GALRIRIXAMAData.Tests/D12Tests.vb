@@ -1,0 +1,48 @@
+Imports System.IO
+Imports GALRIRIX.AMA.Data
+Imports GALRIRIX.AMA.Data.BO
+
+Public Class D12Tests
+
+    Private Shared Function NewAction(procType As Guid, priority As Integer, deadline As Short, skipMonths As Integer, skipDays As Integer, workDays As Boolean, Optional preposition As String = Nothing) As Guid
+        Dim id = Guid.NewGuid()
+        Pd4Db.Exec("INSERT INTO actionlist (action_id, procedure_id, name, priority, deadline, from_date, skip_months, skip_days, work_days, preposition_of_time) " &
+                   "VALUES (@p0, @p1, @p2, @p3, @p4, 'procedure_start', @p5, @p6, @p7, @p8)", id, procType, "Мероприятие " & priority, priority, deadline, skipMonths, skipDays, workDays, preposition)
+        Return id
+    End Function
+
+    <Fact>
+    Public Sub PlanOfAProcedureGivesEachActionItsDeadline()
+        Pd4Db.Conn()
+        ' The production calendar: 2024, with 23 February a holiday.
+        File.WriteAllText(Path.Combine(Global.GALRIRIX.AMA.Common.Settings.Instance.AConnectedFMRoot, "work_calendar.txt"), "2024" & vbLf & "2024-02-23 H" & vbLf)
+        Dim manager = Guid.NewGuid()
+        Pd4Db.Exec("INSERT INTO manager (manager_id, lastname, firstname, middlename) VALUES (@p0, 'Петров', 'Пётр', 'Петрович')", manager)
+        Dim manproc = D16Tests.NewProcedure(manager, type:="РИ")
+        Pd4Db.Exec("UPDATE managerprocedure SET procedure_start = @p0 WHERE manproc_id = @p1", #2/16/2024#, manproc)
+        Dim procType = CType(Pd4Db.Exec("SELECT procedure_id FROM procedurelist WHERE shortname = 'РИ'"), Guid)
+        Dim floating = NewAction(procType, 1, 1, 1, 10, False)
+        Dim workDays = NewAction(procType, 2, 1, 0, 5, True)
+        Dim before = NewAction(procType, 3, 1, 0, 2, True, "За")
+        Dim fixedDate = NewAction(procType, 4, 2, 0, 0, False)
+
+        ActionStatusBO.InsertActionStatuses(Nothing, ActionBO.GetByProcedureId(procType), manproc)
+        Dim status = ActionStatusBO.GetByID(manproc, fixedDate)
+        status.ActionStatus(0).planned_date = #4/1/2024#
+        ActionStatusBO.Update(status)
+
+        Dim debtor = CType(Pd4Db.Exec("SELECT deptor_id FROM managerprocedure WHERE manproc_id = @p0", manproc), Guid)
+        Dim plan = ViewMngProcActionBO.GetById(manager, procType, debtor).viewMngProcAction
+        Assert.Equal({floating, workDays, before, fixedDate}, plan.Select(Function(a) a.action_id).ToArray())
+
+        Dim mp As New ManagerProcedureDS
+        Dim mpRow = mp.ManagerProcedure.NewManagerProcedureRow()
+        mpRow.procedure_start = #2/16/2024#
+        Dim description As String = Nothing
+        Dim deadline = Function(i As Integer) ViewMngProcActionBO.GetActionDeadline(plan(i), mpRow, description)
+        Assert.Equal(#3/26/2024#.ToString("d"), deadline(0))
+        Assert.Equal(#2/26/2024#.ToString("d"), deadline(1))
+        Assert.Equal(#2/14/2024#.ToString("d"), deadline(2))
+        Assert.Equal(#4/1/2024#.ToString("d"), deadline(3))
+    End Sub
+End Class
