@@ -24,4 +24,39 @@ Friend Module Pd4Db
 End Module
 
 Public Class D11Tests
+
+    Private Shared ReadOnly Builders As New Guid("{0000000E-0000-0000-0000-000000000000}")
+    Private Shared ReadOnly Committee As New Guid("{00000011-0000-0000-0000-000000000000}")
+
+    <Fact>
+    Public Sub UserTemplateIsSavedInItsGroupAndMovedToAnother()
+        Pd4Db.Conn()
+        Dim name = DocumentBO.GenerateNewTemplateName("Уведомление " & Guid.NewGuid().ToString("N"))
+        Dim id = DocumentBO.CreateTemplate(name, "{\rtf1 [[Должник]]}", "Уведомление кредиторов", Builders, False, Guid.Empty)
+        Dim doc = DocumentBO.GetRowById(id)
+        Assert.Equal("{\rtf1 [[Должник]]}", doc.template)
+        Assert.True(doc.custom)
+        Assert.Equal(id, DocumentBO.GetIdByName(name))
+        Assert.Equal(AssemblyType.Builders, DocumentBO.GetAssemblyTypeByDocumentGroup(id))
+        Assert.EndsWith(" 1", name)
+        Assert.Equal(name.Substring(0, name.Length - 2) & " 2", DocumentBO.GenerateNewTemplateName(name.Substring(0, name.Length - 2)))
+
+        DocumentBO.UpdateTemplate(id, name, "Для комитета", Committee, False, Guid.Empty)
+        Assert.Equal(AssemblyType.Committee, DocumentBO.GetAssemblyTypeByDocumentGroup(id))
+        Assert.Equal("{\rtf1 [[Должник]]}", DocumentBO.GetRowById(id).template)
+    End Sub
+
+    <Fact>
+    Public Sub TemplateUsedAsALetterheadCannotBeRemoved()
+        Pd4Db.Conn()
+        Dim blank = DocumentBO.CreateTemplate("Бланк " & Guid.NewGuid().ToString("N"), "{\rtf1 бланк}", "", Builders, False, Guid.Empty)
+        Dim letter = DocumentBO.CreateTemplate("Письмо " & Guid.NewGuid().ToString("N"), "{\rtf1 письмо}", "", Builders, True, blank)
+        Dim report = IO.Path.GetTempFileName()
+        Assert.False(DocumentBO.RemoveUserDocument(blank, report))
+        Assert.Contains(DocumentBO.GetNameById(letter), IO.File.ReadAllText(report))
+        Assert.True(DocumentBO.RemoveUserDocument(letter, report))
+        Assert.Equal("", IO.File.ReadAllText(report))
+        Assert.False(DocumentBO.RemoveUserDocument(Guid.NewGuid(), report))
+        Assert.Equal(AssemblyType.Creditors, DocumentBO.GetAssemblyTypeByDocumentGroup(Guid.NewGuid()))
+    End Sub
 End Class

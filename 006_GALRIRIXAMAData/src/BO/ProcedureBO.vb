@@ -151,7 +151,7 @@ Public Class ProcedureBO
 
             Dim ds As New ProcedureDS
 
-            Dim newProcedureRow As ProcedureDS.ProcedureRow = NewProcedureRow(ds)
+            Dim newProcedureRow As ProcedureDS.ProcedureRow = ProcedureBO.NewProcedureRow(ds)
             Dim oldProcedureRow As ProcedureDS.ProcedureRow = ProcedureBO.GetById(procedure_id).Procedure(0)
             newProcedureRow.name = oldProcedureRow.name
             newProcedureRow.readablename = readablename

@@ -148,7 +148,7 @@ Public MustInherit Class BaseDAO
     End Function
 
     Private Shared Function FixConcatinationSymbol(ByVal commandText As String) As String
-        Return Replace(commandText, "&", "||")
+        Return commandText.Replace("&", "||")
     End Function
 
     Private Function CreateDbAdapter() As IDbDataAdapter
