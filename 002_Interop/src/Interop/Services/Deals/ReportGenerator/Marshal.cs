@@ -1,0 +1,14 @@
+namespace Interop.Services.Deals.ReportGenerator
+{
+    /// <summary>
+    /// The writers' Marshal.ReleaseComObject: releases a COM wrapper and leaves alone a Word object that is no COM
+    /// object (Mono runs without COM, with the managed Word stand-in, where the real call throws).
+    /// </summary>
+    internal static class Marshal
+    {
+        public static int ReleaseComObject(object o)
+        {
+            return System.Runtime.InteropServices.Marshal.IsComObject(o) ? System.Runtime.InteropServices.Marshal.ReleaseComObject(o) : 0;
+        }
+    }
+}
