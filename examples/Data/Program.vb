@@ -74,7 +74,7 @@ Module Program
         ds.CreditorRegistry.AddCreditorRegistryRow(reg)
         Dim claim = CreditorClaimBO.NewCreditorClaimRow(ds)
         claim.registry_id = reg.registry_id : claim.claim_sum = sum : claim.include = True : claim.canvote = True
-        claim.date_in = DayIn : claim.claim_date = DayIn : claim.claim_no = 1
+        claim.date_in = DayIn : claim.claim_date = DayIn : claim.claim_no = CreditorClaimBO.GetNextNumber(manProcId, Guid.Empty, queue)
         claim.number_line = CreditorClaimBO.GetNextNumberLine(manProcId, queue, part, Guid.Empty)
         ds.CreditorClaim.AddCreditorClaimRow(claim)
         Return CreditorClaimBO.Create(ds)

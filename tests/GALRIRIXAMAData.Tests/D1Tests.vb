@@ -41,7 +41,7 @@ Public Class D1Tests
         ds.CreditorRegistry.AddCreditorRegistryRow(reg)
         Dim claim = CreditorClaimBO.NewCreditorClaimRow(ds)
         claim.registry_id = reg.registry_id : claim.claim_sum = sum : claim.include = True : claim.canvote = True
-        claim.date_in = DayIn : claim.claim_date = DayIn : claim.claim_no = 1
+        claim.date_in = DayIn : claim.claim_date = DayIn : claim.claim_no = CreditorClaimBO.GetNextNumber(manProcId, Guid.Empty, queue)
         claim.number_line = CreditorClaimBO.GetNextNumberLine(manProcId, queue, part, Guid.Empty)
         If groupId <> Guid.Empty Then claim.claim_group_id = groupId
         ds.CreditorClaim.AddCreditorClaimRow(claim)
@@ -108,5 +108,18 @@ Public Class D1Tests
         Dim after As New CreditorRegistryDS
         CreditorRegistryBO.GetAllByManProcId(manProcId, after)
         Assert.Equal(1, after.CreditorRegistry.Count)
+    End Sub
+    <Fact>
+    Public Sub ValidatorReportsTwoCreditorsUnderOneNumber()
+        Dim manProcId = NewProcedure()
+        AddClaim(manProcId, "Первый", 3, 2, 10D)
+        AddClaim(manProcId, "Второй", 3, 2, 20D)
+        Dim check As New RegistryValidator(manProcId)
+        check.Start()
+        Assert.DoesNotContain("одинаковыми номерами", IO.File.ReadAllText(check.LogReportFile))
+        Exec("UPDATE CreditorRegistry SET creditor_no=1 WHERE manproc_id=@p0", manProcId)
+        check = New RegistryValidator(manProcId)
+        check.Start()
+        Assert.Contains("Кредиторы с одинаковыми номерами по реестру:", IO.File.ReadAllText(check.LogReportFile))
     End Sub
 End Class
