@@ -16,22 +16,31 @@ Public Class D1Tests
         End Using
     End Sub
 
-    ' Manager, debtor and a bankruptcy (KP) procedure as rows of the loaded database.
+    ' Manager, debtor and a bankruptcy (KP) procedure, through their BO classes.
     Friend Shared Function NewProcedure() As Guid
         Assert.True(DB.OpenDatabaseConnectionBySettingsConfig(False))
-        Dim managerId = Guid.NewGuid(), deptorId = Guid.NewGuid(), manProcId = Guid.NewGuid()
-        Exec("INSERT INTO Manager (manager_id, lastname, firstname) VALUES (@p0, 'Иванов', 'Иван')", managerId)
-        Exec("INSERT INTO Deptor (deptor_id, name, category) VALUES (@p0, 'ООО Ромашка', 'Юридическое лицо')", deptorId)
-        Exec("INSERT INTO ManagerProcedure (manproc_id, manager_id, deptor_id, procedure_id) VALUES (@p0, @p1, @p2, @p3)",
-             manProcId, managerId, deptorId, DBCommon.GetGuid(DBCommon.ManagerProcedureType.KP))
-        Return manProcId
+        Dim user = ManagerBO.CreateManagerRecord("Иван", "Иванович", "Иванов", Guid.NewGuid().ToString("N").Substring(0, 8), False)
+        Dim managerId As Guid = CType(user("manager_id"), Guid)
+        Dim deptors As New DeptorDS
+        Dim deptor = DeptorBO.NewDeptorRow(deptors)
+        deptor.name = "ООО Ромашка" : deptor.category = "Юридическое лицо" : deptor.manager_id = managerId
+        deptors.Deptor.AddDeptorRow(deptor)
+        Dim procs As New ManagerProcedureDS
+        Dim proc = ManagerProcedureBO.NewManagerProcedureRow(procs)
+        proc.manager_id = managerId : proc.deptor_id = DeptorBO.Create(deptors)
+        proc.procedure_id = DBCommon.GetGuid(DBCommon.ManagerProcedureType.KP)
+        procs.ManagerProcedure.AddManagerProcedureRow(proc)
+        Return ManagerProcedureBO.Create(procs, New Global.AMA.Domain.User With {.Id = user.user_id, .Login = user.login})
     End Function
 
     ' A creditor (company contact) entered into queue/part with one claim, through CreditorClaimBO.Create.
     Friend Shared Function AddClaim(manProcId As Guid, name As String, queue As Byte, part As Byte, sum As Decimal,
                                     Optional groupId As Guid = Nothing) As Guid
-        Dim contactId = Guid.NewGuid()
-        Exec("INSERT INTO Contact (contact_id, lastname, type_id) VALUES (@p0, @p1, @p2)", contactId, name, DBCommon.GetGuid(DBCommon.ContactType.Company))
+        Dim contacts As New ContactDS
+        Dim contact = ContactBO.NewContactRow(contacts)
+        contact.lastname = name : contact.type_id = DBCommon.GetGuid(DBCommon.ContactType.Company)
+        contacts.Contact.AddContactRow(contact)
+        Dim contactId = ContactBO.Create(contacts)
         Dim ds As New CreditorRegistryDS
         Dim reg = CreditorRegistryBO.NewCreditorRegistryRow(ds)
         reg.manproc_id = manProcId : reg.contact_id = contactId : reg.queue = queue : reg.part = part
