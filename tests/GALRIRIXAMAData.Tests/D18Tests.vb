@@ -18,9 +18,15 @@ Public Class D18Tests
     <Fact>
     Public Sub ViolationAndProsecutionAreKeptAndReadBack()
         Assert.True(DB.OpenDatabaseConnectionBySettingsConfig(False))
-        Dim manprocId = Guid.NewGuid(), contactId = Guid.NewGuid()
+        Dim manprocId = Guid.NewGuid()
         Dim personId = ProsecutionBO.GetLastId() + 1000
-        Exec("INSERT INTO Contact (contact_id, lastname, firstname, middlename) VALUES (@p0, @p1, @p2, @p3)", contactId, "Петров", "Пётр", "Петрович")
+        Dim contacts As New ContactDS
+        Dim person = ContactBO.NewContactRow(contacts)
+        person.lastname = "Петров" : person.firstname = "Пётр" : person.middlename = "Петрович" : person.sex = True
+        person.type_id = DBCommon.GetGuid(DBCommon.ContactType.Person)
+        contacts.Contact.AddContactRow(person)
+        Dim contactId = ContactBO.Create(contacts)
+        ' The controlling person of the case (its card is kept by the procedure's screens).
         Exec("INSERT INTO ControlPerson (control_person_id, contact_id, manproc_id, snils) VALUES (@p0, @p1, @p2, @p3)", personId, contactId, manprocId, "112-233-445 95")
 
         Dim violationId = ViolationBO.GetLastId() + 1
@@ -46,6 +52,7 @@ Public Class D18Tests
         Dim links = ProsecutionBO.GetViolationsByProsecutionId(prosecutionId).Tables("ProsecutionViolation")
         Assert.Equal(violationId, CInt(links.Rows(0)("violation_id")))
         Assert.Equal(prosecutionId, ProsecutionBO.GetLastId())
+        Assert.Equal(1, CType(ControlPersonBO.GetControlPersonInfo(manprocId), ArrayList).Count)
     End Sub
 
     <Fact>

@@ -131,4 +131,18 @@ Public Class D1Tests
         check.Start()
         Assert.Contains("Кредиторы с одинаковыми номерами по реестру:", IO.File.ReadAllText(check.LogReportFile))
     End Sub
+    <Fact>
+    Public Sub ClaimMovedFromSecuredToUnsecuredPartCountsThere()
+        Dim manProcId = NewProcedure()
+        Dim bank = AddClaim(manProcId, "Банк", 3, 1, 700000D)
+        AddClaim(manProcId, "Поставщик", 3, 2, 100000D)
+        Dim ds As New CreditorRegistryDS
+        CreditorClaimBO.GetList(manProcId, 3, 1, ds)
+        Dim line As Long, no As Long, group As Guid
+        Assert.True(CreditorClaimBO.MoveClaimToOtherPart(ds.CreditorClaim.First(Function(c) c.claim_id = bank), manProcId, 3, 2, line, no, group))
+        Dim calc As New RegistryTotalsCalculator(New RegistryTotalsArgs(manProcId))
+        Assert.Equal(0D, calc.TotalSumClaim(3, 1, DayIn, False))
+        Assert.Equal(800000D, calc.TotalSumClaim(3, 2, DayIn, False))
+        Assert.Equal(800000D, calc.TotalSumClaimQueue(3, DayIn, False))
+    End Sub
 End Class
