@@ -94,7 +94,7 @@ Public Class RegistryBuildingTotalsCalculator
         ' Получим список требований кредиторов.
         Dim claimRows = _regFacade.GetClaimsFromCache(queue, part, bydate)
         ' Только те требования, которые относятся к зданиям.
-        claimRows = claimRows.Where(Function(c) Not c.Isbuilding_idNull)
+        claimRows = claimRows.Where(Function(c) Not c.Isbuilding_idNull).ToList()
 
         ' Получим изменения требований кредиторов.
         Dim claimHistoryRows = _regFacade.GetClaimHistoriesFromCache(queue, part, False, bydate)

@@ -4,7 +4,7 @@ Imports GALRIRIX.AMA.Data.BO
 ' D1: the creditor claims register through 006's BO classes, on the local PostgreSQL loaded by setup-db.sh.
 Public Class D1Tests
 
-    Private Shared ReadOnly DayIn As New Date(2024, 3, 1)
+    Friend Shared ReadOnly DayIn As New Date(2024, 3, 1)
 
     Friend Shared Sub Exec(sql As String, ParamArray values() As Object)
         Using cmd = DB.g_Connection.CreateCommand()
@@ -17,13 +17,13 @@ Public Class D1Tests
     End Sub
 
     ' Manager, debtor and a bankruptcy (KP) procedure, through their BO classes.
-    Friend Shared Function NewProcedure() As Guid
+    Friend Shared Function NewProcedure(Optional category As String = "Юридическое лицо") As Guid
         Assert.True(DB.OpenDatabaseConnectionBySettingsConfig(False))
         Dim user = ManagerBO.CreateManagerRecord("Иван", "Иванович", "Иванов", Guid.NewGuid().ToString("N").Substring(0, 8), False)
         Dim managerId As Guid = CType(user("manager_id"), Guid)
         Dim deptors As New DeptorDS
         Dim deptor = DeptorBO.NewDeptorRow(deptors)
-        deptor.name = "ООО Ромашка" : deptor.category = "Юридическое лицо" : deptor.manager_id = managerId
+        deptor.name = "ООО Ромашка" : deptor.category = category : deptor.manager_id = managerId
         deptors.Deptor.AddDeptorRow(deptor)
         Dim procs As New ManagerProcedureDS
         Dim proc = ManagerProcedureBO.NewManagerProcedureRow(procs)
@@ -35,7 +35,7 @@ Public Class D1Tests
 
     ' A creditor (company contact) entered into queue/part with one claim, through CreditorClaimBO.Create.
     Friend Shared Function AddClaim(manProcId As Guid, name As String, queue As Byte, part As Byte, sum As Decimal,
-                                    Optional groupId As Guid = Nothing) As Guid
+                                    Optional groupId As Guid = Nothing, Optional buildingId As Guid = Nothing) As Guid
         Dim contacts As New ContactDS
         Dim contact = ContactBO.NewContactRow(contacts)
         contact.lastname = name : contact.type_id = DBCommon.GetGuid(DBCommon.ContactType.Company)
@@ -47,12 +47,14 @@ Public Class D1Tests
         reg.creditor_no = CreditorRegistryBO.GetNextCreditorNumber(manProcId)
         reg.number_line = CreditorRegistryBO.GetNextNumberLine(manProcId, queue, part)
         reg.date_in = DayIn : reg.name = name
+        If buildingId <> Guid.Empty Then reg.building_id = buildingId
         ds.CreditorRegistry.AddCreditorRegistryRow(reg)
         Dim claim = CreditorClaimBO.NewCreditorClaimRow(ds)
         claim.registry_id = reg.registry_id : claim.claim_sum = sum : claim.include = True : claim.canvote = True
         claim.date_in = DayIn : claim.claim_date = DayIn : claim.claim_no = CreditorClaimBO.GetNextNumber(manProcId, Guid.Empty, queue)
         claim.number_line = CreditorClaimBO.GetNextNumberLine(manProcId, queue, part, Guid.Empty)
         If groupId <> Guid.Empty Then claim.claim_group_id = groupId
+        If buildingId <> Guid.Empty Then claim.building_sum = sum : claim.building_id = buildingId
         ds.CreditorClaim.AddCreditorClaimRow(claim)
         Return CreditorClaimBO.Create(ds)
     End Function

@@ -35,6 +35,9 @@ Public Class D2Tests
         Assert.Equal(1, AssemblyRepresentativeBO.GetForProcedure(manProcId).AssemblyRepresentative.Count)
         Assert.Equal(700000.0, AssemblyBO.GetReprSumma(manProcId, meetingId, bank))
         Assert.Equal(2, AssemblyBO.GetCountAssemblyCreditors(manProcId, Date.Today.AddDays(14), False))
+        ' The meeting's vote-share list reads its representatives through GetForAssembly, which the
+        ' code leaves unsupported.
+        Assert.Throws(Of NotSupportedException)(Function() AssemblyFacadeBase.GenerateCreditorsXmlDocument(meetingId))
     End Sub
 
     <Fact>
@@ -46,5 +49,19 @@ Public Class D2Tests
         Dim nearest = NewMeeting(manProcId, Date.Today.AddDays(2))
         NewMeeting(manProcId, Date.Today.AddDays(9))
         Assert.Equal(nearest, AssemblyBO.GetCurrentAssemblyByType(manProcId, Date.Today).Assembly.First().assembly_id)
+    End Sub
+    <Fact>
+    Public Sub BuildersMeetingSumsTheBuildingClaims()
+        Dim manProcId = D1Tests.NewProcedure("застройщик")
+        Dim bds As New BuildingDS
+        Dim house = BuildingBO.NewBuildingRow(bds)
+        house("manproc_id") = manProcId : house("name") = "Дом 1" : house("number") = BuildingBO.GetNextBuildingNumber(manProcId)
+        bds.Building.Rows.Add(house)
+        Dim buildingId = BuildingBO.Create(bds)
+        D1Tests.AddClaim(manProcId, "Дольщик 1", 100, 1, 3000000D, buildingId:=buildingId)
+        D1Tests.AddClaim(manProcId, "Дольщик 2", 100, 1, 2500000D, buildingId:=buildingId)
+        D1Tests.AddClaim(manProcId, "Поставщик", 3, 2, 100000D)
+        Dim calc As New RegistryBuildingTotalsCalculator(New RegistryTotalsArgs(manProcId))
+        Assert.Equal(5500000.0, calc.GetTotalClaimSumAllCreditor(D1Tests.DayIn, -1))
     End Sub
 End Class
