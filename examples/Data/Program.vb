@@ -43,16 +43,12 @@ Module Program
         CreditorClaimBO.CalculatePaidSumForDemands(claims, toPay)
         CreditorClaimHistoryBO.Create(CreditorClaimBO.DistributeClaimCurrent(True, claims, 0, Date.Today, "платёжное поручение №1"))
 
-        Dim calc As New RegistryTotalsCalculator(New RegistryTotalsArgs(manProcId))
-        Console.WriteLine("{0,-42}{1,14}{2,14}", "", "claims", "paid")
-        Dim lines = {Tuple.Create("queue 1", CByte(1), CByte(0)), Tuple.Create("queue 2", CByte(2), CByte(0)),
-                     Tuple.Create("queue 3", CByte(3), CByte(0)), Tuple.Create("queue 3, secured by pledge", CByte(3), CByte(1)),
-                     Tuple.Create("queue 3, not secured", CByte(3), CByte(2))}
-        For Each l In lines
-            Console.WriteLine("{0,-42}{1,14:N2}{2,14:N2}", l.Item1,
-                              calc.TotalSumClaimQueue(l.Item2, Date.Today, False, 0, l.Item3),
-                              calc.TotalSumPaidQueue(l.Item2, Date.Today, 0, l.Item3, False))
+        ' The register totals table: per queue and part, claimed, paid and the paid share.
+        Dim args As New RegistryTotalsArgs(manProcId)
+        For Each item In RegistryFacade.GetQueueTable(args, Date.Today, False, deptorId)
+            Console.WriteLine("{0,-86}{1,14:N2}{2,14:N2}{3,8:N2}%", item.Name, item.Sum, item.Cancel, item.Percent)
         Next
+        Dim calc As New RegistryTotalsCalculator(args)
         Console.WriteLine("creditors {0}, claims {1}", calc.CountCreditors(Date.Today, False), calc.CountInClaims(Date.Today, False))
         Return 0
     End Function

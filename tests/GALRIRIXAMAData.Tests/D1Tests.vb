@@ -87,6 +87,10 @@ Public Class D1Tests
         Assert.Equal(120000.0, calc.TotalSumPaidQueue(3, onDay, 0, 0, False))
         Assert.Equal(0.0, calc.TotalSumPaidQueue(3, DayIn, 0, 0, False))  ' not yet paid on the day of entry
         Assert.Equal(4, calc.CountInClaims(onDay, False))
+        Dim total = RegistryFacade.GetQueueTable(New RegistryTotalsArgs(manProcId), onDay, False, Guid.Empty).First(Function(q) q.Name = "Итого:")
+        Assert.Equal(940000.0, total.Sum)
+        Assert.Equal(120000.0, total.Cancel)
+        Assert.Equal(12.77, total.Percent)
     End Sub
 
     <Fact>
