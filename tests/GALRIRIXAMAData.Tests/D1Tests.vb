@@ -151,4 +151,21 @@ Public Class D1Tests
         Assert.Equal(800000D, calc.TotalSumClaim(3, 2, DayIn, False))
         Assert.Equal(800000D, calc.TotalSumClaimQueue(3, DayIn, False))
     End Sub
+    <Fact>
+    Public Sub SumDistributedOverAQueuePartGoesByShares()
+        Dim manProcId = NewProcedure()
+        Dim small = AddClaim(manProcId, "Малый", 3, 2, 100000D)
+        Dim big = AddClaim(manProcId, "Большой", 3, 2, 300000D)
+        Dim ds As New CreditorRegistryDS
+        CreditorClaimBO.GetList(manProcId, 3, 2, ds)
+        Dim owed As Decimal
+        Dim claims = CreditorClaimBO.CalculateForDistributeClaim(ds, owed)
+        Assert.Equal(400000D, owed)
+        Dim paid = CreditorClaimBO.DistributeClaim(False, claims, 200000, DayIn.AddDays(5), DayIn.AddDays(5), "распределение")
+        Assert.Equal(50000D, paid.CreditorClaimHistory.First(Function(h) h.claim_id = small).sum_paid)
+        Assert.Equal(150000D, paid.CreditorClaimHistory.First(Function(h) h.claim_id = big).sum_paid)
+        CreditorClaimHistoryBO.Create(paid)
+        Dim calc As New RegistryTotalsCalculator(New RegistryTotalsArgs(manProcId))
+        Assert.Equal(200000.0, calc.TotalSumPaid(3, 2, DayIn.AddDays(5), False))
+    End Sub
 End Class
