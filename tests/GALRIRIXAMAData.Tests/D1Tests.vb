@@ -168,4 +168,19 @@ Public Class D1Tests
         Dim calc As New RegistryTotalsCalculator(New RegistryTotalsArgs(manProcId))
         Assert.Equal(200000.0, calc.TotalSumPaid(3, 2, DayIn.AddDays(5), False))
     End Sub
+    <Fact>
+    Public Sub PledgeOfASecuredClaimGoesToTheCourtExport()
+        Dim manProcId = NewProcedure()
+        Dim bank = AddClaim(manProcId, "Банк", 3, 1, 700000D)
+        AddClaim(manProcId, "Поставщик", 3, 2, 100000D)
+        Dim ds As New CreditorRegistryDS
+        Dim pawn = CreditorClaimPawnBO.NewCreditorClaimPawnRow(ds)
+        pawn.claim_id = bank : pawn.contract = "договор ипотеки №7" : pawn.date_in = DayIn : pawn.pawn_sum = 650000D
+        pawn.number_line = CreditorClaimPawnBO.GetNextNumberLine(bank)
+        ds.CreditorClaimPawn.AddCreditorClaimPawnRow(pawn)
+        CreditorClaimPawnBO.Create(ds)
+        Dim pawns = CreditorClaimToXmlBO.GetClaimsAndPawnsForXml(manProcId).Tables("ClaimPawnInfo")
+        Assert.Equal(1, pawns.Rows.Count)
+        Assert.Equal(2, CreditorClaimToXmlBO.GetClaimsAndHistoriesForXml(manProcId).Tables("MainInfo").Rows.Count)
+    End Sub
 End Class
