@@ -8,6 +8,23 @@ Friend Module PD3Db
     Friend Sub Open()
         Assert.True(DB.OpenDatabaseConnectionBySettingsConfig(False))
     End Sub
+
+    ''' <summary>A procedure row of the given kind (setup data only), with the manager and debtor rows its reads join.</summary>
+    Friend Function NewProcedure(kind As DBCommon.ManagerProcedureType, Optional mailInMask As String = Nothing) As Guid
+        Dim id = Guid.NewGuid()
+        Using cmd = DB.g_Connection.CreateCommand()
+            cmd.CommandText = "INSERT INTO manager (manager_id, lastname) VALUES (@id, 'Иванов'); " &
+                "INSERT INTO deptor (deptor_id, name, is_receive_living_wage, transfer_living_wage_kind, living_wage_account_group) VALUES (@id, 'ООО Ромашка', false, 0, 1); " &
+                "INSERT INTO managerprocedure (manproc_id, manager_id, deptor_id, procedure_id, procedure_start, procedure_finish, mask_mail_in) VALUES (@id, @id, @id, @proc, @start, @finish, @mask)"
+            cmd.AddWithValue("@id", id)
+            cmd.AddWithValue("@proc", DBCommon.GetGuid(kind))
+            cmd.AddWithValue("@start", New Date(2024, 1, 10))
+            cmd.AddWithValue("@finish", New Date(2024, 7, 10))
+            cmd.AddWithValue("@mask", If(mailInMask, CObj(DBNull.Value)))
+            cmd.ExecuteNonQuery()
+        End Using
+        Return id
+    End Function
 End Module
 
 ''' <summary>D6: the mail registry (other documents, orders, postal registries).</summary>
@@ -45,6 +62,60 @@ Public Class D6Tests
         MailOtherBO.Delete(id12)
         Assert.Equal(2, MailOtherBO.GetFiltered(mp).MailOther.Count)
     End Sub
+
+    Private Class Year2024
+        Implements GALRIRIX.AMA.Common.ITimeProvider
+        Public ReadOnly Property Now As Date Implements GALRIRIX.AMA.Common.ITimeProvider.Now
+            Get
+                Return New Date(2024, 5, 6)
+            End Get
+        End Property
+    End Class
+
+    Private Shared Function AddMailIn(mp As Guid, number As String, received As Date) As Guid
+        Dim ds As New MailDS
+        Dim row = MailInBO.NewMailInRow(ds)
+        row.manproc_id = mp
+        row.mail_number = number
+        row.sender = "ФНС России"
+        row.receipt_date = received
+        ds.MailIn.AddMailInRow(row)
+        Return MailInBO.Create(ds)
+    End Function
+
+    <Fact>
+    Public Sub IncomingLettersAreNumberedByTheMaskAndGetTheirReplies()
+        PD3Db.Open()
+        Dim mp = PD3Db.NewProcedure(DBCommon.ManagerProcedureType.KP, "ВХ-%ng%/%ny%-%y%")
+        Dim time As New Year2024
+        Assert.Equal("ВХ-1/1-24", MailInBO.GetNextMailInNumber(mp, time))
+        AddMailIn(mp, "ВХ-7/2-23", New Date(2023, 12, 20))
+        Dim first = AddMailIn(mp, MailInBO.GetNextMailInNumber(mp, time), New Date(2024, 2, 1))
+        Assert.Equal("ВХ-8/1-24", MailMailInNumber(mp, first))
+        Assert.Equal("ВХ-9/2-24", MailInBO.GetNextMailInNumber(mp, time))
+
+        ' An outgoing letter answers the first one.
+        Dim outDs As New MailOutDS
+        Dim answer = outDs.MailOut.NewMailOutRow()
+        answer.mail_id = Guid.NewGuid()
+        answer.manproc_id = mp
+        answer.mail_number = "15"
+        answer.reply_id = first
+        answer.send_date = New Date(2024, 2, 5)
+        outDs.MailOut.AddMailOutRow(answer)
+        MailOutBO.Create(outDs)
+
+        Dim mails = MailInBO.GetByManProcId(mp)
+        MailInBO.SetReplyForMailIn(mp, mails)
+        Assert.Equal("№ 15 от " & New Date(2024, 2, 5).ToShortDateString(), mails.MailIn.FindBymail_id(first)._reply)
+
+        MailInBO.Delete(first)
+        Assert.Single(MailInBO.GetByManProcId(mp).MailIn)
+    End Sub
+
+    Private Shared Function MailMailInNumber(mp As Guid, id As Guid) As String
+        Return MailInBO.GetById(id).MailIn(0).mail_number
+    End Function
 
     Private Shared Function AddRegistry(manproc As Guid, number As String) As Guid
         Dim ds As New MailRegistryDS

@@ -6,26 +6,37 @@ Imports GALRIRIX.AMA.Data.BO
 Public Class D7Tests
 
     <Fact>
-    Public Sub BudgetItemTypesOfAProcedureAreStoredRenamedAndDeleted()
+    Public Sub BudgetOfObservationGetsSystemItemsAndIncomeExpenseTotals()
         PD3Db.Open()
-        Dim proc = Guid.NewGuid()
-        Dim ds As New BudgetItemTypeDS
-        Dim row = BudgetItemTypeBO.NewBudgetItemTypeRow(ds)
-        row.name = "Охрана склада"
-        row.custom = True
-        row.expense_type = CInt(DBCommon.BudgetItemExpense.Expense)
-        row.procedure_id = proc
-        ds.BudgetItemType.AddBudgetItemTypeRow(row)
-        Dim id = BudgetItemTypeBO.Create(ds)
+        Dim mp = PD3Db.NewProcedure(DBCommon.ManagerProcedureType.N)
+        Dim budgetId = BudgetBO.CreateByManProcID(mp)
+        Dim budget = BudgetBO.GetByManProcId(mp)
+        Assert.Equal(New Date(2024, 7, 10), budget.Budget(0).date_planned)
 
-        Dim stored = BudgetItemTypeBO.GetByProcedureId(proc)
-        Assert.Equal(id, stored.BudgetItemType.Single().itemtype_id)
-        stored.BudgetItemType(0).name = "Охрана имущества"
-        BudgetItemTypeBO.Update(stored)
-        Assert.Equal("Охрана имущества", BudgetItemTypeBO.GetById(id).BudgetItemType(0).name)
+        BudgetItemBO.PrepareSystemType(budget)
+        Dim items = BudgetItemBO.GetByBudgetId(budgetId)
+        Assert.Equal(BudgetItemBO.BudgetItemN.Length, items.BudgetItem.Count)
 
-        BudgetItemTypeBO.Delete(id)
-        Assert.Equal(0, BudgetItemTypeBO.GetByProcedureId(proc).BudgetItemType.Count)
+        ' Fee 1000 planned, 400 paid; receivables collected 1500.
+        For Each it As BudgetItemDS.BudgetItemRow In items.BudgetItem
+            Dim type = BudgetItemTypeBO.GetById(it.itemtype_id).BudgetItemType(0)
+            If type.name = DBCommon.ItemTypeName(DBCommon.BudgetItemType.FeeN) Then
+                it.projected_expense = 1000 : it.real_expense = 400 : it.total_expense = 1000
+            ElseIf type.name = DBCommon.ItemTypeName(DBCommon.BudgetItemType.DeptorDebts) Then
+                it.projected_expense = 2000 : it.real_expense = 1500 : it.total_expense = 1500
+            End If
+        Next
+        BudgetItemBO.Update(items)
+
+        Dim withTotals = BudgetItemBO.GetByBudgetId(budgetId, True)
+        Dim totals = withTotals.BudgetItem.Where(Function(r) r._is_total).ToList()
+        Assert.Equal(3, totals.Count)
+        Assert.Equal(1500D, totals.Single(Function(r) r._expense = 1).real_expense)
+        Assert.Equal(400D, totals.Single(Function(r) r._expense = 2).real_expense)
+        Assert.Equal(1100D, totals.Single(Function(r) r._expense = 4).real_expense)
+        Assert.Equal(1000D, totals.Single(Function(r) r._expense = 4).projected_expense)
+        ' Loading with totals keeps the stored items.
+        Assert.Equal(BudgetItemBO.BudgetItemN.Length, BudgetItemBO.GetByBudgetId(budgetId).BudgetItem.Count)
     End Sub
 
 End Class
