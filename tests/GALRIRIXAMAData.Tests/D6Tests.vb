@@ -13,10 +13,11 @@ Friend Module PD3Db
     Friend Function NewProcedure(kind As DBCommon.ManagerProcedureType, Optional mailInMask As String = Nothing) As Guid
         Dim id = Guid.NewGuid()
         Using cmd = DB.g_Connection.CreateCommand()
-            cmd.CommandText = "INSERT INTO manager (manager_id, lastname) VALUES (@id, 'Иванов'); " &
+            cmd.CommandText = "INSERT INTO manager (manager_id, lastname, inn) VALUES (@id, 'Иванов', @inn); " &
                 "INSERT INTO deptor (deptor_id, name, is_receive_living_wage, transfer_living_wage_kind, living_wage_account_group) VALUES (@id, 'ООО Ромашка', false, 0, 1); " &
                 "INSERT INTO managerprocedure (manproc_id, manager_id, deptor_id, procedure_id, procedure_start, procedure_finish, mask_mail_in) VALUES (@id, @id, @id, @proc, @start, @finish, @mask)"
             cmd.AddWithValue("@id", id)
+            cmd.AddWithValue("@inn", "77" & (id.GetHashCode() And &H7FFFFFFF).ToString("D10"))
             cmd.AddWithValue("@proc", DBCommon.GetGuid(kind))
             cmd.AddWithValue("@start", New Date(2024, 1, 10))
             cmd.AddWithValue("@finish", New Date(2024, 7, 10))

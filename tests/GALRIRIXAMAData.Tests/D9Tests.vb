@@ -51,4 +51,47 @@ Public Class D9Tests
         Assert.Single(AccountCategoryBO.GetByType("E").AccountCategory.Where(Function(c) c.category_name.EndsWith(tag)))
     End Sub
 
+    <Fact>
+    Public Sub EfrsbMessagesBecomeOutcomesAndCurrentClaimsOnce()
+        PD3Db.Open()
+        Dim mp = PD3Db.NewProcedure(DBCommon.ManagerProcedureType.KP)
+        Using cmd = DB.g_Connection.CreateCommand()    ' the manager's own-means accounting group (setup)
+            cmd.CommandText = "INSERT INTO account (account_id, manproc_id, account_name, account_group) VALUES (@a, @mp, 'Средства АУ', @g)"
+            cmd.AddWithValue("@a", Guid.NewGuid())
+            cmd.AddWithValue("@mp", mp)
+            cmd.AddWithValue("@g", CInt(AccountingGroupsEnum.SelfMeansAu))
+            cmd.ExecuteNonQuery()
+        End Using
+        Dim n = CStr(900000000 + (mp.GetHashCode() And &HFFFFFF))
+        Dim msg = Function(number As String, published As Date) New GALRIRIX.AMA.Domain.Efrsb.FedresursMessageRecord With {
+            .MessageNumber = number, .MessageType = "Auction", .Revision = 1, .PublishDate = published, .Body = "<MessageData/>"}
+        EfirMessagesBO.AddMessages(mp, {msg(n, New Date(2024, 3, 1)), msg(n & "1", New Date(2024, 3, 2)),
+                                        msg("б/н", New Date(2024, 3, 3)), msg(n & "2", New Date(2019, 9, 15))})
+
+        Dim bo As New EfirOutcomesBO
+        ' The claim's "added" stamp is written as a Russian date text (the program runs in ru-RU).
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ru-RU")
+        Try
+            Dim added As New List(Of Date), skipped As New List(Of Long)
+            AddHandler bo.AddedOutcome, Sub(sender, e) added.Add(e.PaymentDate)
+            AddHandler bo.SkippedDublicateOutcome, Sub(e) skipped.Add(e.FedresursMessageNum)
+            bo.AddOutcomesOnEfirMessages(mp, False, Guid.Empty, True)
+            ' Only numbered messages from the cutoff date on are booked.
+            Assert.Equal({New Date(2024, 3, 1), New Date(2024, 3, 2)}, added.OrderBy(Function(d) d).ToArray())
+            Dim booked = AccountTransactionBO.GetAccountTransactionsWithFedresursNumberAndDebtors(Nothing).Select(Function(t) t.FedresursMessageNum).ToList()
+            Assert.Contains(CLng(n), booked)
+            Assert.Contains(CLng(n & "1"), booked)
+
+            ' A booked message is not booked again; a new message with a booked number is skipped.
+            EfirMessagesBO.AddMessage(mp, msg(n, New Date(2024, 4, 1)))
+            added.Clear()
+            bo.AddOutcomesOnEfirMessages(mp, False, Guid.Empty, True)
+            Assert.Empty(added)
+            Assert.Equal({CLng(n)}, skipped.ToArray())
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+    End Sub
+
 End Class
