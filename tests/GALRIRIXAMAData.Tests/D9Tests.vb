@@ -94,4 +94,38 @@ Public Class D9Tests
         End Try
     End Sub
 
+    Private Shared Function AddAccount(debtor As Guid, bank As Guid, number As String, type As Integer, active As Boolean) As Guid
+        Dim ds As New DeptorAccountDS
+        Dim row = DeptorAccountBO.NewDeptorAccountRow(ds)
+        row("deptor_id") = debtor
+        row("account") = number
+        row("account_contact_id") = bank
+        row("account_type") = type
+        row("is_active") = active
+        row("is_close") = False
+        row("open_date") = New Date(2020, 1, 1)
+        ds.DeptorAccount.Rows.Add(row)
+        Return DeptorAccountBO.Create(ds)
+    End Function
+
+    <Fact>
+    Public Sub DebtorAccountsKnowTheirMainAccount()
+        PD3Db.Open()
+        Dim mp = PD3Db.NewProcedure(DBCommon.ManagerProcedureType.KP)
+        Dim bank = Guid.NewGuid()
+        Using cmd = DB.g_Connection.CreateCommand()    ' the bank (setup)
+            cmd.CommandText = "INSERT INTO contact (contact_id, lastname, inn) VALUES (@id, 'ПАО Банк', '7707083893')"
+            cmd.AddWithValue("@id", bank)
+            cmd.ExecuteNonQuery()
+        End Using
+        AddAccount(mp, bank, "40702810000000000002", 0, True)
+        Assert.False(DeptorAccountBO.HasMainDeptorAccount(mp))
+        Dim main = AddAccount(mp, bank, "40702810000000000001", CInt(DeptorAccountTypeEnum.Main), True)
+        Assert.True(DeptorAccountBO.HasMainDeptorAccount(mp))
+        Assert.Equal(main, DeptorAccountBO.GetByDeptorIdAndAccountType(mp, CInt(DeptorAccountTypeEnum.Main)).DeptorAccount.Single().deptor_account_id)
+        Assert.Equal(2, DeptorAccountBO.GetByManprocId(mp).DeptorAccount.Count)
+        Assert.Equal(main, DeptorAccountBO.GetByAccount("40702810000000000001", mp).DeptorAccount.Single().deptor_account_id)
+        Assert.Equal("40702810000000000001", DeptorAccountBO.GetById(main).DeptorAccount(0)("account"))
+    End Sub
+
 End Class
