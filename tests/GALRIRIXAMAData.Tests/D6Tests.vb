@@ -92,7 +92,7 @@ Public Class D6Tests
         Assert.Equal("ВХ-1/1-24", MailInBO.GetNextMailInNumber(mp, time))
         AddMailIn(mp, "ВХ-7/2-23", New Date(2023, 12, 20))
         Dim first = AddMailIn(mp, MailInBO.GetNextMailInNumber(mp, time), New Date(2024, 2, 1))
-        Assert.Equal("ВХ-8/1-24", MailMailInNumber(mp, first))
+        Assert.Equal("ВХ-8/1-24", NumberOf(mp, first))
         Assert.Equal("ВХ-9/2-24", MailInBO.GetNextMailInNumber(mp, time))
 
         ' An outgoing letter answers the first one.
@@ -114,7 +114,7 @@ Public Class D6Tests
         Assert.Single(MailInBO.GetByManProcId(mp).MailIn)
     End Sub
 
-    Private Shared Function MailMailInNumber(mp As Guid, id As Guid) As String
+    Private Shared Function NumberOf(mp As Guid, id As Guid) As String
         Return MailInBO.GetById(id).MailIn(0).mail_number
     End Function
 

@@ -46,4 +46,40 @@ Public Class D8ItemListTests
         Assert.Equal(2, ItemListBO.DeleteAll(mp))
     End Sub
 
+    Private Shared Sub AddDebt(mp As Guid, number As Integer, summ As Double, debited As Double, exact As Double, repaid As Double, value As Double, exclude As Boolean)
+        Dim ds As New DeptorsDebtDS
+        Dim r = DeptorDebtsBO.NewDeptorsDebtRow(ds)
+        r.manproc_id = mp
+        r.DebtNumber = number
+        r.DebitorName = "Дебитор " & number
+        r.Summ = summ
+        r.sum_debited = debited
+        r.ExactSumm = exact
+        r.sum_repaid_debtor = repaid
+        r.DebtValue = value
+        r.price_sold = 0
+        r.item_exclude = exclude
+        r.item_sold = False
+        r.DebtStatus = 0
+        ds.DeptorsDebt.AddDeptorsDebtRow(r)
+        DeptorDebtsBO.Create(ds)
+    End Sub
+
+    <Fact>
+    Public Sub ReceivablesAreValuedNetOfDebitedAndRepaidSums()
+        PD3Db.Open()
+        Dim mp = PD3Db.NewProcedure(DBCommon.ManagerProcedureType.KP)
+        AddDebt(mp, 1, 1000, 200, 100, 50, 600, False)
+        AddDebt(mp, 2, 500, 0, 0, 0, 300, True)
+        Dim groups = AssetsTotals.CalculateGroupKm(mp, New ItemListDS, False)
+        Dim debts = groups.Cast(Of AssetsTotals)().Single(Function(a) a.grpId = DBCommon.GetGuid(DBCommon.SystemItemGroups.DeptorsDebt))
+        Assert.Equal(800.0, debts.priceBalancedInc)       ' the debited part leaves the included balance ...
+        Assert.Equal(700.0, debts.priceBalancedExc)       ' ... and joins the excluded one
+        Assert.Equal(650.0, debts.priceEstimatedInc)      ' face sum less exacted, debited and repaid
+        Assert.Equal(300.0, debts.priceEstimatedExc)
+        Assert.Equal(1, debts.CountInc)
+        Assert.Equal(0.0, debts.UnitInc)                  ' receivables report no units
+        Assert.Equal(2, DeptorDebtsBO.GetLastNumber(mp))
+    End Sub
+
 End Class
