@@ -114,6 +114,47 @@ Public Class D6Tests
         Assert.Single(MailInBO.GetByManProcId(mp).MailIn)
     End Sub
 
+    Private Shared Function AddMailOut(mp As Guid, number As String, Optional parent As Guid = Nothing, Optional isList As Boolean = False) As Guid
+        Dim ds As New MailOutDS
+        Dim row = ds.MailOut.NewMailOutRow()
+        row.mail_id = Guid.NewGuid()
+        row.manproc_id = mp
+        row.mail_number = number
+        row.send_date = New Date(2024, 3, 4)
+        If parent <> Guid.Empty Then row.parent_id = parent
+        ds.MailOut.AddMailOutRow(row)
+        Dim id = MailOutBO.Create(ds)
+        If isList Then                                   ' a letter becomes a mailing list on edit
+            Dim stored = MailOutBO.GetById(id)
+            stored.MailOut(0).is_list = True
+            MailOutBO.Update(stored)
+        End If
+        Return id
+    End Function
+
+    <Fact>
+    Public Sub OutgoingLettersAreNumberedPutIntoARegistryAndDetachedWithIt()
+        PD3Db.Open()
+        Dim mp = PD3Db.NewProcedure(DBCommon.ManagerProcedureType.KP)
+        Assert.Equal("1", MailOutBO.GetNextMailNumber(mp))
+        Dim list = AddMailOut(mp, "50", isList:=True)       ' a mailing list does not take a number
+        Dim a = AddMailOut(mp, "9", list)
+        Dim b = AddMailOut(mp, "12", list)
+        Assert.Equal("13", MailOutBO.GetNextMailNumber(mp))
+
+        Dim lists = MailOutBO.GetById(list)
+        MailOutBO.FillRegistyMailCount(lists)
+        Assert.Equal(2, lists.MailOut(0).mailcount)
+
+        Dim reg = AddRegistry(mp, "1")
+        MailOutBO.AddMailOutMailRegistry(reg, a)
+        MailOutBO.AddMailOutMailRegistry(reg, b)
+        Assert.Equal(2, MailOutBO.GetMailByMailRegistryID(mp, reg).MailOut.Count)
+        MailRegistryBO.Delete(reg, mp)
+        Assert.Equal(0, MailOutBO.GetMailByMailRegistryID(mp, reg).MailOut.Count)
+        Assert.Equal(3, MailOutBO.GetByManProcId(mp).MailOut.Count)
+    End Sub
+
     Private Shared Function NumberOf(mp As Guid, id As Guid) As String
         Return MailInBO.GetById(id).MailIn(0).mail_number
     End Function
