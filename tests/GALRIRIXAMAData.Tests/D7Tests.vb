@@ -39,4 +39,22 @@ Public Class D7Tests
         Assert.Equal(BudgetItemBO.BudgetItemN.Length, BudgetItemBO.GetByBudgetId(budgetId).BudgetItem.Count)
     End Sub
 
+    <Fact>
+    Public Sub PlannedManagerFeeRunsFromTheStartToThePlannedEnd()
+        PD3Db.Open()
+        Dim mp = PD3Db.NewProcedure(DBCommon.ManagerProcedureType.KP)   ' 10.01.2024 - 10.07.2024
+        Using cmd = DB.g_Connection.CreateCommand()
+            cmd.CommandText = "UPDATE managerprocedure SET managerfee = 30000, managerfee_date = @d WHERE manproc_id = @mp"
+            cmd.AddWithValue("@d", New Date(2024, 1, 10))
+            cmd.AddWithValue("@mp", mp)
+            cmd.ExecuteNonQuery()
+        End Using
+        Dim fee As New PlannedManagerFeeCalculator(ManagerProcedureBO.GetByManProcId(mp).ManagerProcedure(0))
+        Assert.Equal(30000D, fee.CalcTotalAtDate(New Date(2024, 2, 9)))          ' 30 days of a 30-day month
+        Assert.Equal(15000D, fee.CalcTotalAtDate(New Date(2024, 1, 25)))
+        Assert.Equal(182000D, fee.CalcTotalAtDate(New Date(2025, 1, 1)))         ' stops at the planned end
+        Assert.Equal(91000D, fee.CalcTotalAtDate(New Date(2025, 1, 1), New Date(2024, 4, 10)))
+        Assert.Equal(0D, fee.CalcTotalAtDate(New Date(2023, 12, 1)))
+    End Sub
+
 End Class
