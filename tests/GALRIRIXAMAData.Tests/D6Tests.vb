@@ -51,10 +51,21 @@ Public Class D6Tests
         AddOther(mp, "9", DBCommon.MailTypeEnum.Other)
         Dim id12 = AddOther(mp, "12", DBCommon.MailTypeEnum.Other)
         AddOther(mp, "А-3", DBCommon.MailTypeEnum.Other)
-        AddOther(mp, "40", DBCommon.MailTypeEnum.Order)
+        Dim order As New MailOrderDS
+        Dim o = MailOrderBO.NewMailOrderRow(order)
+        o("manproc_id") = mp : o("mail_number") = "40" : o("document_type") = CLng(DBCommon.MailTypeEnum.Order)
+        order.MailOrder.Rows.Add(o)
+        MailOrderBO.Create(order)
+        Dim agreement As New MailAgreementDS
+        Dim a = MailAgreementBO.NewMailAgreementRow(agreement)
+        a("manproc_id") = mp : a("mail_number") = "7" : a("document_name") = "Договор хранения"
+        agreement.MailAgreement.Rows.Add(a)
+        MailAgreementBO.Create(agreement)
 
         Assert.Equal(13L, MailOtherBO.GetNextMailNumber(mp))
         Assert.Equal(41L, MailOrderBO.GetNextMailNumber(mp))
+        Assert.Equal(8L, MailAgreementBO.GetNextMailNumber(mp))
+        Assert.Equal("Договор хранения", MailAgreementBO.GetFiltered(mp).MailAgreement.Single()("document_name"))
         Assert.Equal(3, MailOtherBO.GetFiltered(mp).MailOther.Count)
         Assert.Equal(1, MailOrderBO.GetFiltered(mp).MailOrder.Count)
         Assert.Equal("12", MailOtherBO.GetById(id12).MailOther(0)("mail_number"))

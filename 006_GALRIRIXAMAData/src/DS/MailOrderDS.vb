@@ -21,7 +21,18 @@ Public Class MailOrderDS
 
         Public Sub New()
             MyBase.New("MailOrder")
+            ' Orders are rows of the MailOther table (document_type Order), so they carry its columns.
+            AddColumns(GetType(Guid), "author")
+            AddColumns(GetType(String), "contact_name", "document_name")
+            AddColumns(GetType(Long), "document_type")
+            AddColumns(GetType(Boolean), "has_pinned_file")
             AddColumns(GetType(Guid), "mail_id")
+            AddColumns(GetType(String), "mail_number")
+            AddColumns(GetType(Guid), "manproc_id")
+            AddColumns(GetType(String), "notes")
+            AddColumns(GetType(Guid), "original_document_id")
+            AddColumns(GetType(DateTime), "send_date")
+            AddColumns(GetType(Double), "summ")
         End Sub
 
         Public Function NewMailOrderRow() As MailOrderRow
