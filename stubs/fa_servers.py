@@ -84,4 +84,10 @@ def watch(pid):
 if __name__ == "__main__":
     if len(sys.argv) > 2:
         threading.Thread(target=watch, args=(int(sys.argv[2]),), daemon=True).start()
-    HTTPServer(("127.0.0.1", int(sys.argv[1])), Handler).serve_forever()
+    for attempt in range(50):  # the port may still be held by a stand-in that is just ending
+        try:
+            server = HTTPServer(("127.0.0.1", int(sys.argv[1])), Handler)
+            break
+        except OSError:
+            time.sleep(0.2)
+    server.serve_forever()

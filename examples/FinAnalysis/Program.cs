@@ -22,7 +22,8 @@ static class Program
     {
         var root = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../.."));
         var server = Process.Start(new ProcessStartInfo("python3", $"\"{Path.Combine(root, "stubs/fa_servers.py")}\" 18765 {Process.GetCurrentProcess().Id}") { UseShellExecute = false });
-        Thread.Sleep(800);
+        for (var i = 0; i < 100; i++, Thread.Sleep(100))
+            try { using (new System.Net.Sockets.TcpClient("127.0.0.1", 18765)) break; } catch (System.Net.Sockets.SocketException) { }
         try
         {
             // host setup: %Public% as Windows sets it (storage folders), and the page assets (two chart

@@ -27,8 +27,10 @@ namespace GALRIRIX.AMANG.Tests
             Run("bash", Path.Combine(Root, "examples/FinAnalysis/setup-db.sh"));
             var server = Process.Start(new ProcessStartInfo("python3", "\"" + Path.Combine(Root, "stubs/fa_servers.py") + "\" 18766 " + Process.GetCurrentProcess().Id)
                 { UseShellExecute = false, RedirectStandardOutput = true, RedirectStandardError = true });
-            AppDomain.CurrentDomain.ProcessExit += (s, e) => { try { server.Kill(); } catch { } };
-            Thread.Sleep(800);
+            EventHandler stop = (s, e) => { try { server.Kill(); server.WaitForExit(); } catch { } };
+            AppDomain.CurrentDomain.DomainUnload += stop;
+            AppDomain.CurrentDomain.ProcessExit += stop;
+            WaitForPort(18766);
 
             foreach (var section in new[] { "Bankrupsy", "Deals" })
             {
@@ -60,6 +62,12 @@ namespace GALRIRIX.AMANG.Tests
                 if (hit != null) return hit;
             }
             return null;
+        }
+
+        private static void WaitForPort(int port)
+        {
+            for (var i = 0; i < 100; i++, Thread.Sleep(100))
+                try { using (new System.Net.Sockets.TcpClient("127.0.0.1", port)) return; } catch (System.Net.Sockets.SocketException) { }
         }
 
         private static void Run(string file, string args)
