@@ -5,7 +5,8 @@
 #   - the counterparty loader (GartaroLoader):     GET /objects?inn=…
 #   - the requests server (RequestsFacade):        POST /request?type=egrul|rosstat  (body: JSON {"inn": …})
 # It answers from the companies in fa_data.json beside it, on 127.0.0.1.
-# Usage: python3 stubs/fa_servers.py PORT [PARENT_PID]  (with a parent pid it stops when that process ends)
+# Usage: python3 stubs/fa_servers.py PORT [PARENT_PID]  (with a parent pid it stops when that process ends);
+# it prints "ready" once it listens.
 import json, os, sys, threading, time
 from http.server import BaseHTTPRequestHandler, HTTPServer
 from urllib.parse import urlparse, parse_qs
@@ -90,4 +91,5 @@ if __name__ == "__main__":
             break
         except OSError:
             time.sleep(0.2)
+    print("ready", flush=True)
     server.serve_forever()

@@ -1,7 +1,8 @@
 #!/bin/bash
-# Makes the example's database galririx_fa: 006's schema (its setup-db.sh starts PostgreSQL and
-# recreates the database), then the analysis in fa.sql.
+# Makes the example's database ($GALRIRIX_DB, else galririx_fa): 006's schema (its setup-db.sh starts
+# PostgreSQL and recreates the database), then the analysis in fa.sql.
 set -e
 here="$(cd "$(dirname "$0")" && pwd)"
-GALRIRIX_DB=galririx_fa bash "$here/../../006_GALRIRIXAMAData/sql/setup-db.sh"
-PGPASSWORD=galririx psql -q -v ON_ERROR_STOP=1 -h 127.0.0.1 -U galririx -d galririx_fa -f "$here/fa.sql"
+export GALRIRIX_DB="${GALRIRIX_DB:-galririx_fa}"
+bash "$here/../../006_GALRIRIXAMAData/sql/setup-db.sh"
+PGPASSWORD=galririx psql -q -v ON_ERROR_STOP=1 -h 127.0.0.1 -U galririx -d "$GALRIRIX_DB" -f "$here/fa.sql"

@@ -7,7 +7,7 @@ using System.Threading;
 namespace GALRIRIX.AMANG.Tests
 {
     /// <summary>
-    /// What the host provides, set up once per run: the example database (setup-db.sh), the service
+    /// What the host provides, set up once per run: the example database (setup-db.sh, as galririx_fa_test), the service
     /// stand-in on 127.0.0.1:18766, the page pictures beside the assemblies, a user storage folder
     /// and the file-opener stand-in on PATH.
     /// </summary>
@@ -16,6 +16,7 @@ namespace GALRIRIX.AMANG.Tests
         public static readonly string Root;
         public static readonly string Work;
         public static readonly string OpenedLog;
+        private static System.Net.Sockets.TcpListener Lock;
         public static readonly Guid FaId = new Guid("f0000000-0000-0000-0000-000000000001");
 
         static TestEnv()
@@ -24,13 +25,18 @@ namespace GALRIRIX.AMANG.Tests
             while (!File.Exists(Path.Combine(dir, "GALRIRIX.sln"))) dir = Path.GetDirectoryName(dir.TrimEnd('/'));
             Root = dir;
             Work = Path.Combine(Path.GetTempPath(), "fa-tests-" + Guid.NewGuid().ToString("N"));
+            // One run at a time on this machine (database and port are shared): the port 18767 is the lock.
+            for (var i = 0; Lock == null; i++)
+                try { Lock = new System.Net.Sockets.TcpListener(System.Net.IPAddress.Loopback, 18767); Lock.Start(); }
+                catch (System.Net.Sockets.SocketException) { Lock = null; if (i > 3000) throw; Thread.Sleep(200); }
+            Environment.SetEnvironmentVariable("GALRIRIX_DB", "galririx_fa_test");
             Run("bash", Path.Combine(Root, "examples/FinAnalysis/setup-db.sh"));
             var server = Process.Start(new ProcessStartInfo("python3", "\"" + Path.Combine(Root, "stubs/fa_servers.py") + "\" 18766 " + Process.GetCurrentProcess().Id)
                 { UseShellExecute = false, RedirectStandardOutput = true, RedirectStandardError = true });
-            EventHandler stop = (s, e) => { try { server.Kill(); server.WaitForExit(); } catch { } };
+            EventHandler stop = (s, e) => { try { server.Kill(); server.WaitForExit(); } catch { } Lock.Stop(); };
             AppDomain.CurrentDomain.DomainUnload += stop;
             AppDomain.CurrentDomain.ProcessExit += stop;
-            WaitForPort(18766);
+            server.StandardOutput.ReadLine(); // "ready": this run's stand-in listens
 
             foreach (var section in new[] { "Bankrupsy", "Deals" })
             {
@@ -62,12 +68,6 @@ namespace GALRIRIX.AMANG.Tests
                 if (hit != null) return hit;
             }
             return null;
-        }
-
-        private static void WaitForPort(int port)
-        {
-            for (var i = 0; i < 100; i++, Thread.Sleep(100))
-                try { using (new System.Net.Sockets.TcpClient("127.0.0.1", port)) return; } catch (System.Net.Sockets.SocketException) { }
         }
 
         private static void Run(string file, string args)
