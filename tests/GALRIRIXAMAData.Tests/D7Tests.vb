@@ -16,6 +16,11 @@ Public Class D7Tests
         BudgetItemBO.PrepareSystemType(budget)
         Dim items = BudgetItemBO.GetByBudgetId(budgetId)
         Assert.Equal(BudgetItemBO.BudgetItemN.Length, items.BudgetItem.Count)
+        ' The receivables item gets an income category of its own name to collect the payments from.
+        Dim debtsName = DBCommon.ItemTypeName(DBCommon.BudgetItemType.DeptorDebts)
+        Dim debtsType = BudgetItemTypeBO.GetByProcedureId(DBCommon.GetGuid(DBCommon.ManagerProcedureType.N)).BudgetItemType.First(Function(t) t.name = debtsName)
+        Assert.Contains(debtsName, BudgetSettingsBO.GetByBudgetItemId(debtsType.itemtype_id).BudgetSettings.Select(Function(r) CStr(r("category_name"))))
+        Assert.Contains(debtsName, AccountCategoryBO.GetByType("I").AccountCategory.Select(Function(c) c.category_name))
 
         ' Fee 1000 planned, 400 paid; receivables collected 1500.
         For Each it As BudgetItemDS.BudgetItemRow In items.BudgetItem
