@@ -128,4 +128,30 @@ Public Class D9Tests
         Assert.Equal("40702810000000000001", DeptorAccountBO.GetById(main).DeptorAccount(0)("account"))
     End Sub
 
+    Private Shared Function AddCommitment(name As String, nonVoting As Boolean) As Guid
+        Dim ds As New CommitmentDS
+        Dim row = CommitmentBO.NewCommitmentRow(ds)
+        row("commitment_name") = name
+        row("non_voting") = nonVoting
+        ds.Commitment.Rows.Add(row)
+        Return CommitmentBO.Create(ds)
+    End Function
+
+    <Fact>
+    Public Sub ObligationKindsTellWhetherTheyVote()
+        PD3Db.Open()
+        Dim loan = AddCommitment("Заём", False)
+        Dim fine = AddCommitment("Штраф", True)
+        Assert.False(CommitmentBO.IsNonVoting(loan))
+        Assert.True(CommitmentBO.IsNonVoting(fine))
+        Assert.False(CommitmentBO.IsNonVoting(Guid.NewGuid()))     ' an unknown kind counts as voting
+
+        Dim ds = CommitmentBO.GetById(loan)
+        ds.Commitment(0)("non_voting") = True
+        CommitmentBO.Update(ds)
+        Assert.True(CommitmentBO.IsNonVoting(loan))
+        CommitmentBO.Delete(fine)
+        Assert.Equal(0, CommitmentBO.GetById(fine).Commitment.Count)
+    End Sub
+
 End Class
