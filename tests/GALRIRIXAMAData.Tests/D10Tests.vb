@@ -51,4 +51,26 @@ Public Class D10Tests
         Assert.Equal(2, EfirMessagesBO.GetAllEfirMessagesByDebtorId(debtor).Count)
     End Sub
 
+    <Fact>
+    Public Sub EachClaimGetsItsTwoDemandItemsOnce()
+        PD3Db.Open()
+        Dim mp = Guid.NewGuid(), debtor = Guid.NewGuid()
+        Dim claims As New CreditorRegistryDS
+        Dim claim = claims.CreditorClaim.NewCreditorClaimRow()
+        claim.claim_id = Guid.NewGuid()
+        claim.receipt_date = New Date(2024, 3, 1)
+        claim.date_in = New Date(2024, 3, 20)
+        Controllers.EfrsbDemandController.CreateEfrsbDemandIfNotExist(mp, debtor, claim)
+        Controllers.EfrsbDemandController.CreateEfrsbDemandIfNotExist(mp, debtor, claim)
+
+        Dim items = New Global.AMA.EFRSB.DB.DAO.EfrsbDemandDAO(DB.g_Connection).DoSelectByManProcId(mp).EfrsbDemand
+        Assert.Equal(2, items.Count)
+        Dim received = items.Single(Function(r) r.message_type = 25)     ' the claim was received ...
+        Dim registered = items.Single(Function(r) r.message_type = 26)   ' ... and put on the register
+        Assert.Equal(New Date(2024, 3, 1), received.date_need_occurrence)
+        Assert.Equal(New Date(2024, 3, 20), registered.date_need_occurrence)
+        Assert.All(items, Sub(r) Assert.Equal(claim.claim_id, r.item_id))
+        Assert.All(items, Sub(r) Assert.Equal(debtor, r.debtor_id))
+    End Sub
+
 End Class
