@@ -57,12 +57,12 @@ Public Class BudgetSettingsDAO
         '
         'Выбрать расходные счета, что не привязаны к выбранной статье
         '
-        Me.SelectExpenseNotBindingSettings = CreateDbCommand("SELECT AC.category_id AS category_id, AC.category_name AS category_name, False AS isBinding FROM AccountCategory AS AC WHERE AC.category_type='E' AND AC.category_id NOT IN (SELECT category_id FROM (SELECT category_id FROM BudgetSettings WHERE itemtype_id in (SELECT itemtype_id FROM BudgetItem WHERE budget_id = @budget_id)));")
+        Me.SelectExpenseNotBindingSettings = CreateDbCommand("SELECT AC.category_id AS category_id, AC.category_name AS category_name, False AS isBinding FROM AccountCategory AS AC WHERE AC.category_type='E' AND AC.category_id NOT IN (SELECT category_id FROM (SELECT category_id FROM BudgetSettings WHERE itemtype_id in (SELECT itemtype_id FROM BudgetItem WHERE budget_id = @budget_id)) AS BS);")
 
         '
         'Выбрать доходные счета, что не привязаны к выбранной статье
         '
-        Me.SelectIncomeNotBindingSettings = CreateDbCommand("SELECT AC.category_id AS category_id, AC.category_name AS category_name, False AS isBinding FROM AccountCategory AS AC WHERE AC.category_type='I' AND AC.category_id NOT IN (SELECT category_id FROM (SELECT category_id FROM BudgetSettings WHERE itemtype_id in (SELECT itemtype_id FROM BudgetItem WHERE budget_id = @budget_id)));")
+        Me.SelectIncomeNotBindingSettings = CreateDbCommand("SELECT AC.category_id AS category_id, AC.category_name AS category_name, False AS isBinding FROM AccountCategory AS AC WHERE AC.category_type='I' AND AC.category_id NOT IN (SELECT category_id FROM (SELECT category_id FROM BudgetSettings WHERE itemtype_id in (SELECT itemtype_id FROM BudgetItem WHERE budget_id = @budget_id)) AS BS);")
 
         '
         'Выбрать настройки параметров для статей выбранного бюджета.

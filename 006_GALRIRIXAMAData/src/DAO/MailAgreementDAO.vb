@@ -19,7 +19,6 @@ Public Class MailAgreementDAO
         Me.SelectAllCommand = Me.CreateDbCommand("SELECT * FROM MailOther WHERE document_type=" & 3)
         Me.InsertCommand = Me.CreateDbCommand("INSERT INTO MailOther (mail_id, manproc_id, mail_number, document_name, send_date, summ, document_type, contact_name, author, notes) VALUES (?, ?, ?, ?, ?, ?, " & 3 & ", ?, ?, ?)")
         Me.InsertCommand.AddParameterWithoutValue("mail_id", DbType.Guid, 0, "mail_id")
-        Me.InsertCommand.AddParameterWithoutValue("mail_id", DbType.Guid, 0, "mail_id")
         Me.InsertCommand.AddParameterWithoutValue("manproc_id", DbType.Guid, 0, "manproc_id")
         Me.InsertCommand.AddParameterWithoutValue("mail_number", DbType.String, 50, "mail_number")
         Me.InsertCommand.AddParameterWithoutValue("document_name", DbType.String, 255, "document_name")

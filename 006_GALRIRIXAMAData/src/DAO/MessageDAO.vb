@@ -105,7 +105,7 @@ Public Class MessageDAO
         '
         'DeleteAllCommand
         '
-        Me.DeleteAllCommand = Me.CreateDbCommand("DELETE * FROM Messages WHERE user_id = @user_id")
+        Me.DeleteAllCommand = Me.CreateDbCommand("DELETE FROM Messages WHERE user_id = @user_id")
 
         Me.setDeletedByIdCommand = Me.CreateDbCommand("UPDATE Messages SET is_deleted = TRUE WHERE message_id = @message_id")
 
