@@ -1,7 +1,7 @@
 Imports GALRIRIX.AMA.Data
 Imports GALRIRIX.AMA.Data.BO
 
-' D15 (users, system values), and rules the seed rows and mended commands rest on (D6, D8, D11), through
+' D15 (users, system values), and rules the seed rows and mended commands rest on (D6, D8, D11, D14), through
 ' 006's own classes against the PostgreSQL that tests/run loads (006_GALRIRIXAMAData/sql/setup-db.sh),
 ' opened from the settings file that script puts in place.
 Public Class DataJobsTests
@@ -78,5 +78,25 @@ Public Class DataJobsTests
         Assert.Equal(manprocId, got("manproc_id"))
         Assert.Equal("12", got("mail_number"))
         Assert.Equal(New Date(2024, 5, 6), got("send_date"))
+    End Sub
+
+    <Fact>
+    Public Sub D14_ActiveAnalysisGivesItsLatestBalanceOnPostgreSQL()
+        Dim manprocId = Guid.NewGuid()
+        Dim ds As New FinanalizDS
+        Dim row = BO.FA.FinanalizBO.NewFinanalizRow(ds)
+        row.manproc_id = manprocId
+        row("name") = "Финанализ"
+        row("date_created") = Date.Now
+        row("step") = 12
+        row("active") = True
+        row.author = Guid.NewGuid()
+        ds.Finanaliz.AddFinanalizRow(row)
+        Dim id = BO.FA.FinanalizBO.Create(ds, New ArrayList({#1/1/2021#, #1/1/2022#}))
+
+        Dim active = BO.FA.FinanalizDataBO.GetActive(manprocId).FinanalizDataNb
+        Assert.Equal(1, active.Count)
+        Assert.Equal(id, active(0).finanaliz_id)
+        Assert.Equal(#1/1/2022#, active(0).date_pick)
     End Sub
 End Class

@@ -39,7 +39,11 @@ Public Class FinanalizDataDAO
         Me.SelectCommand = Me.CreateDbCommand(
             "SELECT * FROM Finanaliz_data_nb WHERE data_id=@data_id")
 
-        SelectActiveCommand = CreateDbCommand("SELECT top 1 * FROM Finanaliz_data_nb WHERE finanaliz_id in (select top 1 finanaliz_id from finanaliz  where manproc_id=@manproc_id and active = -1) ORDER BY date_pick DESC")
+        If DB.GetConnectionType(conn) = DB.DBConnectionType.MsAccess Then
+            SelectActiveCommand = CreateDbCommand("SELECT top 1 * FROM Finanaliz_data_nb WHERE finanaliz_id in (select top 1 finanaliz_id from finanaliz  where manproc_id=@manproc_id and active = -1) ORDER BY date_pick DESC")
+        Else
+            SelectActiveCommand = CreateDbCommand("SELECT * FROM Finanaliz_data_nb WHERE finanaliz_id in (SELECT finanaliz_id FROM finanaliz WHERE manproc_id = @manproc_id AND active LIMIT 1) ORDER BY date_pick DESC LIMIT 1")
+        End If
         SelectLastCommand = CreateDbCommand("SELECT TOP 1 * FROM Finanaliz_data_nb WHERE finanaliz_id in (SELECT TOP 1 finanaliz_id FROM finanaliz WHERE manproc_id = @manproc_id ORDER BY date_finish DESC, date_created) ORDER BY date_pick DESC")
         SelectLastPGCommand = CreateDbCommand("SELECT * FROM Finanaliz_data_nb WHERE finanaliz_id in (SELECT finanaliz_id FROM finanaliz WHERE manproc_id = @manproc_id ORDER BY date_created DESC LIMIT 1) ORDER BY date_pick DESC LIMIT 1")
 
