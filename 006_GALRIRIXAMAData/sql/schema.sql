@@ -1481,6 +1481,16 @@ CREATE TABLE worker (
   worker_id uuid
 );
 
+-- Stored declensions of names (Manager/Deptor.declension_id), one row per case (padezh 1..6),
+-- read by AMA.NameDeclension's PersonDeclensionDAO.
+CREATE TABLE declension (
+  declension_id uuid,
+  padezh smallint,
+  lastname varchar(255),
+  firstname varchar(255),
+  middlename varchar(255)
+);
+
 -- The Creditor view (an Access saved query): every contact, with the display name
 -- the register shows. A person (type 1) is "last first middle", skipping empty parts;
 -- any other contact is its lastname. One table, so UPDATE Creditor SET author works.
