@@ -197,6 +197,7 @@ Namespace BO
 
                         names.Add(res + ", " + name)
                     Loop
+                    reader.Close()
                     Return names
                 End Using
             Catch ex As Exception

@@ -192,6 +192,7 @@ Public Class DeptorAccountBO
                     Dim s = dr("name")
                     result.Add(s)
                 End While
+                dr.Close()
                 Return result
             End Using
         Catch ex As Exception

@@ -380,6 +380,7 @@ Public Class DeptorBO
                     Dim itmName As Object = rdr.Item("name")
                     res.Add(CType(itmName, String))
                 End While
+                rdr.Close()
                 Return res
             End Using
         Catch ex As Exception
@@ -401,6 +402,7 @@ Public Class DeptorBO
                     Dim itmName As Object = rdr.Item("name")
                     res.Add(CType(itmName, String))
                 End While
+                rdr.Close()
                 Return res
             End Using
         Catch ex As Exception

@@ -112,6 +112,7 @@ Public Class DeptorDebtsBO
                     Dim name = r("name")
                     result.Add(name + ", " + shortProcName)
                 End While
+                r.Close()
                 Return result
             End Using
         Catch ex As Exception

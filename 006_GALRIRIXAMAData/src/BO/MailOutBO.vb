@@ -88,6 +88,7 @@ Namespace BO
                             Dim name = reader("name")
                             procNames.Add(name + ", " + code)
                         End While
+                        reader.Close()
 
                     End With
                 End Using

@@ -544,6 +544,7 @@ Namespace BO
                         ' follows reader order, because the query has no ORDER BY.
                         procedureNames.Add(deptorName + ", " + currentProcedureName)
                     End While
+                    reader.Close()
                     Return procedureNames
                 End Using
             Catch ex As Exception

@@ -30,7 +30,7 @@ Public Class UserDS
             AddColumns(GetType(Boolean), "open_create_form_claim_cur")
             AddColumns(GetType(String), "password", "position", "scheduller_options")
             AddColumns(GetType(Guid), "user_id")
-            AddColumns(GetType(Short), "accesslevel")
+            AddColumns(GetType(Short), "accesslevel", "settings_auto_exclude_living_wage")
             AddColumns(GetType(String), "readableaccesslevel")
         End Sub
 

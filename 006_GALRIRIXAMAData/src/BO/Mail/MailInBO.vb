@@ -55,6 +55,7 @@ Public Class MailInBO
                     Dim names = reader("name") + ", " + procedureShortType
                     result.Add(names)
                 End While
+                reader.Close()
                 Return result
             End Using
         Catch ex As Exception
