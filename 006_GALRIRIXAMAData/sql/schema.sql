@@ -373,6 +373,7 @@ CREATE TABLE creditorclaim (
   include boolean DEFAULT false,
   is_archive boolean DEFAULT false,
   is_denied boolean DEFAULT false,
+  is_moved boolean DEFAULT false,
   is_mortgaged_property boolean DEFAULT false,
   man_proc_team_id uuid,
   next_id uuid,
@@ -1405,8 +1406,19 @@ CREATE TABLE prosecutionviolation (
 );
 
 CREATE TABLE report (
+  report_id serial,
   manproc_id uuid,
+  period_start_date timestamp,
   period_end_date timestamp,
+  report_date timestamp,
+  status varchar(20),
+  stored_date timestamp,
+  ready_date timestamp,
+  approve_date timestamp,
+  sent_date timestamp,
+  file_name text,
+  attachments text,
+  is_added_in_background_task boolean DEFAULT false,
   user_id uuid
 );
 
@@ -1559,13 +1571,13 @@ INSERT INTO documentgroup (documentgroup_id, name, visible) VALUES
   (pg_temp.sys_id(15), 'Участники строительства', true),
   (pg_temp.sys_id(17), 'Комитет кредиторов', true);
 
--- Letterhead layouts (HeaderBO, Header.document_id joins Document): DBCommon.HeaderDocumentId
--- WithoutHeader 1, HeaderId1 2 ... HeaderId6 7.
-INSERT INTO document (document_id, name, custom) VALUES
-  (pg_temp.sys_id(1), 'Без заголовка', false),
-  (pg_temp.sys_id(2), 'Заголовок 1', false),
-  (pg_temp.sys_id(3), 'Заголовок 2', false),
-  (pg_temp.sys_id(4), 'Заголовок 3', false),
-  (pg_temp.sys_id(5), 'Заголовок 4', false),
-  (pg_temp.sys_id(6), 'Заголовок 5', false),
-  (pg_temp.sys_id(7), 'Заголовок 6', false);
+-- Letterhead layouts, documents of type 0 (DocumentDAO.SelectHeadersCommand, HeaderBO):
+-- DBCommon.HeaderDocumentId WithoutHeader 1, HeaderId1 2 ... HeaderId6 7.
+INSERT INTO document (document_id, name, type, custom) VALUES
+  (pg_temp.sys_id(1), 'Без заголовка', 0, false),
+  (pg_temp.sys_id(2), 'Заголовок 1', 0, false),
+  (pg_temp.sys_id(3), 'Заголовок 2', 0, false),
+  (pg_temp.sys_id(4), 'Заголовок 3', 0, false),
+  (pg_temp.sys_id(5), 'Заголовок 4', 0, false),
+  (pg_temp.sys_id(6), 'Заголовок 5', 0, false),
+  (pg_temp.sys_id(7), 'Заголовок 6', 0, false);

@@ -7,7 +7,7 @@ using System.Text.RegularExpressions;
 using log4net;
 using GALRIRIX.BLL;
 using GALRIRIX.UIKernel;
-using Word;
+using Microsoft.Office.Interop.Word;
 
 namespace GALRIRIX.AMANG.UI.SBankrupsy
 {
@@ -21,8 +21,7 @@ namespace GALRIRIX.AMANG.UI.SBankrupsy
 
         /// <summary>
         /// Writes the HTML to the temp folder and converts it with Word; the file name is unique
-        /// only by the current millisecond, so two saves in the same millisecond of different
-        /// seconds collide.
+        /// by the UTC ticks of the save.
         /// </summary>
         public static void WriteContentToHtmlFile(string content, CFinAnalysis finAnalysis)
         {
@@ -78,11 +77,14 @@ namespace GALRIRIX.AMANG.UI.SBankrupsy
 
         private static void WriteToFileListXml(string path, string filename)
         {
+            // The companion folder is made here: its name in Word depends on Word's language.
+            Directory.CreateDirectory(path);
             string file = Path.Combine(path, "filelist.xml");
-            StreamWriter streamWriter = File.CreateText(file);
+            using (StreamWriter streamWriter = File.CreateText(file))
+            {
             streamWriter.WriteLine("<xml xmlns:o=\"urn:schemas-microsoft-com:office:office\">");
             // Word's companion folder expects this manifest; MainFile points one level up at the
-            // HTML file named by filename.
+            // HTML file Word wrote (filename + ".html").
             streamWriter.WriteLine("<o:MainFile HRef=\"../" + filename + ".html\"/>");
             streamWriter.WriteLine("<o:File HRef=\"colorschememapping.xml\"/>");
             streamWriter.WriteLine("<o:File HRef=\"header.html\"/>");
@@ -93,8 +95,8 @@ namespace GALRIRIX.AMANG.UI.SBankrupsy
             streamWriter.WriteLine("<o:File HRef=\"gmat.png\"/>");
             streamWriter.WriteLine("<o:File HRef=\"prirost.png\"/>");
 
-            streamWriter.WriteLine("<xml/>");
-            streamWriter.Flush();
+            streamWriter.WriteLine("</xml>");
+            }
 
             CopyImageFilesToFilesFolder(path);
         }
@@ -136,7 +138,7 @@ namespace GALRIRIX.AMANG.UI.SBankrupsy
 
                 // The .files folder is combined with the temp path, but rawHtmlFilePath is already
                 // absolute, so Path.Combine returns it unchanged.
-                WriteToFileListXml(Path.Combine(GetTempFolderPath(), string.Format("{0}.files", rawHtmlFilePath)), _fileName);
+                WriteToFileListXml(Path.Combine(GetTempFolderPath(), string.Format("{0}.files", rawHtmlFilePath)), _fileName + ".html");
 
                 // Saved last so the .doc is produced from the document already written as HTML
                 // with its images.
@@ -175,9 +177,8 @@ namespace GALRIRIX.AMANG.UI.SBankrupsy
         {
             var result = string.Empty;
 
-            // Keeps only the characters in the class; the ranges А-я and A-z also let through a
-            // few punctuation marks and '|'.
-            var regex = new Regex(@"[0-9А-я|0-9A-z]");
+            // Keeps only letters (Ё/ё included), digits and _.
+            var regex = new Regex(@"[0-9А-яЁёA-Za-z_]");
             result = regex.Matches(path).Cast<Match>().Aggregate(result, (current, m) => current + m.Value);
 
             return result;
@@ -186,8 +187,7 @@ namespace GALRIRIX.AMANG.UI.SBankrupsy
         //For HTML + DOC generate
         private static string GetDocumentName(string namePart)
         {
-            // Millisecond is 0–999, e.g. "Company-457", not a full timestamp.
-            var milis = DateTime.UtcNow.Millisecond;
+            var milis = DateTime.UtcNow.Ticks;
 
             return string.Format("{0}-{1}", NameStringReplaser(namePart), milis);
         }
