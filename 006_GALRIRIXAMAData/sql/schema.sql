@@ -535,7 +535,7 @@ CREATE TABLE deptor (
   json text,
   kpp text,
   last_name text,
-  living_wage_account_group smallint,
+  living_wage_account_group smallint DEFAULT 1,
   living_wage_contact_id uuid,
   living_wage_requisites text,
   manager_firstname text,
@@ -567,7 +567,7 @@ CREATE TABLE deptor (
   sex boolean DEFAULT false,
   snils text,
   territoryfactor double precision,
-  transfer_living_wage_kind smallint,
+  transfer_living_wage_kind smallint DEFAULT 0,
   use_fact_region_for_living_wage boolean DEFAULT false,
   sync_id uuid
 );

@@ -1,0 +1,47 @@
+Imports GALRIRIX.AMA.Data
+Imports GALRIRIX.AMA.Data.BO
+
+Public Class D15Tests
+
+    <Fact>
+    Public Sub UserGetsProcedureRightsAndActionsAreLogged()
+        DebtorJobsDb.Open()
+        Dim managerId = DebtorJobsDb.NewManager("Правов")
+        Dim debtorId = DebtorJobsDb.NewDebtor(managerId, "Незабудка")
+        Dim manprocId = DebtorJobsDb.NewProcedure(managerId, debtorId, DBCommon.ManagerProcedureType.RD)
+
+        ' A helper of the manager who sees only this procedure.
+        Dim users As New UserDS
+        Dim user = UserBO.NewContactRow(users)
+        user.login = "pomoshnik"
+        user("password") = "s3cret"
+        user("fullname") = "Помощник Арбитражного"
+        user.accesslevel = 1
+        user("manager_id") = managerId
+        users.User.Rows.Add(user)
+        Dim rights = UserProcedureBO.GetAllProcedures()
+        For Each r As UserProcedureDS.UserProcedureRow In rights.UserProcedure
+            r.isassign = (r.manproc_id = manprocId)
+        Next
+        Dim userId = UserBO.CreateWithUserProcedures(users, rights)
+
+        Assert.True(UserBO.IsValidLoginPassword("pomoshnik", "s3cret"))
+        Assert.False(UserBO.IsValidLoginPassword("pomoshnik", "wrong"))
+        Assert.True(UserProcedureBO.CheckUserProcedure(userId, manprocId))
+        Assert.True(UserProcedureBO.CheckUserDeptor(userId, debtorId))
+
+        ' Journal of user actions.
+        Dim journal As New LogsController()
+        journal.AddLogsToRow("Deptor", "Должник", debtorId, "Смена наименования", "Изменение", userId, manprocId)
+        journal.SaveLogsToDB()
+        Dim logged = LogsBO.GetLogsByManProcId(manprocId).Logs.Single()
+        Assert.Equal("Смена наименования", logged.description)
+        Assert.Equal(userId, logged.author)
+
+        ' System values: the first write inserts the key, the next one updates it.
+        SystemBO.SetSystemTableValue(SystemBO.KeyOptimizationDate, "01.02.2025")
+        SystemBO.SetSystemTableValue(SystemBO.KeyOptimizationDate, "03.04.2025 10:20:30")
+        Assert.Equal(New Date(2025, 4, 3, 10, 20, 30), SystemBO.GetLastOptimizationDate().Value)
+    End Sub
+
+End Class

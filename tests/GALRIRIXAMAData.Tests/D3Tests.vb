@@ -1,0 +1,78 @@
+Imports GALRIRIX.AMA.Data
+Imports GALRIRIX.AMA.Data.BO
+
+''' <summary>Opens the program's connection from the settings file, as the program does.</summary>
+Friend Module DebtorJobsDb
+    Friend Sub Open()
+        Assert.True(DB.OpenDatabaseConnectionBySettingsConfig(False), "database from settings")
+    End Sub
+
+    ''' <summary>A manager card and its login, made the way a licensed manager's card is made.</summary>
+    Friend Function NewManager(lastName As String) As Guid
+        Dim user = ManagerBO.CreateManagerRecord("Иван", "Петрович", lastName, Guid.NewGuid().ToString("N").Substring(0, 8), False)
+        Return CType(user("manager_id"), Guid)
+    End Function
+
+    Friend Function NewDebtor(managerId As Guid, name As String) As Guid
+        Dim ds As New DeptorDS
+        Dim row = DeptorBO.NewDeptorRow(ds)
+        row.manager_id = managerId
+        row.name = name
+        row.fullname = "Общество с ограниченной ответственностью " & name
+        row.inn = "7701234567"
+        row.manager_type = 1
+        ds.Deptor.AddDeptorRow(row)
+        Return DeptorBO.Create(ds)
+    End Function
+
+    Friend Function NewContact(name As String, type As DBCommon.ContactType) As Guid
+        Dim ds As New ContactDS
+        Dim row = ContactBO.NewContactRow(ds)
+        row.lastname = name
+        row.type_id = DBCommon.GetGuid(type)
+        ds.Contact.AddContactRow(row)
+        Return ContactBO.Create(ds)
+    End Function
+
+    Friend Function NewProcedure(managerId As Guid, debtorId As Guid, type As DBCommon.ManagerProcedureType) As Guid
+        Dim ds As New ManagerProcedureDS
+        Dim row = ManagerProcedureBO.NewManagerProcedureRow(ds)
+        row.manager_id = managerId
+        row.deptor_id = debtorId
+        row.procedure_id = DBCommon.GetGuid(type)
+        row.contact_id = DebtorJobsDb.NewContact("Арбитражный суд города Москвы", DBCommon.ContactType.Company)
+        ds.ManagerProcedure.AddManagerProcedureRow(row)
+        Return ManagerProcedureBO.Create(ds, New Global.AMA.Domain.User With {.Id = Guid.NewGuid(), .Login = "test"})
+    End Function
+End Module
+
+Public Class D3Tests
+
+    <Fact>
+    Public Sub DebtorCardIsCreatedRenamedClosedAndDeleted()
+        DebtorJobsDb.Open()
+        Dim managerId = DebtorJobsDb.NewManager("Карточкин")
+        Dim id = DebtorJobsDb.NewDebtor(managerId, "Ромашка")
+
+        Dim ds = DeptorBO.GetById(id)
+        Assert.Equal("Ромашка", ds.Deptor(0).name)
+        Assert.Contains(ds.Deptor(0).deptor_id, DeptorBO.GetByManagerId(managerId, False).Deptor.Select(Function(r) r.deptor_id))
+
+        ds.Deptor(0).name = "Василёк"
+        DeptorBO.Update(ds)
+        Assert.Equal("Василёк", DeptorBO.GetById(id).Deptor(0).name)
+
+        ' The manager's sealed debtor list follows the rename.
+        Dim manager = ManagerBO.GetById(managerId).Manager(0)
+        Dim list = DeptorBO.UnPackDeptorList(manager.deptor_info)
+        Assert.Equal("Василёк", list.List.Cast(Of DeptorInfo)().Single().Name)
+
+        DeptorBO.Close(id)
+        Assert.Empty(DeptorBO.GetByManagerId(managerId, False).Deptor)
+        Assert.Single(DeptorBO.GetByManagerId(managerId, True).Deptor)
+
+        DeptorBO.Delete(id)
+        Assert.Empty(DeptorBO.GetById(id).Deptor)
+    End Sub
+
+End Class

@@ -1,0 +1,33 @@
+Imports GALRIRIX.AMA.Data
+Imports GALRIRIX.AMA.Data.BO
+
+Public Class D4Tests
+
+    <Fact>
+    Public Sub ProcedureIsOpenedStaffedClosedAndDeleted()
+        DebtorJobsDb.Open()
+        Dim managerId = DebtorJobsDb.NewManager("Процедуркин")
+        Dim debtorId = DebtorJobsDb.NewDebtor(managerId, "Лютик")
+        Dim kp = DBCommon.GetGuid(DBCommon.ManagerProcedureType.KP)
+        Dim manprocId = DebtorJobsDb.NewProcedure(managerId, debtorId, DBCommon.ManagerProcedureType.KP)
+
+        Assert.Equal(manprocId, ManagerProcedureBO.GetManProcID(managerId, kp, debtorId))
+        Assert.Equal("Конкурсное производство", ProcedureBO.GetProcedureName(kp))
+
+        ' A hired specialist joins the procedure's team.
+        Dim team As New ManagerProcedureTeamDS
+        Dim member = ManagerProcedureTeamBO.NewManagerProcedureTeamRow(team)
+        member.manproc_id = manprocId
+        team.ManagerProcedureTeam.AddManagerProcedureTeamRow(member)
+        Dim teamId = ManagerProcedureTeamBO.Create(team)
+        Assert.Equal(teamId, ManagerProcedureTeamBO.GetAll(manprocId).ManagerProcedureTeam.Single().team_id)
+
+        ManagerProcedureBO.CloseProcedure(managerId, kp, debtorId)
+        Assert.Empty(ManagerProcedureBO.GetByDeptorId(debtorId, False).ManagerProcedure)
+        Assert.True(ManagerProcedureBO.GetByDeptorId(debtorId, True).ManagerProcedure.Single().closed)
+
+        ManagerProcedureBO.CascadeDelete(managerId, kp, debtorId)
+        Assert.Empty(ManagerProcedureBO.GetByDeptorId(debtorId, True).ManagerProcedure)
+    End Sub
+
+End Class

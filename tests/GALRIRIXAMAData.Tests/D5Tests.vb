@@ -1,0 +1,47 @@
+Imports GALRIRIX.AMA.Data
+Imports GALRIRIX.AMA.Data.BO
+
+Public Class D5Tests
+
+    <Fact>
+    Public Sub ContactIsCreatedFoundRenamedAndDeleted()
+        DebtorJobsDb.Open()
+        Dim ds As New ContactDS
+        Dim row = ContactBO.NewContactRow(ds)
+        row.type_id = DBCommon.GetGuid(DBCommon.ContactType.Person)
+        row.lastname = "Сидоров"
+        row.firstname = "Семён"
+        row.middlename = "Ильич"
+        row.inn = "500100732259"
+        ds.Contact.AddContactRow(row)
+        Dim id = ContactBO.Create(ds)
+
+        Dim found = ContactBO.GetById(id, Nothing, Nothing).Contact.Single()
+        Assert.Equal("Сидоров Семён Ильич", ContactBO.GetFullName(found))
+        Assert.Equal(id, ContactBO.ExistsByINN("500100732259").Contact.Single().contact_id)
+        Assert.Empty(ContactBO.ExistsByINN("500100732259", id).Contact)
+
+        Dim edit = ContactBO.GetById(id, Nothing, Nothing)
+        edit.Contact(0).lastname = "Петров"
+        ContactBO.Update(edit, Nothing)
+        Assert.Equal("Петров Семён Ильич", ContactBO.GetContactName(id))
+
+        Assert.False(ContactBO.CantDelete(id, New Model.CantDeleteInfoModel("")))
+        ContactBO.Delete(id)
+        Assert.Equal(String.Empty, ContactBO.GetContactName(id))
+    End Sub
+
+    <Fact>
+    Public Sub CourtOfAProcedureCannotBeDeleted()
+        DebtorJobsDb.Open()
+        Dim managerId = DebtorJobsDb.NewManager("Судов")
+        Dim debtorId = DebtorJobsDb.NewDebtor(managerId, "Ландыш")
+        Dim manprocId = DebtorJobsDb.NewProcedure(managerId, debtorId, DBCommon.ManagerProcedureType.N)
+        Dim courtId = ManagerProcedureBO.GetByDeptorId(debtorId).ManagerProcedure.Single().contact_id
+
+        Dim info As New Model.CantDeleteInfoModel("")
+        Assert.True(ContactBO.CantDelete(courtId, info))
+        Assert.Single(info.LawCourts)
+    End Sub
+
+End Class
