@@ -13,12 +13,17 @@ Public Class D17Tests
     End Sub
 
     <Fact>
-    Public Sub RequestIsStoredAndVendorPackageIsRefused()
+    Public Sub CustomerPackageIsMadeAndVendorPackageIsRefused()
         Dim request = LicenceContext.CreateManagerInfo(Last, Middle, First, "00042")
         Try
             Assert.True(LicenceContext.IsValidateManagerInfo(Last, Middle, First))
             Dim info = LicenceContext.GetLicenceList().Cast(Of LicenceInfo)().Single()
             Assert.Equal("ожидание ключа", info.KeyState)
+
+            ' The customer package for the vendor: this machine's data and the request, encrypted.
+            Dim package = DeveloperSink.CreateCustomerPackage(request)
+            Assert.Equal(0, Convert.FromBase64String(package).Length Mod 8)
+            Assert.Equal(package, DeveloperSink.CreateCustomerPackage(request))
 
             ' A package not made with the vendor's key does not open.
             Dim forged = Convert.ToBase64String(Text.Encoding.UTF8.GetBytes("<d-pkg><v>8</v></d-pkg>"))

@@ -75,4 +75,31 @@ Public Class D3Tests
         Assert.Empty(DeptorBO.GetById(id).Deptor)
     End Sub
 
+    <Fact>
+    Public Sub RestoreUndoesChangesMadeOutsideTheSealedDebtorList()
+        DebtorJobsDb.Open()
+        Dim managerId = DebtorJobsDb.NewManager("Сверкин")
+        Dim renamed = DebtorJobsDb.NewDebtor(managerId, "Пион")
+        Dim added = DebtorJobsDb.NewDebtor(managerId, "Тюльпан")
+        DebtorJobsDb.NewProcedure(managerId, added, DBCommon.ManagerProcedureType.N)
+        Dim lostId = Guid.NewGuid()
+
+        Dim ci As New CorrectionInfo With {
+            .Added = New ArrayList From {New DeptorInfo("Тюльпан", "ООО Тюльпан", added)},
+            .Changed = New ArrayList From {New DeptorInfo("Пион старый", "ООО Пион старый", renamed)},
+            .Deleted = New ArrayList From {New DeptorInfo("Астра", "ООО Астра", lostId)}}
+        DeptorBO.RestoreDeptors(managerId, ci)
+
+        Assert.Empty(DeptorBO.GetById(added).Deptor)
+        Assert.Empty(ManagerProcedureBO.GetByDeptorId(added, True).ManagerProcedure)
+        Assert.Equal("Пион старый", DeptorBO.GetById(renamed).Deptor(0).name)
+        Dim back = DeptorBO.GetById(lostId).Deptor.Single()
+        Assert.Equal("0000000000", back.inn)
+        Assert.Equal(managerId, ManagerDeptorBO.GetManagersByDeptorId(lostId, DB.g_Connection).Single())
+
+        ' The sealed list matches the restored debtors.
+        Dim sealed = DeptorBO.UnPackDeptorList(ManagerBO.GetById(managerId).Manager(0).deptor_info)
+        Assert.Equal({"Астра", "Пион старый"}, sealed.List.Cast(Of DeptorInfo)().Select(Function(d) d.Name).OrderBy(Function(n) n))
+    End Sub
+
 End Class
