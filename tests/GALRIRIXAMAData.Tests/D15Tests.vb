@@ -44,4 +44,25 @@ Public Class D15Tests
         Assert.Equal(New Date(2025, 4, 3, 10, 20, 30), SystemBO.GetLastOptimizationDate().Value)
     End Sub
 
+    <Fact>
+    Public Sub DatabaseUpdateNeedsOwnerOrSuperuserRights()
+        DebtorJobsDb.Open()
+        ' The program's role owns every table of its database; a role that owns none may not update it.
+        Assert.False(PGPermissionsBO.IsSuperuser(DB.g_Connection, "galririx"))
+        Assert.True(PGPermissionsBO.HasPermissionToUpdateDB(DB.g_Connection, "galririx"))
+        Assert.True(PGPermissionsBO.IsSuperuser(DB.g_Connection, "postgres"))
+        Assert.False(PGPermissionsBO.HasPermissionToUpdateDB(DB.g_Connection, "pg_monitor"))
+    End Sub
+
+    <Fact>
+    Public Sub EveryOpenCopyOfTheProgramCountsAsAnActiveUser()
+        DebtorJobsDb.Open()
+        Npgsql.NpgsqlConnection.ClearAllPools()   ' idle pooled sessions would be reused, not added
+        Dim before = LegacyBO.GetActiveUserCount()
+        Assert.True(before >= 1)
+        Using second = Global.AMA.DBHelpers.DbConnectionUtils.GetAndOpenConnectionByConfig()
+            Assert.Equal(before + 1, LegacyBO.GetActiveUserCount())
+        End Using
+    End Sub
+
 End Class

@@ -35,4 +35,37 @@ Public Class D17Tests
         Assert.False(LicenceContext.IsValidateManagerInfo(Last, Middle, First))
     End Sub
 
+    <Fact>
+    Public Sub TrialKeyRunsFortyFiveDaysAndZeroDebtorsMeansNoLimit()
+        Dim expired As New LicenceInfo(Last, Middle, First, "x", Date.Today.AddDays(-46), True, 0, LicenceInfo.Never, 0, "", "")
+        Assert.True(expired.IsTrial)
+        Assert.True(expired.IsExpired)
+
+        Dim running As New LicenceInfo(Last, Middle, First, "x", Date.Today.AddDays(-44), True, 5, LicenceInfo.Never, 0, "", "")
+        Assert.False(running.IsExpired)
+        Assert.Equal(String.Format("ключ регистрации годен до {0:d}, число предприятий 5", Date.Today.AddDays(1)), running.KeyState)
+
+        Dim permanent As New LicenceInfo(Last, Middle, First, "x", LicenceInfo.Forever, True, 0, LicenceInfo.Never, 2, "", "")
+        Assert.False(permanent.IsTrial)
+        Assert.Equal("зарегистрирован, поддержка не активирована, число предприятий НЕОГРАНИЧЕНО , число одновременно запущеных копий на терминальном сервере 2", permanent.KeyState)
+        Assert.Equal("ожидание ключа", New LicenceInfo(Last, Middle, First, "x", LicenceInfo.Forever, False, 0, LicenceInfo.Never, 0, "", "").KeyState)
+    End Sub
+
+    Private Shared Sub StoreUsageDate(value As Date)
+        Dim pds As New PrivateDataStorage
+        If pds.Flags.Contains("__UD__") Then pds.Flags("__UD__").AsDateTime = value Else pds.Flags.Add(New FlagItem("__UD__", value))
+        pds.WriteStorage()
+    End Sub
+
+    <Fact>
+    Public Sub ClockMovedBackFailsTheDateCheckUntilItCatchesUp()
+        StoreUsageDate(Date.Now.AddDays(1))
+        Assert.False(LicenceContext.CheckDateOfLicense())
+        Assert.True(LicenceContext.UsageDate() > Date.Now)
+
+        StoreUsageDate(Date.Now.AddMinutes(-1))
+        Assert.True(LicenceContext.CheckDateOfLicense())
+        Assert.True(LicenceContext.UsageDate() > Date.Now.AddMinutes(-1))
+    End Sub
+
 End Class

@@ -30,4 +30,17 @@ Public Class D4Tests
         Assert.Empty(ManagerProcedureBO.GetByDeptorId(debtorId, True).ManagerProcedure)
     End Sub
 
+    <Fact>
+    Public Sub ProcedureCloneOfACloneKeepsTheBaseTypeAsParent()
+        DebtorJobsDb.Open()
+        Dim kp = DBCommon.GetGuid(DBCommon.ManagerProcedureType.KP)
+        Dim first = ProcedureBO.Clone(kp, "КП упрощённое", "КПу")
+        Dim second = ProcedureBO.Clone(first, "КП упрощённое 2", "КПу2")
+
+        Dim row = ProcedureBO.GetById(second).Procedure.Single()
+        Assert.Equal(kp, row.parent_id)
+        Assert.True(row.custom)
+        Assert.Equal(DBCommon.ManagerProcedureType.KP, DBCommon.GetProcedureType(second))
+    End Sub
+
 End Class
