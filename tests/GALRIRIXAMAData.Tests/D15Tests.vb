@@ -65,4 +65,14 @@ Public Class D15Tests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub SavedFiltersAreKeptInTheDatabase()
+        DebtorJobsDb.Open()
+        FilterStorageBO.InitFilters()
+        FilterStorageBO.SaveFilters()
+        Dim stored = FilterStorageBO.GetFilterStorageRowByID(GALRIRIX.AMA.Common.Util.ConvertLongToGuid(1))
+        Assert.False(stored.Isfilter_dataNull)
+        Assert.True(Global.AMA.Filters.Core.UserFilter.Instance.FillStreamFromZippedBytes(stored.filter_data))
+    End Sub
+
 End Class

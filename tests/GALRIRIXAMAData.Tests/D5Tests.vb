@@ -32,7 +32,7 @@ Public Class D5Tests
     End Sub
 
     <Fact>
-    Public Sub CourtOfAProcedureCannotBeDeleted()
+    Public Sub ContactInUseCannotBeDeleted()
         DebtorJobsDb.Open()
         Dim managerId = DebtorJobsDb.NewManager("Судов")
         Dim debtorId = DebtorJobsDb.NewDebtor(managerId, "Ландыш")
@@ -42,6 +42,15 @@ Public Class D5Tests
         Dim info As New Model.CantDeleteInfoModel("")
         Assert.True(ContactBO.CantDelete(courtId, info))
         Assert.Single(info.LawCourts)
+
+        ' A contact bound to the debtor's card is in use until the binding is removed.
+        Dim bankId = DebtorJobsDb.NewContact("Банк Надёжный", DBCommon.ContactType.Bank)
+        DeptorContactsBO.Insert(debtorId, bankId)
+        info = New Model.CantDeleteInfoModel("")
+        Assert.True(ContactBO.CantDelete(bankId, info))
+        Assert.Equal({"Ландыш"}, info.ProcedureLinks)
+        DeptorContactsBO.Delete(debtorId, bankId)
+        Assert.False(ContactBO.CantDelete(bankId, New Model.CantDeleteInfoModel("")))
     End Sub
 
 End Class
