@@ -496,6 +496,15 @@ CREATE TABLE debtorbankcard (
   transfer_date timestamp
 );
 
+-- The debtor's family (spouses, dependents, heirs): one row per member, its data as JSON
+-- (read by DebtorFamilyDAO; member_type is FamilyMemberType).
+CREATE TABLE debtorfamily (
+  family_member_id uuid,
+  deptor_id uuid,
+  member_type smallint,
+  json text
+);
+
 CREATE TABLE deptor (
   a_address text,
   a_address2 text,

@@ -102,4 +102,28 @@ Public Class D3Tests
         Assert.Equal({"Астра", "Пион старый"}, sealed.List.Cast(Of DeptorInfo)().Select(Function(d) d.Name).OrderBy(Function(n) n))
     End Sub
 
+    <Fact>
+    Public Sub DebtorInfoTakesTheFamilyFromItsTable()
+        DebtorJobsDb.Open()
+        Dim managerId = DebtorJobsDb.NewManager("Семейкин")
+        Dim id = DebtorJobsDb.NewDebtor(managerId, "Орлов Олег Олегович")
+        Dim ds = DeptorBO.GetById(id)
+        ds.Deptor(0)("json") = "{""spouses"":[{""Lastname"":""Из карточки""}],""note"":""x""}"
+        DeptorBO.Update(ds)
+        Using cmd = DB.g_Connection.CreateCommand()
+            cmd.CommandText = "INSERT INTO debtorfamily (family_member_id, deptor_id, member_type, json) VALUES (@id, @deptor_id, 1, @json)"
+            cmd.AddWithValue("@id", Guid.NewGuid())
+            cmd.AddWithValue("@deptor_id", id)
+            cmd.AddWithValue("@json", "{""Lastname"":""Орлова"",""Firstname"":""Ольга""}")
+            cmd.ExecuteNonQuery()
+        End Using
+
+        Dim info = DeptorBO.GetDebtorInfo(id)
+        Dim spouse = info.Spouses.spouses.Single()
+        Assert.Equal("Орлова", spouse.Lastname)
+        Assert.Equal(id, spouse.DebtorId)
+        Assert.Empty(info.Spouses.heirs)
+        Assert.Equal("x", info.Spouses.OtherData("note").ToString())
+    End Sub
+
 End Class
