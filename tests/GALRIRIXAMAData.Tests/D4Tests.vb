@@ -43,4 +43,26 @@ Public Class D4Tests
         Assert.Equal(DBCommon.ManagerProcedureType.KP, DBCommon.GetProcedureType(second))
     End Sub
 
+    <Fact>
+    Public Sub PropertySaleMovedBackToDebtRestructuringLosesItsEndDate()
+        DebtorJobsDb.Open()
+        Dim managerId = DebtorJobsDb.NewManager("Переводов")
+        Dim debtorId = DebtorJobsDb.NewDebtor(managerId, "Сидоров Пётр Ильич")
+        Dim manprocId = DebtorJobsDb.NewProcedure(managerId, debtorId, DBCommon.ManagerProcedureType.RI)
+        Dim ds = ManagerProcedureBO.GetByManProcId(manprocId)
+        ds.ManagerProcedure(0).procedure_start = New Date(2025, 1, 10)
+        ds.ManagerProcedure(0).procedure_finish = New Date(2025, 6, 30)
+        ManagerProcedureBO.Update(ds)
+
+        Dim user As New Global.AMA.Domain.User With {.Id = Guid.NewGuid(), .Login = "test"}
+        Dim move = ManagerProcedureBO.GetByManProcId(manprocId)
+        Assert.Throws(Of ArgumentException)(Sub() ManagerProcedureBO.MoveRIToRD(move, user, Nothing))
+        move.ManagerProcedure(0).procedure_id = DBCommon.GetGuid(DBCommon.ManagerProcedureType.RD)
+        ManagerProcedureBO.MoveRIToRD(move, user, Nothing)
+
+        Dim row = ManagerProcedureBO.GetByManProcId(manprocId).ManagerProcedure.Single()
+        Assert.Equal(DBCommon.GetGuid(DBCommon.ManagerProcedureType.RD), row.procedure_id)
+        Assert.True(row.Isprocedure_finishNull())
+    End Sub
+
 End Class
