@@ -5,7 +5,8 @@
 #   - the counterparty loader (GartaroLoader):     GET /objects?inn=…
 #   - the requests server (RequestsFacade):        POST /request?type=egrul|rosstat  (body: JSON {"inn": …})
 # It answers from the companies in fa_data.json beside it, on 127.0.0.1.
-# Usage: python3 stubs/fa_servers.py PORT [PARENT_PID]  (with a parent pid it stops when that process ends)
+# Usage: python3 stubs/fa_servers.py PORT [PARENT_PID]  (with a parent pid it stops when that process ends);
+# it prints "ready" once it listens.
 import json, os, sys, threading, time
 from http.server import BaseHTTPRequestHandler, HTTPServer
 from urllib.parse import urlparse, parse_qs
@@ -84,4 +85,11 @@ def watch(pid):
 if __name__ == "__main__":
     if len(sys.argv) > 2:
         threading.Thread(target=watch, args=(int(sys.argv[2]),), daemon=True).start()
-    HTTPServer(("127.0.0.1", int(sys.argv[1])), Handler).serve_forever()
+    for attempt in range(50):  # the port may still be held by a stand-in that is just ending
+        try:
+            server = HTTPServer(("127.0.0.1", int(sys.argv[1])), Handler)
+            break
+        except OSError:
+            time.sleep(0.2)
+    print("ready", flush=True)
+    server.serve_forever()
