@@ -126,4 +126,32 @@ Public Class D3Tests
         Assert.Equal("x", info.Spouses.OtherData("note").ToString())
     End Sub
 
+    <Fact>
+    Public Sub NewUpdatePathRepacksOnlyTheManagersOfTheRenamedDebtor()
+        DebtorJobsDb.Open()
+        Dim mine = DebtorJobsDb.NewManager("Первов")
+        Dim other = DebtorJobsDb.NewManager("Второв")
+        Dim id = DebtorJobsDb.NewDebtor(mine, "Мак")
+        DebtorJobsDb.NewDebtor(other, "Мята")
+        ' A mark on the other manager's seal shows whether it is written again.
+        Using cmd = DB.g_Connection.CreateCommand()
+            cmd.CommandText = "UPDATE manager SET deptor_check_sum = 'untouched' WHERE manager_id = @id"
+            cmd.AddWithValue("@id", other)
+            cmd.ExecuteNonQuery()
+        End Using
+
+        Dim ds = DeptorBO.GetById(id)
+        ds.Deptor(0).name = "Мак красный"
+        DeptorBO.Update(ds, useNewMethod:=True)
+
+        Assert.Equal("Мак красный", DeptorBO.UnPackDeptorList(ManagerBO.GetById(mine).Manager(0).deptor_info).List.Cast(Of DeptorInfo)().Single().Name)
+        Assert.Equal("untouched", ManagerBO.GetById(other).Manager(0).deptor_check_sum)
+
+        ' The first path seals every manager's list again.
+        ds = DeptorBO.GetById(id)
+        ds.Deptor(0).name = "Мак"
+        DeptorBO.Update(ds)
+        Assert.NotEqual("untouched", ManagerBO.GetById(other).Manager(0).deptor_check_sum)
+    End Sub
+
 End Class
