@@ -75,4 +75,30 @@ Public Class D15Tests
         Assert.True(Global.AMA.Filters.Core.UserFilter.Instance.FillStreamFromZippedBytes(stored.filter_data))
     End Sub
 
+    <Fact>
+    Public Sub ChangedRightsAddAndRemoveOnlyTheToggledProcedures()
+        DebtorJobsDb.Open()
+        Dim managerId = DebtorJobsDb.NewManager("Доступов")
+        Dim first = DebtorJobsDb.NewProcedure(managerId, DebtorJobsDb.NewDebtor(managerId, "Фиалка"), DBCommon.ManagerProcedureType.N)
+        Dim second = DebtorJobsDb.NewProcedure(managerId, DebtorJobsDb.NewDebtor(managerId, "Гвоздика"), DBCommon.ManagerProcedureType.KP)
+        Dim users As New UserDS
+        Dim user = UserBO.NewContactRow(users)
+        user.login = "dostup"
+        user.accesslevel = 1
+        user("manager_id") = managerId
+        users.User.Rows.Add(user)
+        Dim before = UserProcedureBO.GetAllProcedures()
+        before.UserProcedure.Single(Function(r) r.manproc_id = first).isassign = True
+        Dim userId = UserBO.CreateWithUserProcedures(users, before)
+
+        Dim after = CType(before.Copy(), UserProcedureDS)
+        after.UserProcedure.Single(Function(r) r.manproc_id = first).isassign = False
+        after.UserProcedure.Single(Function(r) r.manproc_id = second).isassign = True
+        UserProcedureBO.Update(before, after, userId)
+
+        Assert.False(UserProcedureBO.CheckUserProcedure(userId, first))
+        Assert.True(UserProcedureBO.CheckUserProcedure(userId, second))
+        Assert.Equal({second}, UserProcedureBO.AllProcedureByUser(userId).UserProcedure.Where(Function(r) r.isassign).Select(Function(r) r.manproc_id))
+    End Sub
+
 End Class
