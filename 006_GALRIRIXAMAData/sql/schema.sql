@@ -496,6 +496,15 @@ CREATE TABLE debtorbankcard (
   transfer_date timestamp
 );
 
+-- The debtor's family (spouses, dependents, heirs): one row per member, its data as JSON
+-- (read by DebtorFamilyDAO; member_type is FamilyMemberType).
+CREATE TABLE debtorfamily (
+  family_member_id uuid,
+  deptor_id uuid,
+  member_type smallint,
+  json text
+);
+
 CREATE TABLE deptor (
   a_address text,
   a_address2 text,
@@ -535,7 +544,7 @@ CREATE TABLE deptor (
   json text,
   kpp text,
   last_name text,
-  living_wage_account_group smallint,
+  living_wage_account_group smallint DEFAULT 1,
   living_wage_contact_id uuid,
   living_wage_requisites text,
   manager_firstname text,
@@ -567,7 +576,7 @@ CREATE TABLE deptor (
   sex boolean DEFAULT false,
   snils text,
   territoryfactor double precision,
-  transfer_living_wage_kind smallint,
+  transfer_living_wage_kind smallint DEFAULT 0,
   use_fact_region_for_living_wage boolean DEFAULT false,
   sync_id uuid
 );
@@ -1479,6 +1488,16 @@ CREATE TABLE worker (
   position varchar(255),
   snils varchar(14),
   worker_id uuid
+);
+
+-- Stored declensions of names (Manager/Deptor.declension_id), one row per case (padezh 1..6),
+-- read by AMA.NameDeclension's PersonDeclensionDAO.
+CREATE TABLE declension (
+  declension_id uuid,
+  padezh smallint,
+  lastname varchar(255),
+  firstname varchar(255),
+  middlename varchar(255)
 );
 
 -- The Creditor view (an Access saved query): every contact, with the display name
