@@ -1,6 +1,7 @@
 Imports System.Data
 Imports GALRIRIX.AMA.Data
 Imports GALRIRIX.AMA.Data.BO
+Imports GALRIRIX.AMA.Data.ItemListCreditorClaim.BO
 
 ''' <summary>D8: the bankruptcy estate and its valuation by asset groups.</summary>
 Public Class D8Tests
@@ -163,6 +164,23 @@ Public Class D8ItemListTests
         Assert.Equal(1, debts.CountInc)
         Assert.Equal(0.0, debts.UnitInc)                  ' receivables report no units
         Assert.Equal(2, DeptorDebtsBO.GetLastNumber(mp))
+    End Sub
+
+    <Fact>
+    Public Sub PledgedItemsAreLinkedToTheirClaims()
+        PD3Db.Open()
+        Dim mp = PD3Db.NewProcedure(DBCommon.ManagerProcedureType.KP)
+        AddItem(mp, 1, "Склад", DBCommon.SystemItemGroups.Buildings, 1000)
+        Dim item = ItemListBO.GetList(mp).ItemList(0).item_id
+        Dim bankClaim = Guid.NewGuid(), otherClaim = Guid.NewGuid()
+        ItemListCreditorClaimBO.CreateNewLinkBetweenClaimAndItem(bankClaim, item)
+        ItemListCreditorClaimBO.CreateNewLinkBetweenClaimAndItem(otherClaim, item)
+        Dim links = ItemListCreditorClaimBO.GetAllByManProcId(mp)
+        Assert.Equal(2, links.ItemListCreditorClaimTable.Rows.Count)
+
+        links.ItemListCreditorClaimTable.Rows.Cast(Of DataRow)().Single(Function(r) CType(r("claim_id"), Guid) = otherClaim).Delete()
+        ItemListCreditorClaimBO.Delete(links)
+        Assert.Equal(bankClaim, CType(ItemListCreditorClaimBO.GetAllByManProcId(mp).ItemListCreditorClaimTable.Rows(0)("claim_id"), Guid))
     End Sub
 
 End Class
