@@ -13,7 +13,7 @@ Friend Module PD3Db
     Friend Function NewProcedure(kind As DBCommon.ManagerProcedureType, Optional mailInMask As String = Nothing) As Guid
         Dim id = Guid.NewGuid()
         Using cmd = DB.g_Connection.CreateCommand()
-            cmd.CommandText = "INSERT INTO manager (manager_id, lastname, inn) VALUES (@id, 'Иванов', @inn); " &
+            cmd.CommandText = "INSERT INTO manager (manager_id, lastname, firstname, middlename, inn) VALUES (@id, 'Иванов', 'Иван', 'Иванович', @inn); " &
                 "INSERT INTO deptor (deptor_id, name, is_receive_living_wage, transfer_living_wage_kind, living_wage_account_group) VALUES (@id, 'ООО Ромашка', false, 0, 1); " &
                 "INSERT INTO managerprocedure (manproc_id, manager_id, deptor_id, procedure_id, procedure_start, procedure_finish, mask_mail_in) VALUES (@id, @id, @id, @proc, @start, @finish, @mask)"
             cmd.AddWithValue("@id", id)
