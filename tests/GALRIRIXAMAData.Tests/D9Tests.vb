@@ -154,4 +154,50 @@ Public Class D9Tests
         Assert.Equal(0, CommitmentBO.GetById(fine).Commitment.Count)
     End Sub
 
+    <Fact>
+    Public Sub OutcomePaidByTheDebtorRepaysItsClaimFromTheMainAccount()
+        PD3Db.Open()
+        Dim mp = PD3Db.NewProcedure(DBCommon.ManagerProcedureType.KP)
+        Dim bank = Guid.NewGuid(), group = Guid.NewGuid()
+        Using cmd = DB.g_Connection.CreateCommand()    ' the bank and the debtor's own-means group (setup)
+            cmd.CommandText = "INSERT INTO contact (contact_id, lastname) VALUES (@bank, 'ПАО Банк'); " &
+                "INSERT INTO account (account_id, manproc_id, account_name, account_group) VALUES (@a, @mp, 'Средства должника', @g)"
+            cmd.AddWithValue("@bank", bank)
+            cmd.AddWithValue("@a", group)
+            cmd.AddWithValue("@mp", mp)
+            cmd.AddWithValue("@g", CInt(AccountingGroupsEnum.SelfMeans))
+            cmd.ExecuteNonQuery()
+        End Using
+        Dim bo As New EfirOutcomesBO
+        ' Without a main account of the debtor nothing is booked.
+        Assert.Throws(Of Exception)(Sub() bo.AddOutcomesOnEfirMessages(mp, True, Guid.Empty, False))
+        Dim main = AddAccount(mp, bank, "40702810000000000009", CInt(DeptorAccountTypeEnum.Main), True)
+
+        Dim n = CStr(800000000 + (mp.GetHashCode() And &HFFFFFF))
+        EfirMessagesBO.AddMessage(mp, New GALRIRIX.AMA.Domain.Efrsb.FedresursMessageRecord With {
+            .MessageNumber = n, .MessageType = "Meeting", .Revision = 1, .PublishDate = New Date(2024, 5, 2), .Body = "<MessageData/>"})
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ru-RU")
+        Try
+            bo.AddOutcomesOnEfirMessages(mp, True, Guid.Empty, False)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+        ' The outcome is paid from the debtor's main account, and its current claim is repaid in full.
+        Using cmd = DB.g_Connection.CreateCommand()
+            cmd.CommandText = "SELECT t.account_id, t.deptor_account_id, t.outcome_is_confirmed, h.sum_rest, h.sum_paid = -t.amount " &
+                "FROM accounttransaction t JOIN creditorclaimhistory h ON h.claim_id = t.cur_claim_id WHERE t.fedresurs_message_num = @n"
+            cmd.AddWithValue("@n", CLng(n))
+            Using r = cmd.ExecuteReader()
+                Assert.True(r.Read())
+                Assert.Equal(group, r.GetGuid(0))
+                Assert.Equal(main, r.GetGuid(1))
+                Assert.False(r.GetBoolean(2))
+                Assert.Equal(0D, r.GetDecimal(3))
+                Assert.True(r.GetBoolean(4))
+                Assert.False(r.Read())
+            End Using
+        End Using
+    End Sub
+
 End Class
