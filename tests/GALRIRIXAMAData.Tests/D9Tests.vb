@@ -185,7 +185,7 @@ Public Class D9Tests
         End Try
         ' The outcome is paid from the debtor's main account, and its current claim is repaid in full.
         Using cmd = DB.g_Connection.CreateCommand()
-            cmd.CommandText = "SELECT t.account_id, t.deptor_account_id, t.outcome_is_confirmed, h.sum_rest, h.sum_paid = -t.amount " &
+            cmd.CommandText = "SELECT t.account_id, t.deptor_account_id, t.outcome_is_confirmed, h.sum_rest, h.sum_paid = -t.amount, -t.amount " &
                 "FROM accounttransaction t JOIN creditorclaimhistory h ON h.claim_id = t.cur_claim_id WHERE t.fedresurs_message_num = @n"
             cmd.AddWithValue("@n", CLng(n))
             Using r = cmd.ExecuteReader()
@@ -195,6 +195,8 @@ Public Class D9Tests
                 Assert.False(r.GetBoolean(2))
                 Assert.Equal(0D, r.GetDecimal(3))
                 Assert.True(r.GetBoolean(4))
+                ' A company debtor pays the company tariff in force on the publish date.
+                Assert.Equal(CDec(GALRIRIX.AMA.Common.Settings.EfirOutcome2024), r.GetDecimal(5))
                 Assert.False(r.Read())
             End Using
         End Using
