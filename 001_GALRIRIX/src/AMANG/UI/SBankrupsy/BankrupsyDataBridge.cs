@@ -73,7 +73,7 @@ namespace GALRIRIX.AMANG.UI.SBankrupsy
                 _reportContent = ss.Serialize(generatedJsonDict);
             }
             ReportContent = _reportContent;
-
+            
             return _reportContent;
         }
 

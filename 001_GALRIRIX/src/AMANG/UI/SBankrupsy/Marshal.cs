@@ -1,10 +1,11 @@
 namespace GALRIRIX.AMANG.UI.SBankrupsy
 {
     /// <summary>
-    /// The document writer's Marshal.ReleaseComObject: releases a COM wrapper and leaves alone a Word object that is no COM
-    /// object (Mono runs without COM, with the managed Word stand-in, where the real call throws).
+    /// The document writers' Marshal.ReleaseComObject (001's and 002's): releases a COM wrapper and leaves alone a
+    /// Word object that is no COM object (Mono runs without COM, with the managed Word stand-in, where the real call
+    /// throws).
     /// </summary>
-    internal static class Marshal
+    public static class Marshal
     {
         public static int ReleaseComObject(object o)
         {

@@ -2,6 +2,7 @@ using GALRIRIX.BLL;
 using System;
 using System.IO;
 using Word = Microsoft.Office.Interop.Word;
+using Marshal = GALRIRIX.AMANG.UI.SBankrupsy.Marshal;
 
 namespace Interop.Services.Deals.ReportGenerator
 {

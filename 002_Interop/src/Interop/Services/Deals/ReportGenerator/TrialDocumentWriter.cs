@@ -1,6 +1,7 @@
 using System;
 using System.Linq;
 using Word = Microsoft.Office.Interop.Word;
+using Marshal = GALRIRIX.AMANG.UI.SBankrupsy.Marshal;
 using System.IO;
 using System.Runtime.InteropServices;
 using GALRIRIX.BLL;
