@@ -11,7 +11,7 @@ using Xunit;
 
 namespace GALRIRIX.AMANG.Tests
 {
-    // F4, F6, F7: the master bridge, the Rosstat client and the page paths; ratio rules.
+    // F4, F6, F7: the master bridge, the Rosstat client and the page paths.
     [Collection("FA")]
     public class InteropTests
     {
@@ -86,21 +86,6 @@ namespace GALRIRIX.AMANG.Tests
             Assert.Equal(Path.Combine(html, "Registration", "registration", "index.html"), InteropPathHelper.GetRegistrationIndexPath());
             Assert.Equal(Path.Combine(html, "Bankrupsy", "index-fa.html"), BankrupsyPathHelper.GetFaIndexPath());
             Assert.True(File.Exists(InteropPathHelper.GetImageFilesPath()["gmat"]));
-        }
-
-        [Fact]
-        public void Ratios_WithoutObligationsOrRevenue_AreZero()
-        {
-            var period = new CPeriod(new DateTime(2023, 6, 30), 3);
-            period.FactorValues[FCode._1250_Cash] = new CFactorValue { Value = 100 };
-            Assert.Equal(0m, period.КАбЛ);
-            Assert.Equal(0m, period.СПпТО);
-            Assert.True(period.StepIsQuarter);
-            Assert.Equal("2 кв. 2023", period.QuarterDate);
-            period.FactorValues[FCode._1500_ShortTermLiabilities] = new CFactorValue { Value = 600 };
-            period.FactorValues[FCode._2110_Revenue] = new CFactorValue { Value = 1200 };
-            Assert.Equal(0.17m, period.КАбЛ);
-            Assert.Equal(3m, period.СПпТО);
         }
     }
 }

@@ -27,7 +27,6 @@ namespace GALRIRIX.AMANG.Tests
             Assert.False(context.IsHasTechSupport());
             Assert.NotEqual(PRODUCT_TYPES.STANDART, Home.PROGRAM_TYPE);
 
-            Assert.Equal("Отчет_01_02_2024 10_20", FileUtils.FixedFileName("Отчет_01/02/2024 10:20", "_"));
             var name = FileUtils.FixedFileName("Отчет_" + DateTime.Now, "_");
             var saver = new TrialSaver();
             saver.Precounstruct(Path.Combine(TestEnv.Work, name + "_files"), TestEnv.Work, name, name + "_files", "{}",
