@@ -15,7 +15,7 @@ using ReportContext = Interop.Services.ReportScriptingContext.ReportScriptingCon
 
 // Does the report page's part: sets up a financial analysis from the database, then calls the
 // bridges the way the page's script does, printing what comes back.
-// Run: bash examples/FinAnalysis/setup-db.sh, then mono examples/FinAnalysis/bin/Debug/FinAnalysis.exe
+// Run: as the README says (setup-db.sh, then the build and mono command there).
 static class Program
 {
     static int Main()
