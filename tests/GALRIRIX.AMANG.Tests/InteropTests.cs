@@ -1,10 +1,8 @@
 using System;
 using System.Collections.Generic;
 using System.IO;
-using System.Linq;
 using System.Web.Script.Serialization;
 using GALRIRIX.AMANG.UI.SBankrupsy;
-using GALRIRIX.BLL;
 using Interop.Services;
 using Interopt.Services.Master;
 using Xunit;

@@ -1,7 +1,6 @@
 using System;
 using System.Collections.Generic;
 using System.IO;
-using System.Linq;
 using GALRIRIX.BLL;
 using GALRIRIX.FA.Interop.Services.ReportGenerator;
 using GALRIRIX.FA.Interop.Services.ReportGenerator.Models;
