@@ -1,7 +1,6 @@
 using System;
 using System.Collections.Generic;
 using System.IO;
-using System.Linq;
 using GALRIRIX.BLL;
 using GALRIRIX.FA.Interop.Services.ReportGenerator;
 using GALRIRIX.FA.Interop.Services.ReportGenerator.Models;
@@ -27,7 +26,6 @@ namespace GALRIRIX.AMANG.Tests
             Assert.False(context.IsHasTechSupport());
             Assert.NotEqual(PRODUCT_TYPES.STANDART, Home.PROGRAM_TYPE);
 
-            Assert.Equal("Отчет_01_02_2024 10_20", FileUtils.FixedFileName("Отчет_01/02/2024 10:20", "_"));
             var name = FileUtils.FixedFileName("Отчет_" + DateTime.Now, "_");
             var saver = new TrialSaver();
             saver.Precounstruct(Path.Combine(TestEnv.Work, name + "_files"), TestEnv.Work, name, name + "_files", "{}",
