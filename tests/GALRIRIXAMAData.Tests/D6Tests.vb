@@ -118,6 +118,10 @@ Public Class D6Tests
         MailOutBO.Create(outDs)
 
         Dim mails = MailInBO.GetByManProcId(mp)
+        ' Lists sort by the running number read back through the mask.
+        Dim mailTable As DataTable = mails.MailIn
+        Call New MailNumberMaskHelper().DoConvertMailNumberToLong(mailTable, mp)
+        Assert.Equal({7L, 8L}, mails.MailIn.Select(Function(r) CLng(r("_mail_no"))).OrderBy(Function(x) x).ToArray())
         MailInBO.SetReplyForMailIn(mp, mails)
         Assert.Equal("№ 15 от " & New Date(2024, 2, 5).ToShortDateString(), mails.MailIn.FindBymail_id(first)._reply)
 
