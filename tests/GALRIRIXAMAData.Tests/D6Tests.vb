@@ -3,8 +3,9 @@ Imports GALRIRIX.AMA.Data
 Imports GALRIRIX.AMA.Data.BO
 Imports GALRIRIX.AMA.Data.BO.Mail
 
-''' <summary>Opens the data layer's shared connection from the settings, as the program does.</summary>
+''' <summary>Setup shared by the D6-D10 tests.</summary>
 Friend Module PD3Db
+    ''' <summary>Opens the data layer's shared connection from the settings, as the program does.</summary>
     Friend Sub Open()
         Assert.True(DB.OpenDatabaseConnectionBySettingsConfig(False))
     End Sub
@@ -28,7 +29,7 @@ Friend Module PD3Db
     End Function
 End Module
 
-''' <summary>D6: the mail registry (other documents, orders, postal registries).</summary>
+''' <summary>D6: the mail registry (incoming, outgoing, other documents, orders, agreements, postal registries).</summary>
 Public Class D6Tests
 
     Private Shared Function AddOther(manproc As Guid, number As String, type As DBCommon.MailTypeEnum) As Guid
