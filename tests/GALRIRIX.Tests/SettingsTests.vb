@@ -4,6 +4,7 @@ Public Class SettingsTests
     <Fact>
     Public Sub C1_settings_load_and_save_through_the_registry()
         Dim s As Settings = Settings.Instance
+        Dim kept As String() = {s.AProxyServer, s.AProxyPassword}   ' the user's own, saved back at the end
         s.AProxyServer = "proxy.test"
         s.AProxyPassword = "секрет"
         s.Save()
@@ -14,6 +15,9 @@ Public Class SettingsTests
         s.AProxyPassword = ""
         s.RestoreSettings()
         Assert.Equal("секрет", s.AProxyPassword)
+        s.AProxyServer = kept(0)
+        s.AProxyPassword = kept(1)
+        s.Save()
     End Sub
 
     <Fact>

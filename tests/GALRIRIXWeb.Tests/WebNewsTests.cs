@@ -85,6 +85,7 @@ public class WebNewsTests : IDisposable
     [Fact] // W3: the last number is kept (registry) and sent back through the request arguments
     public void W3_LastNumberAndArguments()
     {
+        int kept = WebNews.LastMessageNumber;   // the user's own number, given back at the end
         WebNews.Init(new WebNewsInfo(_server.Url, "get_news", "all_news", Args("0")));
         int last = 0;
         WebNews.Instance.CheckWebNews(false, "", "", "", ref last);
@@ -92,5 +93,6 @@ public class WebNewsTests : IDisposable
         WebNews.Instance.UpdateArgumentValue("last_message_num", WebNews.LastMessageNumber.ToString());
         Assert.Empty(WebNews.Instance.CheckWebNews(false, "", "", "", ref last));
         Assert.Equal(3, WebNews.LastMessageNumber);
+        WebNews.LastMessageNumber = kept;
     }
 }
