@@ -38,9 +38,9 @@ Public Class ServiceTests
         Settings.Instance.ALinkAnalytics = StartAnalytics("{""account"": {""email"": ""m@a.ru"", ""id"": ""1""}, ""requests"": [{""code"": ""7"", ""type"": ""egrul"", ""inn"": ""7707083893"", ""ogrn"": ""1027700132195"", ""email"": ""m@a.ru"", ""result"": ""<html><body>ООО Ромашка, 117997, г. Москва</body></html>""}]}", server)
         Try
             Dim folder As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
-            ' The saved page then goes to the desktop's browser; where none opens it, the error says so.
-            Dim openError As Exception = Record.Exception(Sub() Assert.True(ExtractFromEGRUL.GenerateExtract("7707083893", "", folder, "ООО ""Ромашка""")))
-            If openError IsNot Nothing Then Assert.Equal("Ошибка при открытии выписки в браузере", openError.Message)
+            ' The saved page then goes to the desktop's browser: here the shell stand-in.
+            Environment.SetEnvironmentVariable("PATH", Path.Combine(Root, "stubs/shell") & ":" & Environment.GetEnvironmentVariable("PATH"))
+            Assert.True(ExtractFromEGRUL.GenerateExtract("7707083893", "", folder, "ООО ""Ромашка"""))
             Dim saved As String = Directory.GetFiles(Path.Combine(folder, "Выписки из ЕГРЮЛ")).Single()
             Assert.StartsWith("001_Выписка из ЕГРЮЛ ООО _Ромашка_", Path.GetFileName(saved))
             Assert.Contains("117997, г. Москва", IO.File.ReadAllText(saved))

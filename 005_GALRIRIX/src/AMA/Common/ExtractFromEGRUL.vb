@@ -126,7 +126,7 @@ Public Class ExtractFromEGRUL
     Private Shared Sub OpenExtractFromEGRUL(ByVal fileName As String)
         Try
             ' An exception here comes after the file is saved, so the extract stays in the folder.
-            Process.Start(fileName)
+            WinAPIWrapper.ShellExecute(fileName)
         Catch ex As Exception
             Throw New Exception("Ошибка при открытии выписки в браузере", ex)
         End Try
