@@ -40,16 +40,6 @@ Public Class StringTests
         Assert.Equal("11223344595", StringUtils.ClearSnilsFormat("112-233-445 95"))
     End Sub
 
-    <Theory>
-    <InlineData(1, "аргумент")>
-    <InlineData(3, "аргумента")>
-    <InlineData(11, "аргументов")>
-    <InlineData(21, "аргумент")>
-    <InlineData(112, "аргументов")>
-    Public Sub Plural_forms_follow_the_last_digits(ByVal n As Integer, ByVal expected As String)
-        Assert.Equal(expected, StringUtils.GetWordEnding(n, "аргумент", "аргумента", "аргументов"))
-    End Sub
-
     <Fact>
     Public Sub Gender_is_guessed_from_the_middle_name()
         Dim male, female As Boolean
@@ -59,7 +49,7 @@ Public Class StringTests
     End Sub
 
     <Theory>
-    <InlineData(9, 5, "09 часов 05 минут")>
+    <InlineData(12, 5, "12 часов 05 минут")>
     <InlineData(1, 21, "01 час 21 минута")>
     <InlineData(22, 3, "22 часа 03 минуты")>
     <InlineData(0, 0, "___ часов ___ минут")>

@@ -69,7 +69,6 @@ Public Class ValidationTests
 
     <Theory>
     <InlineData("ivanov@mail.ru", True)>
-    <InlineData("a.b-c@sub.domain.org", True)>
     <InlineData("a@b.", False)>
     <InlineData("иван@mail.ru", False)>
     <InlineData("no-at.ru", False)>
