@@ -373,6 +373,7 @@ CREATE TABLE creditorclaim (
   include boolean DEFAULT false,
   is_archive boolean DEFAULT false,
   is_denied boolean DEFAULT false,
+  is_moved boolean DEFAULT false,
   is_mortgaged_property boolean DEFAULT false,
   man_proc_team_id uuid,
   next_id uuid,
@@ -495,6 +496,15 @@ CREATE TABLE debtorbankcard (
   transfer_date timestamp
 );
 
+-- The debtor's family (spouses, dependents, heirs): one row per member, its data as JSON
+-- (read by DebtorFamilyDAO; member_type is FamilyMemberType).
+CREATE TABLE debtorfamily (
+  family_member_id uuid,
+  deptor_id uuid,
+  member_type smallint,
+  json text
+);
+
 CREATE TABLE deptor (
   a_address text,
   a_address2 text,
@@ -534,7 +544,7 @@ CREATE TABLE deptor (
   json text,
   kpp text,
   last_name text,
-  living_wage_account_group smallint,
+  living_wage_account_group smallint DEFAULT 1,
   living_wage_contact_id uuid,
   living_wage_requisites text,
   manager_firstname text,
@@ -566,7 +576,7 @@ CREATE TABLE deptor (
   sex boolean DEFAULT false,
   snils text,
   territoryfactor double precision,
-  transfer_living_wage_kind smallint,
+  transfer_living_wage_kind smallint DEFAULT 0,
   use_fact_region_for_living_wage boolean DEFAULT false,
   sync_id uuid
 );
@@ -1405,8 +1415,19 @@ CREATE TABLE prosecutionviolation (
 );
 
 CREATE TABLE report (
+  report_id serial,
   manproc_id uuid,
+  period_start_date timestamp,
   period_end_date timestamp,
+  report_date timestamp,
+  status varchar(20),
+  stored_date timestamp,
+  ready_date timestamp,
+  approve_date timestamp,
+  sent_date timestamp,
+  file_name text,
+  attachments text,
+  is_added_in_background_task boolean DEFAULT false,
   user_id uuid
 );
 
@@ -1467,6 +1488,16 @@ CREATE TABLE worker (
   position varchar(255),
   snils varchar(14),
   worker_id uuid
+);
+
+-- Stored declensions of names (Manager/Deptor.declension_id), one row per case (padezh 1..6),
+-- read by AMA.NameDeclension's PersonDeclensionDAO.
+CREATE TABLE declension (
+  declension_id uuid,
+  padezh smallint,
+  lastname varchar(255),
+  firstname varchar(255),
+  middlename varchar(255)
 );
 
 -- The Creditor view (an Access saved query): every contact, with the display name
@@ -1559,13 +1590,13 @@ INSERT INTO documentgroup (documentgroup_id, name, visible) VALUES
   (pg_temp.sys_id(15), 'Участники строительства', true),
   (pg_temp.sys_id(17), 'Комитет кредиторов', true);
 
--- Letterhead layouts (HeaderBO, Header.document_id joins Document): DBCommon.HeaderDocumentId
--- WithoutHeader 1, HeaderId1 2 ... HeaderId6 7.
-INSERT INTO document (document_id, name, custom) VALUES
-  (pg_temp.sys_id(1), 'Без заголовка', false),
-  (pg_temp.sys_id(2), 'Заголовок 1', false),
-  (pg_temp.sys_id(3), 'Заголовок 2', false),
-  (pg_temp.sys_id(4), 'Заголовок 3', false),
-  (pg_temp.sys_id(5), 'Заголовок 4', false),
-  (pg_temp.sys_id(6), 'Заголовок 5', false),
-  (pg_temp.sys_id(7), 'Заголовок 6', false);
+-- Letterhead layouts, documents of type 0 (DocumentDAO.SelectHeadersCommand, HeaderBO):
+-- DBCommon.HeaderDocumentId WithoutHeader 1, HeaderId1 2 ... HeaderId6 7.
+INSERT INTO document (document_id, name, type, custom) VALUES
+  (pg_temp.sys_id(1), 'Без заголовка', 0, false),
+  (pg_temp.sys_id(2), 'Заголовок 1', 0, false),
+  (pg_temp.sys_id(3), 'Заголовок 2', 0, false),
+  (pg_temp.sys_id(4), 'Заголовок 3', 0, false),
+  (pg_temp.sys_id(5), 'Заголовок 4', 0, false),
+  (pg_temp.sys_id(6), 'Заголовок 5', 0, false),
+  (pg_temp.sys_id(7), 'Заголовок 6', 0, false);

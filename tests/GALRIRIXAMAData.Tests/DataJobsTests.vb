@@ -1,0 +1,102 @@
+Imports GALRIRIX.AMA.Data
+Imports GALRIRIX.AMA.Data.BO
+
+' D15 (users, system values), and rules the seed rows and mended commands rest on (D6, D8, D11, D14), through
+' 006's own classes against the PostgreSQL that tests/run loads (006_GALRIRIXAMAData/sql/setup-db.sh),
+' opened from the settings file that script puts in place.
+Public Class DataJobsTests
+
+    Public Sub New()
+        Assert.True(DB.OpenDatabaseConnectionBySettingsConfig(False), "no connection to the database named in the settings")
+    End Sub
+
+    <Fact>
+    Public Sub D15_UserLogsInWithTheStoredPasswordAndSystemValuesAreKept()
+        Dim ds As New UserDS
+        Dim row = UserBO.NewContactRow(ds)
+        row.login = "u" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        row("password") = "secret"
+        row("fullname") = "Тестовый пользователь"
+        row("manager_id") = Guid.NewGuid()
+        row.accesslevel = 1
+        ds.User.Rows.Add(row)
+        UserBO.Create(ds)
+
+        Assert.True(UserBO.IsValidLoginPassword(row.login, "secret"))
+        Assert.False(UserBO.IsValidLoginPassword(row.login, "other"))
+
+        SystemBO.SetSystemTableValue("TESTKEY", "1")
+        SystemBO.SetSystemTableValue("TESTKEY", "2")
+        Assert.Equal("2", SystemBO.GetSystemTableValue("TESTKEY"))
+    End Sub
+
+    <Fact>
+    Public Sub D8_GroupTreeLeavesOutTheAllPropertyRowAndIndentsACaseSubgroup()
+        Dim manprocId = Guid.NewGuid()
+        Dim ds As New ItemGroupDS
+        Dim sub1 = ItemGroupBO.NewItemGroupRow(ds)
+        sub1.name = "Склады"
+        sub1.iscustom = True
+        sub1("manproc_id") = manprocId
+        sub1.parent_group_id = DBCommon.GetGuid(DBCommon.SystemItemGroups.Buildings)
+        sub1.kind = DBCommon.AssetsType.Extrafloating
+        ds.ItemGroup.Rows.Add(sub1)
+        ItemGroupBO.Create(ds)
+
+        Dim tree = ItemGroupBO.GetGroupTree(manprocId).ItemGroup.Cast(Of ItemGroupDS.ItemGroupRow)().OrderBy(Function(g) g.report_order_by).ToList()
+        Assert.DoesNotContain(tree, Function(g) g.group_id = DBCommon.GroupIDShowAll)
+        Dim buildings = tree.FindIndex(Function(g) g.group_id = DBCommon.GetGuid(DBCommon.SystemItemGroups.Buildings))
+        Assert.True(buildings >= 0)
+        Assert.Equal("    Склады", tree(buildings + 1).name)
+    End Sub
+
+    <Fact>
+    Public Sub D11_ArchivedDocumentIsRenamedOnPostgreSQL()
+        Dim manprocId = Guid.NewGuid()
+        Dim id = DocumentArchiveBO.Insert(manprocId, Guid.NewGuid(), DBCommon.GetGuid(DBCommon.HeaderDocumentId.HeaderId1),
+                                          Date.Now, Date.Now, "Запрос.rtf", 1, New Byte() {1, 2, 3}, New Byte() {}, False)
+        DocumentArchiveBO.Rename(id, "Ответ.rtf")
+        Dim row = DocumentArchiveBO.GetByID(id).DocumentArchive(0)
+        Assert.Equal("Ответ.rtf", row("document_name"))
+        Assert.Equal(manprocId, row("manproc_id"))
+    End Sub
+
+    <Fact>
+    Public Sub D6_AgreementKeepsItsProcedureNumberAndDate()
+        Dim manprocId = Guid.NewGuid()
+        Dim ds As New MailAgreementDS
+        Dim row = GALRIRIX.AMA.Data.BO.Mail.MailAgreementBO.NewMailAgreementRow(ds)
+        row("manproc_id") = manprocId
+        row("mail_number") = "12"
+        row("document_name") = "Соглашение о порядке расчётов"
+        row("send_date") = New Date(2024, 5, 6)
+        row("summ") = 1000.0
+        ds.MailAgreement.Rows.Add(row)
+        Dim id = GALRIRIX.AMA.Data.BO.Mail.MailAgreementBO.Create(ds)
+
+        Dim got = GALRIRIX.AMA.Data.BO.Mail.MailAgreementBO.GetById(id).MailAgreement(0)
+        Assert.Equal(manprocId, got("manproc_id"))
+        Assert.Equal("12", got("mail_number"))
+        Assert.Equal(New Date(2024, 5, 6), got("send_date"))
+    End Sub
+
+    <Fact>
+    Public Sub D14_ActiveAnalysisGivesItsLatestBalanceOnPostgreSQL()
+        Dim manprocId = Guid.NewGuid()
+        Dim ds As New FinanalizDS
+        Dim row = BO.FA.FinanalizBO.NewFinanalizRow(ds)
+        row.manproc_id = manprocId
+        row("name") = "Финанализ"
+        row("date_created") = Date.Now
+        row("step") = 12
+        row("active") = True
+        row.author = Guid.NewGuid()
+        ds.Finanaliz.AddFinanalizRow(row)
+        Dim id = BO.FA.FinanalizBO.Create(ds, New ArrayList({#1/1/2021#, #1/1/2022#}))
+
+        Dim active = BO.FA.FinanalizDataBO.GetActive(manprocId).FinanalizDataNb
+        Assert.Equal(1, active.Count)
+        Assert.Equal(id, active(0).finanaliz_id)
+        Assert.Equal(#1/1/2022#, active(0).date_pick)
+    End Sub
+End Class
