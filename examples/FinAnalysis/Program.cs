@@ -15,14 +15,15 @@ using ReportContext = Interop.Services.ReportScriptingContext.ReportScriptingCon
 
 // Does the report page's part: sets up a financial analysis from the database, then calls the
 // bridges the way the page's script does, printing what comes back.
-// Run: bash examples/FinAnalysis/setup-db.sh, then mono examples/FinAnalysis/bin/Debug/FinAnalysis.exe
+// Run: as the README says (setup-db.sh, then the build and mono command there).
 static class Program
 {
     static int Main()
     {
         var root = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../.."));
         var server = Process.Start(new ProcessStartInfo("python3", $"\"{Path.Combine(root, "stubs/fa_servers.py")}\" 18765 {Process.GetCurrentProcess().Id}") { UseShellExecute = false });
-        Thread.Sleep(800);
+        for (var i = 0; i < 100; i++, Thread.Sleep(100))
+            try { using (new System.Net.Sockets.TcpClient("127.0.0.1", 18765)) break; } catch (System.Net.Sockets.SocketException) { }
         try
         {
             // host setup: %Public% as Windows sets it (storage folders), and the page assets (two chart

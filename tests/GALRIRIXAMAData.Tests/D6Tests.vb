@@ -3,14 +3,33 @@ Imports GALRIRIX.AMA.Data
 Imports GALRIRIX.AMA.Data.BO
 Imports GALRIRIX.AMA.Data.BO.Mail
 
-''' <summary>Opens the data layer's shared connection from the settings, as the program does.</summary>
+''' <summary>Setup shared by the D6-D10 tests.</summary>
 Friend Module PD3Db
+    ''' <summary>Opens the data layer's shared connection from the settings, as the program does.</summary>
     Friend Sub Open()
         Assert.True(DB.OpenDatabaseConnectionBySettingsConfig(False))
     End Sub
+
+    ''' <summary>A procedure row of the given kind (setup data only), with the manager and debtor rows its reads join.</summary>
+    Friend Function NewProcedure(kind As DBCommon.ManagerProcedureType, Optional mailInMask As String = Nothing) As Guid
+        Dim id = Guid.NewGuid()
+        Using cmd = DB.g_Connection.CreateCommand()
+            cmd.CommandText = "INSERT INTO manager (manager_id, lastname, firstname, middlename, inn) VALUES (@id, 'Иванов', 'Иван', 'Иванович', @inn); " &
+                "INSERT INTO deptor (deptor_id, name, is_receive_living_wage, transfer_living_wage_kind, living_wage_account_group) VALUES (@id, 'ООО Ромашка', false, 0, 1); " &
+                "INSERT INTO managerprocedure (manproc_id, manager_id, deptor_id, procedure_id, procedure_start, procedure_finish, mask_mail_in) VALUES (@id, @id, @id, @proc, @start, @finish, @mask)"
+            cmd.AddWithValue("@id", id)
+            cmd.AddWithValue("@inn", "77" & (id.GetHashCode() And &H7FFFFFFF).ToString("D10"))
+            cmd.AddWithValue("@proc", DBCommon.GetGuid(kind))
+            cmd.AddWithValue("@start", New Date(2024, 1, 10))
+            cmd.AddWithValue("@finish", New Date(2024, 7, 10))
+            cmd.AddWithValue("@mask", If(mailInMask, CObj(DBNull.Value)))
+            cmd.ExecuteNonQuery()
+        End Using
+        Return id
+    End Function
 End Module
 
-''' <summary>D6: the mail registry (other documents, orders, postal registries).</summary>
+''' <summary>D6: the mail registry (incoming, outgoing, other documents, orders, agreements, postal registries).</summary>
 Public Class D6Tests
 
     Private Shared Function AddOther(manproc As Guid, number As String, type As DBCommon.MailTypeEnum) As Guid
@@ -33,10 +52,21 @@ Public Class D6Tests
         AddOther(mp, "9", DBCommon.MailTypeEnum.Other)
         Dim id12 = AddOther(mp, "12", DBCommon.MailTypeEnum.Other)
         AddOther(mp, "А-3", DBCommon.MailTypeEnum.Other)
-        AddOther(mp, "40", DBCommon.MailTypeEnum.Order)
+        Dim order As New MailOrderDS
+        Dim o = MailOrderBO.NewMailOrderRow(order)
+        o("manproc_id") = mp : o("mail_number") = "40" : o("document_type") = CLng(DBCommon.MailTypeEnum.Order)
+        order.MailOrder.Rows.Add(o)
+        MailOrderBO.Create(order)
+        Dim agreement As New MailAgreementDS
+        Dim a = MailAgreementBO.NewMailAgreementRow(agreement)
+        a("manproc_id") = mp : a("mail_number") = "7" : a("document_name") = "Договор хранения"
+        agreement.MailAgreement.Rows.Add(a)
+        MailAgreementBO.Create(agreement)
 
         Assert.Equal(13L, MailOtherBO.GetNextMailNumber(mp))
         Assert.Equal(41L, MailOrderBO.GetNextMailNumber(mp))
+        Assert.Equal(8L, MailAgreementBO.GetNextMailNumber(mp))
+        Assert.Equal("Договор хранения", MailAgreementBO.GetFiltered(mp).MailAgreement.Single()("document_name"))
         Assert.Equal(3, MailOtherBO.GetFiltered(mp).MailOther.Count)
         Assert.Equal(1, MailOrderBO.GetFiltered(mp).MailOrder.Count)
         Assert.Equal("12", MailOtherBO.GetById(id12).MailOther(0)("mail_number"))
@@ -45,6 +75,105 @@ Public Class D6Tests
         MailOtherBO.Delete(id12)
         Assert.Equal(2, MailOtherBO.GetFiltered(mp).MailOther.Count)
     End Sub
+
+    Private Class Year2024
+        Implements GALRIRIX.AMA.Common.ITimeProvider
+        Public ReadOnly Property Now As Date Implements GALRIRIX.AMA.Common.ITimeProvider.Now
+            Get
+                Return New Date(2024, 5, 6)
+            End Get
+        End Property
+    End Class
+
+    Private Shared Function AddMailIn(mp As Guid, number As String, received As Date) As Guid
+        Dim ds As New MailDS
+        Dim row = MailInBO.NewMailInRow(ds)
+        row.manproc_id = mp
+        row.mail_number = number
+        row.sender = "ФНС России"
+        row.receipt_date = received
+        ds.MailIn.AddMailInRow(row)
+        Return MailInBO.Create(ds)
+    End Function
+
+    <Fact>
+    Public Sub IncomingLettersAreNumberedByTheMaskAndGetTheirReplies()
+        PD3Db.Open()
+        Dim mp = PD3Db.NewProcedure(DBCommon.ManagerProcedureType.KP, "ВХ-%ng%/%ny%-%y%")
+        Dim time As New Year2024
+        Assert.Equal("ВХ-1/1-24", MailInBO.GetNextMailInNumber(mp, time))
+        AddMailIn(mp, "ВХ-7/2-23", New Date(2023, 12, 20))
+        Dim first = AddMailIn(mp, MailInBO.GetNextMailInNumber(mp, time), New Date(2024, 2, 1))
+        Assert.Equal("ВХ-8/1-24", NumberOf(mp, first))
+        Assert.Equal("ВХ-9/2-24", MailInBO.GetNextMailInNumber(mp, time))
+
+        ' An outgoing letter answers the first one.
+        Dim outDs As New MailOutDS
+        Dim answer = outDs.MailOut.NewMailOutRow()
+        answer.mail_id = Guid.NewGuid()
+        answer.manproc_id = mp
+        answer.mail_number = "15"
+        answer.reply_id = first
+        answer.send_date = New Date(2024, 2, 5)
+        outDs.MailOut.AddMailOutRow(answer)
+        MailOutBO.Create(outDs)
+
+        Dim mails = MailInBO.GetByManProcId(mp)
+        ' Lists sort by the running number read back through the mask.
+        Dim mailTable As DataTable = mails.MailIn
+        Call New MailNumberMaskHelper().DoConvertMailNumberToLong(mailTable, mp)
+        Assert.Equal({7L, 8L}, mails.MailIn.Select(Function(r) CLng(r("_mail_no"))).OrderBy(Function(x) x).ToArray())
+        MailInBO.SetReplyForMailIn(mp, mails)
+        Assert.Equal("№ 15 от " & New Date(2024, 2, 5).ToShortDateString(), mails.MailIn.FindBymail_id(first)._reply)
+
+        MailInBO.Delete(first)
+        Assert.Single(MailInBO.GetByManProcId(mp).MailIn)
+    End Sub
+
+    Private Shared Function AddMailOut(mp As Guid, number As String, Optional parent As Guid = Nothing, Optional isList As Boolean = False) As Guid
+        Dim ds As New MailOutDS
+        Dim row = ds.MailOut.NewMailOutRow()
+        row.mail_id = Guid.NewGuid()
+        row.manproc_id = mp
+        row.mail_number = number
+        row.send_date = New Date(2024, 3, 4)
+        If parent <> Guid.Empty Then row.parent_id = parent
+        ds.MailOut.AddMailOutRow(row)
+        Dim id = MailOutBO.Create(ds)
+        If isList Then                                   ' a letter becomes a mailing list on edit
+            Dim stored = MailOutBO.GetById(id)
+            stored.MailOut(0).is_list = True
+            MailOutBO.Update(stored)
+        End If
+        Return id
+    End Function
+
+    <Fact>
+    Public Sub OutgoingLettersAreNumberedPutIntoARegistryAndDetachedWithIt()
+        PD3Db.Open()
+        Dim mp = PD3Db.NewProcedure(DBCommon.ManagerProcedureType.KP)
+        Assert.Equal("1", MailOutBO.GetNextMailNumber(mp))
+        Dim list = AddMailOut(mp, "50", isList:=True)       ' a mailing list does not take a number
+        Dim a = AddMailOut(mp, "9", list)
+        Dim b = AddMailOut(mp, "12", list)
+        Assert.Equal("13", MailOutBO.GetNextMailNumber(mp))
+
+        Dim lists = MailOutBO.GetById(list)
+        MailOutBO.FillRegistyMailCount(lists)
+        Assert.Equal(2, lists.MailOut(0).mailcount)
+
+        Dim reg = AddRegistry(mp, "1")
+        MailOutBO.AddMailOutMailRegistry(reg, a)
+        MailOutBO.AddMailOutMailRegistry(reg, b)
+        Assert.Equal(2, MailOutBO.GetMailByMailRegistryID(mp, reg).MailOut.Count)
+        MailRegistryBO.Delete(reg, mp)
+        Assert.Equal(0, MailOutBO.GetMailByMailRegistryID(mp, reg).MailOut.Count)
+        Assert.Equal(3, MailOutBO.GetByManProcId(mp).MailOut.Count)
+    End Sub
+
+    Private Shared Function NumberOf(mp As Guid, id As Guid) As String
+        Return MailInBO.GetById(id).MailIn(0).mail_number
+    End Function
 
     Private Shared Function AddRegistry(manproc As Guid, number As String) As Guid
         Dim ds As New MailRegistryDS
