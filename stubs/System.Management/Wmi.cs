@@ -26,21 +26,16 @@ namespace System.Management
         }
     }
 
-    public class ManagementObjectCollection : ICollection, IEnumerable, IDisposable
+    public class ManagementObjectCollection : IEnumerable
     {
         private readonly List<ManagementObject> items;
 
         internal ManagementObjectCollection(List<ManagementObject> items) { this.items = items; }
 
-        public int Count { get { return items.Count; } }
-        public bool IsSynchronized { get { return false; } }
-        public object SyncRoot { get { return this; } }
-        public void CopyTo(Array array, int index) { ((ICollection)items).CopyTo(array, index); }
         public ManagementObjectEnumerator GetEnumerator() { return new ManagementObjectEnumerator(items); }
         IEnumerator IEnumerable.GetEnumerator() { return GetEnumerator(); }
-        public void Dispose() { }
 
-        public class ManagementObjectEnumerator : IEnumerator, IDisposable
+        public class ManagementObjectEnumerator : IEnumerator, IDisposable   // For Each disposes it
         {
             private readonly List<ManagementObject> items;
             private int index = -1;
