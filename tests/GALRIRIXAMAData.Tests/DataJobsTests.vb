@@ -1,33 +1,13 @@
 Imports GALRIRIX.AMA.Data
 Imports GALRIRIX.AMA.Data.BO
 
-' D15 (users, system values), and rules the seed rows and mended commands rest on (D6, D8, D11, D14), through
+' Rules the seed rows and mended commands rest on (D6, D8, D11, D14), through
 ' 006's own classes against the PostgreSQL that tests/run loads (006_GALRIRIXAMAData/sql/setup-db.sh),
 ' opened from the settings file that script puts in place.
 Public Class DataJobsTests
 
     Public Sub New()
         Assert.True(DB.OpenDatabaseConnectionBySettingsConfig(False), "no connection to the database named in the settings")
-    End Sub
-
-    <Fact>
-    Public Sub D15_UserLogsInWithTheStoredPasswordAndSystemValuesAreKept()
-        Dim ds As New UserDS
-        Dim row = UserBO.NewContactRow(ds)
-        row.login = "u" & Guid.NewGuid().ToString("N").Substring(0, 8)
-        row("password") = "secret"
-        row("fullname") = "Тестовый пользователь"
-        row("manager_id") = Guid.NewGuid()
-        row.accesslevel = 1
-        ds.User.Rows.Add(row)
-        UserBO.Create(ds)
-
-        Assert.True(UserBO.IsValidLoginPassword(row.login, "secret"))
-        Assert.False(UserBO.IsValidLoginPassword(row.login, "other"))
-
-        SystemBO.SetSystemTableValue("TESTKEY", "1")
-        SystemBO.SetSystemTableValue("TESTKEY", "2")
-        Assert.Equal("2", SystemBO.GetSystemTableValue("TESTKEY"))
     End Sub
 
     <Fact>

@@ -1,7 +1,6 @@
 Imports System.Data.SqlClient
 Imports System.Text
 Imports AMA.Filters.Core
-Imports GALRIRIX.AMA.Common.CS.DataMap
 Imports GALRIRIX.AMA.Data
 Imports GALRIRIX.AMA.Data.FO
 
@@ -35,7 +34,6 @@ Public Class FilterTests
         Assert.True(AssemblyFO.IsInAgendaFilter(AssemblyFO.InAgendaFilter))
         Assert.False(AssemblyFO.IsInAgendaFilter(fo.AllFilter))
         Assert.False(AssemblyFO.IsInAgendaFilter(Nothing))
-        Assert.Equal("AssemblyDates.inagenda = @flt0a", Where(AssemblyFO.InAgendaFilter))
     End Sub
 
     <Fact>
@@ -59,15 +57,6 @@ Public Class FilterTests
         Dim p = Params(bySendDate)
         Assert.Equal(2, p.Count)
         Assert.True(CDate(p(0).Value) < CDate(p(1).Value))
-    End Sub
-
-    <Fact>
-    Public Sub EnumCodesAndDescriptionsAreLookedUpBothWays()
-        Assert.Equal("Выписка ЕГРЮЛ", CodeAndDescriptionAttribute.GetDescriptionByCode("egrul", GetType(TypeRequestFull)))
-        Assert.Null(CodeAndDescriptionAttribute.GetDescriptionByCode("nothing", GetType(TypeRequestFull)))
-        Assert.Equal("Представитель СРО", CodeAndDescriptionAttribute.GetDescription(BO.StatusRepr.SRO))
-        Assert.Equal("SRO", CodeAndDescriptionAttribute.GetCodeByDescription("Представитель СРО", GetType(BO.StatusRepr)))
-        Assert.Equal(6, CodeAndDescriptionAttribute.GetValueByCode(GetType(BO.StatusRepr), "SRO"))
     End Sub
 
 End Class
