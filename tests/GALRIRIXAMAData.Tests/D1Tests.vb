@@ -4,7 +4,7 @@ Imports GALRIRIX.AMA.Data.BO
 ' D1: the creditor claims register through 006's BO classes, on the local PostgreSQL loaded by setup-db.sh.
 Public Class D1Tests
 
-    Private Shared ReadOnly DayIn As New Date(2024, 3, 1)
+    Friend Shared ReadOnly DayIn As New Date(2024, 3, 1)
 
     Friend Shared Sub Exec(sql As String, ParamArray values() As Object)
         Using cmd = DB.g_Connection.CreateCommand()
@@ -16,34 +16,45 @@ Public Class D1Tests
         End Using
     End Sub
 
-    ' Manager, debtor and a bankruptcy (KP) procedure as rows of the loaded database.
-    Friend Shared Function NewProcedure() As Guid
+    ' Manager, debtor and a bankruptcy (KP) procedure, through their BO classes.
+    Friend Shared Function NewProcedure(Optional category As String = "Юридическое лицо") As Guid
         Assert.True(DB.OpenDatabaseConnectionBySettingsConfig(False))
-        Dim managerId = Guid.NewGuid(), deptorId = Guid.NewGuid(), manProcId = Guid.NewGuid()
-        Exec("INSERT INTO Manager (manager_id, lastname, firstname) VALUES (@p0, 'Иванов', 'Иван')", managerId)
-        Exec("INSERT INTO Deptor (deptor_id, name, category) VALUES (@p0, 'ООО Ромашка', 'Юридическое лицо')", deptorId)
-        Exec("INSERT INTO ManagerProcedure (manproc_id, manager_id, deptor_id, procedure_id) VALUES (@p0, @p1, @p2, @p3)",
-             manProcId, managerId, deptorId, DBCommon.GetGuid(DBCommon.ManagerProcedureType.KP))
-        Return manProcId
+        Dim user = ManagerBO.CreateManagerRecord("Иван", "Иванович", "Иванов", Guid.NewGuid().ToString("N").Substring(0, 8), False)
+        Dim managerId As Guid = CType(user("manager_id"), Guid)
+        Dim deptors As New DeptorDS
+        Dim deptor = DeptorBO.NewDeptorRow(deptors)
+        deptor.name = "ООО Ромашка" : deptor.category = category : deptor.manager_id = managerId
+        deptors.Deptor.AddDeptorRow(deptor)
+        Dim procs As New ManagerProcedureDS
+        Dim proc = ManagerProcedureBO.NewManagerProcedureRow(procs)
+        proc.manager_id = managerId : proc.deptor_id = DeptorBO.Create(deptors)
+        proc.procedure_id = DBCommon.GetGuid(DBCommon.ManagerProcedureType.KP)
+        procs.ManagerProcedure.AddManagerProcedureRow(proc)
+        Return ManagerProcedureBO.Create(procs, New Global.AMA.Domain.User With {.Id = user.user_id, .Login = user.login})
     End Function
 
     ' A creditor (company contact) entered into queue/part with one claim, through CreditorClaimBO.Create.
     Friend Shared Function AddClaim(manProcId As Guid, name As String, queue As Byte, part As Byte, sum As Decimal,
-                                    Optional groupId As Guid = Nothing) As Guid
-        Dim contactId = Guid.NewGuid()
-        Exec("INSERT INTO Contact (contact_id, lastname, type_id) VALUES (@p0, @p1, @p2)", contactId, name, DBCommon.GetGuid(DBCommon.ContactType.Company))
+                                    Optional groupId As Guid = Nothing, Optional buildingId As Guid = Nothing) As Guid
+        Dim contacts As New ContactDS
+        Dim contact = ContactBO.NewContactRow(contacts)
+        contact.lastname = name : contact.type_id = DBCommon.GetGuid(DBCommon.ContactType.Company)
+        contacts.Contact.AddContactRow(contact)
+        Dim contactId = ContactBO.Create(contacts)
         Dim ds As New CreditorRegistryDS
         Dim reg = CreditorRegistryBO.NewCreditorRegistryRow(ds)
         reg.manproc_id = manProcId : reg.contact_id = contactId : reg.queue = queue : reg.part = part
         reg.creditor_no = CreditorRegistryBO.GetNextCreditorNumber(manProcId)
         reg.number_line = CreditorRegistryBO.GetNextNumberLine(manProcId, queue, part)
         reg.date_in = DayIn : reg.name = name
+        If buildingId <> Guid.Empty Then reg.building_id = buildingId
         ds.CreditorRegistry.AddCreditorRegistryRow(reg)
         Dim claim = CreditorClaimBO.NewCreditorClaimRow(ds)
         claim.registry_id = reg.registry_id : claim.claim_sum = sum : claim.include = True : claim.canvote = True
-        claim.date_in = DayIn : claim.claim_date = DayIn : claim.status = 0 : claim.claim_no = 1
+        claim.date_in = DayIn : claim.claim_date = DayIn : claim.claim_no = CreditorClaimBO.GetNextNumber(manProcId, Guid.Empty, queue)
         claim.number_line = CreditorClaimBO.GetNextNumberLine(manProcId, queue, part, Guid.Empty)
         If groupId <> Guid.Empty Then claim.claim_group_id = groupId
+        If buildingId <> Guid.Empty Then claim.building_sum = sum : claim.building_id = buildingId
         ds.CreditorClaim.AddCreditorClaimRow(claim)
         Return CreditorClaimBO.Create(ds)
     End Function
@@ -76,6 +87,10 @@ Public Class D1Tests
         Assert.Equal(120000.0, calc.TotalSumPaidQueue(3, onDay, 0, 0, False))
         Assert.Equal(0.0, calc.TotalSumPaidQueue(3, DayIn, 0, 0, False))  ' not yet paid on the day of entry
         Assert.Equal(4, calc.CountInClaims(onDay, False))
+        Dim total = RegistryFacade.GetQueueTable(New RegistryTotalsArgs(manProcId), onDay, False, Guid.Empty).First(Function(q) q.Name = "Итого:")
+        Assert.Equal(940000.0, total.Sum)
+        Assert.Equal(120000.0, total.Cancel)
+        Assert.Equal(12.77, total.Percent)
     End Sub
 
     <Fact>
@@ -108,5 +123,64 @@ Public Class D1Tests
         Dim after As New CreditorRegistryDS
         CreditorRegistryBO.GetAllByManProcId(manProcId, after)
         Assert.Equal(1, after.CreditorRegistry.Count)
+    End Sub
+    <Fact>
+    Public Sub ValidatorReportsTwoCreditorsUnderOneNumber()
+        Dim manProcId = NewProcedure()
+        AddClaim(manProcId, "Первый", 3, 2, 10D)
+        AddClaim(manProcId, "Второй", 3, 2, 20D)
+        Dim check As New RegistryValidator(manProcId)
+        check.Start()
+        Assert.DoesNotContain("одинаковыми номерами", IO.File.ReadAllText(check.LogReportFile))
+        Exec("UPDATE CreditorRegistry SET creditor_no=1 WHERE manproc_id=@p0", manProcId)
+        check = New RegistryValidator(manProcId)
+        check.Start()
+        Assert.Contains("Кредиторы с одинаковыми номерами по реестру:", IO.File.ReadAllText(check.LogReportFile))
+    End Sub
+    <Fact>
+    Public Sub ClaimMovedFromSecuredToUnsecuredPartCountsThere()
+        Dim manProcId = NewProcedure()
+        Dim bank = AddClaim(manProcId, "Банк", 3, 1, 700000D)
+        AddClaim(manProcId, "Поставщик", 3, 2, 100000D)
+        Dim ds As New CreditorRegistryDS
+        CreditorClaimBO.GetList(manProcId, 3, 1, ds)
+        Dim line As Long, no As Long, group As Guid
+        Assert.True(CreditorClaimBO.MoveClaimToOtherPart(ds.CreditorClaim.First(Function(c) c.claim_id = bank), manProcId, 3, 2, line, no, group))
+        Dim calc As New RegistryTotalsCalculator(New RegistryTotalsArgs(manProcId))
+        Assert.Equal(0D, calc.TotalSumClaim(3, 1, DayIn, False))
+        Assert.Equal(800000D, calc.TotalSumClaim(3, 2, DayIn, False))
+        Assert.Equal(800000D, calc.TotalSumClaimQueue(3, DayIn, False))
+    End Sub
+    <Fact>
+    Public Sub SumDistributedOverAQueuePartGoesByShares()
+        Dim manProcId = NewProcedure()
+        Dim small = AddClaim(manProcId, "Малый", 3, 2, 100000D)
+        Dim big = AddClaim(manProcId, "Большой", 3, 2, 300000D)
+        Dim ds As New CreditorRegistryDS
+        CreditorClaimBO.GetList(manProcId, 3, 2, ds)
+        Dim owed As Decimal
+        Dim claims = CreditorClaimBO.CalculateForDistributeClaim(ds, owed)
+        Assert.Equal(400000D, owed)
+        Dim paid = CreditorClaimBO.DistributeClaim(False, claims, 200000, DayIn.AddDays(5), DayIn.AddDays(5), "распределение")
+        Assert.Equal(50000D, paid.CreditorClaimHistory.First(Function(h) h.claim_id = small).sum_paid)
+        Assert.Equal(150000D, paid.CreditorClaimHistory.First(Function(h) h.claim_id = big).sum_paid)
+        CreditorClaimHistoryBO.Create(paid)
+        Dim calc As New RegistryTotalsCalculator(New RegistryTotalsArgs(manProcId))
+        Assert.Equal(200000.0, calc.TotalSumPaid(3, 2, DayIn.AddDays(5), False))
+    End Sub
+    <Fact>
+    Public Sub PledgeOfASecuredClaimGoesToTheCourtExport()
+        Dim manProcId = NewProcedure()
+        Dim bank = AddClaim(manProcId, "Банк", 3, 1, 700000D)
+        AddClaim(manProcId, "Поставщик", 3, 2, 100000D)
+        Dim ds As New CreditorRegistryDS
+        Dim pawn = CreditorClaimPawnBO.NewCreditorClaimPawnRow(ds)
+        pawn.claim_id = bank : pawn.contract = "договор ипотеки №7" : pawn.date_in = DayIn : pawn.pawn_sum = 650000D
+        pawn.number_line = CreditorClaimPawnBO.GetNextNumberLine(bank)
+        ds.CreditorClaimPawn.AddCreditorClaimPawnRow(pawn)
+        CreditorClaimPawnBO.Create(ds)
+        Dim pawns = CreditorClaimToXmlBO.GetClaimsAndPawnsForXml(manProcId).Tables("ClaimPawnInfo")
+        Assert.Equal(1, pawns.Rows.Count)
+        Assert.Equal(2, CreditorClaimToXmlBO.GetClaimsAndHistoriesForXml(manProcId).Tables("MainInfo").Rows.Count)
     End Sub
 End Class
