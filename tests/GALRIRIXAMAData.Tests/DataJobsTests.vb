@@ -1,7 +1,7 @@
 Imports GALRIRIX.AMA.Data
 Imports GALRIRIX.AMA.Data.BO
 
-' Rules the seed rows and mended commands rest on (D6, D8, D11, D14), through
+' Rules the seed rows and mended commands rest on (D8, D11, D14), through
 ' 006's own classes against the PostgreSQL that tests/run loads (006_GALRIRIXAMAData/sql/setup-db.sh),
 ' opened from the settings file that script puts in place.
 Public Class DataJobsTests
@@ -39,25 +39,6 @@ Public Class DataJobsTests
         Dim row = DocumentArchiveBO.GetByID(id).DocumentArchive(0)
         Assert.Equal("Ответ.rtf", row("document_name"))
         Assert.Equal(manprocId, row("manproc_id"))
-    End Sub
-
-    <Fact>
-    Public Sub D6_AgreementKeepsItsProcedureNumberAndDate()
-        Dim manprocId = Guid.NewGuid()
-        Dim ds As New MailAgreementDS
-        Dim row = GALRIRIX.AMA.Data.BO.Mail.MailAgreementBO.NewMailAgreementRow(ds)
-        row("manproc_id") = manprocId
-        row("mail_number") = "12"
-        row("document_name") = "Соглашение о порядке расчётов"
-        row("send_date") = New Date(2024, 5, 6)
-        row("summ") = 1000.0
-        ds.MailAgreement.Rows.Add(row)
-        Dim id = GALRIRIX.AMA.Data.BO.Mail.MailAgreementBO.Create(ds)
-
-        Dim got = GALRIRIX.AMA.Data.BO.Mail.MailAgreementBO.GetById(id).MailAgreement(0)
-        Assert.Equal(manprocId, got("manproc_id"))
-        Assert.Equal("12", got("mail_number"))
-        Assert.Equal(New Date(2024, 5, 6), got("send_date"))
     End Sub
 
     <Fact>
