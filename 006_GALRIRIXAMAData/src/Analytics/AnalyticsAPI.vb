@@ -47,7 +47,6 @@ Namespace Global.GALRIRIX.AMA.Analytics.API
     Public Enum RequestStatus
         Processing = 0
         Completed = 1
-        Failed = 2
     End Enum
 
     ''' <summary>
