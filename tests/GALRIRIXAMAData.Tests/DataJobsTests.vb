@@ -7,7 +7,7 @@ Imports GALRIRIX.AMA.Data.BO
 Public Class DataJobsTests
 
     Public Sub New()
-        Assert.True(DB.OpenDatabaseConnectionBySettingsConfig(False), "no connection to the database named in the settings")
+        DebtorJobsDb.Open()
     End Sub
 
     <Fact>
