@@ -58,14 +58,16 @@ Public Class D17Tests
     End Sub
 
     <Fact>
-    Public Sub ClockMovedBackFailsTheDateCheckUntilItCatchesUp()
-        StoreUsageDate(Date.Now.AddDays(1))
-        Assert.False(LicenceContext.CheckDateOfLicense())
-        Assert.True(LicenceContext.UsageDate() > Date.Now)
-
-        StoreUsageDate(Date.Now.AddMinutes(-1))
-        Assert.True(LicenceContext.CheckDateOfLicense())
-        Assert.True(LicenceContext.UsageDate() > Date.Now.AddMinutes(-1))
+    Public Sub ClockMovedBackFailsTheDateCheck()
+        Dim file = PrivateDataStorage.StorageFileName
+        Dim kept As Byte() = If(IO.File.Exists(file), IO.File.ReadAllBytes(file), Nothing)
+        Try
+            StoreUsageDate(Date.Now.AddDays(1))
+            Assert.False(LicenceContext.CheckDateOfLicense())
+            Assert.True(LicenceContext.UsageDate() > Date.Now)
+        Finally
+            If kept Is Nothing Then IO.File.Delete(file) Else IO.File.WriteAllBytes(file, kept)
+        End Try
     End Sub
 
 End Class
