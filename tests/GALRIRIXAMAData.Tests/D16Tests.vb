@@ -58,4 +58,21 @@ Public Class D16Tests
         Assert.False(report.IsTooEarly)
         Assert.Null(MassReportBO.GetReportByCustomKey(manproc, #6/30/2024#, Pd4Db.Conn()))
     End Sub
+    <Fact>
+    Public Sub OfferAcceptanceStoresTheStatusAccessCountingOnlyWithTheDataMart()
+        Pd4Db.Conn()
+        Dim manager = Guid.NewGuid()
+        Pd4Db.Exec("INSERT INTO manager (manager_id, lastname) VALUES (@p0, 'Сидоров')", manager)
+        Dim status = Function() CInt(Pd4Db.Exec("SELECT is_accept_status FROM manager WHERE manager_id = @p0", manager))
+        Dim row = ManagerDataExchangeBO.GetByManagerId(manager).ManagerDataExchange.Single()
+        row.is_accept_data_mart = False
+        row.is_accept_access = True
+        ManagerDataExchangeBO.UpdateAcceptStatusByManagerId(row)
+        Assert.Equal(CInt(ManagerDataExchangeBO.IsNotAccept), status())
+        row.is_accept_data_mart = True
+        ManagerDataExchangeBO.UpdateAcceptStatusByManagerId(row)
+        Assert.Equal(CInt(ManagerDataExchangeBO.IsAcceptAllOffers), status())
+        ManagerDataExchangeBO.UpdateIsAcceptDatamart(manager, False)
+        Assert.False(ManagerDataExchangeBO.GetByManagerId(manager).ManagerDataExchange.Single().is_accept_data_mart)
+    End Sub
 End Class
