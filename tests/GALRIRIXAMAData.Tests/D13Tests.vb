@@ -72,4 +72,40 @@ Public Class D13Tests
         Assert.True(NewsBO.ExistActiveVoting())
         Assert.Equal("Голосование", NewsBO.GetById(row.news_id).News.Cast(Of NewsDS.NewsRow)().Single().title)
     End Sub
+    <Fact>
+    Public Sub NewsOfTheServerAreStoredWithAMessageForEachUser()
+        Pd4Db.Conn()
+        Dim settings = Global.GALRIRIX.AMA.Common.Settings.Instance
+        Dim data = Path.GetTempFileName()
+        File.WriteAllText(data, "<newsdata><message num=""41"" important=""true"" voting=""true"" active_to=""2099-12-31""><title>Обновление</title><body> Вышла новая версия </body></message>" &
+                                "<message num=""40""><title>Старая</title><body>прочитана</body></message></newsdata>")
+        ' The news address and the licence server that the check probes first: App.config.
+        Dim server As New NewsServer(data, New Uri(Configuration.ConfigurationManager.AppSettings("NewsUrl")).Port)
+        Dim received As List(Of NewsDS.NewsRow) = Nothing
+        Dim handler As BO.MessageBO.ExistActualNewsEventHandler = Sub(n) received = n
+        AddHandler BO.MessageBO.ExistActualNews, handler
+        Try
+            Dim manager = Guid.NewGuid(), user = Guid.NewGuid()
+            Pd4Db.Exec("INSERT INTO manager (manager_id, lastname, firstname, middlename) VALUES (@p0, 'Петров', 'Пётр', 'Петрович')", manager)
+            Pd4Db.Exec("INSERT INTO userlist (user_id, login) VALUES (@p0, 'news')", user)
+            settings.AAMANewsLastNumber = 40
+            BO.MessageBO.CheckNews(manager, "Pro", Pd4Db.Conn())
+            Assert.Equal(41, settings.AAMANewsLastNumber)
+            Dim news = received.Single()
+            Assert.Equal("Вышла новая версия", news.content)
+            Assert.True(news.is_voting)
+            Assert.Equal(#12/31/2099#, news.active_to)
+            Assert.True(NewsBO.ExistActiveVoting())
+            Dim message = BO.MessageBO.GetByType(MessageType.Simple, MessageObjectType.News, user, Pd4Db.Conn()).Messages.Cast(Of MessagesDS.MessagesRow)().Single()
+            Assert.Equal(news.news_id, message.object_id)
+            Assert.Equal("Обновление", message.title)
+
+            received = Nothing
+            BO.MessageBO.CheckNews(manager, "Pro", Pd4Db.Conn())
+            Assert.Null(received)
+        Finally
+            RemoveHandler BO.MessageBO.ExistActualNews, handler
+            server.Stop()
+        End Try
+    End Sub
 End Class

@@ -29,6 +29,10 @@ Namespace BO
         ''' </summary>
         Private Shared AddedNews As New List(Of NewsDS.NewsRow)
 
+        ''' <summary>The news service address: the appSettings key NewsUrl, read once (under Mono the first
+        ''' HttpUtility call swaps the configuration system and app settings are no longer seen).</summary>
+        Private Shared ReadOnly NewsUrl As String = If(System.Configuration.ConfigurationManager.AppSettings("NewsUrl"), "https://news.example/get_ama_news")
+
         ''' <summary>
         ''' The row is not added to the table. Callers must set the remaining fields and call
         ''' AddMessagesRow themselves.
@@ -423,11 +427,10 @@ Namespace BO
             End Try
         End Sub
         Private Shared Sub InitWebNews(args As IList)
-            Dim newsUrl As String = If(System.Configuration.ConfigurationManager.AppSettings("NewsUrl"), "https://news.example/get_ama_news")
             Dim wnInfo As New Global.GALRIRIX.Web.WebNewsInfo( _
-                newsUrl, "" _
+                NewsUrl, "" _
                     , "", args)
-            _log.DebugFormat("CheckNews. URL для проверки новостей {0}", newsUrl)
+            _log.DebugFormat("CheckNews. URL для проверки новостей {0}", NewsUrl)
             For Each item As Global.GALRIRIX.Web.WebNewsArgumentInfo In args
                 _log.DebugFormat("CheckNews. Аргумент {0} = {1}", item.Name, item.Value)
             Next
