@@ -45,4 +45,41 @@ Public Class D12Tests
         Assert.Equal(#2/14/2024#.ToString("d"), deadline(2))
         Assert.Equal(#4/1/2024#.ToString("d"), deadline(3))
     End Sub
+    Private Shared Function NewEntry(type As AppointmentBO.AppointmentType, manproc As Guid, Optional toGoogle As Boolean = False) As Global.GALRIRIX.AMA.Domain.Appointments.Appointment
+        Return New Global.GALRIRIX.AMA.Domain.Appointments.Appointment With {
+            .ManProcID = manproc, .AuthorID = Guid.NewGuid(), .DebtorID = Guid.NewGuid(), .Type = type, .ShortDescription = "Торги",
+            .Description = "Открытые торги", .AppointmentDate = #3/1/2024 10:00:00 AM#, .AppointmentEndDate = #3/1/2024 11:00:00 AM#,
+            .Notes = "", .LawText = "", .Debtor = "Иванов", .SendToGoogleCalendar = toGoogle}
+    End Function
+
+    <Fact>
+    Public Sub CalendarEntryIsKeptChangedAndRemovedAndItsTypeDecidesTheGoogleFlag()
+        Pd4Db.Conn()
+        Dim manproc = D16Tests.NewProcedure(Guid.NewGuid())
+        Dim id = AppointmentBO.CreateAppointment(NewEntry(AppointmentBO.AppointmentType.EfrsbTrade, manproc))
+        Dim stored = AppointmentBO.GetAppoinmentsByManProcID(manproc)
+        Assert.Equal(id, stored.Appointments.Single().appointment_id)
+        Assert.False(stored.Appointments(0).send_to_google_calendar)
+
+        AppointmentBO.SetSendToGoogleCalendarByTypes(True, {AppointmentBO.AppointmentType.EfrsbTrade})
+        Dim trade = AppointmentBO.CreateAppointment(NewEntry(AppointmentBO.AppointmentType.EfrsbTrade, manproc))
+        Dim task = AppointmentBO.CreateAppointment(NewEntry(AppointmentBO.AppointmentType.Acquaintance, manproc))
+        Dim flag = Function(a As Guid) AppointmentBO.GetAppointmentByID(a).Appointments.Single().send_to_google_calendar
+        Assert.True(flag(id))
+        Assert.True(flag(trade))
+        Assert.False(flag(task))
+
+        Dim changed = NewEntry(AppointmentBO.AppointmentType.EfrsbTrade, manproc)
+        changed.ID = task
+        changed.Description = "Перенесены"
+        changed.AppointmentDate = #3/5/2024 10:00:00 AM#
+        Assert.Equal(task, AppointmentBO.UpdateAppointment(changed))
+        Dim row = AppointmentBO.GetAppointmentByID(task).Appointments.Single()
+        Assert.Equal("Перенесены", row.description)
+        Assert.Equal(#3/5/2024 10:00:00 AM#, row.appointment_date)
+        Assert.Equal(Guid.Empty, AppointmentBO.UpdateAppointment(NewEntry(AppointmentBO.AppointmentType.Task, manproc)))
+
+        Assert.True(AppointmentBO.DeleteByID(task))
+        Assert.Equal(2, AppointmentBO.GetAppoinmentsByManProcIDAndPeriod(manproc, #3/1/2024#, #3/31/2024#).Appointments.Count)
+    End Sub
 End Class
