@@ -59,4 +59,29 @@ Public Class D11Tests
         Assert.False(DocumentBO.RemoveUserDocument(Guid.NewGuid(), report))
         Assert.Equal(AssemblyType.Creditors, DocumentBO.GetAssemblyTypeByDocumentGroup(Guid.NewGuid()))
     End Sub
+    <Fact>
+    Public Sub ProcedureFoldersAreMadeUnderTheManagersFolderAndClosedOnesInTheArchive()
+        Pd4Db.Conn()
+        Dim manager = Guid.NewGuid()
+        Dim lastname = "Хранилов" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Pd4Db.Exec("INSERT INTO manager (manager_id, lastname, firstname, middlename) VALUES (@p0, @p1, 'пётр', 'Петрович')", manager, lastname)
+        Dim manproc = D16Tests.NewProcedure(manager)
+        Dim debtor = CType(Pd4Db.Exec("SELECT deptor_id FROM managerprocedure WHERE manproc_id = @p0", manproc), Guid)
+        Dim procType = CType(Pd4Db.Exec("SELECT procedure_id FROM managerprocedure WHERE manproc_id = @p0", manproc), Guid)
+
+        Assert.True(FileStorageBO.CreateFileStorageFolders(manager, debtor, procType))
+        Dim managerFolder = IO.Path.Combine(Global.GALRIRIX.AMA.Common.Settings.Instance.AConnectedFMRoot, "Документы " & lastname & " ПП")
+        Dim folder = IO.Path.Combine(managerFolder, "Иванов Иван Иванович, Н")
+        Assert.True(IO.Directory.Exists(IO.Path.Combine(folder, "Торги")))
+        Assert.Equal(folder, FileStorageBO.GetFolderByManProcId(manproc))
+        Dim money = FileStorageBO.CreateMoneyOperationFolder(manproc)
+        Assert.True(IO.Directory.Exists(IO.Path.Combine(money, "Переносы")))
+
+        ' The lookup by manager, type and debtor joins the procedure's contact.
+        Dim court = Guid.NewGuid()
+        Pd4Db.Exec("INSERT INTO contact (contact_id) VALUES (@p0)", court)
+        Pd4Db.Exec("UPDATE managerprocedure SET closed = true, contact_id = @p1 WHERE manproc_id = @p0", manproc, court)
+        Assert.Equal(IO.Path.Combine(managerFolder, "Архив", "Иванов Иван Иванович, Н"), FileStorageBO.GetFolderByManProcId(manproc))
+        Assert.Equal(FileStorageBO.GetFolderByManProcId(manproc), FileStorageBO.GetProcedureFolderPath(manproc))
+    End Sub
 End Class
