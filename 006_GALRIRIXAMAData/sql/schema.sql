@@ -9,6 +9,11 @@ CREATE FUNCTION isnumeric(text) RETURNS boolean
   LANGUAGE sql IMMUTABLE AS $$ SELECT $1 ~ '^\s*[-+]?(\d+\.?\d*|\.\d+)([eE][-+]?\d+)?\s*$' $$;
 CREATE FUNCTION clng(text) RETURNS bigint
   LANGUAGE sql IMMUTABLE AS $$ SELECT round(trim($1)::numeric)::bigint $$;
+CREATE FUNCTION dateadd(text, integer, timestamp) RETURNS timestamp
+  LANGUAGE sql IMMUTABLE AS $$ SELECT $3 + $2 * CASE lower($1) WHEN 'yyyy' THEN interval '1 year'
+    WHEN 'q' THEN interval '3 months' WHEN 'm' THEN interval '1 month' WHEN 'ww' THEN interval '1 week'
+    WHEN 'h' THEN interval '1 hour' WHEN 'n' THEN interval '1 minute' WHEN 's' THEN interval '1 second'
+    ELSE interval '1 day' END $$;
 
 -- An Access Yes/No column holds no Null: a Null written to it is stored as No. The code reads
 -- such columns without null checks, so every table with boolean columns gets this trigger.

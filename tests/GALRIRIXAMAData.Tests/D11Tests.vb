@@ -77,10 +77,7 @@ Public Class D11Tests
         Dim money = FileStorageBO.CreateMoneyOperationFolder(manproc)
         Assert.True(IO.Directory.Exists(IO.Path.Combine(money, "Переносы")))
 
-        ' The lookup by manager, type and debtor joins the procedure's contact.
-        Dim court = Guid.NewGuid()
-        Pd4Db.Exec("INSERT INTO contact (contact_id) VALUES (@p0)", court)
-        Pd4Db.Exec("UPDATE managerprocedure SET closed = true, contact_id = @p1 WHERE manproc_id = @p0", manproc, court)
+        Pd4Db.Exec("UPDATE managerprocedure SET closed = true WHERE manproc_id = @p0", manproc)
         Assert.Equal(IO.Path.Combine(managerFolder, "Архив", "Иванов Иван Иванович, Н"), FileStorageBO.GetFolderByManProcId(manproc))
         Assert.Equal(FileStorageBO.GetFolderByManProcId(manproc), FileStorageBO.GetProcedureFolderPath(manproc))
     End Sub

@@ -49,13 +49,16 @@ Public Class D12Tests
         Return New Global.GALRIRIX.AMA.Domain.Appointments.Appointment With {
             .ManProcID = manproc, .AuthorID = Guid.NewGuid(), .DebtorID = Guid.NewGuid(), .Type = type, .ShortDescription = "Торги",
             .Description = "Открытые торги", .AppointmentDate = #3/1/2024 10:00:00 AM#, .AppointmentEndDate = #3/1/2024 11:00:00 AM#,
-            .Notes = "", .LawText = "", .Debtor = "Иванов", .SendToGoogleCalendar = toGoogle}
+            .Notes = "", .LawText = "", .Debtor = "Иванов", .SendToGoogleCalendar = toGoogle, .RefID = Guid.NewGuid(), .Tag = "1",
+            .GoogleEventId = "", .Url = "", .Address = "", .Histories = "[]", .UpdatedDate = #2/1/2024#, .AssigneeId = Guid.NewGuid()}
     End Function
 
     <Fact>
     Public Sub CalendarEntryIsKeptChangedAndRemovedAndItsTypeDecidesTheGoogleFlag()
         Pd4Db.Conn()
-        Dim manproc = D16Tests.NewProcedure(Guid.NewGuid())
+        Dim manager = Guid.NewGuid()
+        Pd4Db.Exec("INSERT INTO manager (manager_id, lastname, firstname, middlename) VALUES (@p0, 'Петров', 'Пётр', 'Петрович')", manager)
+        Dim manproc = D16Tests.NewProcedure(manager)
         Dim id = AppointmentBO.CreateAppointment(NewEntry(AppointmentBO.AppointmentType.EfrsbTrade, manproc))
         Dim stored = AppointmentBO.GetAppoinmentsByManProcID(manproc)
         Assert.Equal(id, stored.Appointments.Single().appointment_id)
@@ -78,6 +81,8 @@ Public Class D12Tests
         Assert.Equal("Перенесены", row.description)
         Assert.Equal(#3/5/2024 10:00:00 AM#, row.appointment_date)
         Assert.Equal(Guid.Empty, AppointmentBO.UpdateAppointment(NewEntry(AppointmentBO.AppointmentType.Task, manproc)))
+
+        Assert.Equal(task, AppointmentBO.GetAppointmentsForDate(#3/5/2024 10:00:00 AM#).Single(Function(a) a.ManProcID = manproc).ID)
 
         Assert.True(AppointmentBO.DeleteByID(task))
         Assert.Equal(2, AppointmentBO.GetAppoinmentsByManProcIDAndPeriod(manproc, #3/1/2024#, #3/31/2024#).Appointments.Count)

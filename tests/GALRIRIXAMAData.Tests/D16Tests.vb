@@ -4,12 +4,14 @@ Imports GALRIRIX.AMA.Domain.MassReport
 
 Public Class D16Tests
 
-    ''' <summary>A debtor (a person) and an open procedure (of type "Н" unless told) with a case number; returns the procedure id.</summary>
+    ''' <summary>A debtor (a person) and an open procedure (of type "Н" unless told) with a case number and a contact; returns the procedure id.</summary>
     Friend Shared Function NewProcedure(manager As Guid, Optional closed As Boolean = False, Optional type As String = "Н") As Guid
         Dim debtor = Guid.NewGuid(), manproc = Guid.NewGuid()
         Pd4Db.Exec("INSERT INTO deptor (deptor_id, name, category, first_name, last_name, middle_name, inn, transfer_living_wage_kind, living_wage_account_group) VALUES (@p0, 'Иванов Иван Иванович', 'Физическое лицо', 'Иван', 'Иванов', 'Иванович', '771234567890', 0, 0)", debtor)
-        Pd4Db.Exec("INSERT INTO managerprocedure (manproc_id, manager_id, deptor_id, procedure_id, closed, verdict_id) " &
-                   "SELECT @p0, @p1, @p2, procedure_id, @p3, 'А40-1/2024' FROM procedurelist WHERE shortname = @p4", manproc, manager, debtor, closed, type)
+        Dim contact = Guid.NewGuid()
+        Pd4Db.Exec("INSERT INTO contact (contact_id) VALUES (@p0)", contact)
+        Pd4Db.Exec("INSERT INTO managerprocedure (manproc_id, manager_id, deptor_id, procedure_id, closed, verdict_id, contact_id) " &
+                   "SELECT @p0, @p1, @p2, procedure_id, @p3, 'А40-1/2024', @p5 FROM procedurelist WHERE shortname = @p4", manproc, manager, debtor, closed, type, contact)
         Return manproc
     End Function
 

@@ -508,6 +508,7 @@ Namespace BO
 				appointments.oleDBDA.SelectCommand.CommandText += String.Format(" WHERE appointment_date = DATEADD('m', 0, '{0}')", dateTime)
 				appointments.oleDBDA.SelectCommand.Transaction = appointments.trans
 				appointments.oleDBDA.Fill(AppointmentsDS)
+				If tr Is Nothing Then appointments.trans.Commit()
 
 				If AppointmentsDS Is Nothing Then
 					Return ListNew
