@@ -108,4 +108,34 @@ Public Class D13Tests
             server.Stop()
         End Try
     End Sub
+    Private Class NotCancelled
+        Implements BO.ICancelable
+        Public ReadOnly Property CancellationPending As Boolean Implements BO.ICancelable.CancellationPending
+        Public Sub Cancel() Implements BO.ICancelable.Cancel
+        End Sub
+    End Class
+
+    <Fact>
+    Public Sub FinishedAnalyticsRequestLeavesItsResultFileAndANotification()
+        Pd4Db.Conn()
+        Dim service = StartAnalytics("{""account"": {""email"": ""au2@example.ru"", ""id"": ""acc2""}, ""requests"": [" &
+            "{""code"": ""801"", ""type"": ""egrul"", ""status"": 0, ""inn"": ""7701111111"", ""name"": ""ООО Василёк"", ""date_start"": ""2024-03-01"", ""access"": 0, ""email"": ""au2@example.ru"", ""result"": ""<p>Выписка &amp; данные</p>""}]}")
+        Try
+            Global.GALRIRIX.AMA.Common.Settings.Instance.ALinkAnalytics = service.Item2
+            Dim user = Guid.NewGuid(), progress = 0
+            Dim check = Sub() BO.MessageBO.CheckQuery("au2@example.ru", Sub(s, e) progress += 1, New NotCancelled(), user, Pd4Db.Conn())
+            check()
+            Assert.Equal(0, AnalyticsQueryBO.GetByCode("801").AnalyticsQuery.Cast(Of AnalyticsQueryDS.AnalyticsQueryRow)().Single().status)
+            check()
+            Dim request = AnalyticsQueryBO.GetByCode("801").AnalyticsQuery.Cast(Of AnalyticsQueryDS.AnalyticsQueryRow)().Single()
+            Assert.Equal(1, request.status)
+            Assert.Equal("<p>Выписка & данные</p>", File.ReadAllText(request.cache_file))
+            Dim note = BO.MessageBO.GetByType(MessageType.Simple, MessageObjectType.ResultQuery, user, Pd4Db.Conn()).Messages.Cast(Of MessagesDS.MessagesRow)().Single()
+            Assert.Equal("Запрос Выписка ЕГРЮЛ по ООО Василёк выполнен", note.title)
+            Assert.Equal(request.analytics_query_id, note.object_id)
+            Assert.Equal(2, progress)
+        Finally
+            service.Item1.Kill()
+        End Try
+    End Sub
 End Class
