@@ -62,4 +62,18 @@ Public Class D14Tests
         Assert.Equal(#1/1/2000#, ds.FinanalizDataNb(2).date_pick)
         Assert.Throws(Of BOException)(Sub() FinanalizDataBO.InterpolateRowData(ds, 2))
     End Sub
+    <Fact>
+    Public Sub SavingTheAnalysisKeepsItsReportJson()
+        Pd4Db.Conn()
+        Dim manproc = Guid.NewGuid()
+        Dim id = NewAnalysis(manproc, #1/1/2021#, #1/1/2022#)
+        Pd4Db.Exec("UPDATE finanaliz SET bankrupsy_json = @p1 WHERE finanaliz_id = @p0", id, "{""pages"":[]}")
+        Dim ds = FinanalizBO.GetById(id)
+        ds.Finanaliz(0)("name") = "Финанализ за 2021"
+        Assert.Equal(1, FinanalizBO.Update(ds))
+        FinanalizBO.UpdateActiveClear(manproc, False)
+        Assert.Equal("{""pages"":[]}", Pd4Db.Exec("SELECT bankrupsy_json FROM finanaliz WHERE finanaliz_id = @p0", id))
+        Assert.Equal("Финанализ за 2021", FinanalizBO.GetById(id).Finanaliz(0)("name"))
+        Assert.Equal(False, FinanalizBO.GetById(id).Finanaliz(0)("active"))
+    End Sub
 End Class
