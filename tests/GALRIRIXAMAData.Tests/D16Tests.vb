@@ -77,4 +77,19 @@ Public Class D16Tests
         ManagerDataExchangeBO.UpdateIsAcceptDatamart(manager, False)
         Assert.False(ManagerDataExchangeBO.GetByManagerId(manager).ManagerDataExchange.Single().is_accept_data_mart)
     End Sub
+    <Fact>
+    Public Sub ExchangeLogEntryIsWrittenAndReadWithItsUser()
+        Pd4Db.Conn()
+        Dim user = Guid.NewGuid(), entry = Guid.NewGuid()
+        Pd4Db.Exec("INSERT INTO userlist (user_id, login) VALUES (@p0, 'exchange')", user)
+        Dim ds As New DataExchangeLogDS
+        ds.Tables("DataExchangeLog").Rows.Add(entry, user, #3/1/2024 9:00:00 AM#, #3/1/2024 9:05:00 AM#, True, "/tmp/exchange.log", "Выгрузка на витрину")
+        DataExchangeLogBO.Insert(ds)
+        Dim read = DataExchangeLogBO.GetById(entry).Tables("DataExchangeLog").Rows.Cast(Of DataRow)().Single()
+        Assert.Equal("exchange", read("_username"))
+        Assert.Equal("Выгрузка на витрину", read("description"))
+        read("description") = "Выгрузка завершена"
+        DataExchangeLogBO.Update(read.Table.DataSet)
+        Assert.Equal("Выгрузка завершена", DataExchangeLogBO.GetById(entry).Tables("DataExchangeLog").Rows(0)("description"))
+    End Sub
 End Class
