@@ -81,4 +81,23 @@ Public Class D11Tests
         Assert.Equal(IO.Path.Combine(managerFolder, "Архив", "Иванов Иван Иванович, Н"), FileStorageBO.GetFolderByManProcId(manproc))
         Assert.Equal(FileStorageBO.GetFolderByManProcId(manproc), FileStorageBO.GetProcedureFolderPath(manproc))
     End Sub
+    <Fact>
+    Public Sub LetterheadGivesTheProceduresEmailBeforeTheManagersOwn()
+        Pd4Db.Conn()
+        Dim manager = Guid.NewGuid()
+        Pd4Db.Exec("INSERT INTO manager (manager_id, lastname, firstname, middlename) VALUES (@p0, 'Петров', 'Пётр', 'Петрович')", manager)
+        Dim manproc = D16Tests.NewProcedure(manager)
+        Dim data As New HeaderBO.GetManagerData With {.DeptorName = "Иванова И. И.", .ManagerName = "Петров П. П.", .ManagerAdress = "Москва",
+                                                      .ManagerPhone = "123-45-67", .DeptorFax = "", .ManagerEmail = "au@example.ru"}
+        Dim contacts = Function()
+                           data.ManagerProcedure = ManagerProcedureBO.GetByManProcId(manproc).ManagerProcedure(0)
+                           Dim table = HeaderBO.GetTableByDocumentId(DBCommon.GetGuid(DBCommon.HeaderDocumentId.HeaderId1), data, data.ManagerProcedure)
+                           Assert.Equal(1, table.Columns)
+                           Return table.Rows(1)(0).Text
+                       End Function
+        Assert.Equal("Москва тел: 123-45-67 эл. почта: au@example.ru", contacts())
+        Pd4Db.Exec("UPDATE managerprocedure SET manager_email = 'case@example.ru' WHERE manproc_id = @p0", manproc)
+        Assert.Equal("Москва тел: 123-45-67 эл. почта: case@example.ru", contacts())
+        Assert.Null(HeaderBO.GetTableByDocumentId(DBCommon.GetGuid(DBCommon.HeaderDocumentId.WithoutHeader), data, data.ManagerProcedure))
+    End Sub
 End Class
