@@ -100,4 +100,29 @@ Public Class D11Tests
         Assert.Equal("Москва тел: 123-45-67 эл. почта: case@example.ru", contacts())
         Assert.Null(HeaderBO.GetTableByDocumentId(DBCommon.GetGuid(DBCommon.HeaderDocumentId.WithoutHeader), data, data.ManagerProcedure))
     End Sub
+    <Fact>
+    Public Sub CourtRulingsAreKeptPerProcedureAndFoundInTheFileStore()
+        Pd4Db.Conn()
+        Dim manager = Guid.NewGuid()
+        Pd4Db.Exec("INSERT INTO manager (manager_id, lastname, firstname, middlename) VALUES (@p0, @p1, 'Пётр', 'Петрович')", manager, "Судов" & Guid.NewGuid().ToString("N").Substring(0, 8))
+        Dim manproc = D16Tests.NewProcedure(manager)
+        Dim ruling As New Global.GARTARO.Domain.CourtDocInfo With {.ManprocId = manproc, .Name = "Определение о введении наблюдения", .Type = 1,
+            .PublishDate = #3/1/2024 2:30:00 PM#, .FilePath = IO.Path.Combine("Определения суда", "опр.pdf"), .CaseNumber = "А40-1/2024", .InFileStorage = True}
+        Dim id = CourtDocumentsBO.Create(ruling)
+        Dim fromCaseBook = CourtDocumentsBO.Create(New Global.GARTARO.Domain.CourtDocInfo With {.ManprocId = manproc, .Name = "Решение", .PublishDate = #4/1/2024#,
+            .FilePath = "/tmp/решение.pdf", .CaseNumber = "А40-1/2024", .CaseBookDocId = Guid.NewGuid()})
+
+        Assert.Equal(2, CourtDocumentsBO.GetCountByManprocId(manproc))
+        Assert.Equal(fromCaseBook, CourtDocumentsBO.GetCourtDocList(manproc, True).Single().ID)
+        Dim stored = CourtDocumentsBO.GetCourtDocByDateAndManProcId(#3/1/2024#, manproc)
+        Assert.Equal(id, stored.ID)
+        Assert.Equal(IO.Path.Combine(FileStorageBO.GetFolderByManProcId(manproc), "Определения суда", "опр.pdf"), CourtDocumentsBO.GetCourtDocFullPath(stored))
+        Assert.Equal("/tmp/решение.pdf", CourtDocumentsBO.GetCourtDocFullPath(CourtDocumentsBO.GetCourtDocumentsInfoById(fromCaseBook)))
+
+        stored.Name = "Определение (исправленное)"
+        CourtDocumentsBO.UpdateCourtDocById(stored)
+        Assert.Equal("Определение (исправленное)", CourtDocumentsBO.GetCourtDocumentsInfoById(id).Name)
+        CourtDocumentsBO.DeleteById(id)
+        Assert.Equal(1, CourtDocumentsBO.GetCountByManprocId(manproc))
+    End Sub
 End Class
