@@ -51,4 +51,155 @@ Public Class D9Tests
         Assert.Single(AccountCategoryBO.GetByType("E").AccountCategory.Where(Function(c) c.category_name.EndsWith(tag)))
     End Sub
 
+    <Fact>
+    Public Sub EfrsbMessagesBecomeOutcomesAndCurrentClaimsOnce()
+        PD3Db.Open()
+        Dim mp = PD3Db.NewProcedure(DBCommon.ManagerProcedureType.KP)
+        Using cmd = DB.g_Connection.CreateCommand()    ' the manager's own-means accounting group (setup)
+            cmd.CommandText = "INSERT INTO account (account_id, manproc_id, account_name, account_group) VALUES (@a, @mp, 'Средства АУ', @g)"
+            cmd.AddWithValue("@a", Guid.NewGuid())
+            cmd.AddWithValue("@mp", mp)
+            cmd.AddWithValue("@g", CInt(AccountingGroupsEnum.SelfMeansAu))
+            cmd.ExecuteNonQuery()
+        End Using
+        Dim n = CStr(900000000 + (mp.GetHashCode() And &HFFFFFF))
+        Dim msg = Function(number As String, published As Date) New GALRIRIX.AMA.Domain.Efrsb.FedresursMessageRecord With {
+            .MessageNumber = number, .MessageType = "Auction", .Revision = 1, .PublishDate = published, .Body = "<MessageData/>"}
+        EfirMessagesBO.AddMessages(mp, {msg(n, New Date(2024, 3, 1)), msg(n & "1", New Date(2024, 3, 2)),
+                                        msg("б/н", New Date(2024, 3, 3)), msg(n & "2", New Date(2019, 9, 15))})
+
+        Dim bo As New EfirOutcomesBO
+        ' The claim's "added" stamp is written as a Russian date text (the program runs in ru-RU).
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ru-RU")
+        Try
+            Dim added As New List(Of Date), skipped As New List(Of Long)
+            AddHandler bo.AddedOutcome, Sub(sender, e) added.Add(e.PaymentDate)
+            AddHandler bo.SkippedDublicateOutcome, Sub(e) skipped.Add(e.FedresursMessageNum)
+            bo.AddOutcomesOnEfirMessages(mp, False, Guid.Empty, True)
+            ' Only numbered messages from the cutoff date on are booked.
+            Assert.Equal({New Date(2024, 3, 1), New Date(2024, 3, 2)}, added.OrderBy(Function(d) d).ToArray())
+            Dim booked = AccountTransactionBO.GetAccountTransactionsWithFedresursNumberAndDebtors(Nothing).Select(Function(t) t.FedresursMessageNum).ToList()
+            Assert.Contains(CLng(n), booked)
+            Assert.Contains(CLng(n & "1"), booked)
+
+            ' A booked message is not booked again; a new message with a booked number is skipped.
+            EfirMessagesBO.AddMessage(mp, msg(n, New Date(2024, 4, 1)))
+            added.Clear()
+            bo.AddOutcomesOnEfirMessages(mp, False, Guid.Empty, True)
+            Assert.Empty(added)
+            Assert.Equal({CLng(n)}, skipped.ToArray())
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+    End Sub
+
+    Private Shared Function AddAccount(debtor As Guid, bank As Guid, number As String, type As Integer, active As Boolean) As Guid
+        Dim ds As New DeptorAccountDS
+        Dim row = DeptorAccountBO.NewDeptorAccountRow(ds)
+        row("deptor_id") = debtor
+        row("account") = number
+        row("account_contact_id") = bank
+        row("account_type") = type
+        row("is_active") = active
+        row("is_close") = False
+        row("open_date") = New Date(2020, 1, 1)
+        ds.DeptorAccount.Rows.Add(row)
+        Return DeptorAccountBO.Create(ds)
+    End Function
+
+    <Fact>
+    Public Sub DebtorAccountsKnowTheirMainAccount()
+        PD3Db.Open()
+        Dim mp = PD3Db.NewProcedure(DBCommon.ManagerProcedureType.KP)
+        Dim bank = Guid.NewGuid()
+        Using cmd = DB.g_Connection.CreateCommand()    ' the bank (setup)
+            cmd.CommandText = "INSERT INTO contact (contact_id, lastname, inn) VALUES (@id, 'ПАО Банк', '7707083893')"
+            cmd.AddWithValue("@id", bank)
+            cmd.ExecuteNonQuery()
+        End Using
+        AddAccount(mp, bank, "40702810000000000002", 0, True)
+        Assert.False(DeptorAccountBO.HasMainDeptorAccount(mp))
+        Dim main = AddAccount(mp, bank, "40702810000000000001", CInt(DeptorAccountTypeEnum.Main), True)
+        Assert.True(DeptorAccountBO.HasMainDeptorAccount(mp))
+        Assert.Equal(main, DeptorAccountBO.GetByDeptorIdAndAccountType(mp, CInt(DeptorAccountTypeEnum.Main)).DeptorAccount.Single().deptor_account_id)
+        Assert.Equal(2, DeptorAccountBO.GetByManprocId(mp).DeptorAccount.Count)
+        Assert.Equal(main, DeptorAccountBO.GetByAccount("40702810000000000001", mp).DeptorAccount.Single().deptor_account_id)
+        Assert.Equal("40702810000000000001", DeptorAccountBO.GetById(main).DeptorAccount(0)("account"))
+    End Sub
+
+    Private Shared Function AddCommitment(name As String, nonVoting As Boolean) As Guid
+        Dim ds As New CommitmentDS
+        Dim row = CommitmentBO.NewCommitmentRow(ds)
+        row("commitment_name") = name
+        row("non_voting") = nonVoting
+        ds.Commitment.Rows.Add(row)
+        Return CommitmentBO.Create(ds)
+    End Function
+
+    <Fact>
+    Public Sub ObligationKindsTellWhetherTheyVote()
+        PD3Db.Open()
+        Dim loan = AddCommitment("Заём", False)
+        Dim fine = AddCommitment("Штраф", True)
+        Assert.False(CommitmentBO.IsNonVoting(loan))
+        Assert.True(CommitmentBO.IsNonVoting(fine))
+        Assert.False(CommitmentBO.IsNonVoting(Guid.NewGuid()))     ' an unknown kind counts as voting
+
+        Dim ds = CommitmentBO.GetById(loan)
+        ds.Commitment(0)("non_voting") = True
+        CommitmentBO.Update(ds)
+        Assert.True(CommitmentBO.IsNonVoting(loan))
+        CommitmentBO.Delete(fine)
+        Assert.Equal(0, CommitmentBO.GetById(fine).Commitment.Count)
+    End Sub
+
+    <Fact>
+    Public Sub OutcomePaidByTheDebtorRepaysItsClaimFromTheMainAccount()
+        PD3Db.Open()
+        Dim mp = PD3Db.NewProcedure(DBCommon.ManagerProcedureType.KP)
+        Dim bank = Guid.NewGuid(), group = Guid.NewGuid()
+        Using cmd = DB.g_Connection.CreateCommand()    ' the bank and the debtor's own-means group (setup)
+            cmd.CommandText = "INSERT INTO contact (contact_id, lastname) VALUES (@bank, 'ПАО Банк'); " &
+                "INSERT INTO account (account_id, manproc_id, account_name, account_group) VALUES (@a, @mp, 'Средства должника', @g)"
+            cmd.AddWithValue("@bank", bank)
+            cmd.AddWithValue("@a", group)
+            cmd.AddWithValue("@mp", mp)
+            cmd.AddWithValue("@g", CInt(AccountingGroupsEnum.SelfMeans))
+            cmd.ExecuteNonQuery()
+        End Using
+        Dim bo As New EfirOutcomesBO
+        ' Without a main account of the debtor nothing is booked.
+        Assert.Throws(Of Exception)(Sub() bo.AddOutcomesOnEfirMessages(mp, True, Guid.Empty, False))
+        Dim main = AddAccount(mp, bank, "40702810000000000009", CInt(DeptorAccountTypeEnum.Main), True)
+
+        Dim n = CStr(800000000 + (mp.GetHashCode() And &HFFFFFF))
+        EfirMessagesBO.AddMessage(mp, New GALRIRIX.AMA.Domain.Efrsb.FedresursMessageRecord With {
+            .MessageNumber = n, .MessageType = "Meeting", .Revision = 1, .PublishDate = New Date(2024, 5, 2), .Body = "<MessageData/>"})
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ru-RU")
+        Try
+            bo.AddOutcomesOnEfirMessages(mp, True, Guid.Empty, False)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+        ' The outcome is paid from the debtor's main account, and its current claim is repaid in full.
+        Using cmd = DB.g_Connection.CreateCommand()
+            cmd.CommandText = "SELECT t.account_id, t.deptor_account_id, t.outcome_is_confirmed, h.sum_rest, h.sum_paid = -t.amount, -t.amount " &
+                "FROM accounttransaction t JOIN creditorclaimhistory h ON h.claim_id = t.cur_claim_id WHERE t.fedresurs_message_num = @n"
+            cmd.AddWithValue("@n", CLng(n))
+            Using r = cmd.ExecuteReader()
+                Assert.True(r.Read())
+                Assert.Equal(group, r.GetGuid(0))
+                Assert.Equal(main, r.GetGuid(1))
+                Assert.False(r.GetBoolean(2))
+                Assert.Equal(0D, r.GetDecimal(3))
+                Assert.True(r.GetBoolean(4))
+                ' A company debtor pays the company tariff in force on the publish date.
+                Assert.Equal(CDec(GALRIRIX.AMA.Common.Settings.EfirOutcome2024), r.GetDecimal(5))
+                Assert.False(r.Read())
+            End Using
+        End Using
+    End Sub
+
 End Class
