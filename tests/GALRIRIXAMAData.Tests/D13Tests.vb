@@ -138,4 +138,29 @@ Public Class D13Tests
             service.Item1.Kill()
         End Try
     End Sub
+    <Fact>
+    Public Sub ActionDeadlineInTheWindowBecomesOneReminder()
+        Pd4Db.Conn()
+        Dim manager = Guid.NewGuid(), user = Guid.NewGuid()
+        Pd4Db.Exec("INSERT INTO manager (manager_id, lastname, firstname, middlename) VALUES (@p0, 'Петров', 'Пётр', 'Петрович')", manager)
+        Dim manproc = D16Tests.NewProcedure(manager, type:="НН")
+        Dim procType = CType(Pd4Db.Exec("SELECT procedure_id FROM procedurelist WHERE shortname = 'НН'"), Guid)
+        Dim soon = Guid.NewGuid(), later = Guid.NewGuid()
+        For Each a In {soon, later}
+            Pd4Db.Exec("INSERT INTO actionlist (action_id, procedure_id, name, priority, deadline) VALUES (@p0, @p1, 'Отчёт', 950, 2)", a, procType)
+        Next
+        BO.ActionStatusBO.InsertActionStatuses(Nothing, BO.ActionBO.GetByProcedureId(procType), manproc)
+        Pd4Db.Exec("UPDATE actionstatus SET planned_date = @p1 WHERE action_id = @p0", soon, Date.Today.AddDays(2))
+        Pd4Db.Exec("UPDATE actionstatus SET planned_date = @p1 WHERE action_id = @p0", later, Date.Today.AddDays(10))
+
+        Dim procedures = BO.ManagerProcedureBO.GetByManProcId(manproc)
+        Dim reminders = Function() BO.MessageBO.GetByType(MessageType.Simple, MessageObjectType.Action, user, Pd4Db.Conn()).Messages.Cast(Of MessagesDS.MessagesRow)().ToList()
+        BO.MessageBO.CheckNewAction(procedures, user, 3, False, Pd4Db.Conn())
+        Dim reminder = reminders().Single()
+        Assert.Equal(soon, reminder.object_id)
+        Assert.StartsWith("Через <B>2 ", reminder.title)
+        Assert.EndsWith("срок по мероприятию</B> 'Отчёт' (Иванов Иван Иванович, НН)", reminder.title)
+        BO.MessageBO.CheckNewAction(procedures, user, 3, False, Pd4Db.Conn())
+        Assert.Single(reminders())
+    End Sub
 End Class
