@@ -92,4 +92,23 @@ Public Class D16Tests
         DataExchangeLogBO.Update(read.Table.DataSet)
         Assert.Equal("Выгрузка завершена", DataExchangeLogBO.GetById(entry).Tables("DataExchangeLog").Rows(0)("description"))
     End Sub
+    <Fact>
+    Public Sub PledgesForTheCaseFileComeFromIncludedRootClaimsOfTheRegisterQueues()
+        Pd4Db.Conn()
+        Dim manproc = Guid.NewGuid()
+        Dim claim = Function(queue As Integer, include As Boolean) As Guid
+                        Dim registry = Guid.NewGuid(), id = Guid.NewGuid(), pawn = Guid.NewGuid()
+                        Pd4Db.Exec("INSERT INTO creditorregistry (registry_id, root_id, manproc_id, name, queue, part) VALUES (@p0, @p0, @p1, 'Банк', @p2, 1)", registry, manproc, queue)
+                        Pd4Db.Exec("INSERT INTO creditorclaim (claim_id, root_id, registry_id, include, claim_sum) VALUES (@p0, @p0, @p1, @p2, 1000)", id, registry, include)
+                        Pd4Db.Exec("INSERT INTO creditorclaimpawn (pawn_id, root_id, claim_id, pawn_sum, contract, note) VALUES (@p0, @p0, @p1, 500, 'Договор залога 1', 'квартира')", pawn, id)
+                        Return id
+                    End Function
+        Dim third = claim(3, True)
+        claim(3, False)
+        claim(12, True)
+        Dim fourth = claim(41, True)
+        Dim rows = CreditorClaimToXmlBO.GetClaimsAndPawnsForXml(manproc).Tables("ClaimPawnInfo").Rows.Cast(Of DataRow)()
+        Assert.Equal({third, fourth}.OrderBy(Function(g) g), rows.Select(Function(r) CType(r("claim_id"), Guid)).OrderBy(Function(g) g))
+        Assert.All(rows, Sub(r) Assert.Equal("Договор залога 1", r("pawn_contract")))
+    End Sub
 End Class
