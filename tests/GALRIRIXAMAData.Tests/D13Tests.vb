@@ -163,4 +163,26 @@ Public Class D13Tests
         BO.MessageBO.CheckNewAction(procedures, user, 3, False, Pd4Db.Conn())
         Assert.Single(reminders())
     End Sub
+    <Fact>
+    Public Sub OwnSuggestionIsSavedChangedAndTellsItIsCustom()
+        Pd4Db.Conn()
+        Dim ds As New SuggestionDS
+        Dim row = SuggestionBO.NewSuggestionRow(ds)
+        row("suggestion_text") = "Прошу включить требование в реестр"
+        row("custom") = True
+        ds.Suggestion.Rows.Add(row)
+        SuggestionBO.Create(ds)
+        Dim id = CType(row("id_suggestion"), Guid)
+        Assert.True(SuggestionBO.IsCustom(id))
+        Assert.False(SuggestionBO.IsCustom(Guid.NewGuid()))
+
+        Dim stored = SuggestionBO.GetById(id)
+        stored.Suggestion.Rows(0)("custom") = False
+        stored.Suggestion.Rows(0)("suggestion_text") = "Прошу исключить требование"
+        SuggestionBO.Update(stored)
+        Assert.False(SuggestionBO.IsCustom(id))
+        Assert.Equal("Прошу исключить требование", SuggestionBO.GetById(id).Suggestion.Rows(0)("suggestion_text"))
+        SuggestionBO.Delete(id)
+        Assert.Equal(0, SuggestionBO.GetById(id).Suggestion.Rows.Count)
+    End Sub
 End Class

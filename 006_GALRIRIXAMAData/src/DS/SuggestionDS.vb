@@ -41,5 +41,14 @@ Public Class SuggestionDS
         Friend Sub New(ByVal rb As DataRowBuilder)
             MyBase.New(rb)
         End Sub
+
+        Public Property id_suggestion() As Guid
+            Get
+                Return GetValue(Of Guid)("id_suggestion")
+            End Get
+            Set(ByVal value As Guid)
+                Me("id_suggestion") = value
+            End Set
+        End Property
     End Class
 End Class
