@@ -125,4 +125,21 @@ Public Class D11Tests
         CourtDocumentsBO.DeleteById(id)
         Assert.Equal(1, CourtDocumentsBO.GetCountByManprocId(manproc))
     End Sub
+    <Fact>
+    Public Sub RenamedDebtorTakesItsProcedureFolderAndFilesAlong()
+        Pd4Db.Conn()
+        Dim manager = Guid.NewGuid()
+        Dim lastname = "Переименов" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Pd4Db.Exec("INSERT INTO manager (manager_id, lastname, firstname, middlename) VALUES (@p0, @p1, 'Пётр', 'Петрович')", manager, lastname)
+        Dim manproc = D16Tests.NewProcedure(manager)
+        Dim debtor = CType(Pd4Db.Exec("SELECT deptor_id FROM managerprocedure WHERE manproc_id = @p0", manproc), Guid)
+        Dim procType = CType(Pd4Db.Exec("SELECT procedure_id FROM managerprocedure WHERE manproc_id = @p0", manproc), Guid)
+        FileStorageBO.CreateFileStorageFolders(manager, debtor, procType)
+        Dim managerFolder = IO.Path.Combine(Global.GALRIRIX.AMA.Common.Settings.Instance.AConnectedFMRoot, "Документы " & lastname & " ПП")
+        IO.File.WriteAllText(IO.Path.Combine(managerFolder, "Иванов Иван Иванович, Н", "Торги", "лот.txt"), "лот 1")
+
+        FileStorageBO.RenameDebtorFolders(debtor, "Иванов Иван Иванович", "Петрова Анна Ивановна")
+        Assert.False(IO.Directory.Exists(IO.Path.Combine(managerFolder, "Иванов Иван Иванович, Н")))
+        Assert.Equal("лот 1", IO.File.ReadAllText(IO.Path.Combine(managerFolder, "Петрова Анна Ивановна, Н", "Торги", "лот.txt")))
+    End Sub
 End Class
