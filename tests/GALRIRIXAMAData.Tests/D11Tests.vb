@@ -142,4 +142,28 @@ Public Class D11Tests
         Assert.False(IO.Directory.Exists(IO.Path.Combine(managerFolder, "Иванов Иван Иванович, Н")))
         Assert.Equal("лот 1", IO.File.ReadAllText(IO.Path.Combine(managerFolder, "Петрова Анна Ивановна, Н", "Торги", "лот.txt")))
     End Sub
+    <Fact>
+    Public Sub ArchivedDocumentIsRenamedAndItsRemovalUnlinksTheMailAttachments()
+        Pd4Db.Conn()
+        Dim manproc = Guid.NewGuid(), action = Guid.NewGuid()
+        Dim template = DocumentBO.CreateTemplate("Запрос " & Guid.NewGuid().ToString("N"), "{\rtf1 запрос}", "", Builders, False, Guid.Empty)
+        Dim row = DocumentArchiveBO.Insert(manproc, action, template, #3/1/2024#, #3/2/2024#, "Запрос в банк", 1, {1, 2, 3}, Nothing, False)
+        DocumentArchiveBO.Rename(row, "Запрос в банк (повторный)")
+        Dim stored = DocumentArchiveBO.GetListByKeys(manproc, action).Tables(0).Rows.Cast(Of DataRow)().Single()
+        Assert.Equal("Запрос в банк (повторный)", stored("document_name"))
+
+        Dim letter = Guid.NewGuid(), other = Guid.NewGuid()
+        Pd4Db.Exec("INSERT INTO mailout (mail_id, original_document_id) VALUES (@p0, @p1)", letter, row)
+        Pd4Db.Exec("INSERT INTO mailother (mail_id, original_document_id) VALUES (@p0, @p1)", other, row)
+        Try
+            DocumentArchiveBO.Delete(row)
+            Assert.Equal(0, DocumentArchiveBO.GetList(manproc).Tables(0).Rows.Count)
+            Assert.IsType(Of DBNull)(Pd4Db.Exec("SELECT original_document_id FROM mailout WHERE mail_id = @p0", letter))
+            Assert.IsType(Of DBNull)(Pd4Db.Exec("SELECT original_document_id FROM mailother WHERE mail_id = @p0", other))
+        Finally
+            ' The bare letters would trouble the mail registry's own tests.
+            Pd4Db.Exec("DELETE FROM mailout WHERE mail_id = @p0", letter)
+            Pd4Db.Exec("DELETE FROM mailother WHERE mail_id = @p0", other)
+        End Try
+    End Sub
 End Class
