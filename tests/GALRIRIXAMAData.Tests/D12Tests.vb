@@ -87,4 +87,32 @@ Public Class D12Tests
         Assert.True(AppointmentBO.DeleteByID(task))
         Assert.Equal(2, AppointmentBO.GetAppoinmentsByManProcIDAndPeriod(manproc, #3/1/2024#, #3/31/2024#).Appointments.Count)
     End Sub
+    <Fact>
+    Public Sub TasksFromThePlanFallOnTheActionsDeadlines()
+        Pd4Db.Conn()
+        File.WriteAllText(Path.Combine(Global.GALRIRIX.AMA.Common.Settings.Instance.AConnectedFMRoot, "work_calendar.txt"), "2024" & vbLf & "2024-02-23 H" & vbLf)
+        Dim manager = Guid.NewGuid()
+        Pd4Db.Exec("INSERT INTO manager (manager_id, lastname, firstname, middlename) VALUES (@p0, 'Петров', 'Пётр', 'Петрович')", manager)
+        Dim manproc = D16Tests.NewProcedure(manager, type:="ФО")
+        Pd4Db.Exec("UPDATE managerprocedure SET procedure_start = @p0 WHERE manproc_id = @p1", #2/16/2024#, manproc)
+        Dim procType = CType(Pd4Db.Exec("SELECT procedure_id FROM procedurelist WHERE shortname = 'ФО'"), Guid)
+        Dim calendarDays = NewAction(procType, 1, 1, 1, 10, False)
+        Dim workDays = NewAction(procType, 2, 1, 1, 5, True)
+        Dim noDeadline = NewAction(procType, 3, 0, 0, 0, False)
+        ActionStatusBO.InsertActionStatuses(Nothing, ActionBO.GetByProcedureId(procType), manproc)
+
+        Dim mpRow = ManagerProcedureBO.GetByManProcId(manproc).ManagerProcedure(0)
+        AppointmentBO.CreateAppointmentsByManProc(mpRow, ActionBO.GetByProcedureId(procType), New Global.AMA.Domain.User With {.Id = manager, .FullName = "Петров П. П."})
+        Dim tasks = AppointmentBO.GetAppoinmentsByManProcID(manproc).Appointments.Cast(Of AppointmentDS.AppointmentsRow)().ToDictionary(Function(t) t.ref_id)
+        Assert.Equal(2, tasks.Count)
+        Assert.False(tasks.ContainsKey(noDeadline))
+        Assert.Contains("Создана задача", tasks(workDays).histories)
+
+        Dim debtor = CType(Pd4Db.Exec("SELECT deptor_id FROM managerprocedure WHERE manproc_id = @p0", manproc), Guid)
+        Dim description As String = Nothing
+        For Each action In ViewMngProcActionBO.GetById(manager, procType, debtor).viewMngProcAction.Where(Function(a) tasks.ContainsKey(a.action_id))
+            Assert.Equal(ViewMngProcActionBO.GetActionDeadline(action, mpRow, description), tasks(action.action_id).appointment_date.ToString("d"))
+        Next
+        Assert.Equal(#3/22/2024#, tasks(workDays).appointment_date)
+    End Sub
 End Class

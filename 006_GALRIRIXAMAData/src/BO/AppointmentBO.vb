@@ -589,9 +589,9 @@ Namespace BO
 				' The day count reaches the working calendar with its sign: negative when counting
 				' backwards, positive when counting forward.
 				If direction < 0 Then
-					AppointmentDate = manager.GetFirstWorkDateForPeriod(startDate, days * direction)
+					AppointmentDate = manager.GetFirstWorkDateForPeriod(AppointmentDate, days * direction)
 				Else
-					AppointmentDate = manager.GetLastWorkDateForPeriod(startDate, days)
+					AppointmentDate = manager.GetLastWorkDateForPeriod(AppointmentDate, days)
 				End If
 				Return AppointmentDate
 			Else
