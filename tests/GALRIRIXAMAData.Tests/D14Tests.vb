@@ -76,4 +76,24 @@ Public Class D14Tests
         Assert.Equal("Финанализ за 2021", FinanalizBO.GetById(id).Finanaliz(0)("name"))
         Assert.Equal(False, FinanalizBO.GetById(id).Finanaliz(0)("active"))
     End Sub
+    <Fact>
+    Public Sub OldFormStatementsMoveToAnotherAnalysisUnderNewKeys()
+        Pd4Db.Conn()
+        Dim source = Guid.NewGuid(), target = Guid.NewGuid()
+        Dim ds As New FinanalizDataDS
+        For Each d In {#1/1/2014#, #1/1/2015#}
+            Dim r = FinanalizDataBOold.NewFinanalizRow(ds)
+            r.finanaliz_id = source
+            r("date_pick") = d
+            r("b190") = 1500.0
+            ds.FinanalizData.AddFinanalizDataRow(r)
+        Next
+        FinanalizDataBOold.Create(ds)
+        FinanalizDataBOold.MoveAll(source, target)
+        Dim moved = FinanalizDataBOold.GetList(target).FinanalizData.Cast(Of FinanalizDataDS.FinanalizDataRow)().ToList()
+        Assert.Equal(2, moved.Count)
+        Assert.All(moved, Sub(r) Assert.Equal(1500.0, r("b190")))
+        Assert.Empty(moved.Select(Function(r) r.data_id).Intersect(ds.FinanalizData.Cast(Of FinanalizDataDS.FinanalizDataRow)().Select(Function(r) r.data_id)))
+        Assert.Equal(2, FinanalizDataBOold.GetList(source).FinanalizData.Count)
+    End Sub
 End Class
