@@ -166,4 +166,33 @@ Public Class D11Tests
             Pd4Db.Exec("DELETE FROM mailother WHERE mail_id = @p0", other)
         End Try
     End Sub
+    <Fact>
+    Public Sub TemplateParametersAndTheirValuesPerActionAreKept()
+        Pd4Db.Conn()
+        Dim doc = DocumentBO.CreateTemplate("Уведомление " & Guid.NewGuid().ToString("N"), "{\rtf1 [[Суд]]}", "", Builders, False, Guid.Empty)
+        Dim court = Guid.NewGuid(), judge = Guid.NewGuid()
+        For Each p In {court, judge}
+            Pd4Db.Exec("INSERT INTO params (param_id, name, type, datasource, dataname, visible) VALUES (@p0, 'Суд', 1, 'Contact', 'name', true)", p)
+            Pd4Db.Exec("INSERT INTO documentparams (document_id, param_id) VALUES (@p0, @p1)", doc, p)
+        Next
+        Assert.Equal(2, ParamBO.GetCountById(doc))
+        Assert.Equal({court, judge}.OrderBy(Function(g) g), ParamBO.GetById(doc).Tables(0).Rows.Cast(Of DataRow)().Select(Function(r) CType(r("param_id"), Guid)).OrderBy(Function(g) g))
+
+        Dim manproc = Guid.NewGuid(), action = Guid.NewGuid()
+        Dim ds As New DocumentParamValuesDS
+        Dim row = ds.DocumentParamValues.NewRow()
+        row("manproc_id") = manproc : row("action_id") = action : row("document_id") = doc : row("param_id") = court
+        row("param_value") = "Арбитражный суд города Москвы" : row("generation_date") = #3/1/2024#
+        ds.DocumentParamValues.Rows.Add(row)
+        DocumentParamValuesBO.Create(ds)
+
+        Dim stored = DocumentParamValuesBO.GetByDocument(manproc, action, doc)
+        stored.DocumentParamValues.Rows(0)("param_value") = "Арбитражный суд Московской области"
+        DocumentParamValuesBO.Update(stored)
+        Dim withSource As New DocumentParamValuesDS
+        DocumentParamValuesBO.GetByParam(manproc, action, doc, court, withSource)
+        Dim value = withSource.DocumentParamValues.Rows.Cast(Of DataRow)().Single()
+        Assert.Equal("Арбитражный суд Московской области", value("param_value"))
+        Assert.Equal("Contact", value("_datasource"))
+    End Sub
 End Class
