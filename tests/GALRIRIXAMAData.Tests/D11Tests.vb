@@ -195,4 +195,30 @@ Public Class D11Tests
         Assert.Equal("Арбитражный суд Московской области", value("param_value"))
         Assert.Equal("Contact", value("_datasource"))
     End Sub
+    <Fact>
+    Public Sub DocumentsOfThePlanAreListedPerActionAndEmptyActionsOfferATemplate()
+        Pd4Db.Conn()
+        Dim manager = Guid.NewGuid()
+        Pd4Db.Exec("INSERT INTO manager (manager_id, lastname, firstname, middlename) VALUES (@p0, 'Петров', 'Пётр', 'Петрович')", manager)
+        Dim manproc = D16Tests.NewProcedure(manager, type:="КП")
+        Dim procType = CType(Pd4Db.Exec("SELECT procedure_id FROM procedurelist WHERE shortname = 'КП'"), Guid)
+        Dim debtor = CType(Pd4Db.Exec("SELECT deptor_id FROM managerprocedure WHERE manproc_id = @p0", manproc), Guid)
+        Dim withDocument = Guid.NewGuid(), withoutDocument = Guid.NewGuid()
+        Pd4Db.Exec("INSERT INTO actionlist (action_id, procedure_id, name, priority, deadline) VALUES (@p0, @p1, 'Уведомить кредиторов', 2, 0)", withDocument, procType)
+        Pd4Db.Exec("INSERT INTO actionlist (action_id, procedure_id, name, priority, deadline) VALUES (@p0, @p1, 'Провести инвентаризацию', 1, 0)", withoutDocument, procType)
+        Dim doc = DocumentBO.CreateTemplate("Уведомление " & Guid.NewGuid().ToString("N"), "{\rtf1 уведомление}", "", New Guid("{00000001-0000-0000-0000-000000000000}"), False, Guid.Empty)
+        ' A template of the builders' groups is not offered for a debtor who is no builder.
+        Dim forBuilders = DocumentBO.CreateTemplate("Участникам строительства " & Guid.NewGuid().ToString("N"), "{\rtf1 уведомление}", "", Builders, False, Guid.Empty)
+        For Each d In {doc, forBuilders}
+            Pd4Db.Exec("INSERT INTO actiondocument (action_id, document_id, procedure_id) VALUES (@p0, @p1, @p2)", withDocument, d, procType)
+        Next
+        ActionStatusBO.InsertActionStatuses(Nothing, ActionBO.GetByProcedureId(procType), manproc)
+
+        Dim rows = ViewDocumentsBO.GetByAction(manager, procType, debtor).ViewDocuments.Cast(Of ViewDocumentsDS.ViewDocumentsRow)().ToList()
+        Assert.Equal({"01. Провести инвентаризацию", "02. Уведомить кредиторов"}, rows.Select(Function(r) r.a_name).ToArray())
+        Assert.Equal(ViewDocumentsBO.TEXT_NEWDOC, rows(0).dd_document_name)
+        Assert.Equal(Guid.Empty, rows(0).dd_document_id)
+        Assert.Equal(doc, rows(1).dd_document_id)
+        Assert.Equal(2, rows.Count)
+    End Sub
 End Class
