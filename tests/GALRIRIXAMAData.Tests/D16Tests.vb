@@ -40,6 +40,12 @@ Public Class D16Tests
         Next
         Pd4Db.Exec("UPDATE dataexchange SET send_km_for_bidding = true WHERE manproc_id IN (@p0, @p1)", open, closed)
         Assert.Equal({open}, DataExchangeBO.GetDatamartProceduresGuids(manager).ToArray())
+
+        ' Consent given on the procedure list is saved and puts the procedure on the list too.
+        Dim list = DataExchangeBO.GetByManprocId(silent)
+        list.DataExchange(0).is_use_data_mart = True
+        DataExchangeBO.UpdateManagerProcedure(list)
+        Assert.Equal({open, silent}.OrderBy(Function(g) g), DataExchangeBO.GetDatamartProceduresGuids(manager).OrderBy(Function(g) g))
         Assert.Equal(OutcomeSourceType.UnidefinedInfo, CType(DataExchangeBO.GetOutcomeSourceTypeByManprocID(open), OutcomeSourceType))
     End Sub
 
