@@ -93,6 +93,7 @@ namespace GALRIRIX.Tpl
       DeleteFiles(dir_path, "*.diff");
       DeleteFiles(dir_path, "*.result.rtf");
       DeleteFiles(dir_path, "*.result.icd");
+      DeleteFiles(dir_path, "log.xml");
     }
 
     public static Test.State DoTest(this IPackage package, ITestCase test_case, Action<String> ShowMessage)
@@ -116,6 +117,14 @@ namespace GALRIRIX.Tpl
       }
 
       );
+
+      // Template errors are kept in log.xml, which GetState reads as Errors.
+      if (tpl_applicator.Log.Count > 0)
+      {
+        using (var w = new StreamWriter(Path.Combine(dir_path, "log.xml")))
+          new System.Xml.Serialization.XmlSerializer(typeof(Log)).Serialize(w, tpl_applicator.Log);
+        return Test.State.Errors;
+      }
 
       String rtf_path = Path.Combine(dir_path, "doc.etalon.rtf");
       String icd_path = test_case.ResultPath;

@@ -129,6 +129,16 @@ namespace GALRIRIXTpl.Tests
             Assert.Equal(GALRIRIX.Tpl.Test.State.Ok, package.DoTest(Case1(package), messages.Add));
         }
 
+        // A case the template fails on is reported as errors, by the check and by the state the dialog reads later.
+        [Fact]
+        public void TemplateErrorsGiveErrorsState()
+        {
+            var package = TemplatePackage.LoadFromFile(Sample.Copy());
+            var case2 = package.TestCases.Single<ITestCase>(c => c.Name == "case2");
+            Assert.Equal(GALRIRIX.Tpl.Test.State.Errors, package.DoTest(case2, m => { }));
+            Assert.Equal(GALRIRIX.Tpl.Test.State.Errors, package.GetState(case2));
+        }
+
         // T7: the report form counts the errors and opens them in the Log dialog.
         [Fact]
         public void T7_ReportShowsErrorsInLogDialog()
