@@ -98,6 +98,7 @@ namespace GALRIRIXTpl.Tests
                 form.Show();
                 var row = Find<DataGridView>(form, "dgvCases").CurrentRow;
                 Assert.Equal("case1", row.Cells[1].Value);
+                Assert.Equal(File.GetLastWriteTime(Path.Combine(Sample.Case1(package.FilePath), "doc.etalon.rtf")), row.Cells[4].Value);
 
                 Click(form, "btnTest_Click");
                 Assert.Equal("ok", row.Cells[0].Value);

@@ -102,9 +102,9 @@ namespace GALRIRIX.Tpl.UI
             {
                 // Counts characters of the JSON text, not bytes on disk.
                 var dataSize = Parameter.JsonParserStringifier.Instance.Stringify(Case.Parameters).Length;
-                // FileInfo does not throw for a missing result file. LastWriteTime then shows a
-                // default early date instead.
-                var fi = new FileInfo(Case.ResultPath);
+                // Like the size column, the time is the etalon's: the result kept between checks.
+                // With no etalon FileInfo gives a default early date.
+                var fi = new FileInfo(Path.Combine(Path.GetDirectoryName(Case.ResultPath), "doc.etalon.rtf"));
                 // The values must stay in column order: state, name, parameter size, result size,
                 // last write time.
                 var rowIndex = dgvCases.Rows.Add(TestMethods.ToReadableString(TestMethods.GetState(m_Package, Case)),
