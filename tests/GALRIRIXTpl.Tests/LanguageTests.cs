@@ -111,5 +111,12 @@ namespace GALRIRIXTpl.Tests
             a.Apply(new Object("Title", new Terminal("Я ;")), Path.GetTempFileName());
             Assert.Equal(@"{\b \'DF\'20\'3B}", a.txtResult);
         }
+
+        // The RTF stripper drops the space that ends a control word but keeps the spaces of the text.
+        [Fact]
+        public void RtfStripperKeepsSpacesOfText()
+        {
+            Assert.Equal("F(\"Ф и\", a b)", RtfTextStripper.Instance.Strip(@"F(""\'d4 \'e8"",\b0  a b)"));
+        }
     }
 }

@@ -153,9 +153,9 @@ namespace GALRIRIX.Tpl.Fragment
         char c = text[i];
         if (SymbolShouldBeSkipped(c))
         {
-          // Backs up so the caller's i++ revisits the delimiter; a space delimiter is then dropped
-          // as a control-word terminator.
-          i = i - 1;
+          // A space delimiter belongs to the control word and is passed over; any other
+          // delimiter is revisited by the caller's i++.
+          if (' ' != c) i = i - 1;
           return;
         }
 
@@ -195,9 +195,8 @@ namespace GALRIRIX.Tpl.Fragment
           StripSplashed(text, ref i, sb);
           continue;
         }
-        // Skipped symbols are dropped, but the second of two consecutive spaces is kept, so a run
-        // of n spaces yields n-1.
-        if (SymbolShouldBeSkipped(c) && ! (' ' == c && i != 0 && ' ' == text[i - 1]))
+        // Skipped symbols are dropped; a space outside a control word is text and is kept.
+        if (SymbolShouldBeSkipped(c) && ' ' != c)
           continue;
 
         sb.Append(c);
