@@ -80,6 +80,7 @@ namespace GALRIRIX.Tpl
             res.Add("IfNot", IfNot.Instance);
 
             res.Add("Trim", Trim.Instance);
+            res.Add("ReduceText", ReduceText.Instance);
             res.Add("Sort", Sort.Instance);
 
             res.Add("Fragment", Fragment.Instance);

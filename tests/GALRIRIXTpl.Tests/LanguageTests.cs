@@ -51,6 +51,7 @@ namespace GALRIRIXTpl.Tests
         [InlineData("#ShortMonthes(\"26\")#", "2 г.2 мес.")]
         [InlineData("#DateFormat(\"yyyy-MM\", \"2024-03-05\")#", "2024-03")]
         [InlineData("#ИменительныйПадеж(Name)#", "Иванов Иван Петрович")]
+        [InlineData("#ReduceText(\"abcdefgh\", 6)#", "abc...")]
         public void RendersRule(string template, string expected)
         {
             var a = Render(template, Data);
