@@ -72,4 +72,117 @@ Public Class D13Tests
         Assert.True(NewsBO.ExistActiveVoting())
         Assert.Equal("Голосование", NewsBO.GetById(row.news_id).News.Cast(Of NewsDS.NewsRow)().Single().title)
     End Sub
+    <Fact>
+    Public Sub NewsOfTheServerAreStoredWithAMessageForEachUser()
+        Pd4Db.Conn()
+        Dim settings = Global.GALRIRIX.AMA.Common.Settings.Instance
+        Dim data = Path.GetTempFileName()
+        File.WriteAllText(data, "<newsdata><message num=""41"" important=""true"" voting=""true"" active_to=""2099-12-31""><title>Обновление</title><body> Вышла новая версия </body></message>" &
+                                "<message num=""40""><title>Старая</title><body>прочитана</body></message></newsdata>")
+        ' The news address and the licence server that the check probes first: App.config.
+        Dim server As New NewsServer(data, New Uri(Configuration.ConfigurationManager.AppSettings("NewsUrl")).Port)
+        Dim received As List(Of NewsDS.NewsRow) = Nothing
+        Dim handler As BO.MessageBO.ExistActualNewsEventHandler = Sub(n) received = n
+        AddHandler BO.MessageBO.ExistActualNews, handler
+        Try
+            Dim manager = Guid.NewGuid(), user = Guid.NewGuid()
+            Pd4Db.Exec("INSERT INTO manager (manager_id, lastname, firstname, middlename) VALUES (@p0, 'Петров', 'Пётр', 'Петрович')", manager)
+            Pd4Db.Exec("INSERT INTO userlist (user_id, login) VALUES (@p0, 'news')", user)
+            settings.AAMANewsLastNumber = 40
+            BO.MessageBO.CheckNews(manager, "Pro", Pd4Db.Conn())
+            Assert.Equal(41, settings.AAMANewsLastNumber)
+            Dim news = received.Single()
+            Assert.Equal("Вышла новая версия", news.content)
+            Assert.True(news.is_voting)
+            Assert.Equal(#12/31/2099#, news.active_to)
+            Assert.True(NewsBO.ExistActiveVoting())
+            Dim message = BO.MessageBO.GetByType(MessageType.Simple, MessageObjectType.News, user, Pd4Db.Conn()).Messages.Cast(Of MessagesDS.MessagesRow)().Single()
+            Assert.Equal(news.news_id, message.object_id)
+            Assert.Equal("Обновление", message.title)
+
+            received = Nothing
+            BO.MessageBO.CheckNews(manager, "Pro", Pd4Db.Conn())
+            Assert.Null(received)
+        Finally
+            RemoveHandler BO.MessageBO.ExistActualNews, handler
+            server.Stop()
+        End Try
+    End Sub
+    Private Class NotCancelled
+        Implements BO.ICancelable
+        Public ReadOnly Property CancellationPending As Boolean Implements BO.ICancelable.CancellationPending
+        Public Sub Cancel() Implements BO.ICancelable.Cancel
+        End Sub
+    End Class
+
+    <Fact>
+    Public Sub FinishedAnalyticsRequestLeavesItsResultFileAndANotification()
+        Pd4Db.Conn()
+        Dim service = StartAnalytics("{""account"": {""email"": ""au2@example.ru"", ""id"": ""acc2""}, ""requests"": [" &
+            "{""code"": ""801"", ""type"": ""egrul"", ""status"": 0, ""inn"": ""7701111111"", ""name"": ""ООО Василёк"", ""date_start"": ""2024-03-01"", ""access"": 0, ""email"": ""au2@example.ru"", ""result"": ""<p>Выписка &amp; данные</p>""}]}")
+        Try
+            Global.GALRIRIX.AMA.Common.Settings.Instance.ALinkAnalytics = service.Item2
+            Dim user = Guid.NewGuid(), progress = 0
+            Dim check = Sub() BO.MessageBO.CheckQuery("au2@example.ru", Sub(s, e) progress += 1, New NotCancelled(), user, Pd4Db.Conn())
+            check()
+            Assert.Equal(0, AnalyticsQueryBO.GetByCode("801").AnalyticsQuery.Cast(Of AnalyticsQueryDS.AnalyticsQueryRow)().Single().status)
+            check()
+            Dim request = AnalyticsQueryBO.GetByCode("801").AnalyticsQuery.Cast(Of AnalyticsQueryDS.AnalyticsQueryRow)().Single()
+            Assert.Equal(1, request.status)
+            Assert.Equal("<p>Выписка & данные</p>", File.ReadAllText(request.cache_file))
+            Dim note = BO.MessageBO.GetByType(MessageType.Simple, MessageObjectType.ResultQuery, user, Pd4Db.Conn()).Messages.Cast(Of MessagesDS.MessagesRow)().Single()
+            Assert.Equal("Запрос Выписка ЕГРЮЛ по ООО Василёк выполнен", note.title)
+            Assert.Equal(request.analytics_query_id, note.object_id)
+            Assert.Equal(2, progress)
+        Finally
+            service.Item1.Kill()
+        End Try
+    End Sub
+    <Fact>
+    Public Sub ActionDeadlineInTheWindowBecomesOneReminder()
+        Pd4Db.Conn()
+        Dim manager = Guid.NewGuid(), user = Guid.NewGuid()
+        Pd4Db.Exec("INSERT INTO manager (manager_id, lastname, firstname, middlename) VALUES (@p0, 'Петров', 'Пётр', 'Петрович')", manager)
+        Dim manproc = D16Tests.NewProcedure(manager, type:="НН")
+        Dim procType = CType(Pd4Db.Exec("SELECT procedure_id FROM procedurelist WHERE shortname = 'НН'"), Guid)
+        Dim soon = Guid.NewGuid(), later = Guid.NewGuid()
+        For Each a In {soon, later}
+            Pd4Db.Exec("INSERT INTO actionlist (action_id, procedure_id, name, priority, deadline) VALUES (@p0, @p1, 'Отчёт', 950, 2)", a, procType)
+        Next
+        BO.ActionStatusBO.InsertActionStatuses(Nothing, BO.ActionBO.GetByProcedureId(procType), manproc)
+        Pd4Db.Exec("UPDATE actionstatus SET planned_date = @p1 WHERE action_id = @p0", soon, Date.Today.AddDays(2))
+        Pd4Db.Exec("UPDATE actionstatus SET planned_date = @p1 WHERE action_id = @p0", later, Date.Today.AddDays(10))
+
+        Dim procedures = BO.ManagerProcedureBO.GetByManProcId(manproc)
+        Dim reminders = Function() BO.MessageBO.GetByType(MessageType.Simple, MessageObjectType.Action, user, Pd4Db.Conn()).Messages.Cast(Of MessagesDS.MessagesRow)().ToList()
+        BO.MessageBO.CheckNewAction(procedures, user, 3, False, Pd4Db.Conn())
+        Dim reminder = reminders().Single()
+        Assert.Equal(soon, reminder.object_id)
+        Assert.StartsWith("Через <B>2 ", reminder.title)
+        Assert.EndsWith("срок по мероприятию</B> 'Отчёт' (Иванов Иван Иванович, НН)", reminder.title)
+        BO.MessageBO.CheckNewAction(procedures, user, 3, False, Pd4Db.Conn())
+        Assert.Single(reminders())
+    End Sub
+    <Fact>
+    Public Sub OwnSuggestionIsSavedChangedAndTellsItIsCustom()
+        Pd4Db.Conn()
+        Dim ds As New SuggestionDS
+        Dim row = SuggestionBO.NewSuggestionRow(ds)
+        row("suggestion_text") = "Прошу включить требование в реестр"
+        row("custom") = True
+        ds.Suggestion.Rows.Add(row)
+        SuggestionBO.Create(ds)
+        Dim id = CType(row("id_suggestion"), Guid)
+        Assert.True(SuggestionBO.IsCustom(id))
+        Assert.False(SuggestionBO.IsCustom(Guid.NewGuid()))
+
+        Dim stored = SuggestionBO.GetById(id)
+        stored.Suggestion.Rows(0)("custom") = False
+        stored.Suggestion.Rows(0)("suggestion_text") = "Прошу исключить требование"
+        SuggestionBO.Update(stored)
+        Assert.False(SuggestionBO.IsCustom(id))
+        Assert.Equal("Прошу исключить требование", SuggestionBO.GetById(id).Suggestion.Rows(0)("suggestion_text"))
+        SuggestionBO.Delete(id)
+        Assert.Equal(0, SuggestionBO.GetById(id).Suggestion.Rows.Count)
+    End Sub
 End Class

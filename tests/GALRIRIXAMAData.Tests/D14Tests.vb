@@ -62,4 +62,38 @@ Public Class D14Tests
         Assert.Equal(#1/1/2000#, ds.FinanalizDataNb(2).date_pick)
         Assert.Throws(Of BOException)(Sub() FinanalizDataBO.InterpolateRowData(ds, 2))
     End Sub
+    <Fact>
+    Public Sub SavingTheAnalysisKeepsItsReportJson()
+        Pd4Db.Conn()
+        Dim manproc = Guid.NewGuid()
+        Dim id = NewAnalysis(manproc, #1/1/2021#, #1/1/2022#)
+        Pd4Db.Exec("UPDATE finanaliz SET bankrupsy_json = @p1 WHERE finanaliz_id = @p0", id, "{""pages"":[]}")
+        Dim ds = FinanalizBO.GetById(id)
+        ds.Finanaliz(0)("name") = "Финанализ за 2021"
+        Assert.Equal(1, FinanalizBO.Update(ds))
+        FinanalizBO.UpdateActiveClear(manproc, False)
+        Assert.Equal("{""pages"":[]}", Pd4Db.Exec("SELECT bankrupsy_json FROM finanaliz WHERE finanaliz_id = @p0", id))
+        Assert.Equal("Финанализ за 2021", FinanalizBO.GetById(id).Finanaliz(0)("name"))
+        Assert.Equal(False, FinanalizBO.GetById(id).Finanaliz(0)("active"))
+    End Sub
+    <Fact>
+    Public Sub OldFormStatementsMoveToAnotherAnalysisUnderNewKeys()
+        Pd4Db.Conn()
+        Dim source = Guid.NewGuid(), target = Guid.NewGuid()
+        Dim ds As New FinanalizDataDS
+        For Each d In {#1/1/2014#, #1/1/2015#}
+            Dim r = FinanalizDataBOold.NewFinanalizRow(ds)
+            r.finanaliz_id = source
+            r("date_pick") = d
+            r("b190") = 1500.0
+            ds.FinanalizData.AddFinanalizDataRow(r)
+        Next
+        FinanalizDataBOold.Create(ds)
+        FinanalizDataBOold.MoveAll(source, target)
+        Dim moved = FinanalizDataBOold.GetList(target).FinanalizData.Cast(Of FinanalizDataDS.FinanalizDataRow)().ToList()
+        Assert.Equal(2, moved.Count)
+        Assert.All(moved, Sub(r) Assert.Equal(1500.0, r("b190")))
+        Assert.Empty(moved.Select(Function(r) r.data_id).Intersect(ds.FinanalizData.Cast(Of FinanalizDataDS.FinanalizDataRow)().Select(Function(r) r.data_id)))
+        Assert.Equal(2, FinanalizDataBOold.GetList(source).FinanalizData.Count)
+    End Sub
 End Class

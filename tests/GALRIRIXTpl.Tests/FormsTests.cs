@@ -98,6 +98,7 @@ namespace GALRIRIXTpl.Tests
                 form.Show();
                 var row = Find<DataGridView>(form, "dgvCases").CurrentRow;
                 Assert.Equal("case1", row.Cells[1].Value);
+                Assert.Equal(File.GetLastWriteTime(Path.Combine(Sample.Case1(package.FilePath), "doc.etalon.rtf")), row.Cells[4].Value);
 
                 Click(form, "btnTest_Click");
                 Assert.Equal("ok", row.Cells[0].Value);
@@ -127,6 +128,16 @@ namespace GALRIRIXTpl.Tests
             Case1(package).FixResults();
             Assert.True(File.Exists(etalon));
             Assert.Equal(GALRIRIX.Tpl.Test.State.Ok, package.DoTest(Case1(package), messages.Add));
+        }
+
+        // A case the template fails on is reported as errors, by the check and by the state the dialog reads later.
+        [Fact]
+        public void TemplateErrorsGiveErrorsState()
+        {
+            var package = TemplatePackage.LoadFromFile(Sample.Copy());
+            var case2 = package.TestCases.Single<ITestCase>(c => c.Name == "case2");
+            Assert.Equal(GALRIRIX.Tpl.Test.State.Errors, package.DoTest(case2, m => { }));
+            Assert.Equal(GALRIRIX.Tpl.Test.State.Errors, package.GetState(case2));
         }
 
         // T7: the report form counts the errors and opens them in the Log dialog.
