@@ -19,7 +19,7 @@ Public Class D10Tests
 
     <Fact>
     Public Sub MessagesAreStoredPerDebtorAndReadForTradesAndMeetings()
-        PD3Db.Open()
+        Pd4Db.Conn()
         Dim debtor = Guid.NewGuid()
         Assert.Equal(0, EfirMessagesBO.GetRevisionLastEfirMessage(debtor))
         EfirMessagesBO.AddMessages(debtor, {Msg("1000001", "Auction", 3, Auction), Msg("1000002", "Meeting", 7, Meeting)})
@@ -53,7 +53,7 @@ Public Class D10Tests
 
     <Fact>
     Public Sub EachClaimGetsItsTwoDemandItemsOnce()
-        PD3Db.Open()
+        Pd4Db.Conn()
         Dim mp = Guid.NewGuid(), debtor = Guid.NewGuid()
         Dim claims As New CreditorRegistryDS
         Dim claim = claims.CreditorClaim.NewCreditorClaimRow()

@@ -5,7 +5,7 @@ Public Class D15Tests
 
     <Fact>
     Public Sub UserGetsProcedureRightsAndActionsAreLogged()
-        DebtorJobsDb.Open()
+        Pd4Db.Conn()
         Dim managerId = DebtorJobsDb.NewManager("Правов")
         Dim debtorId = DebtorJobsDb.NewDebtor(managerId, "Незабудка")
         Dim manprocId = DebtorJobsDb.NewProcedure(managerId, debtorId, DBCommon.ManagerProcedureType.RD)
@@ -46,7 +46,7 @@ Public Class D15Tests
 
     <Fact>
     Public Sub DatabaseUpdateNeedsOwnerOrSuperuserRights()
-        DebtorJobsDb.Open()
+        Pd4Db.Conn()
         ' The program's role owns every table of its database; a role that owns none may not update it.
         Assert.False(PGPermissionsBO.IsSuperuser(DB.g_Connection, "galririx"))
         Assert.True(PGPermissionsBO.HasPermissionToUpdateDB(DB.g_Connection, "galririx"))
@@ -56,7 +56,7 @@ Public Class D15Tests
 
     <Fact>
     Public Sub EveryOpenCopyOfTheProgramCountsAsAnActiveUser()
-        DebtorJobsDb.Open()
+        Pd4Db.Conn()
         Npgsql.NpgsqlConnection.ClearAllPools()   ' idle pooled sessions would be reused, not added
         Dim before = LegacyBO.GetActiveUserCount()
         Assert.True(before >= 1)
@@ -67,7 +67,7 @@ Public Class D15Tests
 
     <Fact>
     Public Sub SavedFiltersAreKeptInTheDatabase()
-        DebtorJobsDb.Open()
+        Pd4Db.Conn()
         FilterStorageBO.InitFilters()
         FilterStorageBO.SaveFilters()
         Dim stored = FilterStorageBO.GetFilterStorageRowByID(GALRIRIX.AMA.Common.Util.ConvertLongToGuid(1))
@@ -77,7 +77,7 @@ Public Class D15Tests
 
     <Fact>
     Public Sub ChangedRightsAddAndRemoveOnlyTheToggledProcedures()
-        DebtorJobsDb.Open()
+        Pd4Db.Conn()
         Dim managerId = DebtorJobsDb.NewManager("Доступов")
         Dim first = DebtorJobsDb.NewProcedure(managerId, DebtorJobsDb.NewDebtor(managerId, "Фиалка"), DBCommon.ManagerProcedureType.N)
         Dim second = DebtorJobsDb.NewProcedure(managerId, DebtorJobsDb.NewDebtor(managerId, "Гвоздика"), DBCommon.ManagerProcedureType.KP)

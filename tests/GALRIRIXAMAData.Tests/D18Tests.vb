@@ -5,19 +5,9 @@ Imports GALRIRIX.AMA.Data.BO
 ' D18: violations and prosecutions of a procedure, on the local PostgreSQL loaded by setup-db.sh.
 Public Class D18Tests
 
-    Private Shared Sub Exec(sql As String, ParamArray values() As Object)
-        Using cmd = DB.g_Connection.CreateCommand()
-            cmd.CommandText = sql
-            For i = 0 To values.Length - 1
-                cmd.AddWithValue("@p" & i, values(i))
-            Next
-            cmd.ExecuteNonQuery()
-        End Using
-    End Sub
-
     <Fact>
     Public Sub ViolationAndProsecutionAreKeptAndReadBack()
-        Assert.True(DB.OpenDatabaseConnectionBySettingsConfig(False))
+        Pd4Db.Conn()
         Dim manprocId = Guid.NewGuid()
         Dim personId = ProsecutionBO.GetLastId() + 1000
         Dim contacts As New ContactDS
@@ -57,7 +47,7 @@ Public Class D18Tests
 
     <Fact>
     Public Sub FailedInsertKeepsNoRowOfTheSet()
-        Assert.True(DB.OpenDatabaseConnectionBySettingsConfig(False))
+        Pd4Db.Conn()
         Dim manprocId = Guid.NewGuid()
         Dim vds As New ViolationDS
         Dim first = ViolationBO.GetLastId() + 1

@@ -6,19 +6,9 @@ Public Class D1Tests
 
     Friend Shared ReadOnly DayIn As New Date(2024, 3, 1)
 
-    Friend Shared Sub Exec(sql As String, ParamArray values() As Object)
-        Using cmd = DB.g_Connection.CreateCommand()
-            cmd.CommandText = sql
-            For i = 0 To values.Length - 1
-                cmd.AddWithValue("@p" & i, values(i))
-            Next
-            cmd.ExecuteNonQuery()
-        End Using
-    End Sub
-
     ' Manager, debtor and a bankruptcy (KP) procedure, through their BO classes.
     Friend Shared Function NewProcedure(Optional category As String = "Юридическое лицо") As Guid
-        Assert.True(DB.OpenDatabaseConnectionBySettingsConfig(False))
+        Pd4Db.Conn()
         Dim user = ManagerBO.CreateManagerRecord("Иван", "Иванович", "Иванов", Guid.NewGuid().ToString("N").Substring(0, 8), False)
         Dim managerId As Guid = CType(user("manager_id"), Guid)
         Dim deptors As New DeptorDS

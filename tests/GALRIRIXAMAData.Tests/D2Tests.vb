@@ -29,7 +29,7 @@ Public Class D2Tests
         rds.AssemblyRepresentative.Rows.Add(repr)
         AssemblyRepresentativeBO.Create(rds)
         ' The procedure card names its current meeting (set by the procedure screen).
-        D1Tests.Exec("UPDATE ManagerProcedure SET assembly_id=@p0 WHERE manproc_id=@p1", meetingId, manProcId)
+        Pd4Db.Exec("UPDATE ManagerProcedure SET assembly_id=@p0 WHERE manproc_id=@p1", meetingId, manProcId)
 
         Assert.Equal(meetingId, AssemblyBO.GetCurrentAssemblyID(manProcId))
         Assert.Equal(1, AssemblyRepresentativeBO.GetForProcedure(manProcId).AssemblyRepresentative.Count)

@@ -1,12 +1,8 @@
 Imports GALRIRIX.AMA.Data
 Imports GALRIRIX.AMA.Data.BO
 
-''' <summary>Opens the program's connection from the settings file, as the program does.</summary>
+''' <summary>Manager, debtor, contact and procedure rows made through their BO classes, for the tests.</summary>
 Friend Module DebtorJobsDb
-    Friend Sub Open()
-        Assert.True(DB.OpenDatabaseConnectionBySettingsConfig(False), "database from settings")
-    End Sub
-
     ''' <summary>A manager card and its login, made the way a licensed manager's card is made.</summary>
     Friend Function NewManager(lastName As String) As Guid
         Dim user = ManagerBO.CreateManagerRecord("Иван", "Петрович", lastName, Guid.NewGuid().ToString("N").Substring(0, 8), False)
@@ -50,7 +46,7 @@ Public Class D3Tests
 
     <Fact>
     Public Sub DebtorCardIsCreatedRenamedClosedAndDeleted()
-        DebtorJobsDb.Open()
+        Pd4Db.Conn()
         Dim managerId = DebtorJobsDb.NewManager("Карточкин")
         Dim id = DebtorJobsDb.NewDebtor(managerId, "Ромашка")
 
@@ -77,7 +73,7 @@ Public Class D3Tests
 
     <Fact>
     Public Sub RestoreUndoesChangesMadeOutsideTheSealedDebtorList()
-        DebtorJobsDb.Open()
+        Pd4Db.Conn()
         Dim managerId = DebtorJobsDb.NewManager("Сверкин")
         Dim renamed = DebtorJobsDb.NewDebtor(managerId, "Пион")
         Dim added = DebtorJobsDb.NewDebtor(managerId, "Тюльпан")
@@ -104,7 +100,7 @@ Public Class D3Tests
 
     <Fact>
     Public Sub DebtorInfoTakesTheFamilyFromItsTable()
-        DebtorJobsDb.Open()
+        Pd4Db.Conn()
         Dim managerId = DebtorJobsDb.NewManager("Семейкин")
         Dim id = DebtorJobsDb.NewDebtor(managerId, "Орлов Олег Олегович")
         Dim ds = DeptorBO.GetById(id)
@@ -128,7 +124,7 @@ Public Class D3Tests
 
     <Fact>
     Public Sub NewUpdatePathRepacksOnlyTheManagersOfTheRenamedDebtor()
-        DebtorJobsDb.Open()
+        Pd4Db.Conn()
         Dim mine = DebtorJobsDb.NewManager("Первов")
         Dim other = DebtorJobsDb.NewManager("Второв")
         Dim id = DebtorJobsDb.NewDebtor(mine, "Мак")

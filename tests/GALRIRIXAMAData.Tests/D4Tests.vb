@@ -5,7 +5,7 @@ Public Class D4Tests
 
     <Fact>
     Public Sub ProcedureIsOpenedStaffedClosedAndDeleted()
-        DebtorJobsDb.Open()
+        Pd4Db.Conn()
         Dim managerId = DebtorJobsDb.NewManager("Процедуркин")
         Dim debtorId = DebtorJobsDb.NewDebtor(managerId, "Лютик")
         Dim kp = DBCommon.GetGuid(DBCommon.ManagerProcedureType.KP)
@@ -32,7 +32,7 @@ Public Class D4Tests
 
     <Fact>
     Public Sub ProcedureCloneOfACloneKeepsTheBaseTypeAsParent()
-        DebtorJobsDb.Open()
+        Pd4Db.Conn()
         Dim kp = DBCommon.GetGuid(DBCommon.ManagerProcedureType.KP)
         Dim first = ProcedureBO.Clone(kp, "КП упрощённое", "КПу")
         Dim second = ProcedureBO.Clone(first, "КП упрощённое 2", "КПу2")
@@ -45,7 +45,7 @@ Public Class D4Tests
 
     <Fact>
     Public Sub PropertySaleMovedBackToDebtRestructuringLosesItsEndDate()
-        DebtorJobsDb.Open()
+        Pd4Db.Conn()
         Dim managerId = DebtorJobsDb.NewManager("Переводов")
         Dim debtorId = DebtorJobsDb.NewDebtor(managerId, "Сидоров Пётр Ильич")
         Dim manprocId = DebtorJobsDb.NewProcedure(managerId, debtorId, DBCommon.ManagerProcedureType.RI)

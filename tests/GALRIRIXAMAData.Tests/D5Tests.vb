@@ -5,7 +5,7 @@ Public Class D5Tests
 
     <Fact>
     Public Sub ContactIsCreatedFoundRenamedAndDeleted()
-        DebtorJobsDb.Open()
+        Pd4Db.Conn()
         Dim ds As New ContactDS
         Dim row = ContactBO.NewContactRow(ds)
         row.type_id = DBCommon.GetGuid(DBCommon.ContactType.Person)
@@ -33,7 +33,7 @@ Public Class D5Tests
 
     <Fact>
     Public Sub ContactInUseCannotBeDeleted()
-        DebtorJobsDb.Open()
+        Pd4Db.Conn()
         Dim managerId = DebtorJobsDb.NewManager("Судов")
         Dim debtorId = DebtorJobsDb.NewDebtor(managerId, "Ландыш")
         Dim manprocId = DebtorJobsDb.NewProcedure(managerId, debtorId, DBCommon.ManagerProcedureType.N)

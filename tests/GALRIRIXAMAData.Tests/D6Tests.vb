@@ -5,11 +5,6 @@ Imports GALRIRIX.AMA.Data.BO.Mail
 
 ''' <summary>Setup shared by the D6-D10 tests.</summary>
 Friend Module PD3Db
-    ''' <summary>Opens the data layer's shared connection from the settings, as the program does.</summary>
-    Friend Sub Open()
-        Assert.True(DB.OpenDatabaseConnectionBySettingsConfig(False))
-    End Sub
-
     ''' <summary>A procedure row of the given kind (setup data only), with the manager and debtor rows its reads join.</summary>
     Friend Function NewProcedure(kind As DBCommon.ManagerProcedureType, Optional mailInMask As String = Nothing) As Guid
         Dim id = Guid.NewGuid()
@@ -46,7 +41,7 @@ Public Class D6Tests
 
     <Fact>
     Public Sub OtherDocumentsAreKeptApartFromOrdersAndNumberedAsNumbers()
-        PD3Db.Open()
+        Pd4Db.Conn()
         Dim mp = Guid.NewGuid()
         Assert.Equal(1L, MailOtherBO.GetNextMailNumber(mp))
         AddOther(mp, "9", DBCommon.MailTypeEnum.Other)
@@ -98,7 +93,7 @@ Public Class D6Tests
 
     <Fact>
     Public Sub IncomingLettersAreNumberedByTheMaskAndGetTheirReplies()
-        PD3Db.Open()
+        Pd4Db.Conn()
         Dim mp = PD3Db.NewProcedure(DBCommon.ManagerProcedureType.KP, "ВХ-%ng%/%ny%-%y%")
         Dim time As New Year2024
         Assert.Equal("ВХ-1/1-24", MailInBO.GetNextMailInNumber(mp, time))
@@ -150,7 +145,7 @@ Public Class D6Tests
 
     <Fact>
     Public Sub OutgoingLettersAreNumberedPutIntoARegistryAndDetachedWithIt()
-        PD3Db.Open()
+        Pd4Db.Conn()
         Dim mp = PD3Db.NewProcedure(DBCommon.ManagerProcedureType.KP)
         Assert.Equal("1", MailOutBO.GetNextMailNumber(mp))
         Dim list = AddMailOut(mp, "50", isList:=True)       ' a mailing list does not take a number
@@ -189,7 +184,7 @@ Public Class D6Tests
 
     <Fact>
     Public Sub PostalRegistriesAreNumberedCountedAndDeleted()
-        PD3Db.Open()
+        Pd4Db.Conn()
         Dim mp = Guid.NewGuid()
         Assert.Equal(1L, MailRegistryBO.GetNextRegistryNumber(mp))
         AddRegistry(mp, "9")

@@ -7,7 +7,7 @@ Public Class D7Tests
 
     <Fact>
     Public Sub BudgetOfObservationGetsSystemItemsAndIncomeExpenseTotals()
-        PD3Db.Open()
+        Pd4Db.Conn()
         Dim mp = PD3Db.NewProcedure(DBCommon.ManagerProcedureType.N)
         Dim budgetId = BudgetBO.CreateByManProcID(mp)
         Dim budget = BudgetBO.GetByManProcId(mp)
@@ -46,7 +46,7 @@ Public Class D7Tests
 
     <Fact>
     Public Sub PlannedManagerFeeRunsFromTheStartToThePlannedEnd()
-        PD3Db.Open()
+        Pd4Db.Conn()
         Dim mp = PD3Db.NewProcedure(DBCommon.ManagerProcedureType.KP)   ' 10.01.2024 - 10.07.2024
         Using cmd = DB.g_Connection.CreateCommand()
             cmd.CommandText = "UPDATE managerprocedure SET managerfee = 30000, managerfee_date = @d WHERE manproc_id = @mp"

@@ -33,7 +33,7 @@ Public Class D8Tests
 
     <Fact>
     Public Sub EstateIsValuedByNonCurrentAndCurrentGroups()
-        PD3Db.Open()
+        Pd4Db.Conn()
         Dim mp = Guid.NewGuid()
         ' A custom group of this procedure under the system group of vehicles.
         Dim gds As New ItemGroupDS
@@ -109,7 +109,7 @@ Public Class D8ItemListTests
 
     <Fact>
     Public Sub InventoryItemsAreNumberedGroupedAndValued()
-        PD3Db.Open()
+        Pd4Db.Conn()
         Dim mp = PD3Db.NewProcedure(DBCommon.ManagerProcedureType.KP)
         Assert.Equal(0L, ItemListBO.GetLastNumber(mp))
         AddItem(mp, 1, "Склад", DBCommon.SystemItemGroups.Buildings, 1000)
@@ -151,7 +151,7 @@ Public Class D8ItemListTests
 
     <Fact>
     Public Sub ReceivablesAreValuedNetOfDebitedAndRepaidSums()
-        PD3Db.Open()
+        Pd4Db.Conn()
         Dim mp = PD3Db.NewProcedure(DBCommon.ManagerProcedureType.KP)
         AddDebt(mp, 1, 1000, 200, 100, 50, 600, False)
         AddDebt(mp, 2, 500, 0, 0, 0, 300, True)
@@ -168,7 +168,7 @@ Public Class D8ItemListTests
 
     <Fact>
     Public Sub PledgedItemsAreLinkedToTheirClaims()
-        PD3Db.Open()
+        Pd4Db.Conn()
         Dim mp = PD3Db.NewProcedure(DBCommon.ManagerProcedureType.KP)
         AddItem(mp, 1, "Склад", DBCommon.SystemItemGroups.Buildings, 1000)
         Dim item = ItemListBO.GetList(mp).ItemList(0).item_id

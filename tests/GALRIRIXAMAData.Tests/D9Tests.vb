@@ -19,7 +19,7 @@ Public Class D9Tests
 
     <Fact>
     Public Sub CardIsStoredBlockedAndDeleted()
-        PD3Db.Open()
+        Pd4Db.Conn()
         Dim debtor = Guid.NewGuid()
         Dim num = "4276" & Guid.NewGuid().ToString("N").Substring(0, 12)
         Dim id = AddCard(debtor, num, "Заблокирована по заявлению")
@@ -41,7 +41,7 @@ Public Class D9Tests
 
     <Fact>
     Public Sub AccountCategoriesAreKeptPerKindAndSortedByName()
-        PD3Db.Open()
+        Pd4Db.Conn()
         Dim tag = Guid.NewGuid().ToString("N").Substring(0, 8)
         Dim b = AccountCategoryBO.Create("Б " & tag, "I")
         Dim a = AccountCategoryBO.Create("А " & tag, "I")
@@ -53,7 +53,7 @@ Public Class D9Tests
 
     <Fact>
     Public Sub EfrsbMessagesBecomeOutcomesAndCurrentClaimsOnce()
-        PD3Db.Open()
+        Pd4Db.Conn()
         Dim mp = PD3Db.NewProcedure(DBCommon.ManagerProcedureType.KP)
         Using cmd = DB.g_Connection.CreateCommand()    ' the manager's own-means accounting group (setup)
             cmd.CommandText = "INSERT INTO account (account_id, manproc_id, account_name, account_group) VALUES (@a, @mp, 'Средства АУ', @g)"
@@ -110,7 +110,7 @@ Public Class D9Tests
 
     <Fact>
     Public Sub DebtorAccountsKnowTheirMainAccount()
-        PD3Db.Open()
+        Pd4Db.Conn()
         Dim mp = PD3Db.NewProcedure(DBCommon.ManagerProcedureType.KP)
         Dim bank = Guid.NewGuid()
         Using cmd = DB.g_Connection.CreateCommand()    ' the bank (setup)
@@ -139,7 +139,7 @@ Public Class D9Tests
 
     <Fact>
     Public Sub ObligationKindsTellWhetherTheyVote()
-        PD3Db.Open()
+        Pd4Db.Conn()
         Dim loan = AddCommitment("Заём", False)
         Dim fine = AddCommitment("Штраф", True)
         Assert.False(CommitmentBO.IsNonVoting(loan))
@@ -156,7 +156,7 @@ Public Class D9Tests
 
     <Fact>
     Public Sub OutcomePaidByTheDebtorRepaysItsClaimFromTheMainAccount()
-        PD3Db.Open()
+        Pd4Db.Conn()
         Dim mp = PD3Db.NewProcedure(DBCommon.ManagerProcedureType.KP)
         Dim bank = Guid.NewGuid(), group = Guid.NewGuid()
         Using cmd = DB.g_Connection.CreateCommand()    ' the bank and the debtor's own-means group (setup)

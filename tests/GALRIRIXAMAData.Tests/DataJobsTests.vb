@@ -7,7 +7,7 @@ Imports GALRIRIX.AMA.Data.BO
 Public Class DataJobsTests
 
     Public Sub New()
-        DebtorJobsDb.Open()
+        Pd4Db.Conn()
     End Sub
 
     <Fact>
