@@ -21,6 +21,13 @@ Friend Module Pd4Db
             Return cmd.ExecuteScalar()
         End Using
     End Function
+
+    ''' <summary>A manager row (Пётр Петрович) for the reads that join it.</summary>
+    Function NewManager(Optional lastname As String = "Петров") As Guid
+        Dim id = Guid.NewGuid()
+        Exec("INSERT INTO manager (manager_id, lastname, firstname, middlename) VALUES (@p0, @p1, 'Пётр', 'Петрович')", id, lastname)
+        Return id
+    End Function
 End Module
 
 Public Class D11Tests
@@ -84,8 +91,7 @@ Public Class D11Tests
     <Fact>
     Public Sub LetterheadGivesTheProceduresEmailBeforeTheManagersOwn()
         Pd4Db.Conn()
-        Dim manager = Guid.NewGuid()
-        Pd4Db.Exec("INSERT INTO manager (manager_id, lastname, firstname, middlename) VALUES (@p0, 'Петров', 'Пётр', 'Петрович')", manager)
+        Dim manager = Pd4Db.NewManager()
         Dim manproc = D16Tests.NewProcedure(manager)
         Dim data As New HeaderBO.GetManagerData With {.DeptorName = "Иванова И. И.", .ManagerName = "Петров П. П.", .ManagerAdress = "Москва",
                                                       .ManagerPhone = "123-45-67", .DeptorFax = "", .ManagerEmail = "au@example.ru"}
@@ -103,8 +109,7 @@ Public Class D11Tests
     <Fact>
     Public Sub CourtRulingsAreKeptPerProcedureAndFoundInTheFileStore()
         Pd4Db.Conn()
-        Dim manager = Guid.NewGuid()
-        Pd4Db.Exec("INSERT INTO manager (manager_id, lastname, firstname, middlename) VALUES (@p0, @p1, 'Пётр', 'Петрович')", manager, "Судов" & Guid.NewGuid().ToString("N").Substring(0, 8))
+        Dim manager = Pd4Db.NewManager("Судов" & Guid.NewGuid().ToString("N").Substring(0, 8))
         Dim manproc = D16Tests.NewProcedure(manager)
         Dim ruling As New Global.GARTARO.Domain.CourtDocInfo With {.ManprocId = manproc, .Name = "Определение о введении наблюдения", .Type = 1,
             .PublishDate = #3/1/2024 2:30:00 PM#, .FilePath = IO.Path.Combine("Определения суда", "опр.pdf"), .CaseNumber = "А40-1/2024", .InFileStorage = True}
@@ -128,9 +133,8 @@ Public Class D11Tests
     <Fact>
     Public Sub RenamedDebtorTakesItsProcedureFolderAndFilesAlong()
         Pd4Db.Conn()
-        Dim manager = Guid.NewGuid()
         Dim lastname = "Переименов" & Guid.NewGuid().ToString("N").Substring(0, 8)
-        Pd4Db.Exec("INSERT INTO manager (manager_id, lastname, firstname, middlename) VALUES (@p0, @p1, 'Пётр', 'Петрович')", manager, lastname)
+        Dim manager = Pd4Db.NewManager(lastname)
         Dim manproc = D16Tests.NewProcedure(manager)
         Dim debtor = CType(Pd4Db.Exec("SELECT deptor_id FROM managerprocedure WHERE manproc_id = @p0", manproc), Guid)
         Dim procType = CType(Pd4Db.Exec("SELECT procedure_id FROM managerprocedure WHERE manproc_id = @p0", manproc), Guid)
@@ -198,8 +202,7 @@ Public Class D11Tests
     <Fact>
     Public Sub DocumentsOfThePlanAreListedPerActionAndEmptyActionsOfferATemplate()
         Pd4Db.Conn()
-        Dim manager = Guid.NewGuid()
-        Pd4Db.Exec("INSERT INTO manager (manager_id, lastname, firstname, middlename) VALUES (@p0, 'Петров', 'Пётр', 'Петрович')", manager)
+        Dim manager = Pd4Db.NewManager()
         Dim manproc = D16Tests.NewProcedure(manager, type:="КП")
         Dim procType = CType(Pd4Db.Exec("SELECT procedure_id FROM procedurelist WHERE shortname = 'КП'"), Guid)
         Dim debtor = CType(Pd4Db.Exec("SELECT deptor_id FROM managerprocedure WHERE manproc_id = @p0", manproc), Guid)

@@ -85,8 +85,7 @@ Public Class D13Tests
         Dim handler As BO.MessageBO.ExistActualNewsEventHandler = Sub(n) received = n
         AddHandler BO.MessageBO.ExistActualNews, handler
         Try
-            Dim manager = Guid.NewGuid(), user = Guid.NewGuid()
-            Pd4Db.Exec("INSERT INTO manager (manager_id, lastname, firstname, middlename) VALUES (@p0, 'Петров', 'Пётр', 'Петрович')", manager)
+            Dim manager = Pd4Db.NewManager(), user = Guid.NewGuid()
             Pd4Db.Exec("INSERT INTO userlist (user_id, login) VALUES (@p0, 'news')", user)
             settings.AAMANewsLastNumber = 40
             BO.MessageBO.CheckNews(manager, "Pro", Pd4Db.Conn())
@@ -141,8 +140,7 @@ Public Class D13Tests
     <Fact>
     Public Sub ActionDeadlineInTheWindowBecomesOneReminder()
         Pd4Db.Conn()
-        Dim manager = Guid.NewGuid(), user = Guid.NewGuid()
-        Pd4Db.Exec("INSERT INTO manager (manager_id, lastname, firstname, middlename) VALUES (@p0, 'Петров', 'Пётр', 'Петрович')", manager)
+        Dim manager = Pd4Db.NewManager(), user = Guid.NewGuid()
         Dim manproc = D16Tests.NewProcedure(manager, type:="НН")
         Dim procType = CType(Pd4Db.Exec("SELECT procedure_id FROM procedurelist WHERE shortname = 'НН'"), Guid)
         Dim soon = Guid.NewGuid(), later = Guid.NewGuid()

@@ -1,7 +1,7 @@
 Imports GALRIRIX.AMA.Data
 Imports GALRIRIX.AMA.Data.BO
 
-' Rules the seed rows and mended commands rest on (D8, D11, D14), through
+' Rules the seed rows and mended commands rest on (D8, D14), through
 ' 006's own classes against the PostgreSQL that tests/run loads (006_GALRIRIXAMAData/sql/setup-db.sh),
 ' opened from the settings file that script puts in place.
 Public Class DataJobsTests
@@ -28,17 +28,6 @@ Public Class DataJobsTests
         Dim buildings = tree.FindIndex(Function(g) g.group_id = DBCommon.GetGuid(DBCommon.SystemItemGroups.Buildings))
         Assert.True(buildings >= 0)
         Assert.Equal("    Склады", tree(buildings + 1).name)
-    End Sub
-
-    <Fact>
-    Public Sub D11_ArchivedDocumentIsRenamedOnPostgreSQL()
-        Dim manprocId = Guid.NewGuid()
-        Dim id = DocumentArchiveBO.Insert(manprocId, Guid.NewGuid(), DBCommon.GetGuid(DBCommon.HeaderDocumentId.HeaderId1),
-                                          Date.Now, Date.Now, "Запрос.rtf", 1, New Byte() {1, 2, 3}, New Byte() {}, False)
-        DocumentArchiveBO.Rename(id, "Ответ.rtf")
-        Dim row = DocumentArchiveBO.GetByID(id).DocumentArchive(0)
-        Assert.Equal("Ответ.rtf", row("document_name"))
-        Assert.Equal(manprocId, row("manproc_id"))
     End Sub
 
     <Fact>
