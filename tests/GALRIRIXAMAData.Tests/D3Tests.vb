@@ -106,13 +106,7 @@ Public Class D3Tests
         Dim ds = DeptorBO.GetById(id)
         ds.Deptor(0)("json") = "{""spouses"":[{""Lastname"":""Из карточки""}],""note"":""x""}"
         DeptorBO.Update(ds)
-        Using cmd = DB.g_Connection.CreateCommand()
-            cmd.CommandText = "INSERT INTO debtorfamily (family_member_id, deptor_id, member_type, json) VALUES (@id, @deptor_id, 1, @json)"
-            cmd.AddWithValue("@id", Guid.NewGuid())
-            cmd.AddWithValue("@deptor_id", id)
-            cmd.AddWithValue("@json", "{""Lastname"":""Орлова"",""Firstname"":""Ольга""}")
-            cmd.ExecuteNonQuery()
-        End Using
+        Pd4Db.Exec("INSERT INTO debtorfamily (family_member_id, deptor_id, member_type, json) VALUES (@p0, @p1, 1, @p2)", Guid.NewGuid(), id, "{""Lastname"":""Орлова"",""Firstname"":""Ольга""}")
 
         Dim info = DeptorBO.GetDebtorInfo(id)
         Dim spouse = info.Spouses.spouses.Single()
@@ -130,11 +124,7 @@ Public Class D3Tests
         Dim id = DebtorJobsDb.NewDebtor(mine, "Мак")
         DebtorJobsDb.NewDebtor(other, "Мята")
         ' A mark on the other manager's seal shows whether it is written again.
-        Using cmd = DB.g_Connection.CreateCommand()
-            cmd.CommandText = "UPDATE manager SET deptor_check_sum = 'untouched' WHERE manager_id = @id"
-            cmd.AddWithValue("@id", other)
-            cmd.ExecuteNonQuery()
-        End Using
+        Pd4Db.Exec("UPDATE manager SET deptor_check_sum = 'untouched' WHERE manager_id = @p0", other)
 
         Dim ds = DeptorBO.GetById(id)
         ds.Deptor(0).name = "Мак красный"

@@ -8,18 +8,10 @@ Friend Module PD3Db
     ''' <summary>A procedure row of the given kind (setup data only), with the manager and debtor rows its reads join.</summary>
     Friend Function NewProcedure(kind As DBCommon.ManagerProcedureType, Optional mailInMask As String = Nothing) As Guid
         Dim id = Guid.NewGuid()
-        Using cmd = DB.g_Connection.CreateCommand()
-            cmd.CommandText = "INSERT INTO manager (manager_id, lastname, firstname, middlename, inn) VALUES (@id, 'Иванов', 'Иван', 'Иванович', @inn); " &
-                "INSERT INTO deptor (deptor_id, name, is_receive_living_wage, transfer_living_wage_kind, living_wage_account_group) VALUES (@id, 'ООО Ромашка', false, 0, 1); " &
-                "INSERT INTO managerprocedure (manproc_id, manager_id, deptor_id, procedure_id, procedure_start, procedure_finish, mask_mail_in) VALUES (@id, @id, @id, @proc, @start, @finish, @mask)"
-            cmd.AddWithValue("@id", id)
-            cmd.AddWithValue("@inn", "77" & (id.GetHashCode() And &H7FFFFFFF).ToString("D10"))
-            cmd.AddWithValue("@proc", DBCommon.GetGuid(kind))
-            cmd.AddWithValue("@start", New Date(2024, 1, 10))
-            cmd.AddWithValue("@finish", New Date(2024, 7, 10))
-            cmd.AddWithValue("@mask", If(mailInMask, CObj(DBNull.Value)))
-            cmd.ExecuteNonQuery()
-        End Using
+        Pd4Db.Exec("INSERT INTO manager (manager_id, lastname, firstname, middlename, inn) VALUES (@p0, 'Иванов', 'Иван', 'Иванович', @p1); " &
+            "INSERT INTO deptor (deptor_id, name, is_receive_living_wage, transfer_living_wage_kind, living_wage_account_group) VALUES (@p0, 'ООО Ромашка', false, 0, 1); " &
+            "INSERT INTO managerprocedure (manproc_id, manager_id, deptor_id, procedure_id, procedure_start, procedure_finish, mask_mail_in) VALUES (@p0, @p0, @p0, @p2, @p3, @p4, @p5)",
+            id, "77" & (id.GetHashCode() And &H7FFFFFFF).ToString("D10"), DBCommon.GetGuid(kind), New Date(2024, 1, 10), New Date(2024, 7, 10), mailInMask)
         Return id
     End Function
 End Module

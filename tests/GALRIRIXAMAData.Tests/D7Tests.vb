@@ -48,12 +48,7 @@ Public Class D7Tests
     Public Sub PlannedManagerFeeRunsFromTheStartToThePlannedEnd()
         Pd4Db.Conn()
         Dim mp = PD3Db.NewProcedure(DBCommon.ManagerProcedureType.KP)   ' 10.01.2024 - 10.07.2024
-        Using cmd = DB.g_Connection.CreateCommand()
-            cmd.CommandText = "UPDATE managerprocedure SET managerfee = 30000, managerfee_date = @d WHERE manproc_id = @mp"
-            cmd.AddWithValue("@d", New Date(2024, 1, 10))
-            cmd.AddWithValue("@mp", mp)
-            cmd.ExecuteNonQuery()
-        End Using
+        Pd4Db.Exec("UPDATE managerprocedure SET managerfee = 30000, managerfee_date = @p0 WHERE manproc_id = @p1", New Date(2024, 1, 10), mp)
         Dim fee As New PlannedManagerFeeCalculator(ManagerProcedureBO.GetByManProcId(mp).ManagerProcedure(0))
         Assert.Equal(30000D, fee.CalcTotalAtDate(New Date(2024, 2, 9)))          ' 30 days of a 30-day month
         Assert.Equal(15000D, fee.CalcTotalAtDate(New Date(2024, 1, 25)))

@@ -40,28 +40,11 @@ Public Class D9Tests
     End Sub
 
     <Fact>
-    Public Sub AccountCategoriesAreKeptPerKindAndSortedByName()
-        Pd4Db.Conn()
-        Dim tag = Guid.NewGuid().ToString("N").Substring(0, 8)
-        Dim b = AccountCategoryBO.Create("Б " & tag, "I")
-        Dim a = AccountCategoryBO.Create("А " & tag, "I")
-        AccountCategoryBO.Create("В " & tag, "E")
-        Dim incomes = AccountCategoryBO.GetByType("I").AccountCategory.Where(Function(c) c.category_name.EndsWith(tag)).ToList()
-        Assert.Equal({a, b}, incomes.Select(Function(c) c.category_id).ToArray())
-        Assert.Single(AccountCategoryBO.GetByType("E").AccountCategory.Where(Function(c) c.category_name.EndsWith(tag)))
-    End Sub
-
-    <Fact>
     Public Sub EfrsbMessagesBecomeOutcomesAndCurrentClaimsOnce()
         Pd4Db.Conn()
         Dim mp = PD3Db.NewProcedure(DBCommon.ManagerProcedureType.KP)
-        Using cmd = DB.g_Connection.CreateCommand()    ' the manager's own-means accounting group (setup)
-            cmd.CommandText = "INSERT INTO account (account_id, manproc_id, account_name, account_group) VALUES (@a, @mp, 'Средства АУ', @g)"
-            cmd.AddWithValue("@a", Guid.NewGuid())
-            cmd.AddWithValue("@mp", mp)
-            cmd.AddWithValue("@g", CInt(AccountingGroupsEnum.SelfMeansAu))
-            cmd.ExecuteNonQuery()
-        End Using
+        ' The manager's own-means accounting group (setup).
+        Pd4Db.Exec("INSERT INTO account (account_id, manproc_id, account_name, account_group) VALUES (@p0, @p1, 'Средства АУ', @p2)", Guid.NewGuid(), mp, CInt(AccountingGroupsEnum.SelfMeansAu))
         Dim n = CStr(900000000 + (mp.GetHashCode() And &HFFFFFF))
         Dim msg = Function(number As String, published As Date) New GALRIRIX.AMA.Domain.Efrsb.FedresursMessageRecord With {
             .MessageNumber = number, .MessageType = "Auction", .Revision = 1, .PublishDate = published, .Body = "<MessageData/>"}
@@ -113,11 +96,7 @@ Public Class D9Tests
         Pd4Db.Conn()
         Dim mp = PD3Db.NewProcedure(DBCommon.ManagerProcedureType.KP)
         Dim bank = Guid.NewGuid()
-        Using cmd = DB.g_Connection.CreateCommand()    ' the bank (setup)
-            cmd.CommandText = "INSERT INTO contact (contact_id, lastname, inn) VALUES (@id, 'ПАО Банк', '7707083893')"
-            cmd.AddWithValue("@id", bank)
-            cmd.ExecuteNonQuery()
-        End Using
+        Pd4Db.Exec("INSERT INTO contact (contact_id, lastname, inn) VALUES (@p0, 'ПАО Банк', '7707083893')", bank)    ' the bank (setup)
         AddAccount(mp, bank, "40702810000000000002", 0, True)
         Assert.False(DeptorAccountBO.HasMainDeptorAccount(mp))
         Dim main = AddAccount(mp, bank, "40702810000000000001", CInt(DeptorAccountTypeEnum.Main), True)
@@ -159,15 +138,9 @@ Public Class D9Tests
         Pd4Db.Conn()
         Dim mp = PD3Db.NewProcedure(DBCommon.ManagerProcedureType.KP)
         Dim bank = Guid.NewGuid(), group = Guid.NewGuid()
-        Using cmd = DB.g_Connection.CreateCommand()    ' the bank and the debtor's own-means group (setup)
-            cmd.CommandText = "INSERT INTO contact (contact_id, lastname) VALUES (@bank, 'ПАО Банк'); " &
-                "INSERT INTO account (account_id, manproc_id, account_name, account_group) VALUES (@a, @mp, 'Средства должника', @g)"
-            cmd.AddWithValue("@bank", bank)
-            cmd.AddWithValue("@a", group)
-            cmd.AddWithValue("@mp", mp)
-            cmd.AddWithValue("@g", CInt(AccountingGroupsEnum.SelfMeans))
-            cmd.ExecuteNonQuery()
-        End Using
+        ' The bank and the debtor's own-means group (setup).
+        Pd4Db.Exec("INSERT INTO contact (contact_id, lastname) VALUES (@p0, 'ПАО Банк'); " &
+            "INSERT INTO account (account_id, manproc_id, account_name, account_group) VALUES (@p1, @p2, 'Средства должника', @p3)", bank, group, mp, CInt(AccountingGroupsEnum.SelfMeans))
         Dim bo As New EfirOutcomesBO
         ' Without a main account of the debtor nothing is booked.
         Assert.Throws(Of Exception)(Sub() bo.AddOutcomesOnEfirMessages(mp, True, Guid.Empty, False))

@@ -562,8 +562,8 @@ Namespace BO
 
 		''' <summary>
 		''' Counts a deadline from startDate. The preposition "За" (exact text, case-sensitive)
-		''' counts backwards; any other value, including an empty string, counts forward. In
-		''' calendar-day mode months are applied first, then days. For example, going back 1 month
+		''' counts backwards; any other value, including an empty string, counts forward. Months
+		''' are applied first, then days. For example, going back 1 month
 		''' and 3 days from the 20th gives the 17th of the previous month. AddMonths clamps to the
 		''' end of the month, so going forward one month from the 31st into a 30-day month gives the
 		''' 30th.
