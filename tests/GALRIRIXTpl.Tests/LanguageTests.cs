@@ -51,6 +51,7 @@ namespace GALRIRIXTpl.Tests
         [InlineData("#ShortMonthes(\"26\")#", "2 г.2 мес.")]
         [InlineData("#DateFormat(\"yyyy-MM\", \"2024-03-05\")#", "2024-03")]
         [InlineData("#ИменительныйПадеж(Name)#", "Иванов Иван Петрович")]
+        [InlineData("#ReduceText(\"abcdefgh\", 6)#", "abc...")]
         public void RendersRule(string template, string expected)
         {
             var a = Render(template, Data);
@@ -110,6 +111,13 @@ namespace GALRIRIXTpl.Tests
             a.txtTemplate = @"{\b #Ti\b0 tle#}";
             a.Apply(new Object("Title", new Terminal("Я ;")), Path.GetTempFileName());
             Assert.Equal(@"{\b \'DF\'20\'3B}", a.txtResult);
+        }
+
+        // The RTF stripper drops the space that ends a control word but keeps the spaces of the text.
+        [Fact]
+        public void RtfStripperKeepsSpacesOfText()
+        {
+            Assert.Equal("F(\"Ф и\", a b)", RtfTextStripper.Instance.Strip(@"F(""\'d4 \'e8"",\b0  a b)"));
         }
     }
 }
