@@ -11,15 +11,21 @@ Public Class D12Tests
         Return id
     End Function
 
+    ''' <summary>A procedure of the given type started on 16.02.2024, under the 2024 production calendar
+    ''' with 23 February a holiday.</summary>
+    Private Shared Function NewPlanProcedure(manager As Guid, type As String, ByRef procType As Guid) As Guid
+        File.WriteAllText(Path.Combine(Global.GALRIRIX.AMA.Common.Settings.Instance.AConnectedFMRoot, "work_calendar.txt"), "2024" & vbLf & "2024-02-23 H" & vbLf)
+        Dim manproc = D16Tests.NewProcedure(manager, type:=type)
+        Pd4Db.Exec("UPDATE managerprocedure SET procedure_start = @p0 WHERE manproc_id = @p1", #2/16/2024#, manproc)
+        procType = CType(Pd4Db.Exec("SELECT procedure_id FROM procedurelist WHERE shortname = @p0", type), Guid)
+        Return manproc
+    End Function
+
     <Fact>
     Public Sub PlanOfAProcedureGivesEachActionItsDeadline()
         Pd4Db.Conn()
-        ' The production calendar: 2024, with 23 February a holiday.
-        File.WriteAllText(Path.Combine(Global.GALRIRIX.AMA.Common.Settings.Instance.AConnectedFMRoot, "work_calendar.txt"), "2024" & vbLf & "2024-02-23 H" & vbLf)
-        Dim manager = Pd4Db.NewManager()
-        Dim manproc = D16Tests.NewProcedure(manager, type:="РИ")
-        Pd4Db.Exec("UPDATE managerprocedure SET procedure_start = @p0 WHERE manproc_id = @p1", #2/16/2024#, manproc)
-        Dim procType = CType(Pd4Db.Exec("SELECT procedure_id FROM procedurelist WHERE shortname = 'РИ'"), Guid)
+        Dim manager = Pd4Db.NewManager(), procType As Guid
+        Dim manproc = NewPlanProcedure(manager, "РИ", procType)
         Dim floating = NewAction(procType, 1, 1, 1, 10, False)
         Dim workDays = NewAction(procType, 2, 1, 0, 5, True)
         Dim before = NewAction(procType, 3, 1, 0, 2, True, "За")
@@ -88,11 +94,8 @@ Public Class D12Tests
     <Fact>
     Public Sub TasksFromThePlanFallOnTheActionsDeadlines()
         Pd4Db.Conn()
-        File.WriteAllText(Path.Combine(Global.GALRIRIX.AMA.Common.Settings.Instance.AConnectedFMRoot, "work_calendar.txt"), "2024" & vbLf & "2024-02-23 H" & vbLf)
-        Dim manager = Pd4Db.NewManager()
-        Dim manproc = D16Tests.NewProcedure(manager, type:="ФО")
-        Pd4Db.Exec("UPDATE managerprocedure SET procedure_start = @p0 WHERE manproc_id = @p1", #2/16/2024#, manproc)
-        Dim procType = CType(Pd4Db.Exec("SELECT procedure_id FROM procedurelist WHERE shortname = 'ФО'"), Guid)
+        Dim manager = Pd4Db.NewManager(), procType As Guid
+        Dim manproc = NewPlanProcedure(manager, "ФО", procType)
         Dim calendarDays = NewAction(procType, 1, 1, 1, 10, False)
         Dim workDays = NewAction(procType, 2, 1, 1, 5, True)
         Dim noDeadline = NewAction(procType, 3, 0, 0, 0, False)
