@@ -304,6 +304,8 @@ Partial Public Class CreditorRegistryDS
             End Set
         End Property
         
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
         Public Property is_denied() As Boolean
             Get
                 If Me.Isis_deniedNull Then
