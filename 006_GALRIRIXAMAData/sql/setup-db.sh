@@ -20,8 +20,8 @@ DROP DATABASE IF EXISTS $db WITH (FORCE);
 CREATE DATABASE $db OWNER galririx ENCODING 'UTF8' TEMPLATE template0;
 SQL
 PGPASSWORD=galririx psql -q -v ON_ERROR_STOP=1 -h 127.0.0.1 -U galririx -d "$db" -f "$here/schema.sql" >/dev/null
-# The settings file (DB type PG at 127.0.0.1); a file that already names PG is kept.
+# The settings file (DB type PG at 127.0.0.1); a file that already names PG and a database is kept.
 cfg="${XDG_CONFIG_HOME:-$HOME/.config}/EvvoTo/AMA/settings.config"
 mkdir -p "$(dirname "$cfg")" /tmp/galririx/files
-grep -qs '<DBTYPE>PG</DBTYPE>' "$cfg" || sed "s|<DBNAME>galririx<|<DBNAME>$db<|" "$here/settings.config" > "$cfg"
+grep -qs '<DBTYPE>PG</DBTYPE>' "$cfg" && grep -qs '<DBNAME>[^<[:space:]]' "$cfg" || sed "s|<DBNAME>galririx<|<DBNAME>$db<|" "$here/settings.config" > "$cfg"
 echo "database $db loaded"
