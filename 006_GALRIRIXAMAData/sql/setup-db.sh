@@ -10,7 +10,7 @@ here="$(cd "$(dirname "$0")" && pwd)"
 # One setup at a time on this machine (several working copies share the server).
 exec 9>/tmp/galririx-setup-db.lock
 flock 9
-pg_lsclusters -h 2>/dev/null | grep -q '^15 *main.*online' || pg_ctlcluster 15 main start
+pg_lsclusters -h 2>/dev/null | grep -q '^15 *main.*online' || pg_ctlcluster 15 main start 9>&-  # the server must not hold the lock
 if [ "$(id -u)" = 0 ]; then as_pg="runuser -u postgres --"; else as_pg="sudo -u postgres"; fi
 for i in 1 2 3 4 5 6 7 8 9 10; do $as_pg pg_isready -q && break; sleep 1; done
 $as_pg psql -q -v ON_ERROR_STOP=1 -d postgres <<SQL
