@@ -57,11 +57,12 @@ Public Class D15Tests
     <Fact>
     Public Sub EveryOpenCopyOfTheProgramCountsAsAnActiveUser()
         Pd4Db.Conn()
-        Npgsql.NpgsqlConnection.ClearAllPools()   ' idle pooled sessions would be reused, not added
-        Dim before = LegacyBO.GetActiveUserCount()
-        Assert.True(before >= 1)
-        Using second = Global.AMA.DBHelpers.DbConnectionUtils.GetAndOpenConnectionByConfig()
-            Assert.Equal(before + 1, LegacyBO.GetActiveUserCount())
+        Using second = CType(Global.AMA.DBHelpers.DbConnectionUtils.GetAndOpenConnectionByConfig(), Npgsql.NpgsqlConnection)
+            ' The server lists a session closed just before for a moment longer: these two are found by their process ids.
+            Dim active = LegacyBO.GetActiveUserList().Values.Cast(Of Integer)().ToList()
+            Assert.Contains(CType(DB.g_Connection, Npgsql.NpgsqlConnection).ProcessID, active)
+            Assert.Contains(second.ProcessID, active)
+            Assert.True(LegacyBO.GetActiveUserCount() >= 2)
         End Using
     End Sub
 
