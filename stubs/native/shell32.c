@@ -1,5 +1,5 @@
 /* Stand-in for the Windows shell32.dll exports the code calls. SHFileOperation does FO_DELETE:
-   with FOF_ALLOWUNDO each path moves to the desktop trash (~/.local/share/Trash/files), else it
+   with FOF_ALLOWUNDO the path moves to the desktop trash (~/.local/share/Trash/files), else it
    is removed. SHGetStockIconInfo has no icons to give and fails, as Windows does without them. */
 #include <stdint.h>
 #include <stdio.h>
@@ -39,15 +39,16 @@ static int trash(const char *path) {
 
 int SHFileOperation(SHFILEOPSTRUCT *op) {
     if (op->wFunc != FO_DELETE || op->pFrom == NULL) return 0x7C; /* DE_INVALIDFILES */
-    /* pFrom is a list of names, each ended by a null, the list by an empty name. */
-    for (const char *p = op->pFrom; *p; p += strlen(p) + 1) {
-        char path[4096];
-        strncpy(path, p, sizeof path - 1); path[sizeof path - 1] = 0;
-        for (char *c = path; *c; c++) if (*c == '\\') *c = '/';
-        struct stat st;
-        if (stat(path, &st) != 0) return 2; /* ERROR_FILE_NOT_FOUND */
-        if ((op->fFlags & FOF_ALLOWUNDO) ? trash(path) : remove(path)) return 0x78; /* DE_ACCESSDENIEDSRC */
-    }
+    /* pFrom is a list of names, each ended by a null, the list by an empty name. Mono's string
+       marshalling ends the text at its first null, so only the first name arrives, and the
+       bytes after its null are not the caller's (garbage behind a multibyte name): that one
+       name is the list. */
+    char path[4096];
+    strncpy(path, op->pFrom, sizeof path - 1); path[sizeof path - 1] = 0;
+    for (char *c = path; *c; c++) if (*c == '\\') *c = '/';
+    struct stat st;
+    if (stat(path, &st) != 0) return 2; /* ERROR_FILE_NOT_FOUND */
+    if ((op->fFlags & FOF_ALLOWUNDO) ? trash(path) : remove(path)) return 0x78; /* DE_ACCESSDENIEDSRC */
     return 0;
 }
 

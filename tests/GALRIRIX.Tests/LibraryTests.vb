@@ -40,6 +40,12 @@ Public Class LibraryTests
         Assert.True(WinAPIWrapper.DeleteToRecycleBin(file))
         Assert.False(IO.File.Exists(file))
         Assert.False(WinAPIWrapper.DeleteToRecycleBin(file))
+        ' Cyrillic names of several lengths: what lies behind the marshalled name differs.
+        For n As Integer = 1 To 40
+            file = Path.Combine(Path.GetTempPath(), New String("Ж"c, n))
+            IO.File.WriteAllText(file, "x")
+            Assert.True(WinAPIWrapper.DeleteToRecycleBin(file))
+        Next
     End Sub
 
     <Fact>
