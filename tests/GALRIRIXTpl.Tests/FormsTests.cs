@@ -79,7 +79,7 @@ namespace GALRIRIXTpl.Tests
 
                 string edited = Path.Combine(Sample.Case1(tpl), "doc.result.edit.rtf");
                 Assert.True(File.Exists(edited));
-                Assert.Contains(@"\cf2 \'C8\'E2\'E0\'ED\'EE\'E2", File.ReadAllText(edited));
+                Assert.Contains(@": {\cf2 \'31\'32\'35\'30} (", File.ReadAllText(edited));
                 Assert.Single(package.GetBackups());
                 System.Threading.Thread.Sleep(500);
                 Assert.Contains(tpl, File.ReadAllText(Opened));

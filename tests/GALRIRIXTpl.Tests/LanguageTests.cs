@@ -103,14 +103,14 @@ namespace GALRIRIXTpl.Tests
             Assert.Equal(@"a##b#{\cf2 X}#c]]d#{\cf2 L}[e]{\cf2 }#", w.ToString());
         }
 
-        // The RTF writer escapes each value byte in cp1251; the RTF stripper reads marks with RTF codes in them.
+        // The RTF writer escapes each value byte in cp1251 and writes an error red in its own group; the RTF stripper reads marks with RTF codes in them.
         [Fact]
         public void RtfWriterEscapesAndStripperReadsMarks()
         {
             var a = new Applicator();
-            a.txtTemplate = @"{\b #Ti\b0 tle#}";
+            a.txtTemplate = @"{\b #Ti\b0 tle#}#X#.";
             a.Apply(new Object("Title", new Terminal("Я ;")), Path.GetTempFileName());
-            Assert.Equal(@"{\b \'DF\'20\'3B}", a.txtResult);
+            Assert.Equal(@"{\b \'DF\'20\'3B}{\cf6 \'20\'CE\'F8\'E8\'E1\'EA\'E0\'31\'20}.", a.txtResult);
         }
 
         // The RTF stripper drops the space that ends a control word but keeps the spaces of the text.

@@ -83,9 +83,8 @@ namespace GALRIRIX.Tpl.Fragment
 
     void IWriterToTemplate.WriteError(TextWriter writer, string text)
     {
-      // The colour word is not grouped, so red persists for following output.
-      writer.Write(txtRedColorTag);
-      writer.Write(SafePrepareTextForRtf(text));
+      writer.Write("{" + txtRedColorTag);
+      writer.Write(SafePrepareTextForRtf(text) + "}");
     }
   }
 
@@ -106,8 +105,8 @@ namespace GALRIRIX.Tpl.Fragment
 
     public override void WriteInsteadOfMark(TextWriter writer, string text)
     {
-        writer.Write(txtBlueColorTag);
-        writer.Write(SafePrepareTextForRtf(text));
+        writer.Write("{" + txtBlueColorTag);
+        writer.Write(SafePrepareTextForRtf(text) + "}");
     }
   }
 
