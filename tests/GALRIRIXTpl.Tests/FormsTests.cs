@@ -45,7 +45,7 @@ namespace GALRIRIXTpl.Tests
             var timer = new Timer() { Interval = 50 };
             timer.Tick += delegate
             {
-                T dialog = Application.OpenForms.OfType<T>().FirstOrDefault();
+                T dialog = Application.OpenForms.OfType<T>().FirstOrDefault(f => f.Modal);
                 if (dialog == null) return;
                 timer.Stop();
                 check(dialog);
@@ -161,7 +161,7 @@ namespace GALRIRIXTpl.Tests
             }
         }
 
-        // T8: the change log lists the backups and thins out equal neighbours.
+        // T8: the change log lists the backups and thins out equal neighbours; the editor takes a restore as a save.
         [Fact]
         public void T8_ChangeLogListsAndStripsBackups()
         {
@@ -169,6 +169,7 @@ namespace GALRIRIXTpl.Tests
             package.SafeMakeBackup();
             string backups = package.BuildBackupPath();
             File.Copy(Directory.GetFiles(backups).Single(), Path.Combine(backups, "b_copy.rtf"));
+            using (var editor = new Editor())
             using (var form = new ChangeLog())
             {
                 form.DataLoad(package);
@@ -178,6 +179,16 @@ namespace GALRIRIXTpl.Tests
 
                 Click(form, "btnStrip_Click");
                 Assert.Single(Directory.GetFiles(backups));
+
+                editor.DataLoad(package);
+                editor.Show();
+                Click(editor, "timer_Tick");
+                string edited = Path.Combine(Sample.Case1(package.FilePath), "doc.result.edit.rtf");
+                File.Delete(edited);
+                WhenShown<Form>(box => box.DialogResult = DialogResult.Yes);
+                Click(form, "btnRestore_Click");
+                Click(editor, "timer_Tick");
+                Assert.True(File.Exists(edited));
             }
         }
 

@@ -166,6 +166,8 @@ namespace GALRIRIX.Tpl.UI
                 // The current template is backed up first, so a restore can be undone.
                 IPackageMembers.SafeMakeBackup(m_Package);
                 File.Copy(file.FullName, m_Package.FilePath, true);
+                // The copy keeps the backup's write time; the restore counts as a save, so the editor regenerates.
+                File.SetLastWriteTime(m_Package.FilePath, DateTime.Now);
                 dgvBackups.Rows.Clear();
                 LoadBackups();
             }
