@@ -31,6 +31,9 @@ namespace GALRIRIX.AMANG.Tests
 
                 Assert.Equal(new[] { "started", "objects 2", "completed" }, seen);
                 Assert.Contains("\"Date\":\"2023\"", last);
+                var model = new MasterScriptingContext().getModelForApplication();
+                Assert.Contains("\"Date\":\"2022\"", model);
+                Assert.Contains("\"Relation\":\"учредитель\"", model);
                 Assert.Equal("Найдены связанные объекты: 2", MasterScriptingContext.Statuses["Объекты км"].Title);
             }
             finally

@@ -105,6 +105,7 @@ namespace Interopt.Services.Master
 
            
             var balancesByDate = rosstatLoader.getLoadedItems(inn);
+            Counterparty.BalancesByDate = balancesByDate;
             if (balancesByDate.Count > 0)
             {
                 OnRosstatBalancesFindedEvent?.Invoke(typeof(RosstatLoader), new RosstatBalancesFindedEventArgs(balancesByDate));
@@ -115,9 +116,10 @@ namespace Interopt.Services.Master
             // event handlers below execute.
             IsNeedShowFormImportBalances = true;
             var gartaroItems = амаLoader.getLoadedItems(inn);
+            Counterparty.GartaroObjects = gartaroItems;
             
             // The objects event fires and statuses are recorded only when the loader reports
-            // messages. With no messages, the loaded items are not handed on at all.
+            // messages.
             if (амаLoader.isMessageExists)
             {
                 OnGartaroObjecthasImportedEvent?.Invoke(typeof(GartaroLoader), new ObjectImportEventsArgs(gartaroItems));
