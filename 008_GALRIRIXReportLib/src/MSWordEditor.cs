@@ -165,6 +165,8 @@ namespace GALRIRIX.ReportLib
 
 		public static void EditTemplate(string template)
 		{
+			// Mono on Linux hands no file to the desktop; xdg-open does there.
+			if (Environment.OSVersion.Platform == PlatformID.Unix) { Process.Start("xdg-open", "\"" + template + "\""); return; }
 			ProcessStartInfo startInfo = new ProcessStartInfo(template);
 				startInfo.UseShellExecute = true;
 			Process.Start(startInfo);

@@ -6,8 +6,9 @@ using System.Linq;
 using GALRIRIX.ReportLib;
 
 // Report library example: the host's part. It fills a Word template's fields and table, lists the template's
-// fields, turns an HTML file into a .doc and an .xls, fills an Excel template by names, and prints what the
-// Word/Excel stand-ins wrote. Output goes to the folder given on the command line (default: ./out).
+// fields, opens the template for editing, turns an HTML file into a .doc and an .xls, fills an Excel template by
+// names, and prints what the Word/Excel stand-ins wrote. Output goes to the folder given on the command line
+// (default: ./out).
 static class Program
 {
     static void Main(string[] args)
@@ -23,6 +24,9 @@ static class Program
         new MSWordEditor().ScanAllFields(Path.Combine(tpl, "debtor.dot"), keys, custom, false);
         Console.WriteLine("Fields of debtor.dot: " + string.Join(", ", keys.Cast<string>()));
         Console.WriteLine("User parameters: " + string.Join(", ", custom.Select(p => p.FullName + " (" + p.Name + ")")));
+
+        // R3: the template opened for editing (the desktop's opener)
+        MSWordEditor.EditTemplate(Path.Combine(tpl, "debtor.dot"));
 
         // R1: fill fields and the creditors table through the Word engine
         var doc = new Doc("debtor.dot");

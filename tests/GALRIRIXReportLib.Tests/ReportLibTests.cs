@@ -68,9 +68,15 @@ public class ReportLibTests : IDisposable
         Assert.Equal("Дата начала", p.Name);
     }
 
-    [Fact] // R3: the template opens in a shown Word and the hook hears the user's save
+    [Fact] // R3: the template goes to the shell; hooked, it opens in a shown Word and the hook hears the user's save
     public void R3_OpenTemplateForEditingHooked()
     {
+        string log = P("opened.txt");
+        Environment.SetEnvironmentVariable("PATH", Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../stubs/shell")) + ":" + Environment.GetEnvironmentVariable("PATH"));
+        Environment.SetEnvironmentVariable("SHELL_OPEN_LOG", log);
+        MSWordEditor.EditTemplate(P("blank.dot"));
+        for (int i = 0; i < 50 && !File.Exists(log); i++) System.Threading.Thread.Sleep(100);
+        Assert.Equal(P("blank.dot"), File.ReadAllText(log).Trim());
         var ed = new Editor();
         var saved = new List<string>();
         ed.EditTemplateHooked(P("blank.dot"), (Word.Document d, ref bool ui, ref bool cancel) => saved.Add(d.FullName));
@@ -80,14 +86,15 @@ public class ReportLibTests : IDisposable
         ed.Quit();
     }
 
-    [Fact] // R4: generated HTML becomes a .doc (Word) and an .xls (Excel) at the destination
+    [Fact] // R4: generated HTML (in the charset it names) becomes a .doc (Word) and an .xls (Excel) at the destination
     public void R4_HtmlToDocAndXls()
     {
-        File.WriteAllText(P("t.html"), "<html><body><p>Отчёт</p><table><tr><td>A</td><td>1</td></tr></table></body></html>");
+        File.WriteAllText(P("t.html"), "<html><head><meta charset=\"windows-1251\"></head><body><p>Отчёт</p><table><tr><td>Итого</td><td>1</td></tr></table></body></html>",
+            System.Text.Encoding.GetEncoding(1251));
         new MSWordEditor { ShowDocument = false }.OpenHtml(P("t.html"), P("t.doc"), "Отчёт");
-        Assert.Equal("Отчёт\nA\t1\t\n", File.ReadAllText(P("t.doc")));
+        Assert.Equal("Отчёт\nИтого\t1\t\n", File.ReadAllText(P("t.doc")));
         new MSExcelEditor { ShowDocument = false }.OpenHtml(P("t.html"), P("t.xls"), "Отчёт");
-        Assert.Equal("A\t1\n", File.ReadAllText(P("t.xls")));
+        Assert.Equal("Итого\t1\n", File.ReadAllText(P("t.xls")));
     }
 
     [Fact] // R5: names of the workbook are filled once each, by upper-case name
