@@ -4,7 +4,7 @@
 //
 // A workbook file (.xls, any name) is UTF-8 text: each line is a sheet row with cells split by tabs, and a line
 //   #NAME <name> <cell>        (for example  #NAME APP.DEBTOR B2)
-// defines a workbook name. HTML files are read by their table rows and cells.
+// defines a workbook name. HTML files are read (in the charset they name) by their table rows and cells.
 // `CreateObject("Excel.Application")` finds ApplicationClass by its ProgId.
 using System;
 using System.Collections.Generic;
@@ -143,7 +143,11 @@ namespace Microsoft.Office.Interop.Excel
         internal static WorkbookClass Load(string path)
         {
             var b = new WorkbookClass();
-            string text = File.ReadAllText(path);
+            byte[] bytes = File.ReadAllBytes(path);
+            Match cs = Regex.Match(Encoding.ASCII.GetString(bytes, 0, Math.Min(bytes.Length, 1024)), @"charset\s*=\s*[""']?([\w-]+)", RegexOptions.IgnoreCase);
+            Encoding enc = Encoding.UTF8;
+            if (cs.Success) try { enc = Encoding.GetEncoding(cs.Groups[1].Value); } catch (ArgumentException) { }
+            string text = enc.GetString(bytes).TrimStart('\uFEFF');
             if (Regex.IsMatch(text, @"<t[dr]\b", RegexOptions.IgnoreCase))
             {
                 foreach (Match tr in Regex.Matches(text, @"<tr\b.*?</tr\s*>", RegexOptions.Singleline | RegexOptions.IgnoreCase))
