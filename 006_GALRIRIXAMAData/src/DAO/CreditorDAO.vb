@@ -78,7 +78,7 @@ Public Class CreditorDAO
                                                     & "CR.manproc_id=? AND " & CreditorClaimDAO.IsBasic)
 
         SelectForBuildingRegistryCommand = CreateDbCommand("SELECT * FROM Contact C WHERE EXISTS(SELECT * FROM CreditorRegistry CR INNER JOIN CreditorClaim CC ON CC.registry_id=CR.registry_id " &
-                                                               "WHERE CR.manproc_id=? AND " & CreditorClaimDAO.IsBuildings & " AND  CR.contact_id=C.contact_id)")
+                                                               "WHERE CR.manproc_id=? AND " & CreditorClaimDAO.IsBuildings & " AND  CR.contact_id=C.contact_id ")
 
         SelectByDeptorIDCommand = Me.CreateDbCommand("SELECT * FROM Creditor WHERE ")
 
