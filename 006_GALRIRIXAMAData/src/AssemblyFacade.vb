@@ -42,11 +42,19 @@ Public Class AssemblyFacade
   End Property
 
   ''' <summary>
-  ''' These members always throw NotSupportedException; nothing can obtain voting rights through
-  ''' them.
+  ''' A representative votes for its creditor when the creditor's claims in the register carry a
+  ''' vote (canvote) as of the date of the representative's meeting. Of one creditor's
+  ''' representatives only one votes.
   ''' </summary>
   Public Shared Sub FillCanvote(ByVal ds As AssemblyRepresentativeDS)
-    Throw New NotSupportedException
+    For Each repr As AssemblyRepresentativeDS.AssemblyRepresentativeRow In ds.AssemblyRepresentative
+      repr._canvote = Not repr.IsNull("contact_id") AndAlso GetIsCanvoteByCreditor(repr.manproc_id, repr.contact_id, repr.status, _
+        AssemblyBO.GetByID(CType(repr("assembly_id"), Guid)).Assembly(0).assembly_date)
+    Next
+
+    For Each repr As AssemblyRepresentativeDS.AssemblyRepresentativeRow In ds.AssemblyRepresentative.Where(Function(r) r._canvote).ToList()
+      repr._canvote = GetIsCanvoteByRepr(ds, repr.repr_id, repr.status, repr.manproc_id, repr.contact_id)
+    Next
   End Sub
 
 
@@ -55,11 +63,28 @@ Public Class AssemblyFacade
        ByVal repr_id As Guid, _
        ByVal repr_status As Long, _
        ByVal contact_id As Guid) As Boolean
-    Throw New NotSupportedException
+    Dim ds As AssemblyRepresentativeDS = AssemblyRepresentativeBO.GetForAssembly(assembly_id, True)
+    ' With a repr_id the answer is that row's _canvote flag; without one, the creditor votes
+    ' itself only when none of its representatives at this meeting votes.
+    If repr_id <> Guid.Empty Then Return ds.AssemblyRepresentative.Any(Function(r) r.repr_id = repr_id AndAlso r._canvote)
+    Return Not ds.AssemblyRepresentative.Any(Function(r) r._canvote AndAlso r.contact_id = contact_id) AndAlso _
+      GetIsCanvoteByCreditor(manproc_id, contact_id, repr_status, AssemblyBO.GetByID(assembly_id).Assembly(0).assembly_date)
   End Function
 
   Private Shared Function GetIsCanvoteByRepr(ByVal ds As AssemblyRepresentativeDS, ByVal repr_id As Guid, ByVal repr_status As Long, ByVal manproc_id As Guid, ByVal contact_id As Guid) As Boolean
-    Throw New NotSupportedException
+    ' Among the creditor's flagged representatives the lowest repr_id votes.
+    Dim repr As AssemblyRepresentativeDS.AssemblyRepresentativeRow = ds.AssemblyRepresentative.Where(Function(r) r._canvote AndAlso r.contact_id = contact_id).OrderBy(Function(r) r.repr_id).FirstOrDefault()
+    Return repr IsNot Nothing AndAlso repr.repr_id = repr_id
+  End Function
+
+  Private Shared Function GetIsCanvoteByCreditor(ByVal manproc_id As Guid, ByVal contact_id As Guid, ByVal repr_status As Long, ByVal assemblyDate As Date) As Boolean
+    ' Only a competitive creditor or the authorized body votes; other participants take part
+    ' without a vote.
+    If repr_status <> StatusRepr.competitive_creditor AndAlso repr_status <> StatusRepr.authorized_body Then
+      Return False
+    End If
+
+    Return New RegistryTotalsCalculator(New RegistryTotalsArgs(manproc_id)).GetTotalClaimSumOneCreditor(contact_id, assemblyDate) > 0
   End Function
 
 End Class

@@ -4,10 +4,10 @@ Imports GALRIRIX.AMA.Data.BO
 ' D2: creditors' meetings and their representatives, on the local PostgreSQL loaded by setup-db.sh.
 Public Class D2Tests
 
-    Private Shared Function NewMeeting(manProcId As Guid, day As Date) As Guid
+    Private Shared Function NewMeeting(manProcId As Guid, day As Date, Optional type As AssemblyType = AssemblyType.Creditors) As Guid
         Dim ds As New AssemblyDS
         Dim row = AssemblyBO.NewAssemblyDatesRow(ds)
-        row.manproc_id = manProcId : row.assembly_date = day : row.type = AssemblyType.Creditors : row.is_absentee = False
+        row.manproc_id = manProcId : row.assembly_date = day : row.type = type : row.is_absentee = False
         ds.Assembly.AddAssemblyRow(row)
         Return AssemblyBO.Create(ds).assembly_id
     End Function
@@ -28,16 +28,19 @@ Public Class D2Tests
         repr.name = "Сидоров С.С." : repr.status = CInt(StatusRepr.competitive_creditor)
         rds.AssemblyRepresentative.Rows.Add(repr)
         AssemblyRepresentativeBO.Create(rds)
-        ' The procedure card names its current meeting (set by the procedure screen).
+        ' The procedure card names its current meeting, the meeting's list the bank's representative (set by their screens).
         Pd4Db.Exec("UPDATE ManagerProcedure SET assembly_id=@p0 WHERE manproc_id=@p1", meetingId, manProcId)
+        Pd4Db.Exec("UPDATE AssemblyRepresentative SET assembly_id=@p0, contact_id=@p1 WHERE repr_id=@p2", meetingId, bank, repr.repr_id)
 
         Assert.Equal(meetingId, AssemblyBO.GetCurrentAssemblyID(manProcId))
         Assert.Equal(1, AssemblyRepresentativeBO.GetForProcedure(manProcId).AssemblyRepresentative.Count)
         Assert.Equal(700000.0, AssemblyBO.GetReprSumma(manProcId, meetingId, bank))
         Assert.Equal(2, AssemblyBO.GetCountAssemblyCreditors(manProcId, Date.Today.AddDays(14), False))
-        ' The meeting's vote-share list reads its representatives through GetForAssembly, which the
-        ' code leaves unsupported.
-        Assert.Throws(Of NotSupportedException)(Function() AssemblyFacadeBase.GenerateCreditorsXmlDocument(meetingId))
+        ' Vote shares from the register; the represented bank holds all the votes present.
+        Dim votes = AssemblyFacadeBase.Instance(meetingId, True).ListCreditorData.ToDictionary(Function(c) c.Name)
+        Assert.Equal({0.7, 0.3, 1.0}, {votes("Банк").VotePercent, votes("Поставщик").VotePercent, votes("Банк").PresentVotePercent})
+        Dim xml = AssemblyFacadeBase.GenerateCreditorsXmlDocument(meetingId)
+        Assert.Contains("<creditorcount><![CDATA[2]]></creditorcount>", xml)
     End Sub
 
     <Fact>
@@ -63,5 +66,7 @@ Public Class D2Tests
         D1Tests.AddClaim(manProcId, "Поставщик", 3, 2, 100000D)
         Dim calc As New RegistryBuildingTotalsCalculator(New RegistryTotalsArgs(manProcId))
         Assert.Equal(5500000.0, calc.GetTotalClaimSumAllCreditor(D1Tests.DayIn, -1))
+        Dim votes = AssemblyFacadeBase.Instance(NewMeeting(manProcId, D1Tests.DayIn, AssemblyType.Builders), True).ListCreditorData
+        Assert.Equal(0.54545, votes.Single(Function(c) c.Name = "Дольщик 1").VotePercent)
     End Sub
 End Class

@@ -22,8 +22,28 @@ Public Class AssemblyRepresentativeBO
         End Try
     End Function
 
+    ''' <summary>
+    ''' With CalculateCanvote, _canvote is filled by the facade of the meeting's type, as
+    ''' AssemblyFacadeBase.Instance chooses it.
+    ''' </summary>
     Public Shared Function GetForAssembly(ByVal assembly_id As Guid, Optional ByVal CalculateCanvote As Boolean = True) As AssemblyRepresentativeDS
-        Throw New NotSupportedException()
+        Try
+            Dim DA As New DAO.AssemblyRepresentativeDAO(g_Connection)
+            Dim DS As New AssemblyRepresentativeDS
+            DA.oleDBDA.SelectCommand = DA.SelectForAssembly
+            DA.oleDBDA.SelectCommand.AddWithValue("@assembly_id", DBCommon.DBValue(assembly_id))
+            DA.oleDBDA.Fill(DS)
+            If CalculateCanvote Then
+                If AssemblyBO.GetAssemblyType(assembly_id) = AssemblyType.Creditors Then
+                    AssemblyFacade.FillCanvote(DS)
+                Else
+                    AssemblyBuilderFacade.FillCanvote(DS)
+                End If
+            End If
+            Return DS
+        Catch ex As Exception
+            Throw New BOException("Ошибка при получении списка участников собрания", ex)
+        End Try
     End Function
 
     Public Shared Function GetForProcedure(ByVal manProcID As Guid) As AssemblyRepresentativeDS

@@ -7,6 +7,7 @@ Public Class AssemblyRepresentativeDAO
     Inherits BaseDAO
 
     Public WithEvents SelectForProcedure As IDbCommand
+    Public WithEvents SelectForAssembly As IDbCommand
     Public WithEvents SelectForProcedureByStatus As IDbCommand
     Public WithEvents SelectForProcedureByStatusPartyOwnerWorker As IDbCommand
     Public WithEvents SelectCreatedInProcProps As IDbCommand
@@ -35,6 +36,7 @@ Public Class AssemblyRepresentativeDAO
 
         Me.SelectCommand = CreateDbCommand("SELECT * FROM AssemblyRepresentative WHERE repr_id = @repr_id ORDER BY name")
         Me.SelectForProcedure = CreateDbCommand("SELECT * FROM AssemblyRepresentative WHERE manproc_id = @manproc_id ORDER BY name")
+        Me.SelectForAssembly = CreateDbCommand("SELECT * FROM AssemblyRepresentative WHERE assembly_id = @assembly_id ORDER BY name")
         Me.SelectForProcedureByStatus = CreateDbCommand("SELECT * FROM AssemblyRepresentative WHERE manproc_id = @manproc_id AND status = @status ORDER BY name")
         Me.SelectForProcedureByStatusPartyOwnerWorker = CreateDbCommand("SELECT * FROM AssemblyRepresentative WHERE manproc_id = @manproc_id AND (status = 3 OR status = 4 OR status = 5 OR status = 9) ORDER BY name")
 
