@@ -105,6 +105,7 @@ Public Class D3Tests
         Dim id = DebtorJobsDb.NewDebtor(managerId, "Орлов Олег Олегович")
         Dim ds = DeptorBO.GetById(id)
         ds.Deptor(0)("json") = "{""spouses"":[{""Lastname"":""Из карточки""}],""note"":""x""}"
+        ds.Deptor(0)("first_name") = "Олег" : ds.Deptor(0)("last_name") = "Орлов"
         DeptorBO.Update(ds)
         Pd4Db.Exec("INSERT INTO debtorfamily (family_member_id, deptor_id, member_type, json) VALUES (@p0, @p1, 1, @p2)", Guid.NewGuid(), id, "{""Lastname"":""Орлова"",""Firstname"":""Ольга""}")
 
@@ -114,6 +115,7 @@ Public Class D3Tests
         Assert.Equal(id, spouse.DebtorId)
         Assert.Empty(info.Spouses.heirs)
         Assert.Equal("x", info.Spouses.OtherData("note").ToString())
+        Assert.Equal("О. Орлов", info.ShortName)   ' no middle name
     End Sub
 
     <Fact>

@@ -1315,8 +1315,7 @@ Public Class DeptorBO
 
     ''' <summary>
     ''' Initials come first, then the last name. First "Xa", middle "Ya" and last "Z" give "X.Y. Z".
-    ''' Without a middle name no space is added, so the result is "X.Z". A missing first name drops
-    ''' its initial.
+    ''' Without a middle name the result is "X. Z". A missing first name drops its initial.
     ''' </summary>
     Private Shared Function GetShortName(ByVal firstName As String, ByVal lastName As String, ByVal middleName As String) As String
         Dim firstNameFirstChar As String = String.Empty
@@ -1325,10 +1324,10 @@ Public Class DeptorBO
         End If
         Dim middleNameFirstChar As String = String.Empty
         If Not String.IsNullOrEmpty(middleName) Then
-            middleNameFirstChar = middleName.Substring(0, 1) + ". "
+            middleNameFirstChar = middleName.Substring(0, 1) + "."
         End If
 
-        Return firstNameFirstChar + middleNameFirstChar + lastName
+        Return (firstNameFirstChar + middleNameFirstChar + " " + lastName).TrimStart()
     End Function
 
 #End Region
