@@ -27,6 +27,11 @@ Module Program
         proc.manager_id = managerId : proc.deptor_id = deptorId
         proc.procedure_id = DBCommon.GetGuid(DBCommon.ManagerProcedureType.KP)
         proc.procedure_start = DayIn : proc.procedure_finish = DayIn.AddMonths(6) : proc.verdict_id = "А40-12345/2026"
+        Dim courts As New ContactDS   ' the court, a contact chosen on the procedure card
+        Dim court = ContactBO.NewContactRow(courts)
+        court.lastname = "Арбитражный суд города Москвы" : court.type_id = DBCommon.GetGuid(DBCommon.ContactType.Company)
+        courts.Contact.AddContactRow(court)
+        proc.contact_id = ContactBO.Create(courts)
         procs.ManagerProcedure.AddManagerProcedureRow(proc)
         Dim manProcId = ManagerProcedureBO.Create(procs, New Global.AMA.Domain.User With {.Id = user.user_id, .Login = user.login})
         Console.WriteLine("procedure {0}", manProcId)
@@ -69,15 +74,29 @@ Module Program
         AssemblyBO.Create(asm)
         Dim card4 = ManagerProcedureBO.GetByManProcId(manProcId)   ' the procedure card names its current meeting
         card4.ManagerProcedure(0).assembly_id = meeting.assembly_id : ManagerProcedureBO.Update(card4)
-        Console.WriteLine("D2 meeting {0:d}: {1} third-queue creditors, the bank votes {2:N2}", meeting.assembly_date,
-                          AssemblyBO.GetCountAssemblyCreditors(manProcId, meeting.assembly_date, False), AssemblyBO.GetReprSumma(manProcId, meeting.assembly_id, bankId))
+        Dim reprs As New AssemblyRepresentativeDS
+        Dim repr = AssemblyRepresentativeBO.NewAssemblyRepresentativeRow(reprs)
+        repr.manproc_id = manProcId : repr.name = "Сидоров С.С." : repr.status = CInt(StatusRepr.competitive_creditor)
+        reprs.AssemblyRepresentative.Rows.Add(repr)
+        AssemblyRepresentativeBO.Create(reprs)
+        Using cmd = DB.g_Connection.CreateCommand()   ' the meeting screen ties the representative to the meeting and the bank
+            cmd.CommandText = "UPDATE AssemblyRepresentative SET assembly_id=@assembly_id, contact_id=@contact_id WHERE repr_id=@repr_id"
+            cmd.AddWithValue("@assembly_id", meeting.assembly_id) : cmd.AddWithValue("@contact_id", bankId) : cmd.AddWithValue("@repr_id", repr.repr_id)
+            cmd.ExecuteNonQuery()
+        End Using
+        Dim votes = AssemblyFacadeBase.Instance(meeting.assembly_id, True).ListCreditorData
+        Console.WriteLine("D2 meeting {0:d}: {1} third-queue creditors, the bank votes {2:N2}; vote shares {3}; the bank's representative votes {4} ({5:P0} of the votes present); XML document of {6} creditors",
+                          meeting.assembly_date, AssemblyBO.GetCountAssemblyCreditors(manProcId, meeting.assembly_date, False), AssemblyBO.GetReprSumma(manProcId, meeting.assembly_id, bankId),
+                          String.Join(", ", votes.Select(Function(c) String.Format("{0} {1:P2}", c.Name, c.VotePercent))),
+                          AssemblyFacade.GetIsCanvote(meeting.assembly_id, manProcId, repr.repr_id, repr.status, bankId), votes.First(Function(c) c.Creditor.contact_id = bankId).PresentVotePercent,
+                          Text.RegularExpressions.Regex.Matches(AssemblyFacadeBase.GenerateCreditorsXmlDocument(meeting.assembly_id), "<representative>").Count)
 
         Dim card = DeptorBO.GetById(deptorId).Deptor(0)
         Console.WriteLine("D3 debtor card: {0}, INN {1}; the manager's sealed list holds {2}", card.name, card.inn,
                           DeptorBO.UnPackDeptorList(ManagerBO.GetById(managerId).Manager(0).deptor_info).List.Count)
 
-        Console.WriteLine("D4 procedure: {0}, found by manager, type and debtor: {1}", ProcedureBO.GetProcedureName(kp),
-                          ManagerProcedureBO.GetManProcID(managerId, kp, deptorId) = manProcId)
+        Console.WriteLine("D4 procedure: {0}, found by manager, type and debtor: {1}, in the list of procedures: {2}", ProcedureBO.GetProcedureName(kp),
+                          ManagerProcedureBO.GetManProcID(managerId, kp, deptorId) = manProcId, ManagerProcedureBO.GetAll().ManagerProcedure.Any(Function(p) p.manproc_id = manProcId))
 
         Dim use As New Model.CantDeleteInfoModel("")
         Console.WriteLine("D5 contact {0}: may not be deleted {1} (register of {2})", ContactBO.GetContactName(bankId),
