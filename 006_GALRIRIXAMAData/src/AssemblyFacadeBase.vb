@@ -1,5 +1,4 @@
 Imports log4net
-Imports Util = GALRIRIX.AMA.Common.Util
 Imports System
 Imports GALRIRIX.AMA.Common
 Imports GALRIRIX.AMA.Data.BO

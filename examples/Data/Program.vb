@@ -123,7 +123,7 @@ Module Program
         Dim doc = DocumentArchiveBO.Insert(manProcId, Guid.Empty, tpl, Date.Now, Date.Now, "Уведомление.rtf", 1, Text.Encoding.UTF8.GetBytes("{\rtf1 " & card.name & "}"), New Byte() {}, False)
         Console.WriteLine("D11 template ""{0}""; archived {1}", DocumentBO.GetNameById(tpl), DocumentArchiveBO.GetByID(doc).DocumentArchive(0)("document_name"))
 
-        AppointmentBO.CreateAppointment(New Global.GALRIRIX.AMA.Domain.Appointments.Appointment With {.ManProcID = manProcId, .DebtorID = deptorId,
+        AppointmentBO.CreateAppointment(New Global.GALRIRIX.AMA.Domain.Appointment With {.ManProcID = manProcId, .DebtorID = deptorId,
             .Type = AppointmentBO.AppointmentType.Task, .Description = "Разослать уведомления о собрании", .AppointmentDate = Date.Today.AddDays(1),
             .AppointmentEndDate = Date.Today.AddDays(1), .AuthorID = user.user_id, .AssigneeId = user.user_id, .TaskStatus = 1})
         Console.WriteLine("D12 tasks of the procedure: {0}", AppointmentBO.GetAppoinmentsByManProcID(manProcId).Appointments.Count)

@@ -50,8 +50,8 @@ Public Class D12Tests
         Assert.Equal(#2/14/2024#.ToString("d"), deadline(2))
         Assert.Equal(#4/1/2024#.ToString("d"), deadline(3))
     End Sub
-    Private Shared Function NewEntry(type As AppointmentBO.AppointmentType, manproc As Guid, Optional toGoogle As Boolean = False) As Global.GALRIRIX.AMA.Domain.Appointments.Appointment
-        Return New Global.GALRIRIX.AMA.Domain.Appointments.Appointment With {
+    Private Shared Function NewEntry(type As AppointmentBO.AppointmentType, manproc As Guid, Optional toGoogle As Boolean = False) As Global.GALRIRIX.AMA.Domain.Appointment
+        Return New Global.GALRIRIX.AMA.Domain.Appointment With {
             .ManProcID = manproc, .AuthorID = Guid.NewGuid(), .DebtorID = Guid.NewGuid(), .Type = type, .ShortDescription = "Торги",
             .Description = "Открытые торги", .AppointmentDate = #3/1/2024 10:00:00 AM#, .AppointmentEndDate = #3/1/2024 11:00:00 AM#,
             .Notes = "", .LawText = "", .Debtor = "Иванов", .SendToGoogleCalendar = toGoogle, .RefID = Guid.NewGuid(), .Tag = "1",

@@ -4,7 +4,6 @@ Imports AMA.Common
 Imports GALRIRIX.AMA.SharpUtils
 Imports GALRIRIX.AMA.SharpUtils.Actions
 Imports GALRIRIX.AMA.Domain
-Imports GALRIRIX.AMA.Domain.Appointments
 Imports AMA.Common.BO
 Namespace BO
 	Partial Public Class AppointmentBO

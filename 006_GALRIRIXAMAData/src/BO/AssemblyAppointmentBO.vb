@@ -1,6 +1,5 @@
 Imports AMA.Domain
 Imports GALRIRIX.AMA.Domain.CreditorMeetings
-Imports GALRIRIX.AMA.Domain.Appointments
 Imports Newtonsoft.Json
 
 Namespace BO

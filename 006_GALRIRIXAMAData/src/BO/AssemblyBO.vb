@@ -1,5 +1,4 @@
 Imports log4net
-Imports Util = GALRIRIX.AMA.Common.Util
 Imports GALRIRIX.AMA.Common
 Imports GALRIRIX.AMA.Data.DAO
 Imports System.Data.OleDb

@@ -1,5 +1,4 @@
 Imports AMA.Domain
-Imports GALRIRIX.AMA.Domain.Claims
 Imports GALRIRIX.AMA.Data.BO
 
 Namespace BO

@@ -2,7 +2,6 @@ Imports System.Data.Common
 Imports System.Xml
 Imports GALRIRIX.AMA.Data.DAO
 Imports log4net
-Imports Util = GALRIRIX.AMA.Common.Util
 Imports GALRIRIX.AMA.Common
 
 Namespace BO

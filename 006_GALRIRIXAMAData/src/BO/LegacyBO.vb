@@ -1,5 +1,5 @@
 Imports System.Data.OleDb
-Imports GALRIRIX.AMA.Data.DBCommon
+Imports GALRIRIX.AMA.Data.BO.DBCommon
 Imports GALRIRIX.AMA.Data.BO.OracleCommon
 Imports System.Text
 Imports GALRIRIX.Probili.Library

@@ -1,6 +1,6 @@
 Imports System.Data.OleDb
 Imports GALRIRIX.AMA.Data.DAO.Mail
-Imports GALRIRIX.AMA.Data.DBCommon
+Imports GALRIRIX.AMA.Data.BO.DBCommon
 Imports log4net
 
 Namespace BO

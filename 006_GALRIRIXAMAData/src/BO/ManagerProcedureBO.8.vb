@@ -3,7 +3,6 @@ Imports GALRIRIX.AMA.Common
 Imports GALRIRIX.AMA.Data.DAO
 Imports GALRIRIX.AMA.Domain
 Imports log4net
-Imports Util = GALRIRIX.AMA.Common.Util
 Imports GALRIRIX.AMA.Domain.Declension
 Imports AMA.NameDeclension.Core
 Imports GALRIRIX.AMA.Data.BO.Deptor

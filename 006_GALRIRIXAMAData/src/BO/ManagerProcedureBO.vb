@@ -1,5 +1,4 @@
 Imports log4net
-Imports Util = GALRIRIX.AMA.Common.Util
 Imports AMA.Domain
 Imports GALRIRIX.AMA.Data.DAO
 Imports GALRIRIX.AMA.Data.DAO.ManagerProcedure

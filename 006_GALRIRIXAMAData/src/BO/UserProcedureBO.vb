@@ -1,5 +1,5 @@
 Imports GALRIRIX.AMA.Data.DAO
-Imports GALRIRIX.AMA.Data.DBCommon
+Imports GALRIRIX.AMA.Data.DAO.DBCommon
 Imports System.Data.OleDb
 Imports log4net
 Namespace BO

@@ -1,7 +1,7 @@
 Imports System.Data.OleDb
 Imports System.Text
 Imports GALRIRIX.AMA.Data.DAO
-Imports GALRIRIX.AMA.Data.DBCommon
+Imports GALRIRIX.AMA.Data.DAO.DBCommon
 
 Namespace BO
 Public Class ViewManagerProcedureListBO

@@ -1,8 +1,8 @@
 Imports GALRIRIX.AMA.Data
 Imports System.IO
 Imports GALRIRIX.GARTARO.Common
-Imports GALRIRIX.AMA.Data.BO
-Imports GALRIRIX.AMA.Data.DAO
+Imports GALRIRIX.GARTARO.Data.BO
+Imports GALRIRIX.GARTARO.Data.DAO
 Imports GALRIRIX.GARTARO.Common.CommonFunctions
 Imports GARTARO.Domain
 

@@ -1,6 +1,6 @@
 Imports GALRIRIX.AMA.Data
 Imports System.Data.OleDb
-Imports GALRIRIX.AMA.Data.DAO
+Imports GALRIRIX.GARTARO.Data.DAO
 
 Namespace Global.GALRIRIX.AMA.Data.BO
     ''' <summary>

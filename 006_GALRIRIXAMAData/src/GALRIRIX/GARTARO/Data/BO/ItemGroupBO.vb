@@ -1,8 +1,7 @@
-Imports Util = GALRIRIX.AMA.Common.Util
 Imports GALRIRIX.AMA.Data
 Imports GALRIRIX.GARTARO.Domain
 Imports GALRIRIX.GARTARO.Common
-Imports GALRIRIX.AMA.Data.DAO
+Imports GALRIRIX.GARTARO.Data.DAO
 
 Namespace Global.GALRIRIX.AMA.Data.BO
 Public Class ItemGroupBO

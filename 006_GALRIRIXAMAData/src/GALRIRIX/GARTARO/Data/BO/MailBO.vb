@@ -1,7 +1,7 @@
 Imports GALRIRIX.AMA.Data
 Imports System.Data.OleDb
 
-Imports GALRIRIX.AMA.Data.DAO
+Imports GALRIRIX.GARTARO.Data.DAO
 Imports GALRIRIX.GARTARO.Common
 Imports GALRIRIX.PostRegisters
 

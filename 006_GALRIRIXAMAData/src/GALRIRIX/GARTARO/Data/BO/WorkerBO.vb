@@ -4,7 +4,6 @@ Imports GARTARO.DBHelpers
 Imports GARTARO.DBHelpers.Controllers
 Imports log4net
 Imports GALRIRIX.GARTARO.Common
-Imports GALRIRIX.AMA.Common
 
 Namespace Global.GALRIRIX.AMA.Data.BO
 Public Class WorkerBO

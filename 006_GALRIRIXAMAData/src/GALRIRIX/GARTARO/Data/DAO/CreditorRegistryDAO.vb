@@ -3,7 +3,7 @@ Imports System.Data
 Imports System.Text
 
 Imports GARTARO.Domain
-Imports GALRIRIX.AMA.Data.Filters
+Imports GALRIRIX.GARTARO.Data.Filters
 
 Namespace Global.GALRIRIX.AMA.Data.DAO
 ''' <summary>

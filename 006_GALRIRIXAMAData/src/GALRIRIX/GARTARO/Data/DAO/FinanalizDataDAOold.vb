@@ -1,5 +1,5 @@
 Imports GALRIRIX.AMA.Data
-Imports GALRIRIX.AMA.Data.DU
+Imports GALRIRIX.GARTARO.Data.DU
 Imports System.Data.OleDb
 
 Namespace Global.GALRIRIX.AMA.Data.DAO

@@ -1,4 +1,4 @@
-Namespace Global.GALRIRIX.AMA.Domain.Appointments
+Namespace Global.GALRIRIX.AMA.Domain
 
     ''' <summary>Task status of a calendar entry (task_status column).</summary>
     Public Enum TaskStatus
