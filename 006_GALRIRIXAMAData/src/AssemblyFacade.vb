@@ -47,9 +47,13 @@ Public Class AssemblyFacade
   ''' representatives only one votes.
   ''' </summary>
   Public Shared Sub FillCanvote(ByVal ds As AssemblyRepresentativeDS)
-    For Each repr As AssemblyRepresentativeDS.AssemblyRepresentativeRow In ds.AssemblyRepresentative
-      repr._canvote = Not repr.IsNull("contact_id") AndAlso GetIsCanvoteByCreditor(repr.manproc_id, repr.contact_id, repr.status, _
-        AssemblyBO.GetByID(CType(repr("assembly_id"), Guid)).Assembly(0).assembly_date)
+    ' The meeting is read once, and one calculator (with its register cache) serves all its representatives.
+    For Each meeting In ds.AssemblyRepresentative.GroupBy(Function(r) CType(r("assembly_id"), Guid))
+      Dim assembly As AssemblyDS.AssemblyRow = AssemblyBO.GetByID(meeting.Key).Assembly(0)
+      Dim calculator As New RegistryTotalsCalculator(New RegistryTotalsArgs(assembly.manproc_id))
+      For Each repr As AssemblyRepresentativeDS.AssemblyRepresentativeRow In meeting
+        repr._canvote = Not repr.IsNull("contact_id") AndAlso GetIsCanvoteByCreditor(calculator, repr.contact_id, repr.status, assembly.assembly_date)
+      Next
     Next
 
     For Each repr As AssemblyRepresentativeDS.AssemblyRepresentativeRow In ds.AssemblyRepresentative.Where(Function(r) r._canvote).ToList()
@@ -68,7 +72,7 @@ Public Class AssemblyFacade
     ' itself only when none of its representatives at this meeting votes.
     If repr_id <> Guid.Empty Then Return ds.AssemblyRepresentative.Any(Function(r) r.repr_id = repr_id AndAlso r._canvote)
     Return Not ds.AssemblyRepresentative.Any(Function(r) r._canvote AndAlso r.contact_id = contact_id) AndAlso _
-      GetIsCanvoteByCreditor(manproc_id, contact_id, repr_status, AssemblyBO.GetByID(assembly_id).Assembly(0).assembly_date)
+      GetIsCanvoteByCreditor(New RegistryTotalsCalculator(New RegistryTotalsArgs(manproc_id)), contact_id, repr_status, AssemblyBO.GetByID(assembly_id).Assembly(0).assembly_date)
   End Function
 
   Private Shared Function GetIsCanvoteByRepr(ByVal ds As AssemblyRepresentativeDS, ByVal repr_id As Guid, ByVal repr_status As Long, ByVal manproc_id As Guid, ByVal contact_id As Guid) As Boolean
@@ -77,14 +81,14 @@ Public Class AssemblyFacade
     Return repr IsNot Nothing AndAlso repr.repr_id = repr_id
   End Function
 
-  Private Shared Function GetIsCanvoteByCreditor(ByVal manproc_id As Guid, ByVal contact_id As Guid, ByVal repr_status As Long, ByVal assemblyDate As Date) As Boolean
+  Private Shared Function GetIsCanvoteByCreditor(ByVal calculator As RegistryTotalsCalculator, ByVal contact_id As Guid, ByVal repr_status As Long, ByVal assemblyDate As Date) As Boolean
     ' Only a competitive creditor or the authorized body votes; other participants take part
     ' without a vote.
     If repr_status <> StatusRepr.competitive_creditor AndAlso repr_status <> StatusRepr.authorized_body Then
       Return False
     End If
 
-    Return New RegistryTotalsCalculator(New RegistryTotalsArgs(manproc_id)).GetTotalClaimSumOneCreditor(contact_id, assemblyDate) > 0
+    Return calculator.GetTotalClaimSumOneCreditor(contact_id, assemblyDate) > 0
   End Function
 
 End Class
