@@ -143,11 +143,7 @@ namespace Microsoft.Office.Interop.Excel
         internal static WorkbookClass Load(string path)
         {
             var b = new WorkbookClass();
-            byte[] bytes = File.ReadAllBytes(path);
-            Match cs = Regex.Match(Encoding.ASCII.GetString(bytes, 0, Math.Min(bytes.Length, 1024)), @"charset\s*=\s*[""']?([\w-]+)", RegexOptions.IgnoreCase);
-            Encoding enc = Encoding.UTF8;
-            if (cs.Success) try { enc = Encoding.GetEncoding(cs.Groups[1].Value); } catch (ArgumentException) { }
-            string text = enc.GetString(bytes).TrimStart('\uFEFF');
+            string text = TextFile.Decode(File.ReadAllBytes(path));
             if (Regex.IsMatch(text, @"<t[dr]\b", RegexOptions.IgnoreCase))
             {
                 foreach (Match tr in Regex.Matches(text, @"<tr\b.*?</tr\s*>", RegexOptions.Singleline | RegexOptions.IgnoreCase))

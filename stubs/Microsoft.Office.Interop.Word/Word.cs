@@ -293,11 +293,7 @@ namespace Microsoft.Office.Interop.Word
         internal static Document Load(Application app, string path)
         {
             byte[] bytes = File.ReadAllBytes(path);
-            string head = Encoding.ASCII.GetString(bytes, 0, Math.Min(bytes.Length, 1024));
-            Match cs = Regex.Match(head, @"charset\s*=\s*[""']?([\w-]+)", RegexOptions.IgnoreCase);
-            Encoding enc = Encoding.UTF8;
-            if (cs.Success) try { enc = Encoding.GetEncoding(cs.Groups[1].Value); } catch (ArgumentException) { }
-            string text = enc.GetString(bytes).TrimStart('\uFEFF');
+            string text = TextFile.Decode(bytes);
             string ext = Path.GetExtension(path).ToLowerInvariant();
             if (ext == ".htm" || ext == ".html" || Regex.IsMatch(text, @"^\s*<(!doctype\s+)?html", RegexOptions.IgnoreCase))
                 return new Document(app, FromHtml(text)) { _format = WdSaveFormat.wdFormatHTML };
