@@ -59,8 +59,7 @@ Public MustInherit Class AssemblyFacadeBase
     '1. Executed in LoadCreditors(), calculate sum and count for creditors who has votes
     '2. After LoadCreditors(): calculate percent
     CreditorSumPercent = IIf(TotalCreditorSum = 0, 0, Math.Round(Me.CreditorSum / Me.TotalCreditorSum, 5))
-    ' This is accumulated unrounded per creditor and rounded once here. It stays 0 when only
-    ' representatives are loaded.
+    ' This is accumulated unrounded per creditor and rounded once here.
     PresentCreditorSumPercent = Math.Round(Me.PresentCreditorSumPercent, 5)
   End Sub
 
@@ -135,9 +134,8 @@ Public MustInherit Class AssemblyFacadeBase
     End If
     ListCreditorData.Add(cd)
 
-    ' Every creditor receives the whole assembly's representative array, not just its own
-    ' representatives.
-    cd.Reprs = _assemblyRepresentativeDS.AssemblyRepresentative.ToArray
+    ' Each creditor receives its own representatives, the rows with its contact_id.
+    cd.Reprs = _assemblyRepresentativeDS.AssemblyRepresentative.Where(Function(r) Not r.IsNull("contact_id") AndAlso r.contact_id = creditor.contact_id).ToArray
 
     If canvote Then ' Исключенные - не участвуют в суммах и процентах
       cd.ClaimSum = _registryCalc.GetTotalClaimSumOneCreditor(creditor.contact_id, _currentDate, -1)
@@ -149,16 +147,17 @@ Public MustInherit Class AssemblyFacadeBase
       cd.VotePercent = Math.Round(cd.ClaimSum / Me.TotalCreditorSum, 5)
     End If
 
-    Dim _creditorPresentRepr = _assemblyRepresentativeDS.AssemblyRepresentative.Where(Function(r) r._canvote).ToArray
-    ' CBool is True for any nonzero total. Otherwise PresentVotePercent keeps its CreditorData
-    ' value, and the XML output reads -1 as no value.
+    Dim _creditorPresentRepr = _assemblyRepresentativeDS.AssemblyRepresentative.Where(Function(r) r._canvote AndAlso r.contact_id = creditor.contact_id).ToArray
+    ' CBool is True for any nonzero total. Without one, or without a voting representative of
+    ' this creditor, PresentVotePercent keeps its CreditorData value, and the XML output reads -1
+    ' as no value.
     If (CBool(TotalPresentedCreditorSum)) AndAlso (_creditorPresentRepr.Length <> 0) Then
       cd.PresentVotePercent = cd.ClaimSum / TotalPresentedCreditorSum
       PresentCreditorSumPercent = PresentCreditorSumPercent + cd.PresentVotePercent
     End If
 
-    ' Counts every loaded creditor, including those with a zero claim.
-    CreditorCount = CreditorCount + 1
+    ' Counts every voting creditor, including those with a zero claim.
+    If canvote Then CreditorCount = CreditorCount + 1
     Me.CreditorSum = Math.Round(Me.CreditorSum + cd.ClaimSum, 2)
     Return cd
   End Function
@@ -178,6 +177,11 @@ Public MustInherit Class AssemblyFacadeBase
     For Each r As AssemblyRepresentativeDS.AssemblyRepresentativeRow In _assemblyRepresentativeDS.AssemblyRepresentative.OrderBy(Function(row) row.name)
       Dim tmp As New RepresentativeData(r)
       ListRepresentativeData.Add(tmp)
+      ' A representative of a creditor carries that creditor's data, counted in the sums only with a vote.
+      If Not r.IsNull("contact_id") Then
+        Dim _creditor = ContactBO.GetById(r.contact_id, Nothing)
+        If _creditor.Contact.Count = 1 Then tmp.CreditorData = LoadCreditor(_creditor.Contact(0), r._canvote)
+      End If
       number = number + 1
 
       If (r._canvote) Then
@@ -195,8 +199,8 @@ Public MustInherit Class AssemblyFacadeBase
 
   ''' <summary>
   ''' Returns XML fragments with no single root: representative elements followed by totals. When
-  ''' the assembly is missing it returns a plain message instead of XML. Creditors are not loaded
-  ''' here, so creditorcount, creditorsum and the percent totals are 0.
+  ''' the assembly is missing it returns a plain message instead of XML. creditorcount, creditorsum
+  ''' and the percent totals cover the creditors of the voting representatives.
   ''' </summary>
   Public Shared Function GenerateRepresentativeXmlDocument(ByVal assembly_id As Guid, Optional ByVal forassembly As Boolean = False) As String
     Dim strb As New System.Text.StringBuilder

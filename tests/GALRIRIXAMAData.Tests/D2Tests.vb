@@ -1,3 +1,4 @@
+Imports System.Xml.Linq
 Imports GALRIRIX.AMA.Data
 Imports GALRIRIX.AMA.Data.BO
 
@@ -21,19 +22,26 @@ Public Class D2Tests
         Dim regs As New CreditorRegistryDS
         CreditorRegistryBO.GetAllByManProcId(manProcId, regs)
         Dim bank = regs.CreditorRegistry.First(Function(r) r.queue = 3 AndAlso r.part = 1).contact_id
+        Dim supplier = regs.CreditorRegistry.First(Function(r) r.queue = 3 AndAlso r.part = 2).contact_id
 
         Dim rds As New AssemblyRepresentativeDS
         Dim repr = AssemblyRepresentativeBO.NewAssemblyRepresentativeRow(rds)
         repr.manproc_id = manProcId
         repr.name = "Сидоров С.С." : repr.status = CInt(StatusRepr.competitive_creditor)
         rds.AssemblyRepresentative.Rows.Add(repr)
+        ' The supplier's representative comes without a vote.
+        Dim observer = AssemblyRepresentativeBO.NewAssemblyRepresentativeRow(rds)
+        observer.manproc_id = manProcId
+        observer.name = "Петров П.П." : observer.status = CInt(StatusRepr.custom) : observer.custom_status = "Наблюдатель"
+        rds.AssemblyRepresentative.Rows.Add(observer)
         AssemblyRepresentativeBO.Create(rds)
-        ' The procedure card names its current meeting, the meeting's list the bank's representative (set by their screens).
+        ' The procedure card names its current meeting, the meeting's list the bank's and the supplier's representatives (set by their screens).
         Pd4Db.Exec("UPDATE ManagerProcedure SET assembly_id=@p0 WHERE manproc_id=@p1", meetingId, manProcId)
         Pd4Db.Exec("UPDATE AssemblyRepresentative SET assembly_id=@p0, contact_id=@p1 WHERE repr_id=@p2", meetingId, bank, repr.repr_id)
+        Pd4Db.Exec("UPDATE AssemblyRepresentative SET assembly_id=@p0, contact_id=@p1 WHERE repr_id=@p2", meetingId, supplier, observer.repr_id)
 
         Assert.Equal(meetingId, AssemblyBO.GetCurrentAssemblyID(manProcId))
-        Assert.Equal(1, AssemblyRepresentativeBO.GetForProcedure(manProcId).AssemblyRepresentative.Count)
+        Assert.Equal(2, AssemblyRepresentativeBO.GetForProcedure(manProcId).AssemblyRepresentative.Count)
         Assert.Equal(700000.0, AssemblyBO.GetReprSumma(manProcId, meetingId, bank))
         Assert.Equal(2, AssemblyBO.GetCountAssemblyCreditors(manProcId, Date.Today.AddDays(14), False))
         ' Vote shares from the register; the represented bank holds all the votes present.
@@ -41,6 +49,16 @@ Public Class D2Tests
         Assert.Equal({0.7, 0.3, 1.0}, {votes("Банк").VotePercent, votes("Поставщик").VotePercent, votes("Банк").PresentVotePercent})
         Dim xml = AssemblyFacadeBase.GenerateCreditorsXmlDocument(meetingId)
         Assert.Contains("<creditorcount><![CDATA[2]]></creditorcount>", xml)
+        ' Each creditor lists its own representatives; only the bank, which has a vote present, gets a present share.
+        Dim creditors = XElement.Parse("<doc>" & xml & "</doc>").Elements("representative").ToDictionary(Function(e) e.Element("creditor").Value)
+        Assert.Equal({"Сидоров С.С.", "Петров П.П."}, {creditors("Банк").Element("name").Value, creditors("Поставщик").Element("name").Value})
+        Assert.Equal("—", creditors("Поставщик").Element("present_vote_percent").Value)
+        Assert.Contains("<presentcreditorsumpercent><![CDATA[" & FormatPercent(1, 3) & "]]>", xml)
+        ' The representatives' document names the voting representative's creditor and claim sum, and counts only its creditor.
+        Dim reprXml = AssemblyFacadeBase.GenerateRepresentativeXmlDocument(meetingId)
+        Assert.Contains("<creditorcount><![CDATA[1]]></creditorcount>", reprXml)
+        Dim voter = XElement.Parse("<doc>" & reprXml & "</doc>").Elements("representative").Single(Function(e) e.Element("include") IsNot Nothing)
+        Assert.Equal({"Сидоров С.С.", "Банк", GALRIRIX.AMA.Common.Util.FormatCurrency(700000.0)}, {voter.Element("name").Value, voter.Element("creditor").Value, voter.Element("claim_sum").Value})
     End Sub
 
     <Fact>
