@@ -147,7 +147,7 @@ Public MustInherit Class AssemblyFacadeBase
       cd.VotePercent = Math.Round(cd.ClaimSum / Me.TotalCreditorSum, 5)
     End If
 
-    Dim _creditorPresentRepr = _assemblyRepresentativeDS.AssemblyRepresentative.Where(Function(r) r._canvote AndAlso r.contact_id = creditor.contact_id).ToArray
+    Dim _creditorPresentRepr = cd.Reprs.Cast(Of AssemblyRepresentativeDS.AssemblyRepresentativeRow).Where(Function(r) r._canvote).ToArray
     ' CBool is True for any nonzero total. Without one, or without a voting representative of
     ' this creditor, PresentVotePercent keeps its CreditorData value, and the XML output reads -1
     ' as no value.
