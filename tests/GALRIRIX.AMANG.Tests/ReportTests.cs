@@ -100,6 +100,14 @@ namespace GALRIRIX.AMANG.Tests
         }
 
         [Fact]
+        public void F2_SetReportToDb_OfAnUnknownAnalysis_TellsTheCaller()
+        {
+            SetUp();
+            BankrupsyDataBridge.CFinAnalysis = new CFinAnalysis { Id = Guid.NewGuid(), Name = "нет в базе" };
+            Assert.Throws<InvalidOperationException>(() => BankrupsyDataBridge.SetReportToDb("{\"a\":1}"));
+        }
+
+        [Fact]
         public void F3_GenerateReportContent_WritesAWordDocumentToTheStorageFolder()
         {
             var fa = SetUp();

@@ -33,8 +33,8 @@ namespace GALRIRIX.UIKernel
         }
 
         /// <summary>
-        /// SetReportToDb already logs save errors, so this catch only sees failures before the
-        /// save, such as a null CFinAnalysis.
+        /// SetReportToDb logs save errors and passes them on; this catch keeps them, and failures
+        /// before the save such as a null CFinAnalysis, from the page's script.
         /// </summary>
         public void SaveReportToDb(string content)
         {

@@ -199,9 +199,9 @@ namespace GALRIRIX.AMANG.UI.SBankrupsy
             }
             catch(Exception e)
             {
-                // Save errors are only logged at debug level with the full JSON; the caller is not
-                // told of the failure.
-                _log.DebugFormat("{0} JSON:{1}", e.Message, reportContent);
+                // Save errors are logged with the full JSON and passed on to the caller.
+                _log.ErrorFormat("{0} JSON:{1}", e.Message, reportContent);
+                throw;
             }
         }
 
