@@ -161,7 +161,7 @@ namespace GALRIRIX.Tpl.Fragment
         {
             // Each error is logged, and its number is written into the output so the marker in the
             // document can be matched to its log entry.
-            m_Log.Add(li);
+            m_Log?.Add(li);
             WriteError(writer, li.Number);
         }
 
@@ -171,7 +171,7 @@ namespace GALRIRIX.Tpl.Fragment
         }
 
         /// <summary>
-        /// The public constructor leaves m_Log unset, so WriteError with a message needs an
+        /// The public constructor leaves m_Log unset, so errors are only logged by an
         /// instance built through Create_v0.
         /// </summary>
         private Applicator(ILog log, IWriterToTemplate writer, ErrorTextResolver resolver)
