@@ -52,6 +52,7 @@ namespace GALRIRIXTpl.Tests
         [InlineData("#DateFormat(\"yyyy-MM\", \"2024-03-05\")#", "2024-03")]
         [InlineData("#ИменительныйПадеж(Name)#", "Иванов Иван Петрович")]
         [InlineData("#ReduceText(\"abcdefgh\", 6)#", "abc...")]
+        [InlineData("#Items[#N#", "bac")]                                   // an unclosed block runs to the end
         public void RendersRule(string template, string expected)
         {
             var a = Render(template, Data);

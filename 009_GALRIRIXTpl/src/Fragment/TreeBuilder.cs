@@ -72,6 +72,17 @@ namespace GALRIRIX.Tpl.Fragment
         Application.DoEvents();
       }
 
+      while (st.Count > 0)
+      {
+        Marked x = st.Pop();
+        container = st.Count == 0 ? null : st.Peek().InternalFragments;
+
+        if (container == null)
+          yield return x;
+        else
+          container.Add(x);
+      }
+
 
     }
 
