@@ -67,6 +67,7 @@ namespace GALRIRIXTpl.Tests
         [InlineData("#DateFormat(\"d\", Title)#", " Ошибка1 ", 1)]            // not a date
         [InlineData("#Trim()#", " Ошибка1 ", 1)]                             // wrong argument count
         [InlineData("#Items#", " Ошибка1 ", 1)]                              // a collection is no text
+        [InlineData("#Title Name#", " Ошибка1 ", 1)]                         // two names in one mark
         public void ErrorsAreNumberedInTextAndLog(string template, string expected, int count)
         {
             var a = Render(template, Data);

@@ -446,7 +446,12 @@ namespace GALRIRIX.Tpl.Parameter.Expression
             TokenProcessor.Expression expr = new TokenProcessor.Expression();
             foreach (IToken t in tokens)
             {
-                expr.ProcessToken(t);
+                if (!expr.ProcessToken(t))
+                {
+                    throw new TokenProcessor.Exception(
+                        "Неожиданный {0} \"{1}\" по окончанию чтения {2}", t,
+                        expr.GetType().Name);
+                }
             }
             return expr.GetParsedResult();
         }
