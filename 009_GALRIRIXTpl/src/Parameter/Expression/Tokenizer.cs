@@ -121,7 +121,7 @@ namespace GALRIRIX.Tpl.Parameter.Expression {
 			IToken ret = null;
 			int rl = len;
 			foreach(string op in m_Operators) {
-				if (op.Length >= len && op.StartWith(expression_text, i, len))
+				if (op.Length >= len && op.StartWith(expression_text, i - len, len))
 				{
 					if (op.Length != len) {
 						++len;
