@@ -112,9 +112,9 @@ namespace GALRIRIX.Tpl.Parameter
 
         public void AddFunction(string name, IFunction func)
         {
-            // Adds to the standard set, which throws if m_StdFunctions is null or already has the
-            // name.
-            m_StdFunctions.Add(name, func);
+            // Adds to the standard set, or to the defined set when no standard set was given;
+            // throws if that set already has the name.
+            (m_StdFunctions ?? m_DefinedFunctions).Add(name, func);
         }
     }
 
