@@ -59,7 +59,14 @@ namespace GALRIRIX.Tpl
                 }
 
                 GALRIRIX.Tpl.Parameter.Terminal terminal = par0 as GALRIRIX.Tpl.Parameter.Terminal;
-                return terminal != null && Convert.ToBoolean( terminal.Value );
+                try
+                {
+                    return terminal != null && Convert.ToBoolean( terminal.Value );
+                }
+                catch (FormatException)
+                {
+                    return false;
+                }
             }
         }
     }

@@ -53,6 +53,7 @@ namespace GALRIRIXTpl.Tests
         [InlineData("#ИменительныйПадеж(Name)#", "Иванов Иван Петрович")]
         [InlineData("#ReduceText(\"abcdefgh\", 6)#", "abc...")]
         [InlineData("#Items[#N#", "bac")]                                   // an unclosed block runs to the end
+        [InlineData("#If(Safe(Missing))[#Title#]#", "")]                    // an empty condition is false
         public void RendersRule(string template, string expected)
         {
             var a = Render(template, Data);
