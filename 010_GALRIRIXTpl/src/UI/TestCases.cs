@@ -121,11 +121,15 @@ namespace GALRIRIX.Tpl.UI
             }
             // Scrolls to the default case and makes it the current, selected row. CurrentTestCase
             // then returns it before the user clicks anything.
-            dgvCases.FirstDisplayedScrollingRowIndex = DefaultIndex;
-           dgvCases.Refresh();
-            dgvCases.CurrentCell = dgvCases.Rows[DefaultIndex].Cells[0];
-            dgvCases.Rows[DefaultIndex].Selected = true;
-            txtCurrentTestCase.Text = m_TestCases.Default.Name;
+            if (DefaultIndex >= 0)
+            {
+                dgvCases.FirstDisplayedScrollingRowIndex = DefaultIndex;
+               dgvCases.Refresh();
+                dgvCases.CurrentCell = dgvCases.Rows[DefaultIndex].Cells[0];
+                dgvCases.Rows[DefaultIndex].Selected = true;
+            }
+            if (null != m_TestCases.Default)
+                txtCurrentTestCase.Text = m_TestCases.Default.Name;
             // Runs only after every row and its Tag exist, because RunAllTests walks the grid
             // rows.
             if (RunTestsOnLoad) RunAllTests();
