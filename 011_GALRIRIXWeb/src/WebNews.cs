@@ -115,9 +115,9 @@ namespace GALRIRIX.Web {
             // element throws XmlException out of this method.
             xtr.ReadStartElement(NODE_ROOT);
             xtr.ReadStartElement(NODE_MESSAGES);
-            // Read() advances first, and the loop stops at the first node not named message,
-            // normally the closing messages tag.
-            while (xtr.Read() && xtr.LocalName == NODE_MESSAGE) {
+            // MoveToContent() skips whitespace, and the loop stops at the first node not named
+            // message, normally the closing messages tag.
+            while (xtr.MoveToContent() == XmlNodeType.Element && xtr.LocalName == NODE_MESSAGE) {
                 xtr.ReadStartElement(NODE_MESSAGE);
                 // C# evaluates arguments left to right, so title, body and important must appear
                 // in that order inside each message. Only the exact text "true" marks a message
@@ -134,7 +134,7 @@ namespace GALRIRIX.Web {
             lastNumber = StringUtil.ParseInt(xtr.ReadElementString(NODE_MESSAGE_NUM));
             xtr.ReadStartElement(NODE_IMAGES);
             IList images = new ArrayList();
-            while (xtr.Read() && xtr.LocalName == NODE_IMAGE) {
+            while (xtr.MoveToContent() == XmlNodeType.Element && xtr.LocalName == NODE_IMAGE) {
                 images.Add(xtr.ReadElementString(NODE_IMAGE));
             }
             // Images are saved before the closing tags are read, so a malformed end of the reply
