@@ -72,10 +72,10 @@ Public Class ExtractFromEGRUL
                 request.Method = "GET"
                 request.ContentType = "text/html; Charset=Windows-1251"
 
-                Dim response As WebResponse = request.GetResponse()
-
-                Using oStreamReader As New System.IO.StreamReader(response.GetResponseStream())
-                    content = oStreamReader.ReadToEnd
+                Using response As WebResponse = request.GetResponse()
+                    Using oStreamReader As New System.IO.StreamReader(response.GetResponseStream())
+                        content = oStreamReader.ReadToEnd
+                    End Using
                 End Using
 
             Catch ex As WebException
@@ -84,6 +84,7 @@ Public Class ExtractFromEGRUL
                 If ex.Status = WebExceptionStatus.ProtocolError Then
                     Dim response As HttpWebResponse = CType(ex.Response, HttpWebResponse)
                     log.ErrorFormat("Статусный код ошибки: {0} - {1}", CInt(response.StatusCode), response.StatusCode)
+                    response.Close()
                 End If
             End Try
         Catch ex As Exception
