@@ -19,6 +19,7 @@ Public Class FormMessageBox
             Me.Height = (PnlWithIconAndText.Height) + CInt((g.MeasureString(LblShowMessage.Text, LblShowMessage.Font, LblShowMessage.Width).Height) * 1.2)
             Me.AutoSize = True
         End If
+        g.Dispose()
         Me.AutoScaleDimensions = New System.Drawing.SizeF(8.0!, 16.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
     End Sub
