@@ -93,6 +93,25 @@ Public Class DialogTests
     End Sub
 
     <Fact>
+    Public Sub Progress_closes_when_a_procedure_without_cancel_completes()
+        Dim proc As New Sys.ThreadProc(Sub(p) p.Report(1, 1, "шаг"), False)
+        Dim stuck As Boolean = False
+        Using f As New FormProgress("Расчёт", proc), timer As New Timer() With {.Interval = 3000}
+            AddHandler timer.Tick, Sub()
+                                       stuck = True
+                                       Find(Of Button)(f, "ButtonCancel").Enabled = True
+                                       f.Close()
+                                   End Sub
+            AddHandler f.Shown, Sub()
+                                    proc.Start()
+                                    timer.Start()
+                                End Sub
+            f.ShowDialog()
+        End Using
+        Assert.False(stuck)
+    End Sub
+
+    <Fact>
     Public Sub Error_window_shows_its_details_whole()
         Using f As New FormError("Сбой", New Exception("x"))
             Dim collapsed As Integer

@@ -82,6 +82,7 @@ Public Class FormProgress
                 Me.Close()
             Case Sys.State.COMPLETE
                 Me.ThreadProc = Nothing
+                Me.ButtonCancel.Enabled = True
                 Me.Close()
             Case Sys.State.EXCEPTION
                 ' Read before ThreadProc is cleared, since it comes from that object.
