@@ -21,7 +21,7 @@ Public Class FormPromptParam
 #Region " Methods "
 
     Public Overloads Shared Function Show(ByVal Parent As IWin32Window, ByVal Title As String, ByVal Text As String, Optional ByVal IsRenameRoot As Boolean = False, Optional ByVal list_values As List(Of String) = Nothing, Optional ByVal IsFolder As Boolean = False) As String
-        Dim Prompt As New FormPromptParam
+        Using Prompt As New FormPromptParam
         Prompt.IsRenameRoot = IsRenameRoot
         Prompt.IsFolder = IsFolder
         Prompt.Text = Title
@@ -36,10 +36,11 @@ Public Class FormPromptParam
         Else
             Return Prompt.txtParam.Text.Trim()
         End If
+        End Using
     End Function
 
     Public Overloads Shared Function Show(ByVal Parent As IWin32Window, ByVal Title As String, ByVal Text As String, ByRef isNonVoting As Boolean, Optional ByVal IsRenameRoot As Boolean = False, Optional ByVal list_values As List(Of String) = Nothing, Optional ByVal showNonVoting As Boolean = False) As String
-        Dim Prompt As New FormPromptParam
+        Using Prompt As New FormPromptParam
         Prompt.IsRenameRoot = IsRenameRoot
         Prompt.IsFolder = False
         Prompt.Text = Title
@@ -55,6 +56,7 @@ Public Class FormPromptParam
             isNonVoting = Prompt.cbNonVoting.Checked
             Return Prompt.txtParam.Text.Trim()
         End If
+        End Using
     End Function
 
     Private Sub FormPromptParam_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
