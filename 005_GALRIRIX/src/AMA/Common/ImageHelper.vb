@@ -23,11 +23,14 @@ Public Class ImageHelper
             Dim myPen As New Pen(Color.Gray, borderThickness)
             ' A zero-width pen still draws a one-pixel line, so it is made transparent.
             If borderThickness = 0 Then
+                myPen.Dispose()
                 myPen = New Pen(Color.Transparent, borderThickness)
             End If
             gr.FillEllipse(brush, 0, 0,
                     sizeImage - borderThickness * 2, sizeImage - borderThickness * 2)
             gr.DrawEllipse(myPen, 0, 0, sizeImage - borderThickness * 2, sizeImage - borderThickness * 2)
+            myPen.Dispose()
+            brush.Dispose()
         End Using
         Return bitmap
     End Function
