@@ -47,7 +47,10 @@ Public Class ImageResizer
 
         If W Is Nothing Then Exit Sub
 
-        If W.Width <= MaxWidth AndAlso W.Height <= MaxHeight Then Exit Sub
+        If W.Width <= MaxWidth AndAlso W.Height <= MaxHeight Then
+            W.Dispose()
+            Exit Sub
+        End If
 
 
         '-------------------------------------------
@@ -86,6 +89,7 @@ Public Class ImageResizer
         bmpGraphics.InterpolationMode = InterpolationMode.HighQualityBicubic
         bmpGraphics.DrawImage(W, 0, 0, newW, newH)
         bmpGraphics.Flush()
+        bmpGraphics.Dispose()
 
         ' The source must be disposed before the delete. The file itself is not held open, because
         ' GetImageFromFile loaded it through memory.
@@ -95,6 +99,7 @@ Public Class ImageResizer
 
         bmpNew.Save(stream, iFormat)
         stream.Close()
+        bmpNew.Dispose()
     End Sub
 
     ''' <summary>
@@ -141,6 +146,7 @@ Public Class ImageResizer
         bmpGraphics.InterpolationMode = InterpolationMode.HighQualityBicubic
         bmpGraphics.DrawImage(W, 0, 0, newW, newH)
         bmpGraphics.Flush()
+        bmpGraphics.Dispose()
 
         W.Dispose()
 
