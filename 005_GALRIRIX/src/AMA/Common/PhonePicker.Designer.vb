@@ -157,7 +157,7 @@ Partial Class PhonePicker
         Me.Controls.Add(Me.txtEmail)
         Me.Controls.Add(Me.Label16)
         Me.Name = "PhonePicker"
-        Me.Size = New System.Drawing.Size(500, 50)
+        Me.Size = New System.Drawing.Size(500, 74)
         Me.ResumeLayout(False)
     End Sub
 End Class
