@@ -7,7 +7,7 @@ Namespace AMA.Common
 		Private _log As log4net.ILog = log4net.LogManager.GetLogger(GetType(WeakReferences))
 		Private _weakReferences As New Dictionary(Of String, List(Of WeakReference))()
 		Private _hashKeys As New Hashtable()
-		Private Shared _instance As WeakReferences
+		Private Shared _instance As New WeakReferences()
 
 		Public Shared ReadOnly Property Instance() As WeakReferences
 			Get
