@@ -12,14 +12,14 @@
 #define FOF_ALLOWUNDO 0x40
 #define E_FAIL ((int)0x80004005)
 
-/* The layout the caller declares (WinAPI.SHFILEOPSTRUCT): Integer flags, Long aborted flag. */
+/* The layout the caller declares (WinAPI.SHFILEOPSTRUCT): Integer flags, Integer aborted flag. */
 typedef struct {
     void *hwnd;
     int32_t wFunc;
     const char *pFrom;
     const char *pTo;
     int32_t fFlags;
-    int64_t fAnyOperationsAborted;
+    int32_t fAnyOperationsAborted;
     void *hNameMappings;
     const char *lpszProgressTitle;
 } SHFILEOPSTRUCT;

@@ -55,7 +55,7 @@ Namespace AMA.Common
 
 		Public Const FILE_ATTRIBUTE_ARCHIVE = &H20
 
-		Public Const FILE_ATTRIBUTE_ENCRYPTED = &H40
+		Public Const FILE_ATTRIBUTE_ENCRYPTED = &H4000
 
 		Public Const FILE_ATTRIBUTE_NORMAL = &H80
 
@@ -182,7 +182,7 @@ Namespace AMA.Common
 
 		<DllImport("kernel32.dll", EntryPoint:="FindFirstFileEx")>
 		Public Shared Function FindFirstFileEx(ByVal lpFileName As String, ByVal fInfoLevelId As FINDEX_INFO_LEVELS, ByVal lpFindFileData As IntPtr, ByVal fSearchOp As FINDEX_SEARCH_OPS, ByVal lpSearchFilter As IntPtr, _
-		 ByVal dwAdditionalFlags As Long) As IntPtr
+		 ByVal dwAdditionalFlags As Integer) As IntPtr
 		End Function
 
 		Public Enum FINDEX_INFO_LEVELS As Integer
@@ -204,7 +204,7 @@ Namespace AMA.Common
 		End Function
 
 		<DllImport("kernel32.dll", EntryPoint:="GetDiskFreeSpaceEx")>
-		Public Shared Function GetDiskFreeSpaceEx(ByVal lpDirectoryName As String, ByRef lpFreeBytesAvailable As Long, ByRef lpTotalNumberOfBytes As Long, ByRef lpTotalNumberOfFreeBytes As Long) As Long
+		Public Shared Function GetDiskFreeSpaceEx(ByVal lpDirectoryName As String, ByRef lpFreeBytesAvailable As Long, ByRef lpTotalNumberOfBytes As Long, ByRef lpTotalNumberOfFreeBytes As Long) As Integer
 		End Function
 
 		''' <summary>
@@ -212,7 +212,7 @@ Namespace AMA.Common
 		''' so VB marshals its strings as ANSI.
 		''' </summary>
 		Public Declare Auto Function SHGetFileInfo Lib "shell32.dll" (ByVal pszPath As String, ByVal dwFileAttributes As Integer, ByRef psfi As SHFILEINFO, ByVal cbFileInfo As Integer, ByVal uFlags As Integer) As IntPtr
-		Public Declare Function SHFileOperation Lib "shell32.dll" (ByRef lpFileOp As SHFILEOPSTRUCT) As Long
+		Public Declare Function SHFileOperation Lib "shell32.dll" (ByRef lpFileOp As SHFILEOPSTRUCT) As Integer
 
 		<DllImport("shfolder.dll", EntryPoint:="SHGetFolderPath", CharSet:=CharSet.Auto)>
 		Friend Shared Function SHGetFolderPath(ByVal hwndOwner As IntPtr, ByVal nFolder As Integer, ByVal hToken As IntPtr, ByVal dwFlags As Integer, ByVal pszPath As StringBuilder) As Integer
@@ -312,9 +312,9 @@ Namespace AMA.Common
 			Public dwBuildNumber As Integer
 			Public dwPlatformId As Integer
 			<MarshalAs(System.Runtime.InteropServices.UnmanagedType.ByValTStr, SizeConst:=128)> Public szCSDVersion As String
-			Public wServicePackMajor As Integer
-			Public wServicePackMinor As Integer
-			Public wSuiteMask As Integer
+			Public wServicePackMajor As Short
+			Public wServicePackMinor As Short
+			Public wSuiteMask As Short
 			Public wProductType As Byte
 			Public wReserved As Byte
 		End Structure
@@ -336,7 +336,7 @@ Namespace AMA.Common
 			Public pFrom As String
 			Public pTo As String
 			Public fFlags As Integer
-			Public fAnyOperationsAborted As Long
+			Public fAnyOperationsAborted As Integer
 			Public hNameMappings As IntPtr
 			Public lpszProgressTitle As String
 		End Structure
