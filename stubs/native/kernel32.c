@@ -1,6 +1,6 @@
 /* Stand-in for the Windows kernel32.dll exports the code calls (FindFirstFile, FindNextFile,
-   FindClose, GetCurrentProcess), over POSIX opendir/fnmatch. Strings and the find data come in
-   the ANSI layout (UTF-8 here), as Mono marshals CharSet.Auto on Linux. */
+   FindClose, GetCurrentProcess, CloseHandle), over POSIX opendir/fnmatch. Strings and the find
+   data come in the ANSI layout (UTF-8 here), as Mono marshals CharSet.Auto on Linux. */
 #define _GNU_SOURCE
 #include <dirent.h>
 #include <stdio.h>
@@ -82,3 +82,7 @@ int FindClose(void *handle) {
 
 /* The pseudo-handle of the current process, as on Windows. */
 void *GetCurrentProcess(void) { return INVALID_HANDLE_VALUE; }
+
+/* Handles from the other stand-ins (the process token) hold nothing: closing succeeds unless the
+   handle is null, which Windows refuses as invalid. */
+int CloseHandle(void *handle) { return handle != NULL; }

@@ -71,7 +71,11 @@ Namespace AMA.Common
 			Dim token As IntPtr = IntPtr.Zero
 			Dim value As Integer = 1
 			If WinAPI.OpenProcessToken(WinAPI.GetCurrentProcess(), &H2000000, token) Then
-				Return WinAPI.SetTokenInformation(token, 24UI, value, Marshal.SizeOf(value))
+				Try
+					Return WinAPI.SetTokenInformation(token, 24UI, value, Marshal.SizeOf(value))
+				Finally
+					CloseHandle(token)
+				End Try
 			Else
 				Return False
 			End If
@@ -101,7 +105,13 @@ Namespace AMA.Common
 						Throw New NotSupportedException("Заданная иконка не поддерживается")
 				End Select
 				WinAPI.SHGetStockIconInfo(iconId, WinAPI.StockIconFlags.SHGSI_ICON, info)
-				Return Icon.FromHandle(info.hIcon)
+				Try
+					Return CType(Icon.FromHandle(info.hIcon).Clone(), Icon)
+				Finally
+					If Not info.hIcon.Equals(IntPtr.Zero) Then
+						WinAPI.DestroyIcon(info.hIcon)
+					End If
+				End Try
 			Catch ex As Exception
 				Return GetFallbackIcon(systemIcon)
 			End Try
@@ -124,6 +134,10 @@ Namespace AMA.Common
 
 		Public Shared Function IsWindowsServer() As Boolean
 			Return WinAPI.IsServerOS()
+		End Function
+
+		<DllImport("kernel32.dll", SetLastError:=True)>
+		Private Shared Function CloseHandle(ByVal hObject As IntPtr) As Boolean
 		End Function
 
 		Private Sub New()
