@@ -16,7 +16,7 @@ Namespace AMA.Common
 						Case 0
 							Return WindowsVersion.Windows95
 						Case 10
-							If osInfo.Version.Revision.ToString() = "2222A" Then
+							If osInfo.Version.Build = 2222 Then
 								Return WindowsVersion.Windows98SE
 							Else
 								Return WindowsVersion.Windows98
@@ -61,16 +61,21 @@ Namespace AMA.Common
 		''' lowercased with the current culture, contains "server" or "сервер".
 		''' </summary>
 		Public Function IsServer() As Boolean
-			Dim searcher As New ManagementObjectSearcher("SELECT * FROM Win32_OperatingSystem")
-			For Each os As ManagementObject In searcher.Get()
-				Dim name As Object = os("Name")
-				If name IsNot Nothing Then
-					Dim text As String = name.ToString().ToLower()
-					If text.Contains("server") Or text.Contains("сервер") Then
-						Return True
-					End If
-				End If
-			Next
+			Using searcher As New ManagementObjectSearcher("SELECT * FROM Win32_OperatingSystem")
+				Using results As ManagementObjectCollection = searcher.Get()
+					For Each os As ManagementObject In results
+						Using os
+							Dim name As Object = os("Name")
+							If name IsNot Nothing Then
+								Dim text As String = name.ToString().ToLower()
+								If text.Contains("server") Or text.Contains("сервер") Then
+									Return True
+								End If
+							End If
+						End Using
+					Next
+				End Using
+			End Using
 			Return False
 		End Function
 
