@@ -9,6 +9,12 @@ Public Class ParserTests
     End Sub
 
     <Fact>
+    Public Sub Short_avenue_and_dead_end_mark_the_street()
+        Assert.Equal("пр-т Мира, д. 1", Parser.GetAddress("г. Подольск, пр-т Мира, д. 1"))
+        Assert.Equal("туп. Садовый, д. 1", Parser.GetAddress("г. Подольск, туп. Садовый, д. 1"))
+    End Sub
+
+    <Fact>
     Public Sub Nothing_found_gives_empty_text()
         Assert.Equal("", Parser.GetPostIndex("без индекса"))
         Assert.Equal("", Parser.GetAccount("нет счета"))
