@@ -73,7 +73,7 @@ Public Class AnalyticsQueryBO
         Catch ex As Exception
             ' Rolls back the transaction opened above, then wraps the error with the original as
             ' inner exception.
-            If Not (qdao Is Nothing) Then qdao.trans.Rollback()
+            If Not (qdao Is Nothing) AndAlso Not (qdao.trans Is Nothing) Then qdao.trans.Rollback()
             Throw New BOException("Ошибка обновления запроса", ex)
         End Try
     End Sub
@@ -93,7 +93,7 @@ Public Class AnalyticsQueryBO
             qdao.trans.Commit()
 
         Catch ex As Exception
-            If Not (qdao Is Nothing) Then qdao.trans.Rollback()
+            If Not (qdao Is Nothing) AndAlso Not (qdao.trans Is Nothing) Then qdao.trans.Rollback()
             Throw New BOException("Ошибка удаления запроса", ex)
         End Try
     End Sub
@@ -120,7 +120,7 @@ Public Class AnalyticsQueryBO
             qdao.trans.Commit()
 
         Catch ex As Exception
-            If Not qdao Is Nothing Then qdao.trans.Rollback()
+            If Not (qdao Is Nothing) AndAlso Not (qdao.trans Is Nothing) Then qdao.trans.Rollback()
             Throw New BOException("Ошибка создания запроса", ex)
         End Try
     End Sub
@@ -158,7 +158,7 @@ Public Class AnalyticsQueryBO
                 ' Details are fetched with one service call per unknown code, so codes already
                 ' stored cost no extra call.
                 Dim requestFromSite As StatusRequests = AnalyticsAPI.Instance.GetRequestByCode(email, newRequest.code)
-                If Not requestFromSite Is Nothing Then
+                If Not requestFromSite Is Nothing AndAlso Not requestFromSite.requests Is Nothing Then
                     ' Only the first request returned for a code is stored.
                     If requestFromSite.requests.Count > 0 Then
 
