@@ -17,11 +17,11 @@ Public Class AssemblyBuilderFacade
 
 	Public Shared Sub FillCanvote(ByVal ds As AssemblyRepresentativeDS)
 		For Each repr As AssemblyRepresentativeDS.AssemblyRepresentativeRow In ds.AssemblyRepresentative
-			repr._canvote = GetIsCanvoteByCreditor(repr.manproc_id, Guid.Empty, repr.status)
+			repr._canvote = GetIsCanvoteByCreditor(repr.manproc_id, If(repr.IsNull("contact_id"), Guid.Empty, repr.contact_id), repr.status)
 		Next
 
 		For Each repr As AssemblyRepresentativeDS.AssemblyRepresentativeRow In ds.AssemblyRepresentative
-			repr._canvote = GetIsCanvoteByRepr(ds, repr.repr_id, repr.status, repr.manproc_id, Guid.Empty)
+			repr._canvote = GetIsCanvoteByRepr(ds, repr.repr_id, repr.status, repr.manproc_id, If(repr.IsNull("contact_id"), Guid.Empty, repr.contact_id))
 		Next
 	End Sub
 
