@@ -205,8 +205,8 @@ Public Class AssetsTotals
                 priceSoldInc = ComputeGroupSum(dsItemList, "Sum(price_sold)", CAssetsInc + ExtFilter.ToString())
                 priceSoldExc = ComputeGroupSum(dsItemList, "Sum(price_sold)", CAssetsExc + ExtFilter.ToString())
 
-                ExactSummExc = ComputeGroupSum(dsItemList, "Sum(price_permanent)", "item_exclude <> 0 AND is_write_off<>0")
-                ExactSummInc = ComputeGroupSum(dsItemList, "Sum(price_permanent)", "item_exclude = 0 AND is_write_off<>0")
+                ExactSummExc = ComputeGroupSum(dsItemList, "Sum(price_permanent)", CAssetsExc + ExtFilter.ToString + " AND is_write_off<>0")
+                ExactSummInc = ComputeGroupSum(dsItemList, "Sum(price_permanent)", CAssetsInc + ExtFilter.ToString + " AND is_write_off<>0")
                 CalcUnit(dsItemList, ExtFilter.ToString())
         End Select
 
@@ -464,7 +464,7 @@ Public Class AssetsTotals
         Get
             Dim grSum As Double = ExactSummInc
             For Each grAss As AssetsTotals In SubGroup
-                grSum += grAss.ExactSummInc
+                grSum += grAss.ItogExactSummInc
             Next
             Return grSum
         End Get
@@ -474,7 +474,7 @@ Public Class AssetsTotals
         Get
             Dim grSum As Double = ExactSummExc
             For Each grAss As AssetsTotals In SubGroup
-                grSum += grAss.ExactSummExc
+                grSum += grAss.ItogExactSummExc
             Next
             Return grSum
         End Get
@@ -485,11 +485,11 @@ Public Class AssetsTotals
     ''' </summary>
     ''' <remarks></remarks>
     Public Function IsEmpty() As Boolean
-        Dim NestedRes As Boolean = (priceBalancedInc = 0) OrElse (priceBalancedExc = 0) OrElse _
-        (priceBalancedExc = 0) OrElse (priceEstimatedInc = 0)
+        Dim NestedRes As Boolean = (priceBalancedInc = 0) AndAlso (priceBalancedExc = 0) AndAlso _
+        (priceBalancedExc = 0) AndAlso (priceEstimatedInc = 0)
 
         For Each itg As AssetsTotals In SubGroup
-            NestedRes = NestedRes OrElse itg.IsEmpty
+            NestedRes = NestedRes AndAlso itg.IsEmpty
             If Not NestedRes Then Return NestedRes
         Next
         Return NestedRes

@@ -84,6 +84,18 @@ Public Class D8Tests
         Assert.Equal(1000.0, AssetsTotals.CreateDepositTotals(ds).priceBalancedInc)
     End Sub
 
+    <Fact>
+    Public Sub WrittenOffSumIsCountedOnlyInItsGroup()
+        Pd4Db.Conn()
+        Dim ds As New ItemListDS
+        Add(ds, DBCommon.GetGuid(DBCommon.SystemItemGroups.Buildings), DBCommon.AssetsTag.None, 500, 400)
+        ds.ItemList(0).is_write_off = True
+        Add(ds, DBCommon.GetGuid(DBCommon.SystemItemGroups.Transport), DBCommon.AssetsTag.None, 300, 250)
+        Dim groups = AssetsTotals.CalculateGroupKm(Guid.NewGuid(), ds, False)
+        Assert.Equal(500.0, Node(groups, DBCommon.SystemItemGroups.Buildings).ExactSummInc)
+        Assert.Equal(0.0, Node(groups, DBCommon.SystemItemGroups.Transport).ExactSummInc)
+    End Sub
+
 End Class
 
 ''' <summary>D8: the inventory of the estate stored through ItemListBO.</summary>
