@@ -40,7 +40,10 @@ Namespace BO
                 ' Only added rows are taken. GetChanges returns Nothing when there are none, and
                 ' then the method returns Nothing without reaching Commit.
                 Dim dt As DataTable = ds.Assembly.GetChanges(DataRowState.Added)
-                If dt Is Nothing Then Return Nothing
+                If dt Is Nothing Then
+                    aDAO.trans.Rollback()
+                    Return Nothing
+                End If
                 ds.Merge(dt)
                 aDAO.oleDBDA.Update(ds)
                 ' Only the first added row is returned, even when several were inserted.
@@ -503,7 +506,7 @@ Namespace BO
                         ' The loop stops at the first row that is not earlier than the current
                         ' meeting. It therefore lists all earlier dates only when the rows come in
                         ' ascending date order.
-                        If row.assembly_date < currentAssembly.assembly_date Then
+                        If If(row.Isassembly_dateNull, Util.MinDate, row.assembly_date) < currentAssembly.assembly_date Then
                             Dim dateStr As String
                             If Not row.Isassembly_dateNull Then
                                 dateStr = row.assembly_date.ToShortDateString
