@@ -106,10 +106,15 @@ Public Class AssemblyRepresentativeBO
             DA = New DAO.AssemblyRepresentativeDAO(g_Connection)
             DA.trans = DA.conn.BeginTransaction(IsolationLevel.ReadCommitted)
             DA.oleDBDA.InsertCommand.Transaction = DA.trans
+            DA.oleDBDA.UpdateCommand.Transaction = DA.trans
+            DA.oleDBDA.DeleteCommand.Transaction = DA.trans
 
             Dim NewData As DataTable = ds.AssemblyRepresentative.GetChanges(DataRowState.Added)
             ' With no added rows, nothing is written and Guid.Empty is returned.
-            If NewData Is Nothing Then Return Guid.Empty
+            If NewData Is Nothing Then
+                DA.trans.Rollback()
+                Return Guid.Empty
+            End If
             ds.Merge(NewData)
 
             ' The whole dataset goes to Update, so every pending change in ds is sent, not only
