@@ -37,7 +37,7 @@ Public Class BudgetBO
             Return row.budget_id
 
         Catch ex As Exception
-            DA.trans.Rollback()
+            If DA IsNot Nothing AndAlso DA.trans IsNot Nothing Then DA.trans.Rollback()
             Throw New BOException("Ошибка при создании бюджета", ex)
         End Try
     End Function
@@ -71,7 +71,7 @@ Public Class BudgetBO
             DA.trans.Commit()
 
         Catch ex As Exception
-            DA.trans.Rollback()
+            If DA IsNot Nothing AndAlso DA.trans IsNot Nothing Then DA.trans.Rollback()
             Throw New BOException("Ошибка при обновлении бюджета", ex)
         End Try
     End Sub
@@ -91,7 +91,7 @@ Public Class BudgetBO
             DA.trans.Commit()
 
         Catch ex As Exception
-            DA.trans.Rollback()
+            If DA IsNot Nothing AndAlso DA.trans IsNot Nothing Then DA.trans.Rollback()
             Throw New BOException("Ошибка при удалении бюджета", ex)
         End Try
     End Sub
