@@ -80,7 +80,7 @@ Namespace BO
                 FeeDAO.trans.Commit()
                 Create = row.budgetitem_id
             Catch ex As Exception
-                FeeDAO.trans.Rollback()
+                If FeeDAO IsNot Nothing AndAlso FeeDAO.trans IsNot Nothing Then FeeDAO.trans.Rollback()
                 Throw New BOException("Ошибка при создании статьи бюджета", ex)
             End Try
         End Function
@@ -95,7 +95,7 @@ Namespace BO
                 FeeDAO.oleDBDA.UpdateCommand = FeeDAO.UpdateCommand
                 ' Only Modified rows are sent. Added or Deleted rows in ds are ignored by this
                 ' call.
-                FeeDAO.oleDBDA.Update(ds.GetChanges(DataRowState.Modified))
+                If ds.HasChanges(DataRowState.Modified) Then FeeDAO.oleDBDA.Update(ds.GetChanges(DataRowState.Modified))
                 FeeDAO.trans.Commit()
             Catch ex As Exception
                 FeeDAO.trans.Rollback()
@@ -178,6 +178,7 @@ Namespace BO
                         CreateByID(budget.Budget(0).budget_id, itemType.itemtype_id)
                     End If
                 Next
+                budgetItems = GetByBudgetId(budget.Budget(0).budget_id)
             End If
 
             AddingTypes(types, budget.Budget(0).budget_id, budgetItems)
@@ -339,7 +340,7 @@ Namespace BO
                 If row.Isreal_expenseNull Then
                     row.real_expense = Decimal.Zero
                 Else
-                    DummyData = True
+                    DummyData = False
                 End If
                 If row.Istotal_expenseNull Then
                     row.total_expense = Decimal.Zero
