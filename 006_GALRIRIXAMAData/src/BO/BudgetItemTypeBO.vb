@@ -89,7 +89,7 @@ Public Class BudgetItemTypeBO
             dao.trans.Commit()
             itemtype_ID = itemTypeRow.itemtype_id
         Catch ex As Exception
-            dao.trans.Rollback()
+            If dao IsNot Nothing AndAlso dao.trans IsNot Nothing Then dao.trans.Rollback()
             Throw New BOException("Ошибка при создании вида статьи бюджета", ex)
         End Try
 
