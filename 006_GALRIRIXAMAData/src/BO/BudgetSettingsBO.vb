@@ -222,6 +222,7 @@ Public Class BudgetSettingsBO
             ' Nothing is committed until every delete and insert has run.
             tr.Commit()
         Catch ex As Exception
+            If tr IsNot Nothing Then tr.Rollback()
             Throw New BOException("Ошибка при сохранении настроек бюджета", ex)
         End Try
     End Sub
