@@ -81,7 +81,10 @@ Public Class BuildingBO
 
 			' The transaction is committed before the address is built, so address building runs
 			' outside it.
-			If tr Is Nothing Then local_tr.Commit()
+			If tr Is Nothing Then
+				local_tr.Commit()
+				local_tr = Nothing
+			End If
 
 			'1.1 Расчет полного адреса
 			FillFullAddress(ds)
@@ -90,7 +93,7 @@ Public Class BuildingBO
 			GetByManProcWithClaimsOnly = ds
 		Catch ex As Exception
 			' Rollback only happens for a transaction opened here, and only if BeginTransaction
-			' succeeded.
+			' succeeded and it was not yet committed.
 			If tr Is Nothing AndAlso local_tr IsNot Nothing Then local_tr.Rollback()
 			Throw New BOException("Ошибка при получении списка зданий по процедуре", ex)
 		End Try
@@ -205,7 +208,7 @@ Public Class BuildingBO
 
             da.trans.Commit()
         Catch ex As Exception
-            da.trans.Rollback()
+            If da IsNot Nothing AndAlso da.trans IsNot Nothing Then da.trans.Rollback()
             Throw New BOException("Ошибка при обновлении здания", ex)
         End Try
     End Sub
@@ -233,7 +236,7 @@ Public Class BuildingBO
 
             da.trans.Commit()
         Catch ex As Exception
-            da.trans.Rollback()
+            If da IsNot Nothing AndAlso da.trans IsNot Nothing Then da.trans.Rollback()
             Throw New BOException("Ошибка при удалении здания", ex)
         End Try
     End Sub
