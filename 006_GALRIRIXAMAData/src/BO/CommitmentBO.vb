@@ -89,10 +89,13 @@ Public Class CommitmentBO
          dao.trans = dao.conn.BeginTransaction(IsolationLevel.ReadCommitted)
          dao.oleDBDA.UpdateCommand.Transaction = dao.trans
          ' Only modified rows are sent. Added and deleted rows in ds are ignored.
-         dao.oleDBDA.Update(ds.GetChanges(DataRowState.Modified))
+         Dim changes = ds.GetChanges(DataRowState.Modified)
+         If changes IsNot Nothing Then
+            dao.oleDBDA.Update(changes)
+         End If
          dao.trans.Commit()
       Catch ex As Exception
-         dao.trans.Rollback()
+         dao?.trans?.Rollback()
          Throw New BOException("Ошибка при обновлении обязательства", ex)
       End Try
    End Sub
@@ -124,7 +127,7 @@ Public Class CommitmentBO
          dao.DeleteCommand.ExecuteNonQuery()
          dao.trans.Commit()
       Catch ex As Exception
-         dao.trans.Rollback()
+         dao.trans?.Rollback()
          Throw New BOException("Ошибка при удалении обязательства", ex)
       End Try
    End Sub
