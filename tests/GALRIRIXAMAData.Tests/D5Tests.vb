@@ -53,4 +53,12 @@ Public Class D5Tests
         Assert.False(ContactBO.CantDelete(bankId, New Model.CantDeleteInfoModel("")))
     End Sub
 
+    <Fact>
+    Public Sub BankIsFoundByANameWithAnUnderscore()
+        Pd4Db.Conn()
+        Dim name = "Банк_" & Guid.NewGuid().ToString("N")
+        Dim bankId = DebtorJobsDb.NewContact(name, DBCommon.ContactType.Bank)
+        Assert.Equal(bankId, ContactBO.FindBankByString(name).Contact.Single().contact_id)
+    End Sub
+
 End Class

@@ -45,11 +45,11 @@ Public Class ContactBO
 
             Dim row1 As ContactDS.ContactRow = CType(changes.Rows(0), ContactDS.ContactRow)
 
-            If Not dao.trans Is Nothing Then dao.trans.Commit()
+            If tr Is Nothing AndAlso Not dao.trans Is Nothing Then dao.trans.Commit()
 
             Return row1.contact_id
         Catch ex As Exception
-            If Not dao.trans Is Nothing Then dao.trans.Rollback()
+            If tr Is Nothing AndAlso Not dao.trans Is Nothing Then dao.trans.Rollback()
             Throw New BOException("Ошибка при создании контрагента", ex)
         End Try
     End Function
@@ -192,7 +192,7 @@ Public Class ContactBO
             dao.oleDBDA.UpdateCommand.Transaction = dao.trans
 
             Dim changes As DataTable = ds.Contact.GetChanges(DataRowState.Modified)
-            dao.oleDBDA.Update(changes)
+            If Not changes Is Nothing Then dao.oleDBDA.Update(changes)
 
             dao.trans.Commit()
         Catch ex As Exception
@@ -448,7 +448,11 @@ Public Class ContactBO
 
 
         ' Экранируем все спецсимволы для поиска в подстановках MS Access
-        searchQuery = searchQuery.Replace("[", "[[]").Replace("]", "[]]").Replace("%", "[%]").Replace("_", "[_]")
+        If DB.GetConnectionType(DB.g_Connection) = DB.DBConnectionType.PostgreSQL Then
+            searchQuery = searchQuery.Replace("\", "\\").Replace("%", "\%").Replace("_", "\_")
+        Else
+            searchQuery = searchQuery.Replace("[", "[[]").Replace("]", "[]]").Replace("%", "[%]").Replace("_", "[_]")
+        End If
 
         Const maxNo As Integer = 10
         Dim dao As New ContactDAO(DB.g_Connection)
@@ -498,7 +502,11 @@ Public Class ContactBO
 
     Public Shared Function FindBankBranch(searchQuery As String, inn As String, Optional excluded As Guid? = Nothing) As ContactDS
         ' Экранируем все спецсимволы для поиска в подстановках MS Access
-        searchQuery = searchQuery.Replace("[", "[[]").Replace("]", "[]]").Replace("%", "[%]").Replace("_", "[_]")
+        If DB.GetConnectionType(DB.g_Connection) = DB.DBConnectionType.PostgreSQL Then
+            searchQuery = searchQuery.Replace("\", "\\").Replace("%", "\%").Replace("_", "\_")
+        Else
+            searchQuery = searchQuery.Replace("[", "[[]").Replace("]", "[]]").Replace("%", "[%]").Replace("_", "[_]")
+        End If
 
         Const maxNo As Integer = 10
         Dim dao As New ContactDAO(DB.g_Connection)
@@ -721,7 +729,7 @@ Public Class ContactBO
     Public Shared Function GetReadableName(row As ContactDS.ContactRow) As String
         If row.Istype_idNull Then Return row.lastname
         If row.type_id = DBCommon.GetGuid(DBCommon.ContactType.Person) Then
-            Return StringUtils.FullName(row.firstname, row.middlename, row.lastname)
+            Return StringUtils.FullName(If(row.IsfirstnameNull, "", row.firstname), If(row.IsmiddlenameNull, "", row.middlename), row.lastname)
         End If
         Return row.lastname
     End Function
@@ -814,7 +822,7 @@ Public Class ContactBO
             If contactINN <> String.Empty Then innFilter = String.Format("inn = '{0}'", contactINN.Replace("'", "''"))
             If excludeID <> Nothing Then
                 If excludeID <> Guid.Empty Then
-                    If (innFilter.Length > 0) Then innFilter &= " OR "
+                    If (innFilter.Length > 0) Then innFilter &= " AND "
                     innFilter &= String.Format("contact_id<> {0}", excludeIdStr)
                 End If
             End If
@@ -1382,8 +1390,8 @@ Public Class ContactBO
             ' Если не указан тип или тип не ФИЗ ЛИЦО
             Return row.lastname
         Else
-            Dim firstname As String = If((row.IsfirstnameNull Or String.IsNullOrEmpty(row.firstname.Trim)), "", " " & row.firstname)
-            Dim middlename As String = If((row.IsmiddlenameNull Or String.IsNullOrEmpty(row.middlename.Trim)), "", " " & row.middlename)
+            Dim firstname As String = If((row.IsfirstnameNull OrElse String.IsNullOrEmpty(row.firstname.Trim)), "", " " & row.firstname)
+            Dim middlename As String = If((row.IsmiddlenameNull OrElse String.IsNullOrEmpty(row.middlename.Trim)), "", " " & row.middlename)
             Return row.lastname & firstname & middlename
         End If
     End Function
