@@ -185,20 +185,21 @@ Namespace BO
                 Using cmd As IDbCommand = DB.g_Connection.CreateCommand
                     cmd.CommandText = sql
                     cmd.AddWithValue("@contact_id", contactId)
-                    Dim reader = cmd.ExecuteReader()
+                    Using reader = cmd.ExecuteReader()
 
                     Dim names As New List(Of String)()
                     Do While reader.Read()
                         Dim procedureId As Object = reader("procedure_id")
                         ' A missing procedure_id is replaced with an empty Guid before the type
                         ' lookup.
-                        Dim name = DBCommon.GetShortCurrentProcedureName(DBCommon.GetProcedureType(If(procedureId Is Nothing, New Guid(), CType(procedureId, Guid)), Nothing))
+                        Dim name = DBCommon.GetShortCurrentProcedureName(DBCommon.GetProcedureType(If(procedureId Is Nothing OrElse IsDBNull(procedureId), New Guid(), CType(procedureId, Guid)), Nothing))
                         Dim res = reader("name")
 
                         names.Add(res + ", " + name)
                     Loop
                     reader.Close()
                     Return names
+                    End Using
                 End Using
             Catch ex As Exception
                 Throw New BOException("Произошла ошибка при получении названия процедуры по контрагенту КДЛ", ex)
