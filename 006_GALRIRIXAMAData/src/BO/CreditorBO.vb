@@ -306,7 +306,7 @@ Public Class CreditorBO
         End If
 
         If credRegistry.queue = 100 And Not credRegistry.Is_typeNull AndAlso credRegistry._type <> DBCommon.GetGuid(DBCommon.ContactType.Person) Then
-            ls.Add(credRegistry._ogrn)
+            ls.Add(If(credRegistry.Is_ogrnNull, String.Empty, credRegistry._ogrn))
         ElseIf Not credRegistry.Is_typeNull AndAlso credRegistry._type <> DBCommon.GetGuid(DBCommon.ContactType.Person) OrElse (credRegistry.Is_passport_seriesNull AndAlso credRegistry.Is_passport_numberNull AndAlso credRegistry.Is_passport_givenNull) Then
             ls.Add(String.Empty)
         Else
@@ -365,7 +365,7 @@ Public Class CreditorBO
         End If
 
         'Добавляем email
-        If credRegistry.queue = 100 Then
+        If credRegistry.queue = 100 AndAlso Not credRegistry.Is_emailNull Then
             If strAddress_post.Length > 0 And Not String.IsNullOrEmpty(credRegistry._email) Then strAddress_post.Append(", ")
             strAddress_post.Append(credRegistry._email)
         End If
