@@ -214,9 +214,11 @@ Namespace BO
                 End If
                 Return ds
             Catch ex As Exception
-                ' On failure dao.trans is rolled back, and that is the caller's transaction when
-                ' tr was passed.
-                dao.trans.Rollback()
+                ' On failure dao.trans is rolled back only when it was begun here. A passed
+                ' transaction is left for the caller to roll back.
+                If tr Is Nothing Then
+                    dao.trans.Rollback()
+                End If
                 Throw New BOException("Ошибка при получении списка совместных требований", ex)
             End Try
         End Function
@@ -242,8 +244,7 @@ Namespace BO
         Public Shared Function GetByPrevGroupId(manproc_id As Guid, prev_group_id As Guid, Optional tr As IDbTransaction = Nothing) As CreditorRegistryDS
             Dim dao As New GALRIRIX.AMA.Data.DAO.CreditorClaimDAO(DB.g_Connection)
             Try
-                ' Same transaction rule as GetByClaimGroupId: an own transaction is committed
-                ' here, and a passed one is rolled back on failure.
+                ' Same transaction rule as GetByClaimGroupId.
                 If tr Is Nothing Then
                     dao.trans = dao.conn.BeginTransaction(IsolationLevel.ReadCommitted)
                 Else
@@ -260,7 +261,9 @@ Namespace BO
                 End If
                 Return ds
             Catch ex As Exception
-                dao.trans.Rollback()
+                If tr Is Nothing Then
+                    dao.trans.Rollback()
+                End If
                 Throw New BOException("Ошибка при получении списка архивных совместных требований", ex)
             End Try
         End Function
@@ -285,7 +288,9 @@ Namespace BO
                 End If
                 Return ds
             Catch ex As Exception
-                dao.trans.Rollback()
+                If tr Is Nothing Then
+                    dao.trans.Rollback()
+                End If
                 Throw New BOException("Ошибка при получении списка совместных требований", ex)
             End Try
         End Function
@@ -539,6 +544,7 @@ Namespace BO
             Dim count As Integer = 0
             While curentGroupId <> Guid.Empty
                 Dim dsTemp As CreditorRegistryDS = GetByClaimGroupId(curentGroupId, tr)
+                Dim groupId As Guid = curentGroupId
                 If dsTemp.CreditorClaim.Count = 0 Then
                     curentGroupId = Guid.Empty
                 End If
@@ -554,11 +560,11 @@ Namespace BO
                         tmpRow.is_archive = True
                         If Not note Is Nothing Then tmpRow.note = note
                         'CC-341 перенесем историю на главное требование
-                        MoveHistoryGroupClaimToRoot(curentGroupId, rootId, daoHistory, dao.trans)
-                        MovePawnGroupClaimToRoot(curentGroupId, rootId, daoPawn, dao.trans)
+                        MoveHistoryGroupClaimToRoot(groupId, rootId, daoHistory, dao.trans)
+                        MovePawnGroupClaimToRoot(groupId, rootId, daoPawn, dao.trans)
                         'CC-342 перенесем проценты на главное требование
                         If rootGroupId <> Guid.Empty Then
-                            MovePercentGroupClaimToRoot(curentGroupId, rootGroupId, dao, dao.trans)
+                            MovePercentGroupClaimToRoot(groupId, rootGroupId, dao, dao.trans)
                         End If
                     End If
                     dao.oleDBDA.Update(dsTemp.GetChanges(DataRowState.Modified))
