@@ -315,7 +315,7 @@ Namespace BO
                 tran.Commit()
             Catch ex As Exception
                 ' Rollback also undoes the pawn deletion and any registry copies made above.
-                tran.Rollback()
+                If tran IsNot Nothing Then tran.Rollback()
                 Throw New BOException("Ошибка при переносе требования в первую очередь", ex)
             End Try
         End Sub
@@ -415,7 +415,7 @@ Namespace BO
 
                 tran.Commit()
             Catch ex As Exception
-                tran.Rollback()
+                If tran IsNot Nothing Then tran.Rollback()
                 Throw New BOException("Ошибка при переносе требования во вторую очередь", ex)
             End Try
         End Sub
@@ -492,6 +492,8 @@ Namespace BO
                         If Not claimRow.Isclaim_noNull Then
                             drClaim.claim_no = claimRow.claim_no
                         End If
+                    Else
+                        drClaim.claim_no = newClaimNo
                     End If
                     ' A claim that belongs to a group gets a fresh group id when the caller passed
                     ' none, and the new id is returned. A claim without a group keeps none.
@@ -572,7 +574,7 @@ Namespace BO
                 tran.Commit()
                 result = True
             Catch ex As Exception
-                tran.Rollback()
+                If tran IsNot Nothing Then tran.Rollback()
                 Throw New BOException("Ошибка при переносе требования в другую часть очереди", ex)
             End Try
 
