@@ -1,5 +1,6 @@
 Imports System.Linq
 Imports System.Collections.Generic
+Imports System.Text.RegularExpressions
 Imports GALRIRIX.AMA.Common
 Imports AMA.Domain
 Imports GALRIRIX.AMA.Domain.Efrsb
@@ -322,9 +323,11 @@ Namespace BO
                 Return If(readResult?.ToString(), String.Empty)
 
             Catch ex As Exception
-                ' Errors are swallowed and an empty string is returned. The rollback applies to
-                ' whichever transaction is in use, including one passed by the caller.
-                daoCreditorClaim.trans.Rollback()
+                ' Errors are swallowed and an empty string is returned. The rollback applies only
+                ' to a transaction opened here; a caller's transaction is left to the caller.
+                If tr Is Nothing Then
+                    daoCreditorClaim.trans.Rollback()
+                End If
             End Try
 
             Return String.Empty
@@ -507,13 +510,14 @@ Namespace BO
                                                           Optional ByVal limit As Integer = 10) As IEnumerable(Of CreditorSelectForEfsrb.CreditorSelectForEfrsbInfo)
             Try
                 ' The bracket escapes make the LIKE wildcards [, ], % and _ in user input match
-                ' literally. "[" must be replaced first, or the brackets added by the later
-                ' replacements would be escaped again. For example, "50%_a" becomes "50[%][_]a".
-                query.QueryText = query?.QueryText _
-                    .Replace("[", "[[]") _
-                    .Replace("]", "[]]") _
-                    .Replace("%", "[%]") _
-                    .Replace("_", "[_]")
+                ' literally. All characters are escaped in a single pass, so the added brackets
+                ' are not escaped again. For example, "50%_a" becomes "50[%][_]a". PostgreSQL
+                ' escapes \, % and _ with a backslash instead.
+                If DbConnectionUtils.GetConnectionTypeByConfig() = "PG" Then
+                    query.QueryText = Regex.Replace(query.QueryText, "[\\%_]", "\$0")
+                Else
+                    query.QueryText = Regex.Replace(query.QueryText, "[\[\]%_]", "[$0]")
+                End If
                 ' CByte throws OverflowException for a limit above 255 or below 0, which surfaces
                 ' here as a BOException. Because the limit reaches the SQL text as a Byte, only
                 ' digits are interpolated.
