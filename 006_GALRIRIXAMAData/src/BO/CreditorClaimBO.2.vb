@@ -86,7 +86,7 @@ Namespace BO
                 ' Marks every claim of a group as history when any claim of that group has
                 ' history.
                 For Each group_id In From t In ds.CreditorClaim Where t._is_hist AndAlso Not t.Isclaim_group_idNull Select t.claim_group_id
-                    For Each item In From t In ds.CreditorClaim Where t.claim_group_id = group_id
+                    For Each item In From t In ds.CreditorClaim Where Not t.Isclaim_group_idNull AndAlso t.claim_group_id = group_id
                         item._is_hist = True
                     Next
                 Next
@@ -246,7 +246,7 @@ Namespace BO
                     End If
                 Next
 
-                SetBankDetails(ds)
+                SetBankDetails(dsTmp)
 
                 ' Sorting and import happen after the commit, outside the transaction.
                 transaction.Commit()
@@ -403,6 +403,7 @@ Namespace BO
                 ' Commits only a transaction opened here; a passed one is left to the caller.
                 If tr Is Nothing Then
                     nTran.Commit()
+                    nTran = Nothing
                 End If
 
                 If CalculateRestSum Then
@@ -410,7 +411,7 @@ Namespace BO
                 End If
 
             Catch ex As Exception
-                nTran.Rollback()
+                If nTran IsNot Nothing Then nTran.Rollback()
 
                 Throw New BOException("Ошибка при получении списка требований кредиторов", ex)
             End Try
