@@ -173,4 +173,11 @@ Public Class D1Tests
         Assert.Equal(1, pawns.Rows.Count)
         Assert.Equal(2, CreditorClaimToXmlBO.GetClaimsAndHistoriesForXml(manProcId).Tables("MainInfo").Rows.Count)
     End Sub
+    <Fact>
+    Public Sub IncludedClaimsCountAGroupOnceBesideAnUngroupedClaim()
+        Dim manProcId = NewProcedure()
+        AddClaim(manProcId, "Одиночный", 3, 2, 1000D)
+        AddClaim(manProcId, "Совместный", 3, 2, 2000D, Guid.NewGuid())
+        Assert.Equal(2L, CreditorClaimBO.GetIncludeClaimsCount(manProcId))
+    End Sub
 End Class

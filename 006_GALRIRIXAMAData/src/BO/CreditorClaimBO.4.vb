@@ -224,7 +224,7 @@ FROM (
         WHERE cr.queue IN (1,2,3,10) AND cr.manproc_id=@manproc_id 
         AND cc.root_id = cc.claim_id AND NOT cc.is_archive AND cc.status IS NULL AND cc.claim_group_id IS NULL AND cc.include
         GROUP BY claim_group_id
-    UNION
+    UNION ALL
         SELECT COUNT(*) as claims_count
         FROM (
             SELECT DISTINCT claim_group_id
@@ -447,7 +447,7 @@ FROM (
 
             Return row_new_claim.claim_id
         Catch ex As Exception
-            dao.trans.Rollback()
+            dao.trans?.Rollback()
             Throw New BOException("Ошибка при создании требования кредитора", ex)
         End Try
     End Function
