@@ -356,7 +356,8 @@ Namespace BO
 
 
             Catch e As Exception
-                newDao.trans.Rollback()
+                If tr Is Nothing Then newDao.trans.Rollback()
+                Throw New BOException("Ошибка при установке статуса требования", e)
             End Try
 
         End Sub
@@ -534,15 +535,16 @@ Namespace BO
 SK1:            ' пересчет платежей
 
                 'Обновление платежей
+                Dim claimIdCalc As Guid = If(Cred_ID <> Guid.Empty, Cred_ID, claimRow.claim_id)
                 Dim dsHistory As New CreditorRegistryDS
-                Call CreditorClaimHistoryBO.GetListByClaimID(claimRow.claim_id, DateTime.MaxValue, dsHistory, CrDAOTransaction.trans)
+                Call CreditorClaimHistoryBO.GetListByClaimID(claimIdCalc, DateTime.MaxValue, dsHistory, CrDAOTransaction.trans)
                 If dsHistory.CreditorClaimHistory.Count > 0 Then
                     ' Running balance over the payments that are not yet part of a recalculation.
                     ' For example, with claim_sum 1000 and payments of 200 and 300, sum_rest
                     ' becomes 800 and then 500.
                     sum = claimRow.claim_sum
                     Dim extractDate As DateTime = DateTime.Now
-                    Dim numberLine As Long = CreditorClaimHistoryBO.GetNextNumberLineAndExclude(extractDate.Date, claimRow.claim_id, CrDAOTransaction.trans)
+                    Dim numberLine As Long = CreditorClaimHistoryBO.GetNextNumberLineAndExclude(extractDate.Date, claimIdCalc, CrDAOTransaction.trans)
                     For Each paid In dsHistory.CreditorClaimHistory.Where(Function(p) p.Isnext_idNull)    ' where - выбираем только выплаты, не включенные в перерасчёт внешних требований
                         sum = sum - paid.sum_paid
                         paid.sum_rest = sum
@@ -561,9 +563,9 @@ SK1:            ' пересчет платежей
 
                 'Обновление пособственности
                 Dim dsPawn As New CreditorRegistryDS
-                Call CreditorClaimPawnBO.GetListByClaimID(claimRow.claim_id, dsPawn, CrDAOTransaction.trans)
+                Call CreditorClaimPawnBO.GetListByClaimID(claimIdCalc, dsPawn, CrDAOTransaction.trans)
                 If dsPawn.CreditorClaimPawn.Count > 0 Then
-                    Dim numberLine As Long = CreditorClaimPawnBO.GetNextNumberLine(claimRow.claim_id, CrDAOTransaction.trans)
+                    Dim numberLine As Long = CreditorClaimPawnBO.GetNextNumberLine(claimIdCalc, CrDAOTransaction.trans)
                     ' Pledges are numbered in date_in order, and only those with no next_id and no
                     ' number_line.
                     For Each pawn In dsPawn.CreditorClaimPawn.Where(Function(p) p.Isnext_idNull AndAlso p.Isnumber_lineNull).OrderBy(Function(p) p.date_in)   ' where - выбираем только пособственность, не включенный в квартиры/комнаты 
