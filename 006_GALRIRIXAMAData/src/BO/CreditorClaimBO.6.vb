@@ -390,7 +390,9 @@ Namespace BO
                     dao.trans.Commit()
                 End If
             Catch ex As Exception
-                dao.trans.Rollback()
+                If tr Is Nothing Then
+                    If dao.trans IsNot Nothing Then dao.trans.Rollback()
+                End If
                 Throw New BOException("Ошибка при удалении связанных текущих требований", ex)
             End Try
         End Sub
@@ -455,7 +457,9 @@ Namespace BO
                     dao.trans.Commit()
                 End If
             Catch ex As Exception
-                dao.trans.Rollback()
+                If tr Is Nothing Then
+                    If dao.trans IsNot Nothing Then dao.trans.Rollback()
+                End If
                 Throw New BOException("Ошибка при обновлении связанных текущих требований", ex)
             End Try
         End Sub
@@ -477,7 +481,9 @@ Namespace BO
                     dao.trans.Commit()
                 End If
             Catch ex As Exception
-                dao.trans.Rollback()
+                If tr Is Nothing Then
+                    If dao.trans IsNot Nothing Then dao.trans.Rollback()
+                End If
                 Throw New BOException("Ошибка при обновлении назначения связанных текущих требований", ex)
             End Try
         End Sub
@@ -499,7 +505,9 @@ Namespace BO
                     dao.trans.Commit()
                 End If
             Catch ex As Exception
-                dao.trans.Rollback()
+                If tr Is Nothing Then
+                    If dao.trans IsNot Nothing Then dao.trans.Rollback()
+                End If
                 Throw New BOException("Ошибка при обновлении id привлеченного специалиста связанных текущих требований", ex)
             End Try
         End Sub
@@ -526,7 +534,9 @@ Namespace BO
                     dao.trans.Commit()
                 End If
             Catch ex As Exception
-                dao.trans.Rollback()
+                If tr Is Nothing Then
+                    If dao.trans IsNot Nothing Then dao.trans.Rollback()
+                End If
                 Throw New BOException("Ошибка при обновлении назначения связанных текущих требований", ex)
             End Try
         End Sub
