@@ -179,7 +179,9 @@ Namespace BO
             Catch exp As Exception
                 ' Any failure undoes every change made inside the transaction, including a missing
                 ' registry at Item(0).
-                transaction.Rollback()
+                If transaction IsNot Nothing Then
+                    transaction.Rollback()
+                End If
                 Throw New BOException("Ошибка при переносе требования в третью очередь", exp)
             End Try
 
@@ -454,9 +456,9 @@ Namespace BO
                 DBCommon.SetDbValue(oldClaimRow, "status", "1", DBCommon.DBTypeEnum.TypeInteger)
                 If isBuilder Then
                     If claimRow._queue = 3 Then
-                        oldClaimRow.note &= String.Format("№{0} Таблица {1}; перенос требования {2} {3}", newRegistryLineNumber, IIf(partTo = 2, "25", "31"), textReasonMove, managerFIO)
+                        oldClaimRow.note &= String.Format("№{0} Таблица {1}; перенос требования {2} {3}", newClaimLineNumber, IIf(partTo = 2, "25", "31"), textReasonMove, managerFIO)
                     Else
-                        oldClaimRow.note &= String.Format("№{0} Таблица {1}; перенос требования {2} {3}", newRegistryLineNumber, IIf(partTo = 2, "12", "18"), textReasonMove, managerFIO)
+                        oldClaimRow.note &= String.Format("№{0} Таблица {1}; перенос требования {2} {3}", newClaimLineNumber, IIf(partTo = 2, "12", "18"), textReasonMove, managerFIO)
                     End If
                 Else
                     oldClaimRow.note &= String.Format("№{0} Таблица {1}; перенос требования {2} {3}", newClaimLineNumber, IIf(partTo = 2, "12", "18"), textReasonMove, managerFIO)
