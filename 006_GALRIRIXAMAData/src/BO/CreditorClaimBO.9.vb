@@ -185,7 +185,9 @@ Partial Public Class CreditorClaimBO
             local_trans.Commit()
 
         Catch ex As Exception
-            local_trans.Rollback()
+            If local_trans IsNot Nothing Then
+                local_trans.Rollback()
+            End If
             Throw New BOException("Ошибка при переносе черновика требования в другую очередь", ex)
         End Try
 
