@@ -107,8 +107,8 @@ Namespace BO
                 da.oleDBDA.Fill(ds)
                 If tr Is Nothing Then tr2.Commit()
             Catch ex As Exception
-                ' On failure the transaction is rolled back even when the caller passed it in.
-                tr2.Rollback()
+                ' On failure the transaction is rolled back only when it was begun here.
+                If tr Is Nothing Then tr2.Rollback()
                 Throw New BOException("Ошибка при получении списка требований кредиторов", ex)
             End Try
         End Sub
