@@ -451,6 +451,9 @@ Public Class CreditorRegistryBO
             Else
                 If (QueueNo = 3 OrElse QueueNo = 10) AndAlso Part = 0 Then
                     dao.oleDBDA.SelectCommand = dao.selectByQueueAllCommand
+                    If Not tr Is Nothing Then
+                        dao.oleDBDA.SelectCommand.Transaction = tr
+                    End If
                     dao.oleDBDA.SelectCommand.AddWithValue("@manproc_id", DBCommon.DBValue(ManProcID))
                     dao.oleDBDA.SelectCommand.AddWithValue("@queue", DBCommon.DBValue(QueueNo))
                 Else
@@ -1605,7 +1608,9 @@ PERCENTS_ONLY:
         dao2.delete33Command.Transaction = tr
 
 
-        DeleteCommand(dao, dao2, okPenalty, registry.registry_id)
+        If Not OnlyClaims Then
+            DeleteCommand(dao, dao2, okPenalty, registry.registry_id)
+        End If
     End Sub
     Public Shared Sub DeleteWithNoClaimCommand(tr As IDbTransaction)
         Dim ds = New CreditorRegistryDS
@@ -1726,7 +1731,7 @@ PERCENTS_ONLY:
 
         ' A note is produced only when the successor claim is in allclaims and the contact ids
         ' differ.
-        Dim isChangeCreditor = Not (From cl As CreditorRegistryDS.CreditorClaimRow In allclaims.CreditorClaim Where cl.claim_id = claimId Select cl).ToList.Count = 0 AndAlso oldCreditorId <> creditorRegistryRow.contact_id
+        Dim isChangeCreditor = Not (From cl As CreditorRegistryDS.CreditorClaimRow In allclaims.CreditorClaim Where cl.claim_id = claimId AndAlso cl._contact_id <> oldCreditorId Select cl).ToList.Count = 0
 
         If isChangeCreditor Then
             ' Queue 100 notes use the building pattern, whose reference includes a date. Other
