@@ -101,7 +101,7 @@ Namespace BO
 
                 dao.trans.Commit()
             Catch ex As Exception
-                dao.trans.Rollback()
+                dao?.trans?.Rollback()
                 Throw New BOException("Ошибка привязки списка контрагентов к предприятию", ex)
             End Try
         End Sub
@@ -120,7 +120,7 @@ Namespace BO
                 dao.DeleteCommand.ExecuteNonQuery()
                 dao.trans.Commit()
             Catch ex As Exception
-                dao.trans.Rollback()
+                dao?.trans?.Rollback()
                 Throw New BOException("Ошибка при удалении привязки предприятия к контрагенту", ex)
             End Try
         End Sub
@@ -139,7 +139,7 @@ Namespace BO
                 dao.CloneToContactCommand.ExecuteNonQuery()
                 dao.trans.Commit()
             Catch ex As Exception
-                dao.trans.Rollback()
+                dao?.trans?.Rollback()
                 Throw New BOException("Ошибка при клонировании в контрагенты привязки к предприятиям", ex)
             End Try
         End Sub
@@ -158,7 +158,7 @@ Namespace BO
                 dao.CloneToCreditorCommand.ExecuteNonQuery()
                 dao.trans.Commit()
             Catch ex As Exception
-                dao.trans.Rollback()
+                dao?.trans?.Rollback()
                 Throw New BOException("Ошибка при копировании в кредиторы привязки к предприятиям", ex)
             End Try
         End Sub
