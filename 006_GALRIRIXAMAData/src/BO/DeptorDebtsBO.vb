@@ -104,7 +104,7 @@ Public Class DeptorDebtsBO
             Using c As IDbCommand = g_Connection.CreateCommand
                 c.CommandText = selectText
                 c.AddWithValue("@contact_id", contactId)
-                Dim r As IDataReader = c.ExecuteReader
+                Using r As IDataReader = c.ExecuteReader
                 Dim result As New List(Of String)
                 While r.Read
                     Dim shortProcName As String = DBCommon.GetShortCurrentProcedureName(DBCommon.GetProcedureType(CType(r("procedure_id"), Guid)))
@@ -113,6 +113,7 @@ Public Class DeptorDebtsBO
                 End While
                 r.Close()
                 Return result
+                End Using
             End Using
         Catch ex As Exception
             Throw New BOException("Произошла ошибка при получении имён процедур, в которых контрагент является дебитором", ex)
@@ -198,7 +199,7 @@ Public Class DeptorDebtsBO
             Return res
 
         Catch ex As Exception
-            oDAO.trans.Rollback()
+            oDAO?.trans?.Rollback()
             Throw New BOException("Ошибка при удалении записи о дебиторской задолженности", ex)
         End Try
     End Function
@@ -364,7 +365,9 @@ Public Class DeptorDebtsBO
                 dao.trans.Commit()
             End If
         Catch ex As Exception
-            dao.trans.Rollback()
+            If tr Is Nothing Then
+                dao.trans?.Rollback()
+            End If
             Throw New BOException("Ошибка при обновлении признака о наличии прикрепленных файлов", ex)
         End Try
     End Sub
