@@ -57,7 +57,7 @@ Namespace BO
                 dao.trans.Commit()
                 Return row.ID
             Catch ex As Exception
-                dao.trans.Rollback()
+                If dao IsNot Nothing AndAlso dao.trans IsNot Nothing Then dao.trans.Rollback()
                 Throw New BOException("Ошибка при создании записи об имуществе у третьих лиц", ex)
             End Try
         End Function
@@ -71,7 +71,7 @@ Namespace BO
                 dao.oleDBDA.Update(ds.GetChanges(DataRowState.Modified))
                 dao.trans.Commit()
             Catch ex As Exception
-                dao.trans.Rollback()
+                If dao IsNot Nothing AndAlso dao.trans IsNot Nothing Then dao.trans.Rollback()
                 Throw New BOException("Ошибка при обновлении записи об имуществе у третьих лиц", ex)
             End Try
         End Sub
@@ -86,7 +86,7 @@ Namespace BO
                 dao.DeleteCommand.ExecuteNonQuery()
                 dao.trans.Commit()
             Catch ex As Exception
-                dao.trans.Rollback()
+                If dao IsNot Nothing AndAlso dao.trans IsNot Nothing Then dao.trans.Rollback()
                 Throw New BOException("Ошибка при удалении записи об имуществе у третьих лиц", ex)
             End Try
         End Sub
