@@ -103,7 +103,7 @@ Namespace BO
                 dao.RenameDocumentCommand.ExecuteNonQuery()
                 dao.trans.Commit()
             Catch ex As Exception
-                dao.trans.Rollback()
+                If dao IsNot Nothing AndAlso dao.trans IsNot Nothing Then dao.trans.Rollback()
                 Throw New BOException("Ошибка при переименовании документа в архиве", ex)
             End Try
         End Sub
@@ -135,7 +135,7 @@ Namespace BO
                 dao.trans.Commit()
                 Return row_id
             Catch ex As Exception
-                dao.trans.Rollback()
+                If dao IsNot Nothing AndAlso dao.trans IsNot Nothing Then dao.trans.Rollback()
                 Throw New BOException("Ошибка при добавлении документа в архив", ex)
             End Try
         End Function
