@@ -118,7 +118,7 @@ Public Class DocumentBO
             DAO.trans.Commit()
             Return DS
         Catch ex As Exception
-            DAO.trans.Rollback()
+            If DAO IsNot Nothing AndAlso DAO.trans IsNot Nothing Then DAO.trans.Rollback()
             Throw New BOException("Ошибка при получении списка заголовков", ex)
         End Try
     End Function
@@ -143,7 +143,7 @@ Public Class DocumentBO
             DAO.trans.Commit()
             Return doc.document_id
         Catch ex As Exception
-            DAO.trans.Rollback()
+            If DAO IsNot Nothing AndAlso DAO.trans IsNot Nothing Then DAO.trans.Rollback()
             Throw New BOException("Ошибка при создании шаблона", ex)
         End Try
     End Function
@@ -233,6 +233,7 @@ Public Class DocumentBO
             Dim doc = DirectCast(existing.Document.Rows(0), DocumentDS.DocumentRow)
             Dim fileWriter As New StreamWriter(tempfile)
             Dim Cannot_delete = False
+            Try
             Dim blanks = GetByBlankId(doc.document_id)
             Dim nBlank = 1
             If blanks.Document.Rows.Count > 0 Then
@@ -243,7 +244,9 @@ Public Class DocumentBO
                     nBlank = nBlank + 1
                 Next
             End If
-            fileWriter.Close()
+            Finally
+                fileWriter.Close()
+            End Try
             Return Not Cannot_delete
         Else
             Return False
@@ -272,7 +275,7 @@ Public Class DocumentBO
 
             Return _doc_id
         Catch ex As Exception
-            Trans.Rollback()
+            If Trans IsNot Nothing Then Trans.Rollback()
             Throw New BOException("Ошибка при добавлении пользовательского шаблона", ex)
         End Try
     End Function
@@ -335,7 +338,7 @@ Public Class DocumentBO
                 .blank_id = blank_id
             End If
             .extend = extend
-            .custom = True
+            .custom = custom
             .type = type
             .mail_type = mail_type
         End With
@@ -354,7 +357,7 @@ Public Class DocumentBO
             DAO.UpdateExcludedCommand.ExecuteNonQuery()
             DAO.UpdateExcludedCommand.Transaction.Commit()
         Catch ex As Exception
-            DAO.UpdateExcludedCommand.Transaction.Rollback()
+            If DAO IsNot Nothing AndAlso DAO.UpdateExcludedCommand.Transaction IsNot Nothing Then DAO.UpdateExcludedCommand.Transaction.Rollback()
             Throw New BOException("Ошибка при скрытии документа", ex)
         End Try
     End Sub
