@@ -224,4 +224,13 @@ Public Class D11Tests
         Assert.Equal(doc, rows(1).dd_document_id)
         Assert.Equal(2, rows.Count)
     End Sub
+
+    <Fact>
+    Public Sub TemplateSearchFindsATemplateByPartOfItsName()
+        Pd4Db.Conn()
+        Dim part = Guid.NewGuid().ToString("N")
+        Dim name = "Извещение " & part
+        DocumentBO.CreateTemplate(name, "{\rtf1 извещение}", "", Builders, False, Guid.Empty)
+        Assert.Contains(name, DocumentGroupValuesBO.GetTemplates(part.ToUpper()).DocumentGroupValues.Select(Function(r) r.documentname))
+    End Sub
 End Class

@@ -129,17 +129,17 @@ Public Class DocumentGroupValuesBO
             ' When excluded is True, no condition is put on the excluded column. Only False
             ' narrows the list to rows with "excluded = False".
             If (excluded = True) Then
-                result.Merge(ds.DocumentGroupValues.Select(String.Format("documentname ILIKE '%{0}%'", squery)))
+                result.Merge(ds.DocumentGroupValues.Select(String.Format("documentname LIKE '*{0}*'", If(squery, String.Empty).Replace("'", "''"))))
             Else
-                result.Merge(ds.DocumentGroupValues.Select(String.Format("documentname ILIKE '%{0}%'", squery) + " AND excluded = " + excluded.ToString()))
+                result.Merge(ds.DocumentGroupValues.Select(String.Format("documentname LIKE '*{0}*'", If(squery, String.Empty).Replace("'", "''")) + " AND excluded = " + excluded.ToString()))
             End If
         Else
             If (excluded = True) Then
                 ' '*' is the wildcard of DataTable expressions, so this matches the query anywhere
                 ' in documentname.
-                result.Merge(ds.DocumentGroupValues.Select(String.Format("documentname LIKE '*{0}*'", squery)))
+                result.Merge(ds.DocumentGroupValues.Select(String.Format("documentname LIKE '*{0}*'", If(squery, String.Empty).Replace("'", "''"))))
             Else
-                result.Merge(ds.DocumentGroupValues.Select(String.Format("documentname LIKE '*{0}*'", squery) + " AND excluded = " + excluded.ToString()))
+                result.Merge(ds.DocumentGroupValues.Select(String.Format("documentname LIKE '*{0}*'", If(squery, String.Empty).Replace("'", "''")) + " AND excluded = " + excluded.ToString()))
             End If
         End If
 
@@ -183,7 +183,7 @@ Public Class DocumentGroupValuesBO
             dao.InsertCommand.ExecuteNonQuery()
             dao.trans.Commit()
         Catch ex As Exception
-            dao.trans.Rollback()
+            If dao IsNot Nothing AndAlso dao.trans IsNot Nothing Then dao.trans.Rollback()
             Throw New BOException("Ошибка при добавлении связи документа с группой", ex)
         End Try
     End Sub
