@@ -19,7 +19,7 @@ Namespace BO
 				dao.oleDBDA.Update(ds.DocumentParamValues.GetChanges(DataRowState.Added))
 				dao.trans.Commit()
 			Catch ex As Exception
-				dao.trans.Rollback()
+				If dao IsNot Nothing AndAlso dao.trans IsNot Nothing Then dao.trans.Rollback()
 				Throw New BOException("Ошибка при создании параметра документа", ex)
 			End Try
 		End Sub
@@ -36,7 +36,7 @@ Namespace BO
 				dao.oleDBDA.Update(ds.DocumentParamValues.GetChanges(DataRowState.Modified))
 				dao.trans.Commit()
 			Catch ex As Exception
-				dao.trans.Rollback()
+				If dao IsNot Nothing AndAlso dao.trans IsNot Nothing Then dao.trans.Rollback()
 				Throw New BOException("Ошибка при создании параметра документа", ex)
 			End Try
 		End Sub
