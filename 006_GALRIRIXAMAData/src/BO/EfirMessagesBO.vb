@@ -121,7 +121,7 @@ Public Class EfirMessagesBO
             Return result
 
         Catch ex As Exception
-            Throw New Exception("Произошла ошибка при получении сообщений ЕФРСБ по должнику")
+            Throw New Exception("Произошла ошибка при получении сообщений ЕФРСБ по должнику", ex)
         End Try
     End Function
 
