@@ -381,7 +381,7 @@ Namespace BO
         Case "TradeResult"         : Return "Сведения о результатах торгов"
         Case "AppointAdministration"          : Return "Сведения о решении о назначении временной администрации"
         Case "ChangeAdministration"           : Return "Сведения об изменении состава временной администрации"
-        Case "TerminationAdministration "     : Return "Сведения о прекращении деятельности временной администрации"
+        Case "TerminationAdministration"     : Return "Сведения о прекращении деятельности временной администрации"
         Case "BeginExecutoryProcess" : Return "Сведения о начале исполнительного производства"
         Case "TransferAssertsForImplementation" : Return "Сведения о передаче имущества на реализацию"
         Case "Annul"               : Return "Сведения об аннулировании ранее опубликованных сообщений"
