@@ -96,4 +96,10 @@ Public Class D14Tests
         Assert.Empty(moved.Select(Function(r) r.data_id).Intersect(ds.FinanalizData.Cast(Of FinanalizDataDS.FinanalizDataRow)().Select(Function(r) r.data_id)))
         Assert.Equal(2, FinanalizDataBOold.GetList(source).FinanalizData.Count)
     End Sub
+    <Fact>
+    Public Sub SavingAnUnchangedAnalysisWritesNoRows()
+        Pd4Db.Conn()
+        Dim id = NewAnalysis(Guid.NewGuid(), #1/1/2021#, #1/1/2022#)
+        Assert.Equal(0, FinanalizBO.Update(FinanalizBO.GetById(id)))
+    End Sub
 End Class

@@ -145,7 +145,9 @@ Namespace BO.FA
         dao.oleDBDA.UpdateCommand.Transaction = dao.trans
         ' Only rows in the Modified state are written. Added and deleted rows are ignored here.
         ' The result is the number of rows written.
-        Dim rowCount As Integer = dao.oleDBDA.Update(ds.GetChanges(DataRowState.Modified))
+        Dim changes As DataSet = ds.GetChanges(DataRowState.Modified)
+        Dim rowCount As Integer = 0
+        If changes IsNot Nothing Then rowCount = dao.oleDBDA.Update(changes)
         dao.trans.Commit()
         Return rowCount
       Catch ex As Exception
@@ -300,6 +302,7 @@ Namespace BO.FA
         Next
 
         tr.Commit()
+        tr = Nothing
 
         ' The author is written after the commit in a separate Update transaction, so the copy
         ' already exists when this step runs.
@@ -308,7 +311,7 @@ Namespace BO.FA
         Update(ds)
 
       Catch ex As Exception
-        tr.Rollback()
+        If tr IsNot Nothing Then tr.Rollback()
         Throw New BOException("Ошибка при копировании записи финансового анализа.", ex)
       End Try
     End Sub
