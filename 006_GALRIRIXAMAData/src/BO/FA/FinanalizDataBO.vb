@@ -44,7 +44,8 @@ Namespace BO.FA
                 dao.oleDBDA.InsertCommand.Transaction = dao.trans
                 ' GetChanges returns a copy, so rows in ds stay in the Added state after the
                 ' insert.
-                dao.oleDBDA.Update(ds.FinanalizDataNb.GetChanges(DataRowState.Added))
+                Dim changes = ds.FinanalizDataNb.GetChanges(DataRowState.Added)
+                If changes IsNot Nothing Then dao.oleDBDA.Update(changes)
                 If tr Is Nothing Then
                     dao.trans.Commit()
                 End If
@@ -79,11 +80,12 @@ Namespace BO.FA
 
                 ' All three commands must share the transaction, because one Update call can run
                 ' inserts, updates and deletes.
-                dao.oleDBDA.Update(ds.GetChanges)
+                Dim changes = ds.GetChanges
+                If changes IsNot Nothing Then dao.oleDBDA.Update(changes)
 
                 dao.trans.Commit()
             Catch ex As Exception
-                dao.trans.Rollback()
+                If dao IsNot Nothing AndAlso dao.trans IsNot Nothing Then dao.trans.Rollback()
                 Throw New BOException("Ошибка при обновлении записи баланса и отчета.", ex)
             End Try
 
@@ -207,7 +209,7 @@ Namespace BO.FA
                 dao.trans.Commit()
                 Return n
             Catch ex As Exception
-                dao.trans.Rollback()
+                If dao IsNot Nothing AndAlso dao.trans IsNot Nothing Then dao.trans.Rollback()
                 Throw New BOException("Ошибка при удалении записи баланса и отчета.", ex)
             End Try
         End Function
@@ -298,11 +300,12 @@ Namespace BO.FA
 
                 tr = g_Connection.BeginTransaction(IsolationLevel.ReadCommitted)
                 dao.InsertCommand.Transaction = tr
-                dao.oleDBDA.Update(ds.FinanalizDataNb.GetChanges(DataRowState.Added))
+                Dim changes = ds.FinanalizDataNb.GetChanges(DataRowState.Added)
+                If changes IsNot Nothing Then dao.oleDBDA.Update(changes)
                 tr.Commit()
 
             Catch ex As Exception
-                tr.Rollback()
+                If tr IsNot Nothing Then tr.Rollback()
                 Throw New BOException("Ошибка при переводе данных финансового анализа.", ex)
             End Try
 
