@@ -22,10 +22,11 @@ Public Class FinanalizDataBOold
             m_FinanalizDataDAO.oleDBDA.InsertCommand.Transaction = m_FinanalizDataDAO.trans
             ' Only rows in Added state are sent. The adapter works on the copy returned by
             ' GetChanges, so rows in ds keep their Added state after the commit.
-            m_FinanalizDataDAO.oleDBDA.Update(ds.FinanalizData.GetChanges(DataRowState.Added))
+            Dim changes As DataTable = ds.FinanalizData.GetChanges(DataRowState.Added)
+            If changes IsNot Nothing Then m_FinanalizDataDAO.oleDBDA.Update(changes)
             m_FinanalizDataDAO.trans.Commit()
         Catch ex As Exception
-            m_FinanalizDataDAO.trans.Rollback()
+            If m_FinanalizDataDAO IsNot Nothing AndAlso m_FinanalizDataDAO.trans IsNot Nothing Then m_FinanalizDataDAO.trans.Rollback()
             Throw New BOException("Ошибка при создании новой записи баланса и отчета.", ex)
         End Try
     End Sub
@@ -40,10 +41,11 @@ Public Class FinanalizDataBOold
             m_FinanalizDataDAO.oleDBDA.DeleteCommand.Transaction = m_FinanalizDataDAO.trans
             ' Sends every pending insert, update and delete of the whole dataset in one
             ' transaction; any failure rolls back all of them.
-            m_FinanalizDataDAO.oleDBDA.Update(ds.GetChanges)
+            Dim changes As DataSet = ds.GetChanges
+            If changes IsNot Nothing Then m_FinanalizDataDAO.oleDBDA.Update(changes)
             m_FinanalizDataDAO.trans.Commit()
         Catch ex As Exception
-            m_FinanalizDataDAO.trans.Rollback()
+            If m_FinanalizDataDAO IsNot Nothing AndAlso m_FinanalizDataDAO.trans IsNot Nothing Then m_FinanalizDataDAO.trans.Rollback()
             Throw New BOException("Ошибка при обновлении записи баланса и отчета.", ex)
         End Try
     End Sub
@@ -59,7 +61,8 @@ Public Class FinanalizDataBOold
             m_FinanalizDataDAO.oleDBDA.DeleteCommand.Transaction = m_FinanalizDataDAO.trans
             ' Only modified rows of FinanalizData are sent; the result is the number of rows the
             ' adapter reports as updated.
-            res = m_FinanalizDataDAO.oleDBDA.Update(ds.FinanalizData.GetChanges(DataRowState.Modified))
+            Dim changes As DataTable = ds.FinanalizData.GetChanges(DataRowState.Modified)
+            If changes IsNot Nothing Then res = m_FinanalizDataDAO.oleDBDA.Update(changes)
             m_FinanalizDataDAO.trans.Commit()
         Catch ex As Exception
             m_FinanalizDataDAO.trans.Rollback()
@@ -218,10 +221,11 @@ Public Class FinanalizDataBOold
             m_FinanalizDataDAO = New FinanalizDataDAOold(DB.g_Connection)
             trans = DB.g_Connection.BeginTransaction(IsolationLevel.ReadCommitted)
             m_FinanalizDataDAO.InsertCommand.Transaction = trans
-            m_FinanalizDataDAO.oleDBDA.Update(ds2.FinanalizData.GetChanges(DataRowState.Added))
+            Dim changes As DataTable = ds2.FinanalizData.GetChanges(DataRowState.Added)
+            If changes IsNot Nothing Then m_FinanalizDataDAO.oleDBDA.Update(changes)
             trans.Commit()
         Catch ex As Exception
-            trans.Rollback()
+            If trans IsNot Nothing Then trans.Rollback()
             Throw New BOException("Ошибка при переводе данных финансового анализа.", ex)
         End Try
 
