@@ -233,4 +233,14 @@ Public Class D11Tests
         DocumentBO.CreateTemplate(name, "{\rtf1 извещение}", "", Builders, False, Guid.Empty)
         Assert.Contains(name, DocumentGroupValuesBO.GetTemplates(part.ToUpper()).DocumentGroupValues.Select(Function(r) r.documentname))
     End Sub
+
+    <Fact>
+    Public Sub ManagerWithoutMiddleNameGetsTheFullFirstNameWhenTheShortFolderIsTaken()
+        Pd4Db.Conn()
+        Dim lastname = "Папкин" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Pd4Db.Exec("INSERT INTO manager (manager_id, lastname, firstname, filestorage) VALUES (@p0, @p1, 'Иван', @p2)", Guid.NewGuid(), lastname, "Документы " & lastname & " И")
+        Dim manager = Guid.NewGuid()
+        Pd4Db.Exec("INSERT INTO manager (manager_id, lastname, firstname) VALUES (@p0, @p1, 'Иван')", manager, lastname)
+        Assert.Equal("Документы " & lastname & " Иван", FileStorageBO.GenerateManagerRootFolderName(ManagerBO.GetById(manager).Manager(0)))
+    End Sub
 End Class

@@ -54,7 +54,7 @@ Namespace BO
 
 		Public Shared Function GetManagerFolderName(managerId As Guid, Optional trans As IDbTransaction = Nothing) As String
 			Dim mds As ManagerDS = ManagerBO.GetById(managerId, trans)
-			Return GetManagerFolderName(mds, Nothing)
+			Return GetManagerFolderName(mds, trans)
 		End Function
 
 		Public Shared Function GetManagerFolderPath(managerDs As ManagerDS, Optional trans As IDbTransaction = Nothing) As String
@@ -72,11 +72,11 @@ Namespace BO
 		Public Shared Function GetManagerFolderPath(managerId As Guid, Optional trans As IDbTransaction = Nothing) As String
 			'Получаем папку пользователя из базы
 			Dim mds As ManagerDS = ManagerBO.GetById(managerId, trans)
-			Return GetManagerFolderPath(mds, Nothing)
+			Return GetManagerFolderPath(mds, trans)
 		End Function
 
         Public Shared Function GetManagerDocumentsFolderPath(managerId As Guid, Optional trans As IDbTransaction = Nothing) As String
-            Dim managerFolderPath = GetManagerFolderPath(ManagerBO.GetById(managerId, trans), Nothing)
+            Dim managerFolderPath = GetManagerFolderPath(ManagerBO.GetById(managerId, trans), trans)
             Return Path.Combine(managerFolderPath, "Личное")
         End Function
 
@@ -371,7 +371,7 @@ Namespace BO
 			fs = Util.NormalizeFileName("Документы " + fs)
 			'Проверка на уникальность
 			If ManagerBO.CheckFileStorage(fs, manager.manager_id, trans) Then
-				fs = Util.NormalizeFileName("Документы " + manager.lastname + " " + manager.firstname + " " + manager.middlename.Substring(0, 1))
+				fs = Util.NormalizeFileName("Документы " + manager.lastname + " " + manager.firstname + If(manager.IsmiddlenameNull, "", " " + manager.middlename.Substring(0, 1)))
 			End If
 			Return fs
 		End Function
