@@ -36,7 +36,9 @@ Public Class FilterStorageBO
             dao.trans.Commit()
 
         Catch ex As Exception
-            dao.trans.Rollback()
+            If dao IsNot Nothing AndAlso dao.trans IsNot Nothing Then
+                dao.trans.Rollback()
+            End If
             Throw New BOException("Ошибка при создании записи нового файла фильтров.", ex)
         End Try
 
