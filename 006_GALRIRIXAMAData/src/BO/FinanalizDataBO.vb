@@ -38,7 +38,8 @@ Namespace BO
                 dataDao.oleDBDA.UpdateCommand.Transaction = dataDao.trans
                 dataDao.oleDBDA.InsertCommand.Transaction = dataDao.trans
                 dataDao.oleDBDA.DeleteCommand.Transaction = dataDao.trans
-                dataDao.oleDBDA.Update(ds.GetChanges())
+                Dim changes As DataSet = ds.GetChanges()
+                If changes IsNot Nothing Then dataDao.oleDBDA.Update(changes)
 
                 dataDao.trans.Commit()
             Catch ex As Exception
@@ -192,7 +193,8 @@ Namespace BO
 
                 tras = DBCommon.g_Connection.BeginTransaction(IsolationLevel.ReadCommitted)
                 dataDao.insertCommand.Transaction = tras
-                dataDao.oleDBDA.Update(dsNew.FinanalizData.GetChanges(DataRowState.Added))
+                Dim added As DataTable = dsNew.FinanalizData.GetChanges(DataRowState.Added)
+                If added IsNot Nothing Then dataDao.oleDBDA.Update(added)
 
                 tras.Commit()
             Catch ex As Exception
