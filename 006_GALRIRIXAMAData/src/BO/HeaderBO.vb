@@ -407,7 +407,9 @@ Public Class HeaderBO
             dao.trans.Commit()
 
         Catch ex As Exception
-            dao.trans.Rollback()
+            If dao IsNot Nothing AndAlso dao.trans IsNot Nothing Then
+                dao.trans.Rollback()
+            End If
             Throw New BOException("Ошибка при добавлении заголовка", ex)
         End Try
     End Sub
@@ -443,7 +445,9 @@ Public Class HeaderBO
             dao.UpdateCommand.ExecuteNonQuery()
             dao.trans.Commit()
         Catch ex As Exception
-            dao.trans.Rollback()
+            If dao IsNot Nothing AndAlso dao.trans IsNot Nothing Then
+                dao.trans.Rollback()
+            End If
             Throw New BOException("Ошибка при обновлении заголовка", ex)
         End Try
     End Sub
@@ -468,7 +472,9 @@ Public Class HeaderBO
             dao.trans.Commit()
 
         Catch ex As Exception
-            dao.trans.Rollback()
+            If dao IsNot Nothing AndAlso dao.trans IsNot Nothing Then
+                dao.trans.Rollback()
+            End If
             Throw New BOException("Ошибка при удалении заголовка", ex)
         End Try
 
