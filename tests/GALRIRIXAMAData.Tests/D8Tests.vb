@@ -195,4 +195,27 @@ Public Class D8ItemListTests
         Assert.Equal(bankClaim, CType(ItemListCreditorClaimBO.GetAllByManProcId(mp).ItemListCreditorClaimTable.Rows(0)("claim_id"), Guid))
     End Sub
 
+    <Fact>
+    Public Sub DebtorRegionFillsOnlyItemsWithoutARegion()
+        Pd4Db.Conn()
+        Dim mp = PD3Db.NewProcedure(DBCommon.ManagerProcedureType.KP)
+        Pd4Db.Exec("UPDATE deptor SET region1 = 'Республика Адыгея' WHERE deptor_id = @p0", mp)
+        Dim ds As New ItemListDS
+        For Each code In {CShort(0), CShort(5)}
+            Dim r = ItemListBO.NewItemListRow(ds)
+            r.manproc_id = mp
+            r.item_number = code + 1
+            r.name = "Участок " & code
+            r.group_id = DBCommon.GetGuid(DBCommon.SystemItemGroups.Buildings)
+            r.tag = 0
+            r.item_exclude = False
+            r.item_sold = False
+            r.is_write_off = False
+            r.item_deposit = False
+            r.region_code = code
+            ds.ItemList.AddItemListRow(r)
+        Next
+        ItemListBO.Create(ds)
+        Assert.Equal({1S, 5S}, ItemListBO.GetList(mp).ItemList.OrderBy(Function(r) r.item_number).Select(Function(r) r.region_code).ToArray())
+    End Sub
 End Class

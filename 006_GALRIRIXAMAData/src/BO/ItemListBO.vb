@@ -59,9 +59,9 @@ Namespace BO
                     CType(dao.oleDBDA, IDataAdapter).Update(addedItems)
                 End If
 
-                dao.trans.Commit()
+                If tr Is Nothing Then dao.trans.Commit()
             Catch ex As Exception
-                dao.trans.Rollback()
+                If tr Is Nothing Then dao.trans.Rollback()
                 Throw New BOException("Ошибка при создании нового объекта.", ex)
             End Try
 
@@ -82,11 +82,11 @@ Namespace BO
 
                 ' Only Modified rows are sent, and only the update command is bound to the
                 ' transaction.
-                dao.oleDBDA.Update(ds.GetChanges(DataRowState.Modified))
+                If ds.GetChanges(DataRowState.Modified) IsNot Nothing Then dao.oleDBDA.Update(ds.GetChanges(DataRowState.Modified))
 
-                dao.trans.Commit()
+                If tr Is Nothing Then dao.trans.Commit()
             Catch ex As Exception
-                dao.trans.Rollback()
+                If tr Is Nothing Then dao.trans.Rollback()
                 Throw New BOException("Ошибка при обновлении информации об объекте.", ex)
             End Try
 
@@ -1512,7 +1512,7 @@ Namespace BO
             If itemtable.Count = 0 Then Exit Sub
 
             ' If even one row lacks a region code, the debtor's region code is written to every
-            ' row in the table, including rows that already had one.
+            ' row that lacks one. Rows that already had one keep it.
             If itemtable.Any(Function(i) i.Isregion_codeNull OrElse i.region_code = 0) Then
                 ' The debtor is looked up by the first row's procedure, inside the caller's
                 ' transaction.
@@ -1525,7 +1525,7 @@ Namespace BO
                         ' A region code that does not parse as Short leaves all rows unchanged.
                         If Short.TryParse(codeString, code) Then
                             For Each item As ItemListDS.ItemListRow In itemtable
-                                item.region_code = code
+                                If item.Isregion_codeNull OrElse item.region_code = 0 Then item.region_code = code
                             Next
                         End If
                     End If
