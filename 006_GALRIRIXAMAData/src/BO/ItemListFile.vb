@@ -27,7 +27,7 @@ Public Class ItemListFile
             ' A taken name gets a suffix with the current short date, which depends on the
             ' culture, and the long time with colons replaced by dots, e.g. "scan.png" at 14:05:09
             ' becomes "scan_<date>_14.05.09.png".
-            newFileName = System.IO.Path.GetFileNameWithoutExtension(Me.FileName) + "_" + DateTime.Now.ToShortDateString + "_" + DateTime.Now.ToLongTimeString.Replace(":", ".") + (System.IO.Path.GetExtension(Me.FileName))
+            newFileName = System.IO.Path.GetFileNameWithoutExtension(Me.FileName) + "_" + DateTime.Now.ToShortDateString.Replace("/", ".").Replace("\", ".") + "_" + DateTime.Now.ToLongTimeString.Replace(":", ".") + (System.IO.Path.GetExtension(Me.FileName))
         End If
         ' File.Copy does not overwrite and throws if the target name exists.
         File.Copy(FullFilePath, System.IO.Path.Combine(pathToSave, newFileName))
@@ -104,8 +104,11 @@ Public Class ItemListFile
             FilePath = System.IO.Path.GetDirectoryName(pathToFile)
             ' Only image files are loaded. For other files AFile stays Nothing.
             If Me.FileType = FileTypes.ImageType Then
-                fsICDoc = New System.IO.FileStream(pathToFile, System.IO.FileMode.Open)
-                Me._File = Image.FromStream(fsICDoc)
+                fsICDoc = New System.IO.FileStream(pathToFile, System.IO.FileMode.Open, System.IO.FileAccess.Read)
+                Dim ms As New System.IO.MemoryStream()
+                fsICDoc.CopyTo(ms)
+                ms.Position = 0
+                Me._File = Image.FromStream(ms)
                 fsICDoc.Close()
             End If
         Catch ex As Exception
