@@ -74,7 +74,7 @@ Public Class MailAgreementBO
 
             Return mailRow.mail_id
         Catch ex As Exception
-            dao.trans.Rollback()
+            If dao IsNot Nothing AndAlso dao.trans IsNot Nothing Then dao.trans.Rollback()
             Throw New BOException("Ошибка при создании сообщения", ex)
         End Try
     End Function
@@ -86,11 +86,12 @@ Public Class MailAgreementBO
             dao.trans = dao.conn.BeginTransaction(IsolationLevel.ReadCommitted)
             dao.oleDBDA.UpdateCommand.Transaction = dao.trans
 
-            dao.oleDBDA.Update(ds.GetChanges(DataRowState.Modified))
+            Dim changes As DataSet = ds.GetChanges(DataRowState.Modified)
+            If changes IsNot Nothing Then dao.oleDBDA.Update(changes)
 
             dao.trans.Commit()
         Catch ex As Exception
-            dao.trans.Rollback()
+            If dao IsNot Nothing AndAlso dao.trans IsNot Nothing Then dao.trans.Rollback()
             Throw New BOException("Ошибка при обновлении сообщения", ex)
         End Try
     End Sub
@@ -108,7 +109,7 @@ Public Class MailAgreementBO
 
             dao.trans.Commit()
         Catch ex As Exception
-            dao.trans.Rollback()
+            If dao IsNot Nothing AndAlso dao.trans IsNot Nothing Then dao.trans.Rollback()
             Throw New BOException("Ошибка при удалении записи", ex)
         End Try
     End Sub
@@ -128,7 +129,7 @@ Public Class MailAgreementBO
                     Return CLng(val) + 1
                 End If
             Catch
-                Return 1
+                Throw
             End Try
         Catch ex As Exception
             Throw New BOException("Ошибка при получении номера сообщений", ex)
