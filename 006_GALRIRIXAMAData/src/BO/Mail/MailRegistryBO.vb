@@ -29,7 +29,7 @@ Public Class MailRegistryBO
             mrDAO.trans.Commit()
             Return mrRow.registry_id
         Catch ex As Exception
-            mrDAO.trans.Rollback()
+            If mrDAO IsNot Nothing AndAlso mrDAO.trans IsNot Nothing Then mrDAO.trans.Rollback()
             Throw New BOException("Ошибка при создании записи о почтовом реестре", ex)
         End Try
     End Function
@@ -50,7 +50,7 @@ Public Class MailRegistryBO
 
             Return mr.registry_id
         Catch ex As Exception
-            dao.trans.Rollback()
+            If dao IsNot Nothing AndAlso dao.trans IsNot Nothing Then dao.trans.Rollback()
             Throw New BOException("Ошибка при создании записи о почтовом реестре", ex)
         End Try
     End Function
@@ -126,10 +126,10 @@ Public Class MailRegistryBO
             regDAO = New MailRegistryDAO(DB.g_Connection)
             regDAO.trans = regDAO.conn.BeginTransaction(IsolationLevel.ReadCommitted)
             regDAO.oleDBDA.UpdateCommand.Transaction = regDAO.trans
-            regDAO.oleDBDA.Update(ds.GetChanges(DataRowState.Modified))
+            If ds.GetChanges(DataRowState.Modified) IsNot Nothing Then regDAO.oleDBDA.Update(ds.GetChanges(DataRowState.Modified))
             regDAO.trans.Commit()
         Catch ex As Exception
-            regDAO.trans.Rollback()
+            If regDAO IsNot Nothing AndAlso regDAO.trans IsNot Nothing Then regDAO.trans.Rollback()
             Throw New BOException("Ошибка при обновлении записи почтового реестра", ex)
         End Try
     End Sub
@@ -161,7 +161,7 @@ Public Class MailRegistryBO
             Log.DebugFormat("Ссылки на почтовый реестр ID: {0} удалены из таблицы MailOut, удалено ссылок: {1}", mailRegistryID, results)
             Log.DebugFormat("Почтовый реестре с ID: {0} удален ", mailRegistryID)
         Catch ex As Exception
-            mailoutDAO.trans.Rollback()
+            If mailoutDAO IsNot Nothing AndAlso mailoutDAO.trans IsNot Nothing Then mailoutDAO.trans.Rollback()
             Throw New BOException($"Ошибка при удалении записи почтового реестра с ID: {mailRegistryID}, ID процедуры: {manprocID}", ex)
         End Try
 
@@ -182,7 +182,7 @@ Public Class MailRegistryBO
 
             regDAO.trans.Commit()
         Catch ex As Exception
-            regDAO.trans.Rollback()
+            If regDAO IsNot Nothing AndAlso regDAO.trans IsNot Nothing Then regDAO.trans.Rollback()
             Throw New BOException("Ошибка при обновлении количества записей в реестре исходящих писем", ex)
         End Try
     End Sub
@@ -201,7 +201,7 @@ Public Class MailRegistryBO
 
             regDAO.trans.Commit()
         Catch ex As Exception
-            regDAO.trans.Rollback()
+            If regDAO IsNot Nothing AndAlso regDAO.trans IsNot Nothing Then regDAO.trans.Rollback()
             Throw New BOException("Ошибка при обновлении поля russian_post_id", ex)
         End Try
     End Sub
@@ -227,7 +227,7 @@ Public Class MailRegistryBO
 
             regDAO.trans.Commit()
         Catch ex As Exception
-            regDAO.trans.Rollback()
+            If regDAO IsNot Nothing AndAlso regDAO.trans IsNot Nothing Then regDAO.trans.Rollback()
             Throw New BOException("Ошибка при обновлении полей russian_post_batch_amount, russian_post_batch_name", ex)
         End Try
     End Sub
