@@ -64,8 +64,8 @@ Namespace BO
                 dataDao.oleDBDA.Update(ds.MailAgreement.GetChanges(DataRowState.Added))
 
                 Dim mailRow As MailAgreementDS.MailAgreementRow = ds.MailAgreement.GetChanges(DataRowState.Added).Rows(0)
-                dataDao.trans.Commit()
                 LuceneObserver.Instance.Update(mailRow, "agreement")
+                dataDao.trans.Commit()
                 Return mailRow.mail_id
             Catch ex As Exception
                 dataDao.trans.Rollback()
@@ -125,7 +125,7 @@ Namespace BO
                     If IsDBNull(val) Then Return 1
                     Return CLng(val) + 1
                 Catch
-                    Return 1
+                    Throw
                 End Try
             Catch ex As Exception
                 Throw New BOException("Ошибка при получении номера сообщений", ex)
