@@ -116,7 +116,7 @@ Namespace BO
 
                 Return row.mail_id
             Catch e As Exception
-                MailOrderDAO.trans.Rollback()
+                If MailOrderDAO IsNot Nothing AndAlso MailOrderDAO.trans IsNot Nothing Then MailOrderDAO.trans.Rollback()
                 Throw New BOException("Ошибка при создании сообщения", e)
             End Try
         End Function
@@ -210,7 +210,7 @@ Namespace BO
 
                     Return CLng(temp) + 1
                 Catch
-                    Return 1
+                    Throw
                 End Try
             Catch e As Exception
                 Throw New BOException("Ошибка при получении номера сообщений", e)
