@@ -172,7 +172,8 @@ Public Class MailOtherBO
             otherDAO = New MailOtherDAO(DB.g_Connection)
             otherDAO.trans = otherDAO.conn.BeginTransaction(IsolationLevel.ReadCommitted)
             otherDAO.oleDBDA.UpdateCommand.Transaction = otherDAO.trans
-            otherDAO.oleDBDA.Update(ds.GetChanges(DataRowState.Modified))
+            Dim modifiedChanges As DataSet = ds.GetChanges(DataRowState.Modified)
+            If modifiedChanges IsNot Nothing Then otherDAO.oleDBDA.Update(modifiedChanges)
             Dim conclusionRows As New List(Of DataRow)
             Dim definitionRows As New List(Of DataRow)
             Dim otherRows As New List(Of DataRow)
@@ -196,7 +197,7 @@ Public Class MailOtherBO
 
             otherDAO.trans.Commit()
         Catch ex As Exception
-            otherDAO.trans.Rollback()
+            otherDAO?.trans?.Rollback()
             Throw New BOException("Ошибка при обновлении сообщения", ex)
         End Try
     End Sub
@@ -211,7 +212,7 @@ Public Class MailOtherBO
             MailOtherDAO.DeleteCommand.ExecuteNonQuery()
             MailOtherDAO.trans.Commit()
         Catch ex As Exception
-            MailOtherDAO.trans.Rollback()
+            MailOtherDAO?.trans?.Rollback()
             Throw New BOException("Ошибка при удалении записи", ex)
         End Try
     End Sub
@@ -286,7 +287,7 @@ Public Class MailOtherBO
             mailOtherDAO.oleDBDA.UpdateCommand.ExecuteNonQuery()
             If tr Is Nothing Then mailOtherDAO.trans.Commit()
         Catch ex As Exception
-            mailOtherDAO.trans.Rollback()
+            If tr Is Nothing Then mailOtherDAO.trans?.Rollback()
             Throw New BOException("Ошибка при обновлении признака о наличии прикрепленных файлов", ex)
         End Try
     End Sub
