@@ -81,14 +81,14 @@ Namespace BO
                         .CommandText = query
                         .AddWithValue("@contact_id", contactId)
 
-                        Dim reader = .ExecuteReader()
-                        procNames = New List(Of String)
-                        While (reader.Read())
-                            Dim code = DBCommon.GetShortCurrentProcedureName(DBCommon.GetProcedureType(CType(reader("procedure_id"), Guid), Nothing))
-                            Dim name = reader("name")
-                            procNames.Add(name + ", " + code)
-                        End While
-                        reader.Close()
+                        Using reader = .ExecuteReader()
+                            procNames = New List(Of String)
+                            While (reader.Read())
+                                Dim code = DBCommon.GetShortCurrentProcedureName(DBCommon.GetProcedureType(CType(reader("procedure_id"), Guid), Nothing))
+                                Dim name = reader("name")
+                                procNames.Add(name + ", " + code)
+                            End While
+                        End Using
 
                     End With
                 End Using
@@ -579,7 +579,7 @@ Namespace BO
                 DAO.trans.Commit()
                 Return data.mail_id
             Catch ex As Exception
-                DAO.trans.Rollback()
+                If DAO IsNot Nothing AndAlso DAO.trans IsNot Nothing Then DAO.trans.Rollback()
                 Throw New BOException("Ошибка при создании сообщения", ex)
             End Try
         End Function
@@ -632,7 +632,7 @@ Namespace BO
                     DAO.trans.Commit()
                 End If
             Catch ex As Exception
-                If (Not tr Is Nothing) AndAlso (Not tr.Connection Is Nothing) Then
+                If tr Is Nothing AndAlso DAO IsNot Nothing AndAlso DAO.trans IsNot Nothing Then
                     DAO.trans.Rollback()
                 End If
                 Throw New BOException("Ошибка при обновлении исходящего сообщения", ex)
@@ -834,7 +834,7 @@ Namespace BO
                         Return CLng(res) + 1
                     End If
                 Catch
-                    Return 1
+                    Throw
                 End Try
 
             Catch ex As Exception
