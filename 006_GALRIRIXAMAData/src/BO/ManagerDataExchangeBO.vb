@@ -116,9 +116,11 @@ Namespace BO
             Try
                 Dim m_managerDataExchangeDAO As New Data.DAO.DataExchange.ManagerDataExchangeDAO(DB.g_Connection)
                 Dim cmd As IDbCommand = m_managerDataExchangeDAO.GetUpdateIsAcceptDatamartCommand()
-                cmd.AddParameterWithValue("@is_accept_data_mart", isAcceptDatamart, DbType.Boolean)
-                cmd.AddParameterWithValue("@manager_id", managerId, DbType.Guid)
-                cmd.ExecuteNonQuery()
+                Using cmd
+                    cmd.AddParameterWithValue("@is_accept_data_mart", isAcceptDatamart, DbType.Boolean)
+                    cmd.AddParameterWithValue("@manager_id", managerId, DbType.Guid)
+                    cmd.ExecuteNonQuery()
+                End Using
             Catch ex As Exception
                 Throw New BOException("Произошла ошибка при изменении значения параметра согласия на передачу данных, на витрину данных.", ex)
             End Try
