@@ -39,9 +39,10 @@ Public Class ManagerDeptorBO
             oDAO.InsertCommand.AddWithValue("@deptor_id", debtorId)
             oDAO.InsertCommand.ExecuteNonQuery()
 
-            oDAO.trans.Commit()
+            If tr Is Nothing Then oDAO.trans.Commit()
         Catch ex As Exception
-            oDAO.trans.Rollback()
+            If tr Is Nothing Then oDAO.trans.Rollback()
+            Throw
         End Try
     End Sub
 
