@@ -205,11 +205,11 @@ Namespace BO
             End If
             Try
                 Dim oDAO As New GALRIRIX.AMA.Data.DAO.ManagerProcedureDAO(conn)
+                Dim ds As New ManagerProcedureDS
+                oDAO.oleDBDA.SelectCommand = oDAO.SelectCommand
                 If tr IsNot Nothing Then
                     oDAO.oleDBDA.SelectCommand.Transaction = tr
                 End If
-                Dim ds As New ManagerProcedureDS
-                oDAO.oleDBDA.SelectCommand = oDAO.SelectCommand
 
                 oDAO.SelectCommand.AddWithValue("@manager_id", DBCommon.DBValue(managerID))
                 oDAO.SelectCommand.AddWithValue("@procedure_id", DBCommon.DBValue(procedureID))
@@ -532,7 +532,7 @@ Namespace BO
                     command.CommandText = sql
                     command.AddWithValue("@contact_id", contactId)
 
-                    Dim reader = command.ExecuteReader()
+                    Using reader = command.ExecuteReader()
                     Dim procedureNames As New List(Of String)
                     While reader.Read()
                         ' This performs one procedure-type lookup for each row read, so the cost
@@ -546,6 +546,7 @@ Namespace BO
                     End While
                     reader.Close()
                     Return procedureNames
+                    End Using
                 End Using
             Catch ex As Exception
                 Throw New BOException("Произошла ошибка при получении имён процедур в которых контрагент является судом, реестродержателем, заявителем, печатной организацией или  управляющей компанией", ex)
@@ -622,7 +623,9 @@ Namespace BO
                 ' makes the catch throw BOException, so the folder step is never reached.
                 oDAO.updateCloseProcedureCommand.Transaction.Commit()
             Catch ex As Exception
-                oDAO.updateCloseProcedureCommand.Transaction.Rollback()
+                If oDAO IsNot Nothing AndAlso oDAO.updateCloseProcedureCommand.Transaction IsNot Nothing Then
+                    oDAO.updateCloseProcedureCommand.Transaction.Rollback()
+                End If
 
                 Throw New BOException("Ошибка при закрытии процедуры", ex)
             End Try
