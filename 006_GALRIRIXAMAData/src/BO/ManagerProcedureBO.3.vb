@@ -140,7 +140,7 @@ Partial Public Class ManagerProcedureBO
       ' uncommitted copies.
       tr.Commit()
     Catch ex As Exception
-      tr.Rollback()
+      If tr IsNot Nothing Then tr.Rollback()
       ' The original exception is kept as the inner exception.
       Throw New BOException("Ошибка при переносе процедуры", ex)
     End Try
