@@ -274,7 +274,7 @@ Partial Public Class ManagerProcedureBO
             If dt_groupList.Count > 0 Then
                 For Each idGroup As Guid In dt_groupList
                     Dim nv_NewID = Guid.NewGuid
-                    For Each itemRemove As CreditorRegistryDS.CreditorClaimRow In newRegistryDS.CreditorClaim.Where(Function(c) c.claim_group_id = idGroup)
+                    For Each itemRemove As CreditorRegistryDS.CreditorClaimRow In newRegistryDS.CreditorClaim.Where(Function(c) Not c.Isclaim_group_idNull() AndAlso c.claim_group_id = idGroup)
                         itemRemove.claim_group_id = nv_NewID
                     Next
                 Next
