@@ -44,7 +44,7 @@ Partial Public Class ManagerProcedureBO
         Dim courtName As String = String.Empty
         ' An unknown procedure or a missing contact gives an empty string. A supplied dataset is
         ' used as is, without a reload.
-        If _ManagerProcedureDS.ManagerProcedure.Count > 0 Then
+        If _ManagerProcedureDS.ManagerProcedure.Count > 0 AndAlso Not _ManagerProcedureDS.ManagerProcedure(0).Iscontact_idNull Then
             Dim _ContactDS As ContactDS = GALRIRIX.AMA.Data.BO.ContactBO.GetById(_ManagerProcedureDS.ManagerProcedure(0).contact_id, Nothing, Nothing)
             If _ContactDS.Contact.Count > 0 Then
                 courtName = _ContactDS.Contact(0).lastname
@@ -522,11 +522,11 @@ Partial Public Class ManagerProcedureBO
                 End If
 
                 foundation.Append("по делу ")
-                ' "№ " is prefixed unless verdict_def_id already contains the sign.
-                If row.verdict_def_id.IndexOf("№") = -1 Then foundation.Append("№ ")
-                ' IIf evaluates both arguments, so both verdict_def_id and verdict_id are read in
-                ' either mode.
-                foundation.Append(IIf(isByBeginFoundation, row.verdict_def_id, row.verdict_id))
+                ' "№ " is prefixed unless the chosen case number already contains the sign.
+                Dim verdict As String = If(isByBeginFoundation, row.verdict_def_id, row.verdict_id)
+                If verdict.IndexOf("№") = -1 Then foundation.Append("№ ")
+                ' Only the case number for the current mode is read.
+                foundation.Append(verdict)
 
             End If
 
