@@ -298,7 +298,7 @@ Partial Public Class ManagerProcedureBO
                 ' The lower-case form with a leading space is glued directly after the case number
                 ' when the appointment cites its own act. The capitalised form opens a sentence
                 ' when the manager clause stands alone after the start sentence.
-                If Not manprocRow.appointFoundation Then
+                If Not manprocRow.IsAppointFondationMatchWithBeginFoundation(procedureType) Then
                     appointedManagerStr = " конкурсным управляющим утвержден"
                 Else
                     appointedManagerStr = "Конкурсным управляющим утвержден"
@@ -308,7 +308,7 @@ Partial Public Class ManagerProcedureBO
             Case procedureType = DBCommon.ManagerProcedureType.OD OrElse
                  procedureType = DBCommon.ManagerProcedureType.ODN
                 procedureTypeStr = "открыто конкурсное производство"
-                If Not manprocRow.appointFoundation Then
+                If Not manprocRow.IsAppointFondationMatchWithBeginFoundation(procedureType) Then
                     appointedManagerStr = " конкурсным управляющим утвержден"
                 Else
                     appointedManagerStr = "Конкурсным управляющим утвержден"
@@ -318,7 +318,7 @@ Partial Public Class ManagerProcedureBO
             Case procedureType = DBCommon.ManagerProcedureType.N OrElse
                  procedureType = DBCommon.ManagerProcedureType.NN
                 procedureTypeStr = "введена процедура наблюдения"
-                If Not manprocRow.appointFoundation Then
+                If Not manprocRow.IsAppointFondationMatchWithBeginFoundation(procedureType) Then
                     appointedManagerStr = " временным управляющим утвержден"
                 Else
                     appointedManagerStr = "Временным управляющим утвержден"
@@ -328,7 +328,7 @@ Partial Public Class ManagerProcedureBO
             Case procedureType = DBCommon.ManagerProcedureType.VU OrElse
                  procedureType = DBCommon.ManagerProcedureType.VUN
                 procedureTypeStr = "введена процедура внешнего управления"
-                If Not manprocRow.appointFoundation Then
+                If Not manprocRow.IsAppointFondationMatchWithBeginFoundation(procedureType) Then
                     appointedManagerStr = " внешним управляющим утвержден"
                 Else
                     appointedManagerStr = "Внешним управляющим утвержден"
@@ -337,7 +337,7 @@ Partial Public Class ManagerProcedureBO
                 forManagerIsForStr = " в отношении "
             Case procedureType = DBCommon.ManagerProcedureType.RD
                 procedureTypeStr = "введена процедура реструктуризации долгов"
-                If Not manprocRow.appointFoundation Then
+                If Not manprocRow.IsAppointFondationMatchWithBeginFoundation(procedureType) Then
                     appointedManagerStr = " финансовым управляющим утвержден"
                 Else
                     appointedManagerStr = "Финансовым управляющим утвержден"
@@ -356,7 +356,7 @@ Partial Public Class ManagerProcedureBO
                 Else
                     procedureTypeStr = "признан несостоятельным (банкротом) и введена процедура реализации имущества гражданина"
                 End If
-                If Not manprocRow.appointFoundation Then
+                If Not manprocRow.IsAppointFondationMatchWithBeginFoundation(procedureType) Then
                     appointedManagerStr = " финансовым управляющим утвержден"
                 Else
                     appointedManagerStr = "Финансовым управляющим утвержден"
@@ -365,7 +365,7 @@ Partial Public Class ManagerProcedureBO
 
             Case procedureType = DBCommon.ManagerProcedureType.UD
                 procedureTypeStr = GetDeceasedFoundation(manprocRow, deptorRow)
-                If Not manprocRow.appointFoundation Then
+                If Not manprocRow.IsAppointFondationMatchWithBeginFoundation(procedureType) Then
                     appointedManagerStr = " финансовым управляющим утвержден"
                 Else
                     appointedManagerStr = "Финансовым управляющим утвержден"
