@@ -31,6 +31,7 @@ Partial Public Class ManagerProcedureBO
         If managerProc.deptor_id <> Guid.Empty Then
             deptor = DeptorBO.GetById(managerProc.deptor_id).Deptor(0)
         End If
+        If deptor Is Nothing OrElse contact Is Nothing Then Return sMain.ToString
 
         Dim deptorFIO As String = String.Empty
         ' RI and UD debtors are named in the genitive through the declension helper. For other
@@ -369,9 +370,9 @@ Partial Public Class ManagerProcedureBO
             End If
         End If
 
-        ' The session place is the court contact's address without the post index. It assumes the
-        ' contact row exists.
-        Dim sSessionPlace As String = StringUtils.Address(String.Empty, contact.Contact(0).region1, contact.Contact(0).city, contact.Contact(0).a_address, StringUtils.AddressForm.FULL)
+        ' The session place is the court contact's address without the post index. Without a
+        ' contact row a placeholder is used.
+        Dim sSessionPlace As String = If(contact.Contact.Count > 0, StringUtils.Address(String.Empty, contact.Contact(0).region1, contact.Contact(0).city, contact.Contact(0).a_address, StringUtils.AddressForm.FULL), "________")
 
         Dim sFoundation As Boolean = True
         ' All listed procedure types pass False to GetLongFoundation. Any other type, such as VU
@@ -701,11 +702,11 @@ Partial Public Class ManagerProcedureBO
         .видПроцедурыРодПадеж = StringUtils.GetTextToPadezh(appointmentObject, Padezh.Rodit),
         .наименованиеСуда = acontact,
         .наименованиеСудРодитПадеж = StringUtils.GetTextToPadezh(acontact, Padezh.Rodit),
-        .наименованиеСудТворПадеж = StringUtils.GetTextToPadezh(acontact, Padezh.Datel),
+        .наименованиеСудТворПадеж = StringUtils.GetTextToPadezh(acontact, Padezh.Instrumental),
         .адресСуд = contactAddress,
         .managerTitle = procedureTitle,
         .managerTitleRodPad = StringUtils.GetTextToPadezh(procedureTitle, Padezh.Rodit),
-        .managerTitleTvorPad = StringUtils.GetTextToPadezh(procedureTitle, Padezh.Datel),
+        .managerTitleTvorPad = StringUtils.GetTextToPadezh(procedureTitle, Padezh.Instrumental),
         .датаРезолютивнойЧасти = IIf(IsDBNull(managerProc("proc_start_resolute")), String.Empty, managerProc("proc_start_resolute")),
         .датаРезолютивнойЧастиАУ = IIf(IsDBNull(managerProc("assigned_manager_resolute")), String.Empty, managerProc("assigned_manager_resolute")),
         .типДокументаОснованияОВведенииПроцедурыРодПадеж = startProcedureResolute,
