@@ -187,10 +187,15 @@ Namespace BO
         Public Shared Function FindByDebtorName(query As GALRIRIX.AMA.Domain.Efrsb.CreditorSelectForEfsrb.QueryManagerProcedure, Optional limit As Integer = 10) As IEnumerable(Of GALRIRIX.AMA.Domain.Efrsb.CreditorSelectForEfsrb.ManagerProcedureInfo)
             Try
                 If Not (query.QueryText Is Nothing) Then
-                    ' Brackets wrap the characters that LIKE treats as pattern syntax so that they
-                    ' match literally. '[' is escaped first; otherwise the brackets added by the
-                    ' later replacements would be escaped again.
-                    query.QueryText = query.QueryText.Replace("[", "[[]").Replace("]", "[]]").Replace("%", "[%]").Replace("_", "[_]")
+                    If DbConnectionUtils.GetConnectionTypeByConfig = "PG" Then
+                        ' ILIKE has no bracket syntax; backslash is its default escape character.
+                        query.QueryText = query.QueryText.Replace("\", "\\").Replace("%", "\%").Replace("_", "\_")
+                    Else
+                        ' Brackets wrap the characters that LIKE treats as pattern syntax so that they
+                        ' match literally. Each character is handled once, so the brackets added for
+                        ' one character are not escaped again.
+                        query.QueryText = String.Concat(query.QueryText.Select(Function(c) If("[]%_".IndexOf(c) >= 0, "[" & c & "]", c.ToString())))
+                    End If
                 End If
                 ' Limit must be 0 to 255. A larger or negative value makes CType throw
                 ' OverflowException, which is surfaced as BOException.
@@ -243,7 +248,7 @@ ORDER BY d.name)
 "
             ' Lowercasing the pattern here and the column with LCASE makes the match
             ' case-insensitive. The PG query gets the same effect from ILIKE.
-            cmd.AddParameterWithValue("@query", $"%{query.QueryText.ToLower}%", DbType.String)
+            cmd.AddParameterWithValue("@query", $"%{query.QueryText?.ToLower}%", DbType.String)
             If query.ManagerId.HasValue Then
                 cmd.AddParameterWithValue("@manager_id", query.ManagerId.Value, DbType.Guid)
             End If
