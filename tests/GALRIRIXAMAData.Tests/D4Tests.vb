@@ -65,4 +65,13 @@ Public Class D4Tests
         Assert.True(row.Isprocedure_finishNull())
     End Sub
 
+    <Fact>
+    Public Sub SavingAnUnchangedProcedureCardDoesNothing()
+        Pd4Db.Conn()
+        Dim managerId = DebtorJobsDb.NewManager("Сохранов")
+        Dim manprocId = DebtorJobsDb.NewProcedure(managerId, DebtorJobsDb.NewDebtor(managerId, "Ромашка"), DBCommon.ManagerProcedureType.KP)
+        ManagerProcedureBO.Update(ManagerProcedureBO.GetByManProcId(manprocId))
+        Assert.Equal(manprocId, ManagerProcedureBO.GetByManProcId(manprocId).ManagerProcedure.Single().manproc_id)
+    End Sub
+
 End Class

@@ -95,10 +95,17 @@ Namespace BO
                 End If
                 dao.oleDBDA.UpdateCommand.Transaction = dao.trans
 
-                dao.oleDBDA.Update(ds.GetChanges(DataRowState.Modified))
-                dao.trans.Commit()
+                Dim changes As DataSet = ds.GetChanges(DataRowState.Modified)
+                If changes IsNot Nothing Then
+                    dao.oleDBDA.Update(changes)
+                End If
+                If transaction Is Nothing Then
+                    dao.trans.Commit()
+                End If
             Catch ex As Exception
-                dao.trans.Rollback()
+                If transaction Is Nothing Then
+                    dao.trans.Rollback()
+                End If
                 Throw New BOException("Ошибка при обновлении процедуры", ex)
             End Try
         End Sub
@@ -141,6 +148,12 @@ Namespace BO
             Try
                 dao = New ManagerProcedureDAO(DB.g_Connection)
                 dao.oleDBDA.UpdateCommand = dao.conn.CreateCommand
+                If transaction Is Nothing Then
+                    dao.trans = dao.conn.BeginTransaction(IsolationLevel.ReadCommitted)
+                Else
+                    dao.trans = transaction
+                End If
+                dao.oleDBDA.UpdateCommand.Transaction = dao.trans
 
                 Dim sb As New Text.StringBuilder
                 sb.Append("UPDATE ManagerProcedure SET ")
@@ -200,8 +213,13 @@ Namespace BO
                 dao.oleDBDA.UpdateCommand.CommandText = sb.ToString
                 dao.oleDBDA.UpdateCommand.AddWithValue("@manproc_id", ds.ManagerProcedure(0).manproc_id)
                 dao.oleDBDA.UpdateCommand.ExecuteNonQuery()
+                If transaction Is Nothing Then
+                    dao.trans.Commit()
+                End If
             Catch ex As Exception
-                dao.trans.Rollback()
+                If transaction Is Nothing Then
+                    dao.trans?.Rollback()
+                End If
                 Throw New BOException("Ошибка при обновлении процедуры", ex)
             End Try
         End Sub
@@ -224,10 +242,13 @@ Namespace BO
                 dao.oleDBDA.UpdateCommand.Transaction = dao.trans
 
                 dao.oleDBDA.Update(ds.GetChanges(DataRowState.Modified))
-                dao.oleDBDA.UpdateCommand.ExecuteNonQuery()
-                dao.trans.Commit()
+                If transaction Is Nothing Then
+                    dao.trans.Commit()
+                End If
             Catch ex As Exception
-                dao.trans.Rollback()
+                If transaction Is Nothing Then
+                    dao.trans.Rollback()
+                End If
                 Throw New BOException("Ошибка при обновлении данных по торгам в процедуре", ex)
             End Try
 
@@ -237,6 +258,12 @@ Namespace BO
             Try
                 dao = New ManagerProcedureDAO(DB.g_Connection)
                 dao.oleDBDA.UpdateCommand = dao.conn.CreateCommand
+                If transaction Is Nothing Then
+                    dao.trans = dao.conn.BeginTransaction(IsolationLevel.ReadCommitted)
+                Else
+                    dao.trans = transaction
+                End If
+                dao.oleDBDA.UpdateCommand.Transaction = dao.trans
 
                 Dim sb As New Text.StringBuilder
                 sb.Append("UPDATE ManagerProcedure SET ")
@@ -246,8 +273,13 @@ Namespace BO
                 dao.oleDBDA.UpdateCommand.CommandText = sb.ToString
                 dao.oleDBDA.UpdateCommand.AddWithValue("@manproc_id", manproc_id)
                 dao.oleDBDA.UpdateCommand.ExecuteNonQuery()
+                If transaction Is Nothing Then
+                    dao.trans.Commit()
+                End If
             Catch ex As Exception
-                dao.trans.Rollback()
+                If transaction Is Nothing Then
+                    dao.trans?.Rollback()
+                End If
                 Throw New BOException("Ошибка при обновлении процедуры", ex)
             End Try
         End Sub
