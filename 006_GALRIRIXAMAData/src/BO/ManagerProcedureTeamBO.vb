@@ -81,7 +81,7 @@ Namespace BO
 
             ' With an exact end date chosen but neither end value set, this closes the bracket
             ' opened with the start date.
-            If String.IsNullOrEmpty(expirationDate) AndAlso String.IsNullOrEmpty(expirationDesc) AndAlso Not String.IsNullOrEmpty(starting) Then
+            If isEventStrict AndAlso String.IsNullOrEmpty(expirationDate) AndAlso String.IsNullOrEmpty(expirationDesc) AndAlso Not String.IsNullOrEmpty(starting) Then
                 res = res + ")"
             End If
 
@@ -492,7 +492,7 @@ Namespace BO
                 teamDao.oleDBDA.Update(ds.GetChanges(DataRowState.Modified))
                 teamDao.trans.Commit()
             Catch ex As Exception
-                teamDao.trans.Rollback()
+                teamDao.trans?.Rollback()
                 Throw New BOException("Ошибка при обновлении данных о привлеченном специалисте", ex)
             End Try
         End Sub
