@@ -66,7 +66,7 @@ Namespace BO
                 End If
                 dao.trans.Commit()
             Catch ex As Exception
-                dao.trans.Rollback()
+                If dao IsNot Nothing AndAlso dao.trans IsNot Nothing Then dao.trans.Rollback()
                 Throw New BOException("Ошибка при создании уведомлений", ex)
             End Try
         End Function
@@ -274,9 +274,11 @@ Namespace BO
                 Dim requestStatus As Analytics.Serialization.StatusRequests = Analytics.API.AnalyticsAPI.Instance.GetAllRequestByEmail(email, Analytics.API.RequestAccessType.All)
                 If requestStatus Is Nothing Then
                     _log.Info("Ошибка получения запросов")
+                    Exit Sub
                 End If
                 If requestStatus.requests Is Nothing Then
                     _log.Info("Коллекция запросов пуста")
+                    Exit Sub
                 End If
 
                 Dim id As String = requestStatus.id
@@ -1084,9 +1086,9 @@ Namespace BO
                             Dim endCheck As DateTime = nowDate.AddDays(1)
                             Dim finishEvent As DateTime
                             ' procedure_continue takes precedence over procedure_finish. With both
-                            ' null, the typed accessor throws. The catch below then ends the check
-                            ' for all remaining procedures.
+                            ' null, the procedure is still running and is skipped.
                             If mprow.Isprocedure_continueNull Then
+                                If mprow.Isprocedure_finishNull Then Continue For
                                 finishEvent = mprow.procedure_finish
                             Else
                                 finishEvent = mprow.procedure_continue
