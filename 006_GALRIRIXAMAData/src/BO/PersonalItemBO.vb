@@ -100,11 +100,11 @@ Public Class PersonalItemBO
 			' ds.PersonalItem.
 			Dim changes As DataTable = ds.PersonalItem.GetChanges(DataRowState.Added)
 			objDAO.oleDBDA.Update(changes)
-			' A transaction passed in by the caller is also committed here, or rolled back on
-			' failure.
-			objDAO.trans.Commit()
+			' A transaction passed in by the caller is left for the caller to commit or roll
+			' back.
+			If tr Is Nothing Then objDAO.trans.Commit()
 		Catch exp As Exception
-			objDAO.trans.Rollback()
+			If tr Is Nothing Then objDAO.trans.Rollback()
 			Throw New BOException("Ошибка при создании нового объекта конкурсной массы", exp)
 		End Try
 
@@ -119,14 +119,18 @@ Public Class PersonalItemBO
 		Dim objDAO As DAO.PersonalItemDAO = Nothing
 		Try
 			objDAO = New DAO.PersonalItemDAO(g_Connection)
-			objDAO.trans = objDAO.conn.BeginTransaction(IsolationLevel.ReadCommitted)
+			If tr Is Nothing Then
+				objDAO.trans = objDAO.conn.BeginTransaction(IsolationLevel.ReadCommitted)
+			Else
+				objDAO.trans = tr
+			End If
 			objDAO.oleDBDA.UpdateCommand.Transaction = objDAO.trans
 			' Update(ds) sends every pending change in the data set, but only UpdateCommand is
 			' enlisted, so ds is expected to hold modified rows only.
 			objDAO.oleDBDA.Update(ds)
-			objDAO.trans.Commit()
+			If tr Is Nothing Then objDAO.trans.Commit()
 		Catch exp As Exception
-			objDAO.trans.Rollback()
+			If tr Is Nothing AndAlso objDAO IsNot Nothing AndAlso objDAO.trans IsNot Nothing Then objDAO.trans.Rollback()
 			Throw New BOException("Ошибка при обновлении информации об объекте конкурсной массы", exp)
 		End Try
 
@@ -149,7 +153,7 @@ Public Class PersonalItemBO
 			objDAO.trans.Commit()
 			Return res
 		Catch exp As Exception
-			objDAO.trans.Rollback()
+			If objDAO IsNot Nothing AndAlso objDAO.trans IsNot Nothing Then objDAO.trans.Rollback()
 			Throw New BOException("Ошибка при удалении объекта конкурсной массы", exp)
 		End Try
 	End Function
