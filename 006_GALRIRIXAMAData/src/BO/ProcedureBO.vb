@@ -217,7 +217,7 @@ Public Class ProcedureBO
             dao.trans.Commit()
 
         Catch e As System.Exception
-            dao.trans.Rollback()
+            If dao.trans IsNot Nothing Then dao.trans.Rollback()
             Throw New BOException("Ошибка при создании шаблона процедуры", e)
         End Try
     End Function
@@ -230,7 +230,7 @@ Public Class ProcedureBO
             dao.oleDBDA.UpdateCommand.Transaction = dao.trans
             ' Only rows in the Modified state are written, so added or deleted rows in ds are not
             ' saved here. With no modified rows, GetChanges returns Nothing.
-            dao.oleDBDA.Update(ds.GetChanges(DataRowState.Modified))
+            If ds.HasChanges(DataRowState.Modified) Then dao.oleDBDA.Update(ds.GetChanges(DataRowState.Modified))
             dao.trans.Commit()
         Catch e As System.Exception
             dao.trans.Rollback()
