@@ -64,10 +64,11 @@ Public Class SystemBO
             ' 0 rows means no row holds this key yet.
             successUpdate = (changesCount > 0)
         Catch exp As Exception
-            trans.Rollback()
+            If trans IsNot Nothing Then trans.Rollback()
             Throw New BOException("Ошибка при установке настроек программы", exp)
         End Try
         If Not successUpdate Then
+            trans = Nothing
             Try
                 ' update не сработал - делаем insert
                 Dim dao As New DAO.SystemDAO(g_Connection)
@@ -78,7 +79,7 @@ Public Class SystemBO
                 dao.InsertCommand.ExecuteNonQuery()
                 trans.Commit()
             Catch exp As Exception
-                trans.Rollback()
+                If trans IsNot Nothing Then trans.Rollback()
                 Throw New BOException("Ошибка при установке настроек программы", exp)
             End Try
         End If
