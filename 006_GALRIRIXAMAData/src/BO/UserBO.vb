@@ -110,7 +110,8 @@ Namespace BO
                 Dim u As New UserDAO(connection)
                 u.trans = tr
                 u.oleDBDA.UpdateCommand.Transaction = u.trans
-                u.oleDBDA.Update(ds.GetChanges(DataRowState.Modified))
+                Dim changes As DataSet = ds.GetChanges(DataRowState.Modified)
+                If changes IsNot Nothing Then u.oleDBDA.Update(changes)
             Catch ex As Exception
                 Throw New BOException("Ошибка при обновлении пользователя", ex)
             End Try
@@ -237,7 +238,7 @@ Namespace BO
 
                 dao.trans.Commit()
             Catch ex As Exception
-                dao.trans.Rollback()
+                If dao IsNot Nothing AndAlso dao.trans IsNot Nothing Then dao.trans.Rollback()
                 Throw New BOException("Ошибка при удалении пользователя", ex)
             End Try
 
@@ -453,7 +454,7 @@ Namespace BO
 
                 Return TypeOf au Is Short AndAlso CShort(au) = -1
             Catch ex As Exception
-                u.trans.Rollback()
+                If u IsNot Nothing AndAlso u.trans IsNot Nothing Then u.trans.Rollback()
                 Throw New BOException("Ошибка при проверке создателя", ex)
             End Try
         End Function
@@ -479,7 +480,7 @@ Namespace BO
                 End With
                 u.trans.Commit()
             Catch ex As Exception
-                u.trans.Rollback()
+                If u IsNot Nothing AndAlso u.trans IsNot Nothing Then u.trans.Rollback()
                 Throw New BOException("Ошибка при смене создателя", ex)
             End Try
         End Sub
