@@ -171,6 +171,7 @@ Public Class ViewDocumentsBO
                 End If
             Next
         Catch ex As Exception
+            Throw New BOException("Ошибка при заполнении списка документов", ex)
         End Try
 
     End Sub
