@@ -161,7 +161,7 @@ Namespace BO
                     Return GetAutoActionDescription(action)
                 End If
             ElseIf action.deadline = 2 Then ' Фиксированный срок
-                Return action.deadline_desc
+                Return If(action.Isdeadline_descNull, String.Empty, action.deadline_desc)
             End If
             Return String.Empty
         End Function
@@ -180,9 +180,9 @@ Namespace BO
                     ' they follow the genitive used after "в течение": 21 дня, 3 дней.
                     Select Case action.skip_days Mod 10
                         Case 1
-                            datestr += IIf(action.preposition_of_time = "За", " день", " дня").ToString
+                            datestr += IIf(Not action.Ispreposition_of_timeNull AndAlso action.preposition_of_time = "За", " день", " дня").ToString
                         Case 2, 3, 4
-                            datestr += IIf(action.preposition_of_time = "За", " дня", " дней").ToString
+                            datestr += IIf(Not action.Ispreposition_of_timeNull AndAlso action.preposition_of_time = "За", " дня", " дней").ToString
                         Case Else
                             datestr += " дней"
                     End Select
@@ -196,7 +196,7 @@ Namespace BO
                     ' The nominative month forms (1 месяц, 2 месяца, 5 месяцев) are used only with
                     ' "За" and no day part. Otherwise the genitive is used, and it is chained
                     ' after the days as "с момента истечения N месяцев".
-                    If action.preposition_of_time = "За" AndAlso String.IsNullOrEmpty(datestr) Then
+                    If Not action.Ispreposition_of_timeNull AndAlso action.preposition_of_time = "За" AndAlso String.IsNullOrEmpty(datestr) Then
                         Select Case action.skip_months Mod 10
                             Case 1
                                 monthstr = action.skip_months.ToString + " месяц"
