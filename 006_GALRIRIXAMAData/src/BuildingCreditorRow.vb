@@ -71,7 +71,7 @@ Public Class BuildingCreditorRow
 
                     Dim claims As List(Of CreditorRegistryDS.CreditorClaimRow) =
                           registry.CreditorClaim.Cast(Of CreditorRegistryDS.CreditorClaimRow).Where(
-                        Function(c) Not c.Isclaim_group_idNull).ToList
+                        Function(c) Not c.Isclaim_group_idNull AndAlso c._contact_id = creditor.contact_id).ToList
 
                     If claims.Count > 0 Then
                         For Each claim As CreditorRegistryDS.CreditorClaimRow In claims
