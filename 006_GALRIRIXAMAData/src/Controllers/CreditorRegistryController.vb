@@ -15,8 +15,8 @@ Namespace Controllers
 											 histories As List(Of CreditorRegistryDS.CreditorClaimHistoryRow),
 											 dictOutcomes As Dictionary(Of Guid, Boolean))
 
-			' Maps a group id to the claim of this registry that carries it. Add throws
-			' ArgumentException if two such claims share a group id.
+			' Maps a group id to the claim of this registry that carries it. If two such claims
+			' share a group id, the later one is kept.
 			Dim dictGroupIds As New Dictionary(Of Guid, Guid)
 			Dim claimsInGroups As New List(Of CreditorRegistryDS.CreditorClaimRow)
 			For Each claim In claims.Where(Function(x) x.registry_id = registryRow.registry_id)
@@ -25,14 +25,14 @@ Namespace Controllers
 				If registryRow.part = 3 AndAlso Not claim.Isclaim_ref_idNull AndAlso claim.claim_ref_id <> Guid.Empty Then
 					claimsInGroups.Add(claim)
 					If Not claim.Isclaim_group_idNull AndAlso claim.claim_group_id <> Guid.Empty Then
-						dictGroupIds.Add(claim.claim_group_id, claim.claim_id)
+						dictGroupIds(claim.claim_group_id) = claim.claim_id
 					End If
 				End If
 				If registryRow.part <> 3 Then
 					If claim.Isclaim_ref_idNull OrElse claim.claim_ref_id = Guid.Empty Then
 						claimsInGroups.Add(claim)
 						If Not claim.Isclaim_group_idNull AndAlso claim.claim_group_id <> Guid.Empty Then
-							dictGroupIds.Add(claim.claim_group_id, claim.claim_id)
+							dictGroupIds(claim.claim_group_id) = claim.claim_id
 						End If
 					End If
 				End If
