@@ -158,7 +158,7 @@ Namespace Controllers
                     Dim tempFolder As Object = GetFolderNameWithSuffix(oldFolder)
                     Directory.Move(oldFolder, CStr(tempFolder))
                     Directory.Move(CStr(tempFolder), newFolder)
-                Else
+                ElseIf Not namesEquals Then
                     Directory.Move(oldFolder, newFolder)
                 End If
             End If
