@@ -562,7 +562,7 @@ Public Class AccountTransactionDAO
 
         ' Despite the flag's name, the cap is 100 rows. Access needs TOP right after SELECT, while
         ' other databases need LIMIT at the end, so the check is split in two places.
-        If filter.ShowFirst50Rows Then
+        If filter IsNot Nothing AndAlso filter.ShowFirst50Rows Then
             If isAccess Then sql.Append("TOP 100 ")
         End If
 
@@ -586,7 +586,7 @@ Public Class AccountTransactionDAO
         ' Newest first, so when the 100-row cap applies it keeps the most recent transactions.
         sql.Append("ORDER BY T.transaction_date DESC, T.date_created DESC ")
 
-        If filter.ShowFirst50Rows AndAlso (Not isAccess) Then
+        If filter IsNot Nothing AndAlso filter.ShowFirst50Rows AndAlso (Not isAccess) Then
             sql.Append("LIMIT 100")
         End If
 
@@ -601,7 +601,7 @@ Public Class AccountTransactionDAO
         ' Type 5 transactions never appear in the summary, whatever the filter.
         whereSql.Append("A.manproc_id=@manproc_id AND T.transaction_type <> 5")
 
-        If Not filter.ShowIncomes Then
+        If filter IsNot Nothing AndAlso Not filter.ShowIncomes Then
             whereSql.Append(" AND T.transaction_type <> @t_income")
             cmd.AddParameterWithValue("@t_income", Global.AMA.Domain.AccountTransactionType.Income, DbType.Int32)
 
@@ -611,8 +611,8 @@ Public Class AccountTransactionDAO
             cmd.AddParameterWithValue("@t_transfer", Global.AMA.Domain.AccountTransactionType.Transfer, DbType.Int32)
         End If
 
-        If filter.ShowOutcomes Then
-            If Not filter.ShowUnacceptedOutcomes Then
+        If filter Is Nothing OrElse filter.ShowOutcomes Then
+            If filter IsNot Nothing AndAlso Not filter.ShowUnacceptedOutcomes Then
                 whereSql.Append(" AND NOT (T.transaction_type = @t_outcome AND T.outcome_is_confirmed = false)")
                 cmd.AddParameterWithValue("@t_outcome", Global.AMA.Domain.AccountTransactionType.Outcome, DbType.Int32)
 
@@ -634,7 +634,7 @@ Public Class AccountTransactionDAO
             End If
         End If
 
-        If Not filter.ShowForAllTime Then
+        If filter IsNot Nothing AndAlso Not filter.ShowForAllTime Then
             ' Without a begin date only the upper bound applies. BETWEEN includes both ends.
             If filter.DateBegin IsNot Nothing Then
                 whereSql.Append(" AND (T.transaction_date BETWEEN @begin_date AND @end_date)")
