@@ -83,6 +83,7 @@ Namespace DAO
             'deleteCommand
             '
             Me.DeleteCommand = Me.CreateDbCommand("DELETE FROM ActionList WHERE (action_id = ?)")
+            Me.DeleteCommand.AddParameterWithoutValue("Original_action_id", DbType.Guid, 0, "action_id")
             Me.DeleteAllCommand = Me.CreateDbCommand("DELETE * FROM ActionList")
 
             Me.CopyActionsCommand = Me.CreateDbCommand("INSERT INTO ActionList " & _
