@@ -87,4 +87,23 @@ Public Class D2Tests
         Dim votes = AssemblyFacadeBase.Instance(NewMeeting(manProcId, D1Tests.DayIn, AssemblyType.Builders), True).ListCreditorData
         Assert.Equal(0.54545, votes.Single(Function(c) c.Name = "Дольщик 1").VotePercent)
     End Sub
+
+    <Fact>
+    Public Sub RemovedRepresentativesAreDeletedFromTheProcedure()
+        Dim manProcId = D1Tests.NewProcedure()
+        Dim rds As New AssemblyRepresentativeDS
+        For Each name In {"Сидоров С.С.", "Петров П.П."}
+            Dim repr = AssemblyRepresentativeBO.NewAssemblyRepresentativeRow(rds)
+            repr.manproc_id = manProcId : repr.name = name : repr.status = CInt(StatusRepr.competitive_creditor)
+            rds.AssemblyRepresentative.Rows.Add(repr)
+        Next
+        AssemblyRepresentativeBO.Create(rds)
+        Dim kept = rds.AssemblyRepresentative(1).repr_id
+        ' One goes out with the saved list, the other by its id.
+        rds.AssemblyRepresentative(0).Delete()
+        AssemblyRepresentativeBO.UpdateAll(rds)
+        Assert.Equal(1L, CLng(Pd4Db.Exec("SELECT COUNT(*) FROM AssemblyRepresentative WHERE manproc_id=@p0", manProcId)))
+        AssemblyRepresentativeBO.Delete(kept)
+        Assert.Equal(0L, CLng(Pd4Db.Exec("SELECT COUNT(*) FROM AssemblyRepresentative WHERE manproc_id=@p0", manProcId)))
+    End Sub
 End Class

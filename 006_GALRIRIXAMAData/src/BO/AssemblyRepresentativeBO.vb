@@ -140,7 +140,7 @@ Public Class AssemblyRepresentativeBO
             DA.trans = DA.conn.BeginTransaction(IsolationLevel.ReadCommitted)
             DA.DeleteCommand.Transaction = DA.trans
 
-            DA.DeleteCommand.AddWithValue("@repr_id", DBCommon.DBValue(reprID))
+            DA.DeleteCommand.Parameters(0).Value = DBCommon.DBValue(reprID)
             DA.DeleteCommand.ExecuteNonQuery()
 
             DA.trans.Commit()

@@ -84,6 +84,7 @@ Public Class AssemblyRepresentativeDAO
         Me.DeleteCommand = CreateDbCommand(
         "DELETE FROM AssemblyRepresentative " &
         "WHERE repr_id = @repr_id")
+        DeleteCommand.AddParameterWithoutValue("repr_id", DbType.Guid, 0, "repr_id")
         Me.SelectByManProcID = CreateDbCommand(
              "SELECT * FROM AssemblyRepresentative WHERE manproc_id = @manproc_id AND assembly_id IS NOT NULL ORDER BY " & NameFieldName())
     End Sub
