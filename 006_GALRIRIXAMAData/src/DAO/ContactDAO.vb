@@ -1,6 +1,7 @@
 #Region "Imports"
 
 Imports System.Text
+Imports System.Text.RegularExpressions
 
 #End Region
 
@@ -223,11 +224,11 @@ Namespace DAO
             If isPostgre Then
                 ' With ESCAPE '\' a name like 50%_a is sent as %50\%\_a%, which matches the
                 ' literal text anywhere in the full name.
-                fullName = name.Replace("%", "\%").Replace("_", "\_")
+                fullName = name.Replace("\", "\\").Replace("%", "\%").Replace("_", "\_")
             Else
                 ' Access LIKE has no ESCAPE clause, so % and _ are wrapped in brackets to be
                 ' matched as plain characters.
-                fullName = name.Replace("[", "[[]").Replace("]", "[]]").Replace("%", "[%]").Replace("_", "[_]")
+                fullName = Regex.Replace(name, "[\[\]%_]", "[$0]")
             End If
 
             ' An empty name becomes %%, which matches every row, so the first limit rows by
@@ -263,9 +264,9 @@ Namespace DAO
 
             Dim fullName As String
             If isPostgre Then
-                fullName = contactName.Replace("%", "\%").Replace("_", "\_")
+                fullName = contactName.Replace("\", "\\").Replace("%", "\%").Replace("_", "\_")
             Else
-                fullName = contactName.Replace("[", "[[]").Replace("]", "[]]").Replace("%", "[%]").Replace("_", "[_]")
+                fullName = Regex.Replace(contactName, "[\[\]%_]", "[$0]")
             End If
             command.AddParameterWithValue("@type_id", DBCommon.GetGuid(DBCommon.ContactType.Person), DbType.Guid)
             command.AddWithValue("@fullname", String.Format("%{0}%", fullName))
@@ -308,9 +309,9 @@ Namespace DAO
 
             Dim fullName As String = String.Empty
             If isPostgre Then
-                fullName = name.Replace("%", "\%").Replace("_", "\_")
+                fullName = name.Replace("\", "\\").Replace("%", "\%").Replace("_", "\_")
             Else
-                fullName = name.Replace("[", "[[]").Replace("]", "[]]").Replace("%", "[%]").Replace("_", "[_]")
+                fullName = Regex.Replace(name, "[\[\]%_]", "[$0]")
             End If
 
             command.AddParameterWithValue("@type_id", typeId, DbType.Guid)
@@ -347,9 +348,9 @@ Namespace DAO
 
             Dim fullName As String = String.Empty
             If isPostgre Then
-                fullName = name.Replace("%", "\%").Replace("_", "\_")
+                fullName = name.Replace("\", "\\").Replace("%", "\%").Replace("_", "\_")
             Else
-                fullName = name.Replace("[", "[[]").Replace("]", "[]]").Replace("%", "[%]").Replace("_", "[_]")
+                fullName = Regex.Replace(name, "[\[\]%_]", "[$0]")
             End If
 
             ' Parameters are added in the order they appear in the SQL text, which matters for
@@ -390,7 +391,7 @@ Namespace DAO
                 ' the escapes added for % and _.
                 lastName = name.Replace("\", "\\").Replace("%", "\%").Replace("_", "\_")
             Else
-                lastName = name.Replace("[", "[[]").Replace("]", "[]]").Replace("%", "[%]").Replace("_", "[_]")
+                lastName = Regex.Replace(name, "[\[\]%_]", "[$0]")
             End If
 
             command.AddWithValue("@lastname", String.Format("%{0}%", lastName))
