@@ -58,6 +58,7 @@ Public Class CourtDocumentsDAO
         UpdateCommand.AddParameterWithoutValue("manproc_id", DbType.Guid, 0, "manproc_id")
 
         DeleteCommand = CreateDbCommand("DELETE FROM CourtDocuments WHERE id = ?")
+        DeleteCommand.AddParameterWithoutValue("id", DbType.Guid, 0, "id")
 
         SelectByManprocIdCommand = CreateDbCommand("SELECT * FROM CourtDocuments WHERE manproc_id = @manproc_id")
         SelectByCasebookDocIdCommand = CreateDbCommand("SELECT * FROM CourtDocuments WHERE casebook_doc_id = @casebook_doc_id")

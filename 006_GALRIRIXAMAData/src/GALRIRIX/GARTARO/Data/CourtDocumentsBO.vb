@@ -263,7 +263,7 @@ Public Class CourtDocumentsBO
             courtDocumentsDAO = New CourtDocumentsDAO(DB.g_Connection)
             courtDocumentsDAO.trans = courtDocumentsDAO.conn.BeginTransaction(IsolationLevel.ReadCommitted)
             courtDocumentsDAO.DeleteCommand.Transaction = courtDocumentsDAO.trans
-            courtDocumentsDAO.DeleteCommand.AddWithValue("@id", DBCommon.DBValue(id))
+            courtDocumentsDAO.DeleteCommand.Parameters(0).Value = DBCommon.DBValue(id)
             courtDocumentsDAO.DeleteCommand.ExecuteNonQuery()
             courtDocumentsDAO.trans.Commit()
         Catch ex As Exception
