@@ -110,7 +110,7 @@ Public Class DeptorAccountDAO
         Me.DeleteCommand = Me.CreateDbCommand("DELETE FROM DeptorAccount WHERE deptor_account_id = @deptor_account_id")
         Me.DeleteCommand.AddParameterWithoutValue("@deptor_account_id", DbType.Guid, 0, "deptor_account_id")
 
-        Me.DeleteAllCommand = Me.CreateDbCommand("DELETE * FROM Deptor")
+        Me.DeleteAllCommand = Me.CreateDbCommand("DELETE FROM DeptorAccount")
     End Sub
 
 End Class
