@@ -215,6 +215,8 @@ Namespace DAO
                     End If
                 Next
                 sb.Append(")")
+            Else
+                sb.Append("WHERE 1 = 0")
             End If
             Dim cmd As System.Data.IDbCommand = CreateDbCommand(sb.ToString)
             With cmd
