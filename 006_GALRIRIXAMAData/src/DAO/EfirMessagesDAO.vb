@@ -47,7 +47,7 @@ Namespace DAO
         Private Sub InitAddNewMessagesCommand()
             ' Placeholders are positional, so parameters must be added in the column order listed
             ' in the INSERT.
-            AddNewMessagesCommand = Me.CreateDbCommand("INSERT INTO EfirMessages (debtor_id, revision, body, publish_date, message_type, message_number, is_added_outcome) VALUES (?, ?, ?, ?, ?, ?, ?)")
+            AddNewMessagesCommand = Me.CreateDbCommand("INSERT INTO EfirMessages (debtor_id, revision, body, publish_date, message_type, message_number, is_added_outcome, is_added_appointment) VALUES (?, ?, ?, ?, ?, ?, ?, ?)")
             AddNewMessagesCommand.AddParameterWithoutValue("debtor_id", DbType.Guid, 0, "debtor_id")
             AddNewMessagesCommand.AddParameterWithoutValue("revision", DbType.Int32, 0, "revision")
             AddNewMessagesCommand.AddParameterWithoutValue("body", DbType.String, 0, "body")
