@@ -92,7 +92,7 @@ Namespace DAO.FA
             DeleteCommand = Me.CreateDbCommand("DELETE FROM Finanaliz WHERE finanaliz_id = @finanaliz_id")
             DeleteByManagerProcedureCommand = Me.CreateDbCommand("DELETE FROM Finanaliz WHERE manproc_id = @manproc_id")
 
-            CloneCommand = Me.CreateDbCommand("INSERT INTO Finanaliz (finanaliz_id, manproc_id, " & NameFieldName() & ", date_created, date_start, date_finish, step, unit, active, autocompute, refinancing_rate) SELECT @new_finanaliz_id as finanaliz_id, manproc_id, @name As " & NameFieldName() & ", date_created, date_start, date_finish, step, unit, active, autocompute, refinancing_rate FROM Finanaliz WHERE finanaliz_id = @old_finanaliz_id")
+            CloneCommand = Me.CreateDbCommand("INSERT INTO Finanaliz (finanaliz_id, manproc_id, " & NameFieldName() & ", date_created, date_start, date_finish, step, unit, active, autocompute, refinancing_rate, author) SELECT @new_finanaliz_id as finanaliz_id, manproc_id, @name As " & NameFieldName() & ", date_created, date_start, date_finish, step, unit, active, autocompute, refinancing_rate, author FROM Finanaliz WHERE finanaliz_id = @old_finanaliz_id")
         End Sub
 
 
