@@ -85,6 +85,19 @@ Public Class D8Tests
     End Sub
 
     <Fact>
+    Public Sub GroupsOfOneTypeLeaveOutTheProceduresOwnGroupsOfOtherTypes()
+        Pd4Db.Conn()
+        Dim mp = Guid.NewGuid()
+        Dim gds As New ItemGroupDS
+        Dim g = ItemGroupBO.NewItemGroupRow(gds)
+        g.name = "Спецтехника" : g.iscustom = True : g("manproc_id") = mp : g("group_type") = 1
+        gds.ItemGroup.Rows.Add(g)
+        ItemGroupBO.Create(gds)
+        Assert.Contains(g.group_id, ItemGroupBO.GetList(1, mp).ItemGroup.Select(Function(r) r.group_id))
+        Assert.DoesNotContain(g.group_id, ItemGroupBO.GetList(2, mp).ItemGroup.Select(Function(r) r.group_id))
+    End Sub
+
+    <Fact>
     Public Sub WrittenOffSumIsCountedOnlyInItsGroup()
         Pd4Db.Conn()
         Dim ds As New ItemListDS

@@ -24,7 +24,7 @@ Namespace DAO
             Me.SelectAllCommand = Me.conn.CreateCommand
             Me.SelectAllCommand.CommandText = "SELECT IG.*, (SELECT COUNT(*) FROM ItemList IL WHERE IL.group_id=IG.group_id AND IL.manproc_id=@manproc_id) AS item_count " & _
                     "FROM ItemGroup IG " & _
-                    "WHERE IG.is_personal_property_group = False AND IG.iscustom = false OR (IG.manproc_id=@manproc_id2) " & _
+                    "WHERE (IG.iscustom = false OR IG.manproc_id=@manproc_id2) AND IG.is_personal_property_group = False " & _
                     "ORDER BY IG.group_id, IG.name"
 
             Me.selectExistsCommand = Me.conn.CreateCommand
@@ -101,7 +101,7 @@ Namespace DAO
             Me.selectAllItemsSumItSumCommand.CommandText = "SELECT SUM(ItemList.item_sum) FROM ItemGroup INNER JOIN ItemList ON ItemGroup.group_id = ItemList.group_id WHERE ItemList.manproc_id=? AND ItemList.group_id=? AND ItemGroup.is_personal_property_group = False "
 
             Me.selectItemGroupType = Me.conn.CreateCommand
-            Me.selectItemGroupType.CommandText = "SELECT IG.* FROM ItemGroup IG WHERE group_type=@group_type  AND IG.iscustom = false OR (IG.manproc_id=@manproc_id) AND IG.is_personal_property_group = False ORDER BY IG.group_id, IG.name;"
+            Me.selectItemGroupType.CommandText = "SELECT IG.* FROM ItemGroup IG WHERE group_type=@group_type  AND (IG.iscustom = false OR IG.manproc_id=@manproc_id) AND IG.is_personal_property_group = False ORDER BY IG.group_id, IG.name;"
 
             'GroupExcludeId
             Me.selectItemGroupExcludeId = Me.conn.CreateCommand
