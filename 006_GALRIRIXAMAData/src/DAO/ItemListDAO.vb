@@ -352,8 +352,8 @@ Public Class ItemListDAO
 
 
     ''' <summary>
-    ''' With an empty idArray no WHERE clause is built, so the update sets at_dm_for_bidding on
-    ''' every row of ItemList.
+    ''' With an empty idArray the WHERE clause matches no row, so the update changes nothing in
+    ''' ItemList.
     ''' </summary>
     Public Function GetUpdateAtDmForBiddingByItemIdCommand(ByVal atDmForBidding As Boolean,
                                                          ByVal idArray As IEnumerable(Of Guid)) As IDbCommand
@@ -374,6 +374,8 @@ Public Class ItemListDAO
                 End If
             Next
             stringBuilder.Append(")")
+        Else
+            stringBuilder.Append("WHERE 1 = 0")
         End If
 
         Dim result As IDbCommand = CreateDbCommand(stringBuilder.ToString())
