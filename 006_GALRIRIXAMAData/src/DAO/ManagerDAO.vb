@@ -201,7 +201,7 @@ Public Class ManagerDAO
         '
         'DeleteAllCommand
         '
-        Me.DeleteAllCommand = CreateDbCommand("DELETE * FROM Manager")
+        Me.DeleteAllCommand = CreateDbCommand("DELETE FROM Manager")
 
         Me.selectByNameCount = CreateDbCommand("SELECT COUNT(*) FROM Manager WHERE firstname=@firstname AND middlename=@middlename AND lastname=@lastname")
         Me.selectByFileStorage = CreateDbCommand("SELECT COUNT(*) FROM Manager WHERE filestorage=@filestorage AND manager_id<>@manager_id")
