@@ -60,7 +60,8 @@ Public Class ManagerDeptorDAO
             If transaction IsNot Nothing Then
                 Me.oleDBDA.InsertCommand.Transaction = transaction
             Else
-                Me.oleDBDA.InsertCommand.Transaction = Me.conn.BeginTransaction(IsolationLevel.ReadCommitted)
+                trans = Me.conn.BeginTransaction(IsolationLevel.ReadCommitted)
+                Me.oleDBDA.InsertCommand.Transaction = trans
                 transactionLocal = True
             End If
             ds.ManagerDeptor.AddManagerDeptorRow(newRow)
@@ -86,6 +87,7 @@ Public Class ManagerDeptorDAO
         Try
             selectCountCommand.Transaction = transaction
 
+            selectCountCommand.Parameters.Clear()
             selectCountCommand.AddWithValue("@manager_id", managerId)
             selectCountCommand.AddWithValue("@deptor_id", debtorId)
 
@@ -102,14 +104,18 @@ Public Class ManagerDeptorDAO
 
             If IsNothing(transaction) Then
                 Me.oleDBDA.DeleteCommand.Transaction = Me.conn.BeginTransaction(IsolationLevel.ReadCommitted)
-
+            Else
+                Me.oleDBDA.DeleteCommand.Transaction = transaction
             End If
 
+            Me.oleDBDA.DeleteCommand.Parameters.Clear()
             Me.oleDBDA.DeleteCommand.AddWithValue("@manager_id", DBCommon.DBValue(managerId))
             Me.oleDBDA.DeleteCommand.AddWithValue("@deptor_id", DBCommon.DBValue(debtorId))
             Me.oleDBDA.DeleteCommand.ExecuteNonQuery()
 
-            Me.oleDBDA.DeleteCommand.Transaction.Commit()
+            If IsNothing(transaction) Then
+                Me.oleDBDA.DeleteCommand.Transaction.Commit()
+            End If
         Catch ex As Exception
             ' A caller's transaction is not rolled back here; only one opened by this method is.
             If IsNothing(transaction) Then
