@@ -36,7 +36,7 @@ Namespace DAO
 
             DeleteCommand = CreateDbCommand("DELETE FROM ProcedureList WHERE procedure_id = ?")
 
-            DeleteAllCommand = CreateDbCommand("DELETE * FROM ProcedureList")
+            DeleteAllCommand = CreateDbCommand("DELETE FROM ProcedureList")
         End Sub
 
         ''' <summary>
