@@ -1,6 +1,7 @@
 Imports System.Data.SqlClient
 Imports System.Data.Odbc
 Imports System.Data.OleDb
+Imports System.Text.RegularExpressions
 
     ''' <summary>
     ''' Класс для перевода параметров SqlParameter в тип параметров конкретного провайдера
@@ -19,7 +20,7 @@ Public Class DBParamConverter
         ' gives "a = ? AND b = ?".
         Dim resultWhereText As String = where
         For Each sqlprm As SqlParameter In sqlParams
-            resultWhereText = resultWhereText.Replace(sqlprm.ParameterName.ToString(), "?")
+            resultWhereText = Regex.Replace(resultWhereText, Regex.Escape(sqlprm.ParameterName.ToString()) & "(?![\w@#$])", "?")
         Next
         Return resultWhereText
     End Function
@@ -79,8 +80,8 @@ Public Class DBParamConverter
         ' SetParameterDbType.
         If prm.NpgsqlDbType = NpgsqlTypes.NpgsqlDbType.Money Then
             prm.NpgsqlDbType = NpgsqlTypes.NpgsqlDbType.Numeric
-            prm.Precision = 4
-            prm.Scale = 19
+            prm.Precision = 19
+            prm.Scale = 4
         End If
         Return prm
     End Function
