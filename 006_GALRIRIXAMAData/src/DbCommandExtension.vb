@@ -212,8 +212,8 @@ scale As Byte, ByVal sourceColumn As String, ByVal srcVersion As DataRowVersion)
             ' NpgsqlParameter or DirectCast throws.
             With DirectCast(parameter, Npgsql.NpgsqlParameter)
                 .NpgsqlDbType = NpgsqlTypes.NpgsqlDbType.Numeric
-                .Precision = 4
-                .Scale = 19
+                .Precision = 19
+                .Scale = 4
             End With
         Else : parameter.DbType = prmType
         End If
