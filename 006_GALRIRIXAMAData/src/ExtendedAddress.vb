@@ -25,18 +25,22 @@ Public Class ExtendedAddress
         If Object.ReferenceEquals(Me, obj) Then
             Return True
         End If
-        Return Equals(CType(obj, ExtendedAddress))
+        Dim otherAddress As ExtendedAddress = TryCast(obj, ExtendedAddress)
+        If otherAddress Is Nothing Then
+            Return False
+        End If
+        Return Equals(otherAddress)
     End Function
 
     Public Overloads Function Equals(ByVal other As ExtendedAddress) As Boolean
         ' Only the text of the named parts is compared; ids are ignored. And does not
-        ' short-circuit, so every comparison runs. Subject, Area, City and Street must be non-null
-        ' on both sides.
+        ' short-circuit, so every comparison runs. A missing Subject, Area, City or Street is
+        ' compared as a Nothing text.
         Return String.Equals(PostIndex, other.PostIndex) And _
-            String.Equals(Subject.text, other.Subject.text) And _
-            String.Equals(Area.text, other.Area.text) And _
-            String.Equals(City.text, other.City.text) And _
-            String.Equals(Street.text, other.Street.text) And _
+            String.Equals(PartText(Subject), PartText(other.Subject)) And _
+            String.Equals(PartText(Area), PartText(other.Area)) And _
+            String.Equals(PartText(City), PartText(other.City)) And _
+            String.Equals(PartText(Street), PartText(other.Street)) And _
             String.Equals(House, other.House) And _
             String.Equals(Building, other.Building) And _
             String.Equals(Office, other.Office)
@@ -144,6 +148,23 @@ Public Class ExtendedAddress
 #End Region
 
     Public Overrides Function GetHashCode() As Integer
-        Return MyBase.GetHashCode()
+        Return TextHash(PostIndex) Xor TextHash(PartText(Subject)) Xor _
+            TextHash(PartText(Area)) Xor TextHash(PartText(City)) Xor _
+            TextHash(PartText(Street)) Xor TextHash(House) Xor _
+            TextHash(Building) Xor TextHash(Office)
+    End Function
+
+    Private Shared Function PartText(ByVal part As NamedParam) As String
+        If part Is Nothing Then
+            Return Nothing
+        End If
+        Return part.text
+    End Function
+
+    Private Shared Function TextHash(ByVal s As String) As Integer
+        If s Is Nothing Then
+            Return 0
+        End If
+        Return s.GetHashCode()
     End Function
 End Class

@@ -18,10 +18,10 @@ Public Class ExtendedAddress
     Public квартира As String
 
     ''' <summary>
-    ''' Nothing is never equal. Any other argument is cast to ExtendedAddress before comparing.
+    ''' Nothing or an object of another type is never equal.
     ''' </summary>
     Public Overrides Function Equals(ByVal obj As Object) As Boolean
-        If ReferenceEquals(Nothing, obj) Then Return False
+        If Not TypeOf obj Is ExtendedAddress Then Return False
         If ReferenceEquals(Me, obj) Then Return True
         Return Equals(CType(obj, ExtendedAddress))
     End Function
