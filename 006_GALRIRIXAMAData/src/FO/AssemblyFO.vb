@@ -61,7 +61,7 @@ Public Class AssemblyFO
         AllSecondFilter = New NamedCustomDBFilter(F, "Все вопросы")
         Me.m_SecondPredefinedFilters.Add(AllSecondFilter)
 
-        InAgendaFilter.FieldFilters.Add(ff_inagenda.CreateField(True, True))
+        If InAgendaFilter.FieldFilters.Count = 0 Then InAgendaFilter.FieldFilters.Add(ff_inagenda.CreateField(True, True))
         Me.m_SecondPredefinedFilters.Add(InAgendaFilter)
     End Sub
 
