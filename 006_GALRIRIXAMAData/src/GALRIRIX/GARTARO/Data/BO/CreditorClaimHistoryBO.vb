@@ -162,7 +162,7 @@ Namespace Global.GALRIRIX.AMA.Data.BO
                 ' Commits only when the transaction was opened here.
                 If tr Is Nothing Then trans.Commit()
             Catch ex As Exception
-                trans.Rollback()
+                If tr Is Nothing Then trans.Rollback()
                 Throw New BOException("Ошибка при получении списка погашений по реестру", ex)
             End Try
         End Sub
@@ -1004,7 +1004,7 @@ Namespace Global.GALRIRIX.AMA.Data.BO
                 dao.clearOutcomeId.ExecuteNonQuery()
                 If tr Is Nothing Then dao.trans.Commit()
             Catch ex As Exception
-                dao.trans.Rollback()
+                If tr Is Nothing Then dao.trans?.Rollback()
                 Throw New BOException("Ошибка при удалении связей погашений текущих требований с расходами", ex)
             End Try
         End Sub
@@ -1028,7 +1028,7 @@ Namespace Global.GALRIRIX.AMA.Data.BO
                 dao.deleteByOutcomeId.ExecuteNonQuery()
                 If tr Is Nothing Then dao.trans.Commit()
             Catch ex As Exception
-                dao.trans.Rollback()
+                If tr Is Nothing Then dao.trans?.Rollback()
                 Throw New BOException("Ошибка при удалении связанных погашений текущих требований", ex)
             End Try
         End Sub
@@ -1293,7 +1293,7 @@ Namespace Global.GALRIRIX.AMA.Data.BO
 
                 If tr Is Nothing Then dao.trans.Commit()
             Catch ex As Exception
-                dao.trans.Rollback()
+                If tr Is Nothing Then dao.trans?.Rollback()
                 Throw New BOException("Ошибка при удалении погашений текущего требования", ex)
             End Try
         End Sub
