@@ -36,7 +36,6 @@ Namespace Global.GALRIRIX.AMA.Data.BO
                 ' one added row.
                 Dim dr As FinanalizDS.FinanalizRow = ds.Finanaliz.GetChanges(DataRowState.Added).Rows(0)
                 dao.oleDBDA.Update(ds.Finanaliz.GetChanges(DataRowState.Added))
-                LuceneObserver.Instance.Update(dr, "finanalize")
                 Dim finanaliz_id As Guid = dr.finanaliz_id
 
                 ' An empty dates list still commits the header with no data lines. With three
@@ -147,6 +146,7 @@ Namespace Global.GALRIRIX.AMA.Data.BO
                 Next
 
                 trans.Commit()
+                LuceneObserver.Instance.Update(dr, "finanalize")
 
                 Return finanaliz_id
 
@@ -170,8 +170,10 @@ Namespace Global.GALRIRIX.AMA.Data.BO
 
                 ' Only modified rows are sent, so added or deleted rows in ds are ignored here.
                 ' The return value is the number of rows the adapter updated.
-                res = dao.oleDBDA.Update(ds.GetChanges(DataRowState.Modified))
-                LuceneObserver.Instance.Update(ds.Finanaliz.GetChanges(DataRowState.Modified), "finanalize")
+                If ds.HasChanges(DataRowState.Modified) Then
+                    res = dao.oleDBDA.Update(ds.GetChanges(DataRowState.Modified))
+                    LuceneObserver.Instance.Update(ds.Finanaliz.GetChanges(DataRowState.Modified), "finanalize")
+                End If
                 dao.trans.Commit()
 
                 Return res
@@ -286,10 +288,10 @@ Namespace Global.GALRIRIX.AMA.Data.BO
 
                 dao.deleteCommand.Transaction = trans
                 dao.deleteCommand.Parameters.AddWithValue("@finanaliz_id", DBCommon.DBValue(FinanalizID))
-                LuceneObserver.Instance.Delete(FinanalizID, "finanalize")
                 res = dao.deleteCommand.ExecuteNonQuery()
 
                 trans.Commit()
+                LuceneObserver.Instance.Delete(FinanalizID, "finanalize")
 
                 ' The count comes from the header delete only. A value of 0 means no header had
                 ' this id.
