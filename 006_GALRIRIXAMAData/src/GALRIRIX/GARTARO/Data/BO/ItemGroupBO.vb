@@ -36,7 +36,7 @@ Public Class ItemGroupBO
             DbCommandExtension.Update(dao.oleDBDA, ds.ItemGroup.GetChanges(DataRowState.Added))
             dao.trans.Commit()
         Catch ex As Exception
-            dao.trans.Rollback()
+            dao?.trans?.Rollback()
             Throw New BOException("Ошибка при создании новой группы.", ex)
         End Try
     End Sub
@@ -49,11 +49,11 @@ Public Class ItemGroupBO
             dao.oleDBDA.UpdateCommand.Transaction = dao.trans
             ' Only modified rows are sent, across every table of the dataset. The return value is
             ' the number of rows the adapter reports as affected.
-            Dim rowsAffected = dao.oleDBDA.Update(ds.GetChanges(DataRowState.Modified))
+            Dim rowsAffected = If(ds.GetChanges(DataRowState.Modified) Is Nothing, 0, dao.oleDBDA.Update(ds.GetChanges(DataRowState.Modified)))
             dao.trans.Commit()
             Update = rowsAffected
         Catch ex As Exception
-            dao.trans.Rollback()
+            dao?.trans?.Rollback()
             Throw New BOException("Ошибка при обновлении названия группы.", ex)
         End Try
     End Function
@@ -61,7 +61,7 @@ Public Class ItemGroupBO
     Public Shared Function GetList(ByVal ManProcID As Guid, Optional ByVal conn As IDbConnection = Nothing) As ItemGroupDS
         Try
             If conn Is Nothing Then conn = g_Connection
-            Dim dao As ItemGroupDAO = New ItemGroupDAO(g_Connection)
+            Dim dao As ItemGroupDAO = New ItemGroupDAO(conn)
             Dim ds As ItemGroupDS = New ItemGroupDS
             dao.oleDBDA.SelectCommand = dao.SelectAllCommand
             dao.oleDBDA.SelectCommand.AddWithValue("@manproc_id", DBValue(ManProcID))
@@ -170,7 +170,7 @@ Public Class ItemGroupBO
             dao.trans.Commit()
             Delete = rowsAffected
         Catch ex As Exception
-            dao.trans.Rollback()
+            dao?.trans?.Rollback()
             Throw New BOException("Ошибка при удалении группы.", ex)
         End Try
     End Function
