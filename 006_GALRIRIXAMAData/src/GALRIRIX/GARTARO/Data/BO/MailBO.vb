@@ -114,7 +114,9 @@ Public Class MailBO
       dao.trans.Commit()
       Create = mail.mail_id
     Catch ex As Exception
-      dao.trans.Rollback()
+      If dao IsNot Nothing AndAlso dao.trans IsNot Nothing Then
+        dao.trans.Rollback()
+      End If
       Throw New BOException("Ошибка при создании сообщения", ex)
     End Try
 
@@ -135,7 +137,9 @@ Public Class MailBO
 
       dao.trans.Commit()
     Catch ex As Exception
-      dao.trans.Rollback()
+      If dao IsNot Nothing AndAlso dao.trans IsNot Nothing Then
+        dao.trans.Rollback()
+      End If
       Throw New BOException("Ошибка при обновлении сообщения", ex)
     End Try
   End Sub
@@ -155,7 +159,9 @@ Public Class MailBO
       LuceneObserver.Instance().Delete(MailID, "mailin")
       dao.trans.Commit()
     Catch ex As Exception
-      dao.trans.Rollback()
+      If dao IsNot Nothing AndAlso dao.trans IsNot Nothing Then
+        dao.trans.Rollback()
+      End If
       Throw New BOException("Ошибка при удалении записи", ex)
     End Try
   End Sub
