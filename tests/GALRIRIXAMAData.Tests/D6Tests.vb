@@ -208,4 +208,11 @@ Public Class D6Tests
         Assert.Equal(1, inventory.Items.Count)
     End Sub
 
+    <Fact>
+    Public Sub MaskWithBracketsAroundTheNumberReadsTheNumber()
+        Dim numbers = {"(12)"}
+        Call New MailNumberMaskHelper().DoConvertMailNumberToLong(numbers, "(%ng%)")
+        Assert.Equal("12", numbers(0))
+    End Sub
+
 End Class

@@ -226,9 +226,9 @@ Public Class MailNumberMaskHelper
 
   Private Function ReplaceMaskPatternsForRegex(textWithMask As String) As String
     If textWithMask.Length > 0 Then
-      ' Each placeholder becomes a digit pattern. The rest of the mask text goes into the regex
-      ' unchanged.
-      Return textWithMask.Replace(_shortYearPattern, "\d{2}").Replace(_fullYearPattern, "\d{4}").Replace(_numberGlobalPattern, "\d+").Replace(_numberInYearPattern, "\d+")
+      ' Each placeholder becomes a digit pattern. The rest of the mask text is matched
+      ' literally.
+      Return Regex.Escape(textWithMask).Replace(_shortYearPattern, "\d{2}").Replace(_fullYearPattern, "\d{4}").Replace(_numberGlobalPattern, "\d+").Replace(_numberInYearPattern, "\d+")
     Else
       Return textWithMask
     End If
