@@ -145,9 +145,10 @@ Public Class WorkerBO
                 dao.trans.Commit()
             End If
         Catch ex As Exception
-            ' Unlike Create, this rollback also runs on a caller-supplied transaction, undoing the
-            ' caller's whole unit of work.
-            dao.trans.Rollback()
+            ' As in Create, a caller-supplied transaction is left to the caller.
+            If tr Is Nothing Then
+                dao.trans?.Rollback()
+            End If
             Throw New BOException("Ошибка при сохранении данных работников должника", ex)
         End Try
     End Sub
@@ -162,7 +163,8 @@ Public Class WorkerBO
 
             ' Only modified rows are sent. Added or deleted rows in ds are ignored here, unlike in
             ' UpdateAll.
-            dao.oleDBDA.Update(ds.GetChanges(DataRowState.Modified))
+            Dim changes As DataSet = ds.GetChanges(DataRowState.Modified)
+            If changes IsNot Nothing Then dao.oleDBDA.Update(changes)
             dao.trans.Commit()
         Catch ex As Exception
             dao.trans.Rollback()
@@ -178,7 +180,8 @@ Public Class WorkerBO
             ' worker_id is the key column of the generated UPDATE's WHERE clause.
             dao.oleDBDA.UpdateCommand = Global.GARTARO.DBHelpers.Controllers.CommandController.GetUpdateCommand(g_Connection, ds.Worker.TableName, GetDataColumnByDB(ds), {ds.Worker.worker_idColumn})
             dao.oleDBDA.UpdateCommand.Transaction = dao.trans
-            dao.oleDBDA.Update(ds.GetChanges(DataRowState.Modified))
+            Dim changes As DataSet = ds.GetChanges(DataRowState.Modified)
+            If changes IsNot Nothing Then dao.oleDBDA.Update(changes)
             dao.trans.Commit()
         Catch ex As Exception
             dao.trans.Rollback()
