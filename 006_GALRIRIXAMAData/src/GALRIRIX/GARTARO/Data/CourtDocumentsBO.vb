@@ -237,8 +237,8 @@ Public Class CourtDocumentsBO
         Catch ex As Exception
             If Not (courtDocumentsDAO Is Nothing) Then
                 courtDocumentsDAO.trans.Rollback()
-                Throw New BOException("Ошибка при обновлении документа суда", ex)
             End If
+            Throw New BOException("Ошибка при обновлении документа суда", ex)
         End Try
     End Sub
 
