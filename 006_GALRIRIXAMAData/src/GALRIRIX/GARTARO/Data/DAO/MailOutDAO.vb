@@ -14,7 +14,7 @@ Public Class MailOutDAO
     Public WithEvents GetReestrCommand As OleDb.OleDbCommand
 
     ''' <summary>
-    ''' Detaches all letters of a register by setting parent_id to 0.
+    ''' Detaches all letters of a register by setting parent_id to NULL.
     ''' </summary>
     Public WithEvents DeleteFromReestrCommand As OleDb.OleDbCommand
 
@@ -125,7 +125,7 @@ Public Class MailOutDAO
 
         DeleteFromReestrCommand = New OleDb.OleDbCommand
         DeleteFromReestrCommand.Connection = Me.conn
-        DeleteFromReestrCommand.CommandText = "UPDATE MailOut SET parent_id = 0 WHERE parent_id = @parent_id"
+        DeleteFromReestrCommand.CommandText = "UPDATE MailOut SET parent_id = NULL WHERE parent_id = @parent_id"
 
         ' команда добавления письма в реестр
 
