@@ -21,7 +21,7 @@ Public Class MailOutReestrDAO
         ' чтобы ADO.NET автоматически проставляет названия полей таблицы для переменных
         ' этого объекта в запросах Insert, Update, Delete.
         oleDBDA.TableMappings.Add("Table", "MailOut")
-        deleteCommand.CommandText = "UPDATE MailOut SET parent_id = 0 WHERE mail_id = @mail_id"
+        deleteCommand.CommandText = "UPDATE MailOut SET parent_id = NULL WHERE mail_id = @mail_id"
         deleteCommand.Parameters.Add(New System.Data.OleDb.OleDbParameter("@mail_id", System.Data.OleDb.OleDbType.Guid, 0, "mail_id"))
         selectLastReestrNumberCommand.Connection = Me.conn
         selectLastReestrNumberCommand.CommandText = "SELECT MAX(IIf(IsNumeric(mail_number), CLng(mail_number), 0)) " & _
