@@ -268,7 +268,10 @@ Public Sub Update(ByVal logsDS As LogsDS)
         o.oleDBDA.UpdateCommand.Transaction = o.trans
 
         ' Only Modified rows are sent. Added and Deleted rows in logsDS are not written here.
-        o.oleDBDA.Update(logsDS.GetChanges(DataRowState.Modified))
+        Dim dsg As LogsDS = logsDS.GetChanges(DataRowState.Modified)
+        If Not dsg Is Nothing Then
+            o.oleDBDA.Update(dsg)
+        End If
         
         o.trans.Commit()
     Catch ex As Exception
