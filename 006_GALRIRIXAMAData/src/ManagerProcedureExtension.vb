@@ -163,9 +163,12 @@ Public Module ManagerProcedureExtension
     Public Function GetDeceasedFoundationInfo(manProcRow As ManagerProcedureDS.ManagerProcedureRow) As FoundationInfo
         Dim res As New FoundationInfo
 
-        ' Uses the same 0/1/2 coding as beginFoundation. There is no -1 branch here, so -1 yields
-        ' empty texts with only the court filled.
+        ' Uses the same 0/1/2 coding as beginFoundation. A value of -1 means the basis matches the
+        ' opening basis, so texts and court come from the begin fields with FoundationType -1.
         Select Case manProcRow.deceased_foundation
+            Case -1
+                res = GetFoundationInfoByType(CType(manProcRow.beginFoundation, DBCommon.DocumentOnInproductionProcedure))
+                res.FoundationType = -1
             Case 0
                 res = GetFoundationInfoByType(DBCommon.DocumentOnInproductionProcedure.Solution)
             Case 1
@@ -173,7 +176,7 @@ Public Module ManagerProcedureExtension
             Case 2
                 res = GetFoundationInfoByType(DBCommon.DocumentOnInproductionProcedure.Resolution)
         End Select
-        res.CourtName = manProcRow.deceased_foundation_court
+        res.CourtName = If(manProcRow.deceased_foundation = -1, manProcRow.begin_foundation_court, manProcRow.deceased_foundation_court)
         res.CourtNameGenitive = If(String.IsNullOrEmpty(res.CourtName), String.Empty, StringUtils.GetTextToPadezh(res.CourtName, Domain.Declension.Padezh.Родительный))
         Return res
     End Function
