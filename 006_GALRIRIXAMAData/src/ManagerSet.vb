@@ -178,7 +178,8 @@ Public Class ManagerSet
       ' "mp".
       While True
         Try
-          ms.Add(ManagerProperties.FromString(xtr.ReadElementString("mp")))
+          Dim mp As ManagerProperties = ManagerProperties.FromString(xtr.ReadElementString("mp"))
+          If mp IsNot Nothing Then ms.Add(mp)
         Catch ex As XmlException
           Exit While
         End Try
