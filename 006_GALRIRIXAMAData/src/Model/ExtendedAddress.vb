@@ -32,13 +32,18 @@ Public Class ExtendedAddress
     ''' </summary>
     Public Overloads Function Equals(other As ExtendedAddress) As Boolean
         Return String.Equals(индекс, other.индекс) And
-            String.Equals(субъект.text, other.субъект.text) And
-            String.Equals(район.text, other.район.text) And
-            String.Equals(город.text, other.город.text) And
-            String.Equals(улица.text, other.улица.text) And
+            String.Equals(TextOf(субъект), TextOf(other.субъект)) And
+            String.Equals(TextOf(район), TextOf(other.район)) And
+            String.Equals(TextOf(город), TextOf(other.город)) And
+            String.Equals(TextOf(улица), TextOf(other.улица)) And
             String.Equals(дом, other.дом) And
             String.Equals(корпус, other.корпус) And
             String.Equals(квартира, other.квартира)
+    End Function
+
+    Private Shared Function TextOf(p As NamedParam) As String
+        If p Is Nothing Then Return Nothing
+        Return p.text
     End Function
 
     ''' <summary>
@@ -95,7 +100,12 @@ Public Class ExtendedAddress
     End Sub
 
     Public Overrides Function GetHashCode() As Integer
-        Return MyBase.GetHashCode()
+        Dim parts() As String = {индекс, TextOf(субъект), TextOf(район), TextOf(город), TextOf(улица), дом, корпус, квартира}
+        Dim h As Integer = 17
+        For Each p As String In parts
+            If p IsNot Nothing Then h = h Xor p.GetHashCode()
+        Next
+        Return h
     End Function
 
     Public Class NamedParam
