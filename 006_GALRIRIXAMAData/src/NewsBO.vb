@@ -97,11 +97,12 @@ Public Class NewsBO
             ' sent.
             o.oleDBDA.UpdateCommand.Transaction = o.trans
 
-            o.oleDBDA.Update(news.GetChanges(DataRowState.Modified))
+            Dim changes As DataSet = news.GetChanges(DataRowState.Modified)
+            If Not changes Is Nothing Then o.oleDBDA.Update(changes)
 
             o.trans.Commit()
         Catch ex As Exception
-            If Not o Is Nothing Then o.trans.Rollback()
+            If Not o Is Nothing AndAlso Not o.trans Is Nothing Then o.trans.Rollback()
             Throw New BOException("Ошибка обновления новости", ex)
         End Try
     End Sub
@@ -128,7 +129,7 @@ Public Class NewsBO
 
             o.trans.Commit()
         Catch ex As Exception
-            If Not o Is Nothing Then o.trans.Rollback()
+            If Not o Is Nothing AndAlso Not o.trans Is Nothing Then o.trans.Rollback()
             Throw New BOException("Ошибка удаления новости", ex)
         End Try
     End Sub
@@ -157,11 +158,11 @@ Public Class NewsBO
             ' Only Added rows from the News table are inserted.
             Dim newsTable As NewsDS.NewsDataTable = ds.News.GetChanges(DataRowState.Added)
 
-            o.oleDBDA.Update(newsTable)
+            If Not newsTable Is Nothing Then o.oleDBDA.Update(newsTable)
 
             o.trans.Commit()
         Catch ex As Exception
-            If Not o Is Nothing Then o.trans.Rollback()
+            If Not o Is Nothing AndAlso Not o.trans Is Nothing Then o.trans.Rollback()
             Throw New BOException("Ошибка создания новости", ex)
         End Try
     End Sub
