@@ -104,6 +104,7 @@ Friend Class PrivateDataStorage
         Try
             If files.Count > 0 Then
                 For Each file As FileInfo In files
+                    Try
                     Dim acs_db As New Models.session_access_db
                     'Читаем информацию из файла
                     Dim sr As StreamReader = file.OpenText
@@ -114,6 +115,9 @@ Friend Class PrivateDataStorage
                     acs_db = Models.JsonFunctions.ReadFromString(Of Models.session_access_db)(Encoding.UTF8.GetString(fileEnc.Decrypt(Convert.FromBase64String(data), Encoding.UTF8.GetBytes(KEY))))
 
                     strAccessDB.Add(acs_db)
+                    Catch ex As Exception
+                        _log.ErrorFormat("Ошибка при чтении файла сессии бд {0}: {1}", file.Name, ex.Message)
+                    End Try
                 Next
             End If
 
