@@ -67,7 +67,7 @@ Public Class RegionAddressHelper
     End Function
     Private Shared Function RemoveRegionDescr(region As String) As String
         If String.IsNullOrEmpty(region) Then Return Nothing
-        Dim rgxRegionText As New Regex("(\s?республика\s?|\s?респ\.?\s?|\s(автономная\s)?область|\sобл\.?|\sа\.обл\.|область\s|обл\.\s|\sавтономный округ|\sа\.окр\.|\sкрай|\sкр.|город\s|гор\.\s|г\.?\s|г\.ф\.з\.\s)", RegexOptions.Multiline & RegexOptions.IgnoreCase)
+        Dim rgxRegionText As New Regex("(\s?республика\s?|\s?респ\.?\s?|\s(автономная\s)?область|\sобл\.?|\sа\.обл\.|область\s|обл\.\s|\sавтономный округ|\sа\.окр\.|\sкрай|\sкр.|город\s|гор\.\s|г\.?\s|г\.ф\.з\.\s)", RegexOptions.Multiline Or RegexOptions.IgnoreCase)
         Dim _rxMath = rgxRegionText.Match(region)
         ' Only the first match is used, but Replace then removes every occurrence of that
         ' matched text from the string.
@@ -93,6 +93,7 @@ Public Class RegionAddressHelper
             ' Modal, so the caller waits until the user closes it.
             _frm.ShowDialog()
             Dim dgRes = _frm.CustomDialogResult
+            _frm.Dispose()
 
         End If
 
