@@ -354,7 +354,7 @@ Public Class RegistryFacade
                         Next
                         Dim registryRow = registry.FirstOrDefault(Function(rr) rr.root_id = registryId)
                         If Not registryRow Is Nothing AndAlso creditorName.Equals(String.Empty) Then
-                            creditorName = IIf(registryRow.name.Length > 0, registryRow.name, registryRow.name)
+                            creditorName = IIf(registryRow.name.Length > 0, registryRow.name, registryRow._name)
                         End If
 
                         Dim claimItem = New ClaimItem(creditorName)
@@ -362,7 +362,7 @@ Public Class RegistryFacade
                         ' The group's paid total takes every history row of the group, with no
                         ' cut-off at bydate.
                         CreditorClaimHistoryBO.GetListHistoryForGroupClaimsByGroupId(claimGroupId, Date.MaxValue, dsH)
-                        Dim sumPaid = dsH.CreditorClaimHistory.ToList().Sum(Function(h) h.sum_paid)
+                        Dim sumPaid = dsH.CreditorClaimHistory.ToList().Where(Function(h) Not h.Issum_paidNull()).Sum(Function(h) h.sum_paid)
                         For Each rowHist In dsH.CreditorClaimHistory
                             claimItem.Date_pawn.Add(rowHist.date_paid)
                         Next
@@ -828,9 +828,9 @@ Public Class RegistryFacade
 
                     ' Any failure is rethrown as a BOException with the original as inner
                     ' exception.
-                    If claims.Any(Function(c) c.registry_id = rootRegistryId AndAlso c.claim_id = c.root_id AndAlso c.status <> 1) Then
+                    If claims.Any(Function(c) c.registry_id = rootRegistryId AndAlso c.claim_id = c.root_id AndAlso (c.IsstatusNull() OrElse c.status <> 1)) Then
                         resList.Add(creditor_row)
-                    ElseIf claims.Any(Function(c) c.registry_id = rootRegistryId AndAlso c.status = 1 AndAlso CreditorClaimHistoryBO.GetSumPaid(c.claim_id, Date.Now, c.root_id, True) > 0) Then
+                    ElseIf claims.Any(Function(c) c.registry_id = rootRegistryId AndAlso Not c.IsstatusNull() AndAlso c.status = 1 AndAlso CreditorClaimHistoryBO.GetSumPaid(c.claim_id, Date.Now, c.root_id, True) > 0) Then
                         resList.Add(creditor_row)
                     End If
                 End If
