@@ -57,6 +57,12 @@ Public Class RegistryValidator
         CreditorClaimHistoryBO.GetList(_ManProcId, ds, Nothing)
         CreditorClaimPawnBO.GetList(_ManProcId, ds)
 
+        listRegistry.Clear()
+        listClaims.Clear()
+        listHist.Clear()
+        listPawn.Clear()
+        listQueue.Clear()
+
         For Each row As CreditorRegistryDS.CreditorRegistryRow In ds.CreditorRegistry
             listRegistry.Add(row)
         Next
@@ -569,7 +575,7 @@ Public Class RegistryValidator
             ' The claim must be included, and some record of its chain must be dated on or
             ' before the repayment. For example, a repayment entered on 10.03 against a chain
             ' first dated 15.03 is reported.
-            If (claim.include AndAlso listClaims.Where(Function(row) row.root_id = claim_id AndAlso row.date_in <= date_in).Count() = 0) Then
+            If (claim.include AndAlso listClaims.Where(Function(row) row.root_id = claim_id AndAlso Not row.Isdate_inNull AndAlso row.date_in <= date_in).Count() = 0) Then
                 list.Add(FormatHistory(hist, claim))
             End If
         Next
@@ -584,7 +590,7 @@ Public Class RegistryValidator
         list.Clear()
 
         ' Reported only for claims that have an included record in their chain.
-        For Each hist As CreditorRegistryDS.CreditorClaimHistoryRow In listHist.Where(Function(row) row.date_in < row.date_paid)
+        For Each hist As CreditorRegistryDS.CreditorClaimHistoryRow In listHist.Where(Function(row) Not row.Isdate_inNull AndAlso row.date_in < row.date_paid)
             Dim claim_id As Guid = hist.claim_id
             Dim claim = GetClaimById(claim_id)
             If (listClaims.Where(Function(row) row.include AndAlso row.root_id = claim_id).Count() > 0) Then
@@ -682,7 +688,7 @@ Public Class RegistryValidator
             Dim claim_id As Guid = pawn.claim_id
             Dim date_in As DateTime = pawn.date_in
             Dim claim = GetClaimById(claim_id)
-            If (claim.include AndAlso listClaims.Where(Function(row) row.root_id = claim_id AndAlso row.date_in <= date_in).Count() = 0) Then
+            If (claim.include AndAlso listClaims.Where(Function(row) row.root_id = claim_id AndAlso Not row.Isdate_inNull AndAlso row.date_in <= date_in).Count() = 0) Then
                 tt = "-"
                 If Not pawn.Isnumber_lineNull Then
                     tt = pawn.number_line.ToString()
