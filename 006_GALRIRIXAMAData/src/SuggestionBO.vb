@@ -61,7 +61,8 @@ Public Class SuggestionBO
 			End If
 			dao.oleDBDA.UpdateCommand.Transaction = dao.trans
 			' Unlike Create, this takes Modified rows from every table in the dataset.
-			dao.oleDBDA.Update(ds.GetChanges(DataRowState.Modified))
+			Dim changes = ds.GetChanges(DataRowState.Modified)
+			If changes IsNot Nothing Then dao.oleDBDA.Update(changes)
 			If transaction Is Nothing Then dao.trans.Commit()
 		Catch e As Exception
 			If transaction Is Nothing Then dao.trans?.Rollback()

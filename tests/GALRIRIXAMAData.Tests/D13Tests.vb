@@ -183,4 +183,9 @@ Public Class D13Tests
         SuggestionBO.Delete(id)
         Assert.Equal(0, SuggestionBO.GetById(id).Suggestion.Rows.Count)
     End Sub
+    <Fact>
+    Public Sub SavingUnchangedSuggestionsDoesNothing()
+        Pd4Db.Conn()
+        SuggestionBO.Update(SuggestionBO.GetAll())
+    End Sub
 End Class
