@@ -79,7 +79,7 @@ Public Class SuggestionBO
 				dao.trans = transaction
 			End If
 			dao.oleDBDA.DeleteCommand.Transaction = dao.trans
-			dao.oleDBDA.DeleteCommand.AddParameterWithValue("@id_suggestion", suggestionId, DbType.Guid)
+			dao.oleDBDA.DeleteCommand.Parameters("@id_suggestion").Value = suggestionId
 			dao.oleDBDA.DeleteCommand.ExecuteNonQuery()
 			If transaction Is Nothing Then dao.trans.Commit()
 		Catch e As Exception

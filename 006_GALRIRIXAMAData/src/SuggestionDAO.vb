@@ -46,6 +46,7 @@ Public Class SuggestionDAO
 
         Me.DeleteCommand = _conn.CreateCommand()
         Me.DeleteCommand.CommandText = "delete from suggestion where id_suggestion=@id_suggestion"
+        Me.DeleteCommand.AddParameterWithoutValue("@id_suggestion", DbType.Guid, 0, "id_suggestion")
     End Sub
 
 End Class
