@@ -1,13 +1,18 @@
 using System.Collections.Generic;
 
 namespace GALRIRIX.Tpl.Fragment {
-	// GALRIRIX.Tpl.Fragment.IParser
-
+    /// <summary>
+    /// Фрагментирует шаблон
+    /// </summary>
     public interface IParser {
+
         /// <summary>
-        /// Yields fragments lazily, so the work happens during enumeration.
+        /// Разбивает входной текст шаблона на фрагменты.
         /// </summary>
-        IEnumerable<IFragment> Parse(string tpl_text);
+        /// <param name="template">Текст шаблона</param>
+        /// <returns>Список фрагментов</returns>
+        IEnumerable<IFragment> Parse(string template);
+
     }
 
 }

@@ -1,40 +1,27 @@
 using System.IO;
 
-namespace GALRIRIX.Tpl.Fragment
-{
-    public class SimpleWriterToTemplate : IWriterToTemplate
-    {
-        public static readonly IWriterToTemplate Instance = new SimpleWriterToTemplate();
+namespace GALRIRIX.Tpl.Fragment {
+    /// <summary>
+    /// Порожден из-за необходимости создавать различные представления требуемого шаблона (для разных языков программирования). 
+    /// Интерфейс определяет сложное поведение для писателя, который собирает итоговый код.
+    /// </summary>
+    public interface IWriterToTemplate {
 
         /// <summary>
-        /// Every operation writes the text unchanged.
+        /// Emits template text unchanged into the target language's output.
         /// </summary>
-        void IWriterToTemplate.WriteOriginalText(TextWriter writer, string text)
-        {
-            writer.Write(text);
-        }
-
-        void IWriterToTemplate.WriteInsteadOfMark(TextWriter writer, string text)
-        {
-            writer.Write(text);
-        }
-
-        void IWriterToTemplate.WriteError(TextWriter writer, string text)
-        {
-            writer.Write(text);
-        }
-    }
-
-    public class SimpleTextStripper : ITextStripper
-    {
-        public static readonly ITextStripper Instance = new SimpleTextStripper();
+        void WriteOriginalText(TextWriter writer, string text);
 
         /// <summary>
-        /// Identity: returns the text as given.
+        /// Emits the text that replaces a mark, in the target language's syntax.
         /// </summary>
-        string ITextStripper.Strip(string text)
-        {
-            return text;
-        }
+        void WriteInsteadOfMark(TextWriter writer, string text);
+
+        /// <summary>
+        /// Emits an error message so that failures stay visible in the generated output.
+        /// </summary>
+        void WriteError(TextWriter writer, string text); 
+
     }
+
 }
