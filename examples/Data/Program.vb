@@ -60,7 +60,7 @@ Module Program
         Return 0
     End Function
 
-    ' One call for each of the other jobs (D2-D18) on this manager, debtor and procedure.
+    ' One call for each of the library's other jobs on this manager, debtor and procedure.
     Sub OtherJobs(user As UserDS.UserRow, managerId As Guid, deptorId As Guid, manProcId As Guid)
         Dim kp = DBCommon.GetGuid(DBCommon.ManagerProcedureType.KP)
         Dim regs As New CreditorRegistryDS

@@ -38,7 +38,7 @@ static class Program
                     using (var bmp = new System.Drawing.Bitmap(8, 8)) bmp.Save(Path.Combine(images, png));
             }
 
-            // F1: the analysis, its variables and periods, then the report JSON
+            // The analysis, its variables and periods, then the report JSON
             var facade = Home.Instance.FinAnalizFacade;
             var fa = facade.Get(new Guid("f0000000-0000-0000-0000-000000000001"));
             BankrupsyDataBridge.CFinAnalysis = fa;
@@ -53,7 +53,7 @@ static class Program
             var json = BankrupsyDataBridge.FeelModel();
             Console.WriteLine("FeelModel: " + json);
 
-            // F2: the report page's bridge
+            // The report page's bridge
             var bridge = new HtmlBridge(json, fa);
             Console.WriteLine("GetContent == model: " + (bridge.GetContent() == json));
             bridge.Trace("page loaded");
@@ -62,12 +62,12 @@ static class Program
             bridge.SaveReportToDb(edited);
             Console.WriteLine("saved JSON in DB: " + (facade.Get(fa.Id).BankrupsyJson == edited));
 
-            // F3: the finished page as a Word document
+            // The finished page as a Word document
             bridge.GenerateReportContent("<html><body><h1>Заключение</h1><img id=\"gma\" /><img id=\"prirost\" /></body></html>");
             var store = BankrupsyPathHelper.GetGalririxFaUserStoragePath();
             Console.WriteLine("Word document: " + Directory.GetFiles(store).OrderBy(File.GetLastWriteTimeUtc).LastOrDefault());
 
-            // F4: counterparty master
+            // Counterparty master
             MasterScriptingContext.OnDataFeedProcessStartedEvent += (s, a) => Console.WriteLine("master: started");
             MasterScriptingContext.OnDataFeedHasCompleeted += (s, a) => Console.WriteLine("master: completed");
             MasterScriptingContext.OnGartaroObjecthasImportedEvent += (s, a) => Console.WriteLine("master: objects " + a.GartaroObjects.Count);
@@ -80,7 +80,7 @@ static class Program
             Console.WriteLine("getModelForApplication: " + master.getModelForApplication());
             Console.WriteLine("makeRequestExternal(egrul): " + master.makeRequestExternal("egrul", "{\"inn\":\"" + fa.Deptor.INN + "\"}"));
 
-            // F5: main report page
+            // Main report page
             var report = new ReportContext(json);
             Console.WriteLine("GetContentForMainReport == model: " + (report.GetContentForMainReport() == json));
             report.pushDiagrammArray("[{\"id\":\"chart1\",\"data\":\"" + Png() + "\"}]");
@@ -98,11 +98,11 @@ static class Program
                 "<html><body><h1>Отчет</h1><img id=\"chart1\" /></body></html>");
             saver.SaveReport(ReportTypes.Report);
 
-            // F6: Rosstat statements and averages
+            // Rosstat statements and averages
             Console.WriteLine("Rosstat: " + new ApiController(fa.Deptor.INN).GetResponse());
             Console.WriteLine("averages: " + new ApiController(fa.Deptor.INN).GetAveragesRequest(fa.Deptor.INN, "46.90"));
 
-            // F7: section pages
+            // Section pages
             Console.WriteLine("pages: " + string.Join(", ", BankrupsyPathHelper.GetFaIndexPath(), InteropPathHelper.GetFaIndexPath(),
                 InteropPathHelper.GetMasterIndexPath(), InteropPathHelper.GetReportIndexPath(), InteropPathHelper.GetRegistrationIndexPath()));
             return 0;

@@ -18,17 +18,17 @@ static class Program
         Directory.CreateDirectory(outDir);
         Config.TheInstance.TplDir = tpl + Path.DirectorySeparatorChar;
 
-        // R2: fields of the template
+        // Fields of the template
         var keys = new ArrayList();
         var custom = new List<CustomParam>();
         new MSWordEditor().ScanAllFields(Path.Combine(tpl, "debtor.dot"), keys, custom, false);
         Console.WriteLine("Fields of debtor.dot: " + string.Join(", ", keys.Cast<string>()));
         Console.WriteLine("User parameters: " + string.Join(", ", custom.Select(p => p.FullName + " (" + p.Name + ")")));
 
-        // R3: the template opened for editing (the desktop's opener)
+        // The template opened for editing (the desktop's opener)
         MSWordEditor.EditTemplate(Path.Combine(tpl, "debtor.dot"));
 
-        // R1: fill fields and the creditors table through the Word engine
+        // Fill fields and the creditors table through the Word engine
         var doc = new Doc("debtor.dot");
         doc.AddElement(new Elem("DEBTOR", "ООО «Ромашка»"));
         doc.AddElement(new Elem("INN", "7701234567"));
@@ -42,13 +42,13 @@ static class Program
         engine.Generate(Path.Combine(outDir, "debtor.doc"), false);
         Show(outDir, "debtor.doc");
 
-        // R4: HTML to .doc and .xls
+        // HTML to .doc and .xls
         new MSWordEditor { ShowDocument = false }.OpenHtml(Path.Combine(tpl, "report.html"), Path.Combine(outDir, "report.doc"), "Реестр");
         Show(outDir, "report.doc");
         new MSExcelEditor { ShowDocument = false }.OpenHtml(Path.Combine(tpl, "report.html"), Path.Combine(outDir, "report.xls"), "Реестр");
         Show(outDir, "report.xls");
 
-        // R5: Excel template by names
+        // Excel template by names
         var xls = new MSExcelEditor();
         xls.OpenXLS(Path.Combine(tpl, "debtor.xlt"), "Должник", Path.Combine(outDir, "debtor.xls"));
         xls.IndexCells();

@@ -1,4 +1,4 @@
-' The tests of the licence job (D17) reach its Friend classes.
+' The tests of the licence code reach its Friend classes.
 <Assembly: Runtime.CompilerServices.InternalsVisibleTo("GALRIRIXAMAData.Tests")>
-' The README example of 006 plays the host's part for D17 too.
+' The README example of 006 plays the host's part for the licence code too.
 <Assembly: Runtime.CompilerServices.InternalsVisibleTo("DataExample")>
