@@ -1,7 +1,7 @@
 Imports GALRIRIX.AMA.Data
 Imports GALRIRIX.AMA.Data.BO
 
-Public Class D5Tests
+Public Class ContactTests
 
     <Fact>
     Public Sub ContactIsCreatedFoundRenamedAndDeleted()

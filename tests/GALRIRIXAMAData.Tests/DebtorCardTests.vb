@@ -42,7 +42,7 @@ Friend Module DebtorJobsDb
     End Function
 End Module
 
-Public Class D3Tests
+Public Class DebtorCardTests
 
     <Fact>
     Public Sub DebtorCardIsCreatedRenamedClosedAndDeleted()

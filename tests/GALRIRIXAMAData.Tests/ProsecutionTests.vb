@@ -3,7 +3,7 @@ Imports GALRIRIX.AMA.Data
 Imports GALRIRIX.AMA.Data.BO
 
 ' D18: violations and prosecutions of a procedure, on the local PostgreSQL loaded by setup-db.sh.
-Public Class D18Tests
+Public Class ProsecutionTests
 
     <Fact>
     Public Sub ViolationAndProsecutionAreKeptAndReadBack()

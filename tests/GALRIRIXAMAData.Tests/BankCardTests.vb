@@ -3,7 +3,7 @@ Imports GALRIRIX.AMA.Data
 Imports GALRIRIX.AMA.Data.BO
 
 ''' <summary>D9: the debtor's bank cards (accounts and payments ride on the same tables).</summary>
-Public Class D9Tests
+Public Class BankCardTests
 
     Private Shared Function AddCard(debtor As Guid, num As String, measure As String) As Guid
         Dim ds As New DebtorBankCardDS

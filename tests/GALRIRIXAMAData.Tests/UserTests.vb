@@ -1,7 +1,7 @@
 Imports GALRIRIX.AMA.Data
 Imports GALRIRIX.AMA.Data.BO
 
-Public Class D15Tests
+Public Class UserTests
 
     <Fact>
     Public Sub UserGetsProcedureRightsAndActionsAreLogged()

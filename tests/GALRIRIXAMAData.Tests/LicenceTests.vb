@@ -1,6 +1,6 @@
 Imports GALRIRIX.AMA.Data
 
-Public Class D17Tests
+Public Class LicenceTests
 
     Private Const Last As String = "Лицензов", Middle As String = "Петрович", First As String = "Иван"
 

@@ -2,7 +2,7 @@ Imports GALRIRIX.AMA.Data
 Imports GALRIRIX.AMA.Data.BO
 
 ' Rules the claim distribution and the register totals rest on (no database).
-Public Class D1RuleTests
+Public Class RegisterRuleTests
 
     Private Shared Function Claim(rest As Decimal, dateIn As Date) As ClaimInfo
         Dim c As New ClaimInfo(Guid.NewGuid(), "", "", 3, 2, dateIn, "")

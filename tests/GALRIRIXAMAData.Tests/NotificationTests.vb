@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Net.Sockets
 Imports GALRIRIX.AMA.Data
 
-Public Class D13Tests
+Public Class NotificationTests
 
     ''' <summary>Starts stubs/Analytics/analytics_server.py on a free local port over the given data file.</summary>
     Private Shared Function StartAnalytics(json As String) As Tuple(Of Process, String)
@@ -141,7 +141,7 @@ Public Class D13Tests
     Public Sub ActionDeadlineInTheWindowBecomesOneReminder()
         Pd4Db.Conn()
         Dim manager = Pd4Db.NewManager(), user = Guid.NewGuid()
-        Dim manproc = D16Tests.NewProcedure(manager, type:="НН")
+        Dim manproc = DataExchangeTests.NewProcedure(manager, type:="НН")
         Dim procType = CType(Pd4Db.Exec("SELECT procedure_id FROM procedurelist WHERE shortname = 'НН'"), Guid)
         Dim soon = Guid.NewGuid(), later = Guid.NewGuid()
         For Each a In {soon, later}

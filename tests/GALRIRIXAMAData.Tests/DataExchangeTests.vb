@@ -2,7 +2,7 @@ Imports GALRIRIX.AMA.Data
 Imports GALRIRIX.AMA.Data.BO
 Imports GALRIRIX.AMA.Domain.MassReport
 
-Public Class D16Tests
+Public Class DataExchangeTests
 
     ''' <summary>A debtor (a person) and an open procedure (of type "Н" unless told) with a case number and a contact; returns the procedure id.</summary>
     Friend Shared Function NewProcedure(manager As Guid, Optional closed As Boolean = False, Optional type As String = "Н") As Guid

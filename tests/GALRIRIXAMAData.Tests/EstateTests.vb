@@ -4,7 +4,7 @@ Imports GALRIRIX.AMA.Data.BO
 Imports GALRIRIX.AMA.Data.ItemListCreditorClaim.BO
 
 ''' <summary>D8: the bankruptcy estate and its valuation by asset groups.</summary>
-Public Class D8Tests
+Public Class EstateTests
 
     Private Shared Sub Add(ds As ItemListDS, group As Guid, tag As DBCommon.AssetsTag, perm As Double, est As Double,
                            Optional exclude As Boolean = False, Optional sold As Double = 0, Optional qty As Double? = Nothing,
@@ -112,7 +112,7 @@ Public Class D8Tests
 End Class
 
 ''' <summary>D8: the inventory of the estate stored through ItemListBO.</summary>
-Public Class D8ItemListTests
+Public Class EstateItemListTests
 
     Private Shared Sub AddItem(mp As Guid, number As Integer, name As String, group As DBCommon.SystemItemGroups, perm As Double)
         Dim ds As New ItemListDS

@@ -1,7 +1,7 @@
 Imports GALRIRIX.AMA.Data
 Imports GALRIRIX.AMA.Data.BO
 
-Public Class D4Tests
+Public Class ProcedureTests
 
     <Fact>
     Public Sub ProcedureIsOpenedStaffedClosedAndDeleted()

@@ -30,7 +30,7 @@ Friend Module Pd4Db
     End Function
 End Module
 
-Public Class D11Tests
+Public Class DocumentTests
 
     Private Shared ReadOnly Builders As New Guid("{0000000E-0000-0000-0000-000000000000}")
     Private Shared ReadOnly Committee As New Guid("{00000011-0000-0000-0000-000000000000}")
@@ -72,7 +72,7 @@ Public Class D11Tests
         Dim manager = Guid.NewGuid()
         Dim lastname = "Хранилов" & Guid.NewGuid().ToString("N").Substring(0, 8)
         Pd4Db.Exec("INSERT INTO manager (manager_id, lastname, firstname, middlename) VALUES (@p0, @p1, 'пётр', 'Петрович')", manager, lastname)
-        Dim manproc = D16Tests.NewProcedure(manager)
+        Dim manproc = DataExchangeTests.NewProcedure(manager)
         Dim debtor = CType(Pd4Db.Exec("SELECT deptor_id FROM managerprocedure WHERE manproc_id = @p0", manproc), Guid)
         Dim procType = CType(Pd4Db.Exec("SELECT procedure_id FROM managerprocedure WHERE manproc_id = @p0", manproc), Guid)
 
@@ -92,7 +92,7 @@ Public Class D11Tests
     Public Sub LetterheadGivesTheProceduresEmailBeforeTheManagersOwn()
         Pd4Db.Conn()
         Dim manager = Pd4Db.NewManager()
-        Dim manproc = D16Tests.NewProcedure(manager)
+        Dim manproc = DataExchangeTests.NewProcedure(manager)
         Dim data As New HeaderBO.GetManagerData With {.DeptorName = "Иванова И. И.", .ManagerName = "Петров П. П.", .ManagerAdress = "Москва",
                                                       .ManagerPhone = "123-45-67", .DeptorFax = "", .ManagerEmail = "au@example.ru"}
         Dim contacts = Function()
@@ -110,7 +110,7 @@ Public Class D11Tests
     Public Sub CourtRulingsAreKeptPerProcedureAndFoundInTheFileStore()
         Pd4Db.Conn()
         Dim manager = Pd4Db.NewManager("Судов" & Guid.NewGuid().ToString("N").Substring(0, 8))
-        Dim manproc = D16Tests.NewProcedure(manager)
+        Dim manproc = DataExchangeTests.NewProcedure(manager)
         Dim ruling As New Global.GARTARO.Domain.CourtDocInfo With {.ManprocId = manproc, .Name = "Определение о введении наблюдения", .Type = 1,
             .PublishDate = #3/1/2024 2:30:00 PM#, .FilePath = IO.Path.Combine("Определения суда", "опр.pdf"), .CaseNumber = "А40-1/2024", .InFileStorage = True}
         Dim id = CourtDocumentsBO.Create(ruling)
@@ -135,7 +135,7 @@ Public Class D11Tests
         Pd4Db.Conn()
         Dim lastname = "Переименов" & Guid.NewGuid().ToString("N").Substring(0, 8)
         Dim manager = Pd4Db.NewManager(lastname)
-        Dim manproc = D16Tests.NewProcedure(manager)
+        Dim manproc = DataExchangeTests.NewProcedure(manager)
         Dim debtor = CType(Pd4Db.Exec("SELECT deptor_id FROM managerprocedure WHERE manproc_id = @p0", manproc), Guid)
         Dim procType = CType(Pd4Db.Exec("SELECT procedure_id FROM managerprocedure WHERE manproc_id = @p0", manproc), Guid)
         FileStorageBO.CreateFileStorageFolders(manager, debtor, procType)
@@ -203,7 +203,7 @@ Public Class D11Tests
     Public Sub DocumentsOfThePlanAreListedPerActionAndEmptyActionsOfferATemplate()
         Pd4Db.Conn()
         Dim manager = Pd4Db.NewManager()
-        Dim manproc = D16Tests.NewProcedure(manager, type:="КП")
+        Dim manproc = DataExchangeTests.NewProcedure(manager, type:="КП")
         Dim procType = CType(Pd4Db.Exec("SELECT procedure_id FROM procedurelist WHERE shortname = 'КП'"), Guid)
         Dim debtor = CType(Pd4Db.Exec("SELECT deptor_id FROM managerprocedure WHERE manproc_id = @p0", manproc), Guid)
         Dim withDocument = Guid.NewGuid(), withoutDocument = Guid.NewGuid()

@@ -17,7 +17,7 @@ Friend Module PD3Db
 End Module
 
 ''' <summary>D6: the mail registry (incoming, outgoing, other documents, orders, agreements, postal registries).</summary>
-Public Class D6Tests
+Public Class MailTests
 
     Private Shared Function AddOther(manproc As Guid, number As String, type As DBCommon.MailTypeEnum) As Guid
         Dim ds As New MailOtherDS

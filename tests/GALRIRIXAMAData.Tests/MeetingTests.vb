@@ -3,7 +3,7 @@ Imports GALRIRIX.AMA.Data
 Imports GALRIRIX.AMA.Data.BO
 
 ' D2: creditors' meetings and their representatives, on the local PostgreSQL loaded by setup-db.sh.
-Public Class D2Tests
+Public Class MeetingTests
 
     Private Shared Function NewMeeting(manProcId As Guid, day As Date, Optional type As AssemblyType = AssemblyType.Creditors) As Guid
         Dim ds As New AssemblyDS
@@ -15,9 +15,9 @@ Public Class D2Tests
 
     <Fact>
     Public Sub MeetingWithRepresentativeGetsTheCreditorsVoteBasis()
-        Dim manProcId = D1Tests.NewProcedure()
-        D1Tests.AddClaim(manProcId, "Банк", 3, 1, 700000D)
-        D1Tests.AddClaim(manProcId, "Поставщик", 3, 2, 300000D)
+        Dim manProcId = RegisterTests.NewProcedure()
+        RegisterTests.AddClaim(manProcId, "Банк", 3, 1, 700000D)
+        RegisterTests.AddClaim(manProcId, "Поставщик", 3, 2, 300000D)
         Dim meetingId = NewMeeting(manProcId, Date.Today.AddDays(14))
         Dim regs As New CreditorRegistryDS
         CreditorRegistryBO.GetAllByManProcId(manProcId, regs)
@@ -63,7 +63,7 @@ Public Class D2Tests
 
     <Fact>
     Public Sub CurrentMeetingIsTheNearestComingOneElseTheLastHeld()
-        Dim manProcId = D1Tests.NewProcedure()
+        Dim manProcId = RegisterTests.NewProcedure()
         NewMeeting(manProcId, Date.Today.AddDays(-10))
         Dim last = NewMeeting(manProcId, Date.Today.AddDays(-3))
         Assert.Equal(last, AssemblyBO.GetCurrentAssemblyByType(manProcId, Date.Today).Assembly.First().assembly_id)
@@ -73,24 +73,24 @@ Public Class D2Tests
     End Sub
     <Fact>
     Public Sub BuildersMeetingSumsTheBuildingClaims()
-        Dim manProcId = D1Tests.NewProcedure("застройщик")
+        Dim manProcId = RegisterTests.NewProcedure("застройщик")
         Dim bds As New BuildingDS
         Dim house = BuildingBO.NewBuildingRow(bds)
         house("manproc_id") = manProcId : house("name") = "Дом 1" : house("number") = BuildingBO.GetNextBuildingNumber(manProcId)
         bds.Building.Rows.Add(house)
         Dim buildingId = BuildingBO.Create(bds)
-        D1Tests.AddClaim(manProcId, "Дольщик 1", 100, 1, 3000000D, buildingId:=buildingId)
-        D1Tests.AddClaim(manProcId, "Дольщик 2", 100, 1, 2500000D, buildingId:=buildingId)
-        D1Tests.AddClaim(manProcId, "Поставщик", 3, 2, 100000D)
+        RegisterTests.AddClaim(manProcId, "Дольщик 1", 100, 1, 3000000D, buildingId:=buildingId)
+        RegisterTests.AddClaim(manProcId, "Дольщик 2", 100, 1, 2500000D, buildingId:=buildingId)
+        RegisterTests.AddClaim(manProcId, "Поставщик", 3, 2, 100000D)
         Dim calc As New RegistryBuildingTotalsCalculator(New RegistryTotalsArgs(manProcId))
-        Assert.Equal(5500000.0, calc.GetTotalClaimSumAllCreditor(D1Tests.DayIn, -1))
-        Dim votes = AssemblyFacadeBase.Instance(NewMeeting(manProcId, D1Tests.DayIn, AssemblyType.Builders), True).ListCreditorData
+        Assert.Equal(5500000.0, calc.GetTotalClaimSumAllCreditor(RegisterTests.DayIn, -1))
+        Dim votes = AssemblyFacadeBase.Instance(NewMeeting(manProcId, RegisterTests.DayIn, AssemblyType.Builders), True).ListCreditorData
         Assert.Equal(0.54545, votes.Single(Function(c) c.Name = "Дольщик 1").VotePercent)
     End Sub
 
     <Fact>
     Public Sub RemovedRepresentativesAreDeletedFromTheProcedure()
-        Dim manProcId = D1Tests.NewProcedure()
+        Dim manProcId = RegisterTests.NewProcedure()
         Dim rds As New AssemblyRepresentativeDS
         For Each name In {"Сидоров С.С.", "Петров П.П."}
             Dim repr = AssemblyRepresentativeBO.NewAssemblyRepresentativeRow(rds)

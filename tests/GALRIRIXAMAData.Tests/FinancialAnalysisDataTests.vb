@@ -1,7 +1,7 @@
 Imports GALRIRIX.AMA.Data
 Imports GALRIRIX.AMA.Data.BO.FA
 
-Public Class D14Tests
+Public Class FinancialAnalysisDataTests
 
     Private Shared Function NewAnalysis(manproc As Guid, ParamArray dates() As Date) As Guid
         Dim ds As New FinanalizDS

@@ -3,7 +3,7 @@ Imports GALRIRIX.AMA.Data
 Imports GALRIRIX.AMA.Data.BO
 
 ''' <summary>D7: the budget of a procedure.</summary>
-Public Class D7Tests
+Public Class BudgetTests
 
     <Fact>
     Public Sub BudgetOfObservationGetsSystemItemsAndIncomeExpenseTotals()

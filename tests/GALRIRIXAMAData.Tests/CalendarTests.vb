@@ -2,7 +2,7 @@ Imports System.IO
 Imports GALRIRIX.AMA.Data
 Imports GALRIRIX.AMA.Data.BO
 
-Public Class D12Tests
+Public Class CalendarTests
 
     Private Shared Function NewAction(procType As Guid, priority As Integer, deadline As Short, skipMonths As Integer, skipDays As Integer, workDays As Boolean, Optional preposition As String = Nothing) As Guid
         Dim id = Guid.NewGuid()
@@ -15,7 +15,7 @@ Public Class D12Tests
     ''' with 23 February a holiday.</summary>
     Private Shared Function NewPlanProcedure(manager As Guid, type As String, ByRef procType As Guid) As Guid
         File.WriteAllText(Path.Combine(Global.GALRIRIX.AMA.Common.Settings.Instance.AConnectedFMRoot, "work_calendar.txt"), "2024" & vbLf & "2024-02-23 H" & vbLf)
-        Dim manproc = D16Tests.NewProcedure(manager, type:=type)
+        Dim manproc = DataExchangeTests.NewProcedure(manager, type:=type)
         Pd4Db.Exec("UPDATE managerprocedure SET procedure_start = @p0 WHERE manproc_id = @p1", #2/16/2024#, manproc)
         procType = CType(Pd4Db.Exec("SELECT procedure_id FROM procedurelist WHERE shortname = @p0", type), Guid)
         Return manproc
@@ -62,7 +62,7 @@ Public Class D12Tests
     Public Sub CalendarEntryIsKeptChangedAndRemovedAndItsTypeDecidesTheGoogleFlag()
         Pd4Db.Conn()
         Dim manager = Pd4Db.NewManager()
-        Dim manproc = D16Tests.NewProcedure(manager)
+        Dim manproc = DataExchangeTests.NewProcedure(manager)
         Dim id = AppointmentBO.CreateAppointment(NewEntry(AppointmentBO.AppointmentType.EfrsbTrade, manproc))
         Dim stored = AppointmentBO.GetAppoinmentsByManProcID(manproc)
         Assert.Equal(id, stored.Appointments.Single().appointment_id)
