@@ -3,7 +3,7 @@ using Xunit;
 
 namespace FaInstruction.Tests
 {
-    // F8: the instruction link, built from the details set by SetInstructionInfo.
+    // The instruction link, built from the details set by SetInstructionInfo.
     [Collection("static InstructionUrlHelper")]
     public class InstructionUrlHelperTests
     {

@@ -4,7 +4,7 @@ using Xunit;
 
 namespace FaSettings.Tests
 {
-    // F9: the FA user storage folder, read from %APPDATA%\EvvoTo\FA\settings.config, with its fallback.
+    // The FA user storage folder, read from %APPDATA%\EvvoTo\FA\settings.config, with its fallback.
     public class SettingsTests
     {
         private static string NewTempDir()

@@ -9,14 +9,14 @@ using Xunit;
 
 namespace GALRIRIX.AMANG.Tests
 {
-    // F4, F6, F7: the master bridge, the Rosstat client and the page paths.
+    // The master bridge, the Rosstat client and the page paths.
     [Collection("FA")]
     public class InteropTests
     {
         public InteropTests() => TestEnv.Ready();
 
         [Fact]
-        public void F4_StartCreationProcess_LoadsObjectsAndBalances_AndSignalsStartAndEnd()
+        public void StartCreationProcess_LoadsObjectsAndBalances_AndSignalsStartAndEnd()
         {
             var seen = new List<string>();
             MasterScriptingContext.DataFeedHasStarted started = (s, a) => seen.Add("started");
@@ -45,13 +45,13 @@ namespace GALRIRIX.AMANG.Tests
         }
 
         [Fact]
-        public void F4_StartCreationProcess_WithoutSubscribersOrData_ReturnsEmpty()
+        public void StartCreationProcess_WithoutSubscribersOrData_ReturnsEmpty()
         {
             Assert.Equal("", new MasterScriptingContext().StartCreationProcess("0000000000"));
         }
 
         [Fact]
-        public void F4_PageEditsTheCounterparty_AndRunsRequests()
+        public void PageEditsTheCounterparty_AndRunsRequests()
         {
             var master = new MasterScriptingContext();
             MasterScriptingContext.Counterparty.BalancesByDate = new List<GALRIRIX.FA.Interop.Services.Master.Models.BalancesByDateModel>
@@ -68,7 +68,7 @@ namespace GALRIRIX.AMANG.Tests
         }
 
         [Fact]
-        public void F6_ApiController_ReadsStatementsAndIndustryAverages()
+        public void ApiController_ReadsStatementsAndIndustryAverages()
         {
             Assert.Contains("\"balances\"", new ApiController("7701234567").GetResponse());
             var averages = new JavaScriptSerializer().Deserialize<Dictionary<string, object>>(
@@ -79,7 +79,7 @@ namespace GALRIRIX.AMANG.Tests
         }
 
         [Fact]
-        public void F7_SectionPages_LieUnderTheAssemblyHtmlFolder()
+        public void SectionPages_LieUnderTheAssemblyHtmlFolder()
         {
             var html = Path.Combine(Path.GetDirectoryName(typeof(InteropPathHelper).Assembly.Location), "html");
             Assert.Equal(Path.Combine(html, "Master", "index.html"), InteropPathHelper.GetMasterIndexPath());

@@ -12,14 +12,14 @@ using ReportContext = Interop.Services.ReportScriptingContext.ReportScriptingCon
 
 namespace GALRIRIX.AMANG.Tests
 {
-    // F5: the main report page and the Trial/Pro document writers.
+    // The main report page and the Trial/Pro document writers.
     [Collection("FA")]
     public class ReportPageTests
     {
         public ReportPageTests() => TestEnv.Ready();
 
         [Fact]
-        public void F5_ReportPage_TrialSaver_WritesAWatermarkedEncryptedPdf_AndOpensIt()
+        public void ReportPage_TrialSaver_WritesAWatermarkedEncryptedPdf_AndOpensIt()
         {
             var context = new ReportContext("{\"a\":1}");
             Assert.Equal("{\"a\":1}", context.GetContentForMainReport());
@@ -42,7 +42,7 @@ namespace GALRIRIX.AMANG.Tests
         }
 
         [Fact]
-        public void F5_ProDocumentWriter_SavesADocInTheUserStorage()
+        public void ProDocumentWriter_SavesADocInTheUserStorage()
         {
             new ProDocumentWriter("<html><head><style></style></head><body><img id=\"gma\" /><img id=\"prirost\" /></body></html>",
                 "Ёлка, ООО", ReportType.BankrupsyCheck).GenerateReport();

@@ -10,7 +10,7 @@ using Xunit;
 
 namespace GALRIRIX.AMANG.Tests
 {
-    // F1–F3: the conclusion report of 001 on a financial analysis read from the database.
+    // The conclusion report of 001 on a financial analysis read from the database.
     [Collection("FA")]
     public class ReportTests
     {
@@ -35,7 +35,7 @@ namespace GALRIRIX.AMANG.Tests
         }
 
         [Fact]
-        public void F1_FeelModel_BuildsTheReportFromTheStoredAnalysis()
+        public void FeelModel_BuildsTheReportFromTheStoredAnalysis()
         {
             SetUp();
             var json = BankrupsyDataBridge.FeelModel();
@@ -59,7 +59,7 @@ namespace GALRIRIX.AMANG.Tests
         private static Dictionary<string, object> Section(Dictionary<string, object> model, string key) => (Dictionary<string, object>)model[key];
 
         [Fact]
-        public void F1_FeelModel_KeepsTheSavedConclusionsAndDeals()
+        public void FeelModel_KeepsTheSavedConclusionsAndDeals()
         {
             var saved = "{\"ПризнакиПред\":{\"key\":2,\"val\":\"есть\"},\"ПризнакиФикт\":{\"key\":0,\"val\":\"нет\"}," +
                         "\"Сделки\":[{\"КраткийКоммент\":\"займ\"}],\"Задолженность\":1}";
@@ -73,7 +73,7 @@ namespace GALRIRIX.AMANG.Tests
         }
 
         [Fact]
-        public void F2_HtmlBridge_ServesTheModel_KeepsPageContent_AndSavesTheReport()
+        public void HtmlBridge_ServesTheModel_KeepsPageContent_AndSavesTheReport()
         {
             var fa = SetUp();
             var json = BankrupsyDataBridge.FeelModel();
@@ -88,7 +88,7 @@ namespace GALRIRIX.AMANG.Tests
         }
 
         [Fact]
-        public void F2_SaveReportToDb_OfAnUnknownAnalysis_KeepsTheJsonInMemoryOnly()
+        public void SaveReportToDb_OfAnUnknownAnalysis_KeepsTheJsonInMemoryOnly()
         {
             SetUp();
             var ghost = new CFinAnalysis { Id = Guid.NewGuid(), Name = "нет в базе" };
@@ -100,7 +100,7 @@ namespace GALRIRIX.AMANG.Tests
         }
 
         [Fact]
-        public void F2_SetReportToDb_OfAnUnknownAnalysis_TellsTheCaller()
+        public void SetReportToDb_OfAnUnknownAnalysis_TellsTheCaller()
         {
             SetUp();
             BankrupsyDataBridge.CFinAnalysis = new CFinAnalysis { Id = Guid.NewGuid(), Name = "нет в базе" };
@@ -108,7 +108,7 @@ namespace GALRIRIX.AMANG.Tests
         }
 
         [Fact]
-        public void F3_GenerateReportContent_WritesAWordDocumentToTheStorageFolder()
+        public void GenerateReportContent_WritesAWordDocumentToTheStorageFolder()
         {
             var fa = SetUp();
             var store = BankrupsyPathHelper.GetGalririxFaUserStoragePath();

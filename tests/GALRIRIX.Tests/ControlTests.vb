@@ -1,6 +1,6 @@
 Public Class ControlTests
     <Fact>
-    Public Sub C9_controls_show_and_hold_their_values()
+    Public Sub Controls_show_and_hold_their_values()
         Using f As New Form()
             Dim phone As New PhonePicker() With {.PhoneCode = "495", .Phone = "123-45-67"}
             Dim money As New CurrencyTextBox()

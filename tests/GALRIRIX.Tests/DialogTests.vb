@@ -2,7 +2,7 @@ Imports System.Drawing
 
 Public Class DialogTests
     <Fact>
-    Public Sub C8_dialogs_open_and_answer_their_buttons()
+    Public Sub Dialogs_open_and_answer_their_buttons()
         Using f As New FormError("Сбой", New InvalidOperationException("x", New Exception("inner")))
             Assert.Equal(DialogResult.OK, Answer(f, "btnClose"))
         End Using

@@ -2,7 +2,7 @@ Imports System.Drawing
 
 Public Class LibraryTests
     <Fact>
-    Public Sub C11_zipped_data_round_trip()
+    Public Sub Zipped_data_round_trip()
         Dim data As Byte() = System.Text.Encoding.UTF8.GetBytes(String.Concat(Enumerable.Repeat("Конкурсная масса; ", 200)))
         Dim packed As Byte() = ZippedData.Compress(data)
         Assert.True(packed.Length < data.Length)
@@ -10,7 +10,7 @@ Public Class LibraryTests
     End Sub
 
     <Fact>
-    Public Sub C10_write_log_appends_lines()
+    Public Sub Write_log_appends_lines()
         Dim file As String = Path.GetTempFileName()
         Dim log As New WriteLog(file)
         log.WriteLogText("первая")
@@ -20,7 +20,7 @@ Public Class LibraryTests
     End Sub
 
     <Fact>
-    Public Sub C12_windows_helpers_work_through_the_native_stand_ins()
+    Public Sub Windows_helpers_work_through_the_native_stand_ins()
         Dim folder As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
         IO.File.WriteAllText(Path.Combine(folder, "a.txt"), "x")
@@ -49,7 +49,7 @@ Public Class LibraryTests
     End Sub
 
     <Fact>
-    Public Sub C15_images_are_drawn_and_resized()
+    Public Sub Images_are_drawn_and_resized()
         Using circle As Image = ImageHelper.DrawCirle("#FF0000", 8)
             Assert.Equal(New Size(16, 16), circle.Size)
             Using big As New Bitmap(400, 200), small As Image = New ImageResizer(100, 100).Resize(big)

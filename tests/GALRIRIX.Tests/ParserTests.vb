@@ -2,7 +2,7 @@ Public Class ParserTests
     Private Const Text As String = "Россия, 123456, Московская обл., г. Подольск, ул. Ленина, д. 1, тел. (495) 123-45-67"
 
     <Fact>
-    Public Sub C7_free_text_parts_are_extracted()
+    Public Sub Free_text_parts_are_extracted()
         Assert.Equal("123456", Parser.GetPostIndex(Text))
         Assert.Contains("Подольск", Parser.GetCity(Text))
         Assert.Contains("Московская", Parser.GetRegion(Text))

@@ -33,7 +33,7 @@ Public Class ServiceTests
     End Function
 
     <Fact>
-    Public Sub C14_EGRUL_extract_is_fetched_saved_and_opened()
+    Public Sub EGRUL_extract_is_fetched_saved_and_opened()
         Dim server As Process = Nothing
         Settings.Instance.ALinkAnalytics = StartAnalytics("{""account"": {""email"": ""m@a.ru"", ""id"": ""1""}, ""requests"": [{""code"": ""7"", ""type"": ""egrul"", ""inn"": ""7707083893"", ""ogrn"": ""1027700132195"", ""email"": ""m@a.ru"", ""result"": ""<html><body>ООО Ромашка, 117997, г. Москва</body></html>""}]}", server)
         Try
@@ -53,7 +53,7 @@ Public Class ServiceTests
     End Sub
 
     <Fact>
-    Public Sub C13_help_warns_when_the_help_file_is_missing()
+    Public Sub Help_warns_when_the_help_file_is_missing()
         Dim shown As String = Nothing
         Dim timer As New Timer() With {.Interval = 300}
         AddHandler timer.Tick, Sub()

@@ -2,7 +2,7 @@ Imports Microsoft.Win32
 
 Public Class SettingsTests
     <Fact>
-    Public Sub C1_settings_load_and_save_through_the_registry()
+    Public Sub Settings_load_and_save_through_the_registry()
         Dim s As Settings = Settings.Instance
         Dim kept As String() = {s.AProxyServer, s.AProxyPassword}   ' the user's own, saved back at the end
         s.AProxyServer = "proxy.test"
@@ -21,7 +21,7 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
-    Public Sub C2_database_settings_persist_in_the_settings_file()
+    Public Sub Database_settings_persist_in_the_settings_file()
         Dim s As Settings = Settings.Instance
         Dim before As String() = {s.DBConnectionType, s.PGDBServer, s.PGDBPort}
         Try
@@ -56,7 +56,7 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
-    Public Sub C10_optimization_log_writes_the_diagnostic_file()
+    Public Sub Optimization_log_writes_the_diagnostic_file()
         Dim marker As String = "проверка " & Guid.NewGuid().ToString("N")
         OptimizationLog.Log.Info(marker)
         Dim file As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "EvvoTo", "AMA", "ama-diagnostic.log")

@@ -6,7 +6,7 @@ Public Class StringTests
     End Sub
 
     <Fact>
-    Public Sub C3_names_addresses_queues_and_organisation_forms()
+    Public Sub Names_addresses_queues_and_organisation_forms()
         Assert.Equal("Иванов И.П.", StringUtils.ShortName("Иван", "Петрович", "Иванов"))
         Assert.Equal("Иванов Иван Петрович", StringUtils.FullName("Иван", "Петрович", "Иванов"))
         Assert.Equal("123456, Московская обл., г. Подольск, ул. Ленина, д. 1", StringUtils.Address("123456", "Московская обл.", "г. Подольск", "ул. Ленина, д. 1"))
@@ -15,7 +15,7 @@ Public Class StringTests
     End Sub
 
     <Fact>
-    Public Sub C4_court_names_are_declined_whole()
+    Public Sub Court_names_are_declined_whole()
         Assert.Equal("Арбитражного суда Московской области", StringUtils.GetTextToPadezh("Арбитражный суд Московской области", Padezh.Genitive))
         Assert.Equal("Девятому арбитражному апелляционному суду", StringUtils.GetTextToPadezh("Девятый арбитражный апелляционный суд", Padezh.ДательныйПадеж))
         Assert.Equal("Верховным судом", StringUtils.GetTextToPadezh("Верховный суд", Padezh.Творительный))
@@ -31,7 +31,7 @@ Public Class StringTests
     End Sub
 
     <Fact>
-    Public Sub C5_numbers_amounts_dates_and_text()
+    Public Sub Numbers_amounts_dates_and_text()
         Assert.Equal("1 234 руб. 50 коп.", StringUtils.FormatCurrencyRubKop(1234.5D))
         Assert.Equal("1 234,50", StringUtils.FormatCurrency(1234.5D))
         Assert.Equal("XIV", StringUtils.ToRomanNumber(14))

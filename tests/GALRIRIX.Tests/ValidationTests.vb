@@ -11,7 +11,7 @@ Public Class ValidationTests
     End Function
 
     <Fact>
-    Public Sub C6_form_fields_are_validated_and_marked()
+    Public Sub Form_fields_are_validated_and_marked()
         Using tip As New ToolTip(), inn As New TextBox(), index As New TextBox()
             inn.Text = "7707083893"
             index.Text = "12345"

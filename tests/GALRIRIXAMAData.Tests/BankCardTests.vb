@@ -2,7 +2,7 @@ Imports System.Data
 Imports GALRIRIX.AMA.Data
 Imports GALRIRIX.AMA.Data.BO
 
-''' <summary>D9: the debtor's bank cards (accounts and payments ride on the same tables).</summary>
+''' <summary>The debtor's bank cards (accounts and payments ride on the same tables).</summary>
 Public Class BankCardTests
 
     Private Shared Function AddCard(debtor As Guid, num As String, measure As String) As Guid

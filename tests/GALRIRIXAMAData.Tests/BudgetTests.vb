@@ -2,7 +2,7 @@ Imports System.Data
 Imports GALRIRIX.AMA.Data
 Imports GALRIRIX.AMA.Data.BO
 
-''' <summary>D7: the budget of a procedure.</summary>
+''' <summary>The budget of a procedure.</summary>
 Public Class BudgetTests
 
     <Fact>

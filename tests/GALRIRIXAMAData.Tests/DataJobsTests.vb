@@ -1,7 +1,7 @@
 Imports GALRIRIX.AMA.Data
 Imports GALRIRIX.AMA.Data.BO
 
-' Rules the seed rows and mended commands rest on (D8, D14), through
+' Rules that the seed rows and the commands of the estate and the financial-analysis data rest on, through
 ' 006's own classes against the PostgreSQL that tests/run loads (006_GALRIRIXAMAData/sql/setup-db.sh),
 ' opened from the settings file that script puts in place.
 Public Class DataJobsTests
@@ -11,7 +11,7 @@ Public Class DataJobsTests
     End Sub
 
     <Fact>
-    Public Sub D8_GroupTreeLeavesOutTheAllPropertyRowAndIndentsACaseSubgroup()
+    Public Sub GroupTreeLeavesOutTheAllPropertyRowAndIndentsACaseSubgroup()
         Dim manprocId = Guid.NewGuid()
         Dim ds As New ItemGroupDS
         Dim sub1 = ItemGroupBO.NewItemGroupRow(ds)
@@ -31,7 +31,7 @@ Public Class DataJobsTests
     End Sub
 
     <Fact>
-    Public Sub D14_ActiveAnalysisGivesItsLatestBalanceOnPostgreSQL()
+    Public Sub ActiveAnalysisGivesItsLatestBalanceOnPostgreSQL()
         Dim manprocId = Guid.NewGuid()
         Dim ds As New FinanalizDS
         Dim row = BO.FA.FinanalizBO.NewFinanalizRow(ds)

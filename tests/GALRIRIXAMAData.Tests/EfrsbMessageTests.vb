@@ -2,7 +2,7 @@ Imports GALRIRIX.AMA.Data
 Imports GALRIRIX.AMA.Data.BO
 Imports GALRIRIX.AMA.Domain.Efrsb
 
-''' <summary>D10: EFRSB (Fedresurs) messages stored per debtor.</summary>
+''' <summary>EFRSB (Fedresurs) messages stored per debtor.</summary>
 Public Class EfrsbMessageTests
 
     Private Shared Function Msg(number As String, type As String, revision As Integer, body As String) As FedresursMessageRecord

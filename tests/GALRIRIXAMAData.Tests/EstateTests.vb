@@ -3,7 +3,7 @@ Imports GALRIRIX.AMA.Data
 Imports GALRIRIX.AMA.Data.BO
 Imports GALRIRIX.AMA.Data.ItemListCreditorClaim.BO
 
-''' <summary>D8: the bankruptcy estate and its valuation by asset groups.</summary>
+''' <summary>The bankruptcy estate and its valuation by asset groups.</summary>
 Public Class EstateTests
 
     Private Shared Sub Add(ds As ItemListDS, group As Guid, tag As DBCommon.AssetsTag, perm As Double, est As Double,
@@ -111,7 +111,7 @@ Public Class EstateTests
 
 End Class
 
-''' <summary>D8: the inventory of the estate stored through ItemListBO.</summary>
+''' <summary>The inventory of the estate stored through ItemListBO.</summary>
 Public Class EstateItemListTests
 
     Private Shared Sub AddItem(mp As Guid, number As Integer, name As String, group As DBCommon.SystemItemGroups, perm As Double)

@@ -3,7 +3,7 @@ Imports GALRIRIX.AMA.Data
 Imports GALRIRIX.AMA.Data.BO
 Imports GALRIRIX.AMA.Data.BO.Mail
 
-''' <summary>Setup shared by the D6-D10 tests.</summary>
+''' <summary>Setup shared by the mail, budget, estate, bank card and EFRSB message tests.</summary>
 Friend Module PD3Db
     ''' <summary>A procedure row of the given kind (setup data only), with the manager and debtor rows its reads join.</summary>
     Friend Function NewProcedure(kind As DBCommon.ManagerProcedureType, Optional mailInMask As String = Nothing) As Guid
@@ -16,7 +16,7 @@ Friend Module PD3Db
     End Function
 End Module
 
-''' <summary>D6: the mail registry (incoming, outgoing, other documents, orders, agreements, postal registries).</summary>
+''' <summary>The mail registry (incoming, outgoing, other documents, orders, agreements, postal registries).</summary>
 Public Class MailTests
 
     Private Shared Function AddOther(manproc As Guid, number As String, type As DBCommon.MailTypeEnum) As Guid

@@ -2,7 +2,7 @@ Imports System.Xml.Linq
 Imports GALRIRIX.AMA.Data
 Imports GALRIRIX.AMA.Data.BO
 
-' D2: creditors' meetings and their representatives, on the local PostgreSQL loaded by setup-db.sh.
+' Creditors' meetings and their representatives, on the local PostgreSQL loaded by setup-db.sh.
 Public Class MeetingTests
 
     Private Shared Function NewMeeting(manProcId As Guid, day As Date, Optional type As AssemblyType = AssemblyType.Creditors) As Guid

@@ -2,7 +2,7 @@ Imports System.Data
 Imports GALRIRIX.AMA.Data
 Imports GALRIRIX.AMA.Data.BO
 
-' D18: violations and prosecutions of a procedure, on the local PostgreSQL loaded by setup-db.sh.
+' Violations and prosecutions of a procedure, on the local PostgreSQL loaded by setup-db.sh.
 Public Class ProsecutionTests
 
     <Fact>

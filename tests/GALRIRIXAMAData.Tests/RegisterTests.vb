@@ -1,7 +1,7 @@
 Imports GALRIRIX.AMA.Data
 Imports GALRIRIX.AMA.Data.BO
 
-' D1: the creditor claims register through 006's BO classes, on the local PostgreSQL loaded by setup-db.sh.
+' The creditor claims register through 006's BO classes, on the local PostgreSQL loaded by setup-db.sh.
 Public Class RegisterTests
 
     Friend Shared ReadOnly DayIn As New Date(2024, 3, 1)

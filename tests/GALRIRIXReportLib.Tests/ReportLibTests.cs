@@ -36,8 +36,8 @@ public class ReportLibTests : IDisposable
         public Word.Document Doc { get { return _wordDoc; } }
     }
 
-    [Fact] // R1: the engine fills the fields (every copy) and the simple table, and saves the copy of the blank
-    public void R1_FillTemplateFieldsAndTable()
+    [Fact] // The engine fills the fields (every copy) and the simple table, and saves the copy of the blank
+    public void FillTemplateFieldsAndTable()
     {
         var doc = new Doc("blank.dot");
         doc.AddElement(new Elem("DEBTOR", "ООО Ромашка"));
@@ -54,8 +54,8 @@ public class ReportLibTests : IDisposable
         Assert.DoesNotContain("[CREDITOR_NAME]", text);
     }
 
-    [Fact] // R2: program fields by key (or full name), file inserts as ШАБЛОН:FILE, custom parameters by full name
-    public void R2_ListTemplateFields()
+    [Fact] // Program fields by key (or full name), file inserts as ШАБЛОН:FILE, custom parameters by full name
+    public void ListTemplateFields()
     {
         var keys = new ArrayList();
         var custom = new List<CustomParam>();
@@ -68,8 +68,8 @@ public class ReportLibTests : IDisposable
         Assert.Equal("Дата начала", p.Name);
     }
 
-    [Fact] // R3: the template goes to the shell; hooked, it opens in a shown Word and the hook hears the user's save
-    public void R3_OpenTemplateForEditingHooked()
+    [Fact] // The template goes to the shell; hooked, it opens in a shown Word and the hook hears the user's save
+    public void OpenTemplateForEditingHooked()
     {
         string log = P("opened.txt");
         Environment.SetEnvironmentVariable("PATH", Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../stubs/shell")) + ":" + Environment.GetEnvironmentVariable("PATH"));
@@ -86,8 +86,8 @@ public class ReportLibTests : IDisposable
         ed.Quit();
     }
 
-    [Fact] // R4: generated HTML (in the charset it names) becomes a .doc (Word) and an .xls (Excel) at the destination
-    public void R4_HtmlToDocAndXls()
+    [Fact] // Generated HTML (in the charset it names) becomes a .doc (Word) and an .xls (Excel) at the destination
+    public void HtmlToDocAndXls()
     {
         File.WriteAllText(P("t.html"), "<html><head><meta charset=\"windows-1251\"></head><body><p>Отчёт</p><table><tr><td>Итого</td><td>1</td></tr></table></body></html>",
             System.Text.Encoding.GetEncoding(1251));
@@ -97,8 +97,8 @@ public class ReportLibTests : IDisposable
         Assert.Equal("Итого\t1\n", File.ReadAllText(P("t.xls")));
     }
 
-    [Fact] // R5: names of the workbook are filled once each, by upper-case name
-    public void R5_FillExcelTemplateByNames()
+    [Fact] // Names of the workbook are filled once each, by upper-case name
+    public void FillExcelTemplateByNames()
     {
         File.WriteAllText(P("t.xlt"), "#NAME AMA.Debtor B1\nДолжник:\t\n");
         var ed = new MSExcelEditor();

@@ -24,9 +24,9 @@ namespace GALRIRIXTpl.Tests
             }
         }
 
-        // T1: the sample template with its JSON data gives the shipped etalon.
+        // The sample template with its JSON data gives the shipped etalon.
         [Fact]
-        public void T1_RendersRtfTemplateWithJson()
+        public void RendersRtfTemplateWithJson()
         {
             string tpl = Sample.Copy();
             string dir = Sample.Case1(tpl);
@@ -39,9 +39,9 @@ namespace GALRIRIXTpl.Tests
             Assert.Equal(File.ReadAllText(Path.Combine(dir, "doc.etalon.rtf")), File.ReadAllText(result));
         }
 
-        // T2: another writer and stripper, a parameter tree built in code and a host function.
+        // Another writer and stripper, a parameter tree built in code and a host function.
         [Fact]
-        public void T2_RendersTreeWithPlainWriterAndUserFunction()
+        public void RendersTreeWithPlainWriterAndUserFunction()
         {
             var a = new Applicator();
             a.TemplateWriter = SimpleWriterToTemplate.Instance;
@@ -54,9 +54,9 @@ namespace GALRIRIXTpl.Tests
             Assert.Equal("To IVAN: 1,2,.", a.txtResult);
         }
 
-        // T3: the developer report package holds the parts the flags ask for.
+        // The developer report package holds the parts the flags ask for.
         [Fact]
-        public void T3_SavesReportPackage()
+        public void SavesReportPackage()
         {
             var a = LanguageTests.Render("#Missing#", new Object("A", new Terminal("x")));
             string tgr = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") + ".tgr");
@@ -73,9 +73,9 @@ namespace GALRIRIXTpl.Tests
             }
         }
 
-        // T4: the package reads its passport and cases, and a backup is made only for a changed template.
+        // The package reads its passport and cases, and a backup is made only for a changed template.
         [Fact]
-        public void T4_LoadsPackageAndMakesBackups()
+        public void LoadsPackageAndMakesBackups()
         {
             string tpl = Sample.Copy();
             var package = TemplatePackage.LoadFromFile(tpl);

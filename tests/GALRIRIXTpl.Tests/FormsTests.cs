@@ -59,9 +59,9 @@ namespace GALRIRIXTpl.Tests
             return package.TestCases.Default;
         }
 
-        // T5: the editor shows the parameters, opens the template, and regenerates the result on a save.
+        // The editor shows the parameters, opens the template, and regenerates the result on a save.
         [Fact]
-        public void T5_EditorShowsTreeAndRegeneratesOnSave()
+        public void EditorShowsTreeAndRegeneratesOnSave()
         {
             string tpl = Sample.Copy();
             var package = TemplatePackage.LoadFromFile(tpl);
@@ -87,9 +87,9 @@ namespace GALRIRIXTpl.Tests
             }
         }
 
-        // T6: the test cases dialog checks the current case, compares result and etalon (Word, text) and fixes the etalon.
+        // The test cases dialog checks the current case, compares result and etalon (Word, text) and fixes the etalon.
         [Fact]
-        public void T6_TestCasesChecksAndFixesEtalon()
+        public void TestCasesChecksAndFixesEtalon()
         {
             var package = TemplatePackage.LoadFromFile(Sample.Copy());
             using (var form = new TestCases())
@@ -140,9 +140,9 @@ namespace GALRIRIXTpl.Tests
             Assert.Equal(GALRIRIX.Tpl.Test.State.Errors, package.GetState(case2));
         }
 
-        // T7: the report form counts the errors and opens them in the Log dialog.
+        // The report form counts the errors and opens them in the Log dialog.
         [Fact]
-        public void T7_ReportShowsErrorsInLogDialog()
+        public void ReportShowsErrorsInLogDialog()
         {
             var a = new Applicator();
             a.txtTemplate = "#A#-#B#";
@@ -161,9 +161,9 @@ namespace GALRIRIXTpl.Tests
             }
         }
 
-        // T8: the change log lists the backups and thins out equal neighbours; the editor takes a restore as a save.
+        // The change log lists the backups and thins out equal neighbours; the editor takes a restore as a save.
         [Fact]
-        public void T8_ChangeLogListsAndStripsBackups()
+        public void ChangeLogListsAndStripsBackups()
         {
             var package = TemplatePackage.LoadFromFile(Sample.Copy());
             package.SafeMakeBackup();
@@ -192,9 +192,9 @@ namespace GALRIRIXTpl.Tests
             }
         }
 
-        // T9: the progress window shows time-stamped messages.
+        // The progress window shows time-stamped messages.
         [Fact]
-        public void T9_ProgressShowsMessages()
+        public void ProgressShowsMessages()
         {
             Progress.Start(null, "title", "first");
             Progress.ShowMessage("case {0}", "c1");
@@ -207,10 +207,10 @@ namespace GALRIRIXTpl.Tests
             Assert.Empty(Application.OpenForms.OfType<Progress>());
         }
 
-        // T10: a result that differs from its etalon goes on to the page (XPS) comparison,
+        // A result that differs from its etalon goes on to the page (XPS) comparison,
         // which needs WPF and so stops here under Mono.
         [Fact]
-        public void T10_DifferentResultGoesToPageCompare()
+        public void DifferentResultGoesToPageCompare()
         {
             var package = TemplatePackage.LoadFromFile(Sample.Copy());
             package.Content = package.Content.Replace("#FIO#", "#FIO#.");

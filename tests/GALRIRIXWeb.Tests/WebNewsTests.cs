@@ -46,8 +46,8 @@ public class WebNewsTests : IDisposable
         return new ArrayList { new WebNewsArgumentInfo("version", "1.0"), new WebNewsArgumentInfo("last_message_num", last), new WebNewsArgumentInfo("pcname", "") };
     }
 
-    [Fact] // W1: the news after the last number, with the data layer's six arguments; the images are downloaded
-    public void W1_ReadNews()
+    [Fact] // The news after the last number, with the data layer's six arguments; the images are downloaded
+    public void ReadNews()
     {
         WebNews.Init(new WebNewsInfo(_server.Url, "get_news", "all_news", Args("1")));
         int last = 1;
@@ -60,8 +60,8 @@ public class WebNewsTests : IDisposable
         Assert.True(File.Exists(Path.Combine(_dir, "ExampleVendor", "SRO", "tmp", "logo.png")));
     }
 
-    [Fact] // W1 by POST: the arguments go in the form, and the answer is read the same way
-    public void W1_ReadNewsByPost()
+    [Fact] // The news by POST: the arguments go in the form, and the answer is read the same way
+    public void ReadNewsByPost()
     {
         var info = new WebNewsInfo(_server.Url, "get_news", "all_news", Args("2"), true);
         int last = 0;
@@ -70,8 +70,8 @@ public class WebNewsTests : IDisposable
         Assert.Equal(3, last);
     }
 
-    [Fact] // W2: the all-news page answers, so it is handed to the shell
-    public void W2_OpenAllNewsPage()
+    [Fact] // The all-news page answers, so it is handed to the shell
+    public void OpenAllNewsPage()
     {
         string log = Path.Combine(_dir, "opened.txt");
         string shell = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../stubs/shell"));
@@ -82,8 +82,8 @@ public class WebNewsTests : IDisposable
         Assert.Equal(_server.Url + "all_news?version=1.0&last_message_num=1", File.ReadAllText(log).Trim());
     }
 
-    [Fact] // W3: the last number is kept (registry) and sent back through the request arguments
-    public void W3_LastNumberAndArguments()
+    [Fact] // The last number is kept (registry) and sent back through the request arguments
+    public void LastNumberAndArguments()
     {
         int kept = WebNews.LastMessageNumber;   // the user's own number, given back at the end
         WebNews.Init(new WebNewsInfo(_server.Url, "get_news", "all_news", Args("0")));
