@@ -491,10 +491,10 @@ Namespace BO
                 If count = 0 Then
                     tmpRow.is_archive = True
                     If Not note Is Nothing Then tmpRow.note = note
-                    'CC-118 перенесем историю на главное требование при смене реестра
+                    'перенесем историю на главное требование при смене реестра
                     MoveHistoryToRoot(tmpRow.claim_id, rootId, daoHistory, dao.trans)
                     MovePawnToRoot(tmpRow.claim_id, rootId, daoPawn, dao.trans)
-                    'CC-342 перенесем проценты на главное требование
+                    'перенесем проценты на главное требование
                     MovePercentClaimToRoot(tmpRow.claim_id, rootId, dao, dao.trans)
                 End If
                 dao.oleDBDA.Update(dsTemp.GetChanges(DataRowState.Modified))
@@ -559,10 +559,10 @@ Namespace BO
                     If count = 0 Then
                         tmpRow.is_archive = True
                         If Not note Is Nothing Then tmpRow.note = note
-                        'CC-341 перенесем историю на главное требование
+                        'перенесем историю на главное требование
                         MoveHistoryGroupClaimToRoot(groupId, rootId, daoHistory, dao.trans)
                         MovePawnGroupClaimToRoot(groupId, rootId, daoPawn, dao.trans)
-                        'CC-342 перенесем проценты на главное требование
+                        'перенесем проценты на главное требование
                         If rootGroupId <> Guid.Empty Then
                             MovePercentGroupClaimToRoot(groupId, rootGroupId, dao, dao.trans)
                         End If
@@ -580,7 +580,7 @@ Namespace BO
             End While
         End Sub
 
-        'CC-118 Перенос истории на главное требование при смене реестра
+        'Перенос истории на главное требование при смене реестра
         Private Shared Sub MoveHistoryGroupClaimToRoot(claimGroupIdArch As Guid, claimIdRoot As Guid, dao As GALRIRIX.AMA.Data.DAO.CreditorClaimHistoryDAO,
                                                        tr As IDbTransaction)
             Dim ds As New CreditorRegistryDS
@@ -594,7 +594,7 @@ Namespace BO
                 dao.oleDBDA.Update(ds.GetChanges(DataRowState.Modified))
             End If
         End Sub
-        'CC-393 Перенос предметы залога на главное требование при смене реестра
+        'Перенос предметы залога на главное требование при смене реестра
         Private Shared Sub MovePawnGroupClaimToRoot(claimGroupIdArch As Guid, claimIdRoot As Guid, dao As GALRIRIX.AMA.Data.DAO.CreditorClaimPawnDAO,
                                                        tr As IDbTransaction)
             Dim ds As New CreditorRegistryDS
@@ -607,7 +607,7 @@ Namespace BO
                 dao.oleDBDA.Update(ds.GetChanges(DataRowState.Modified))
             End If
         End Sub
-        'CC-342 Перенос процентов на главное требование при смене реестра
+        'Перенос процентов на главное требование при смене реестра
         Private Shared Sub MovePercentGroupClaimToRoot(claimGroupIdArch As Guid, claimGroupIdRoot As Guid, dao As GALRIRIX.AMA.Data.DAO.CreditorClaimDAO,
                                                        tr As IDbTransaction)
             Dim ds As New CreditorRegistryDS

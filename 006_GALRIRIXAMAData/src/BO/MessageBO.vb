@@ -968,8 +968,8 @@ Namespace BO
                                 startEvent = mprow.assigned_manager_resolute
                             End If
                             'Проверяем каждую процедуру на предмет отправки сообщения. Сообщение о введении процедуры должно быть отправлено не позднее 3 рабочих дней с момента вынесения о введении процедуры
-                            'Окончание должны высчитывать как  g_MessageDays +1, по тикету 7787
-                            'Результ. дата должна выходить рабочей. по тикету 4043
+                            'Окончание должны высчитывать как  g_MessageDays +1
+                            'Результ. дата должна выходить рабочей
                             If (mprow.procedure_id = DBCommon.GetGuid(DBCommon.ManagerProcedureType.RD) OrElse
                                 mprow.procedure_id = DBCommon.GetGuid(DBCommon.ManagerProcedureType.RI) OrElse
                                 mprow.procedure_id = DBCommon.GetGuid(DBCommon.ManagerProcedureType.VU) OrElse

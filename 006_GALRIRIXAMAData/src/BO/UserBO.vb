@@ -194,7 +194,7 @@ Namespace BO
             End Try
         End Sub
 
-        '#16843 Закладка Обмен данными, обновление данных 
+        'Закладка Обмен данными, обновление данных 
         Public Shared Sub UpdateUserDataExchangeOptions(ByVal userId As Guid, ByVal dataExchangeSettingsJSON As String)
             Dim tr As IDbTransaction = Nothing
             Try

@@ -826,7 +826,7 @@ Public Class Settings
 		'устанавливаем свойства формата дат
 		cultureInfo.DateTimeFormat.ShortDatePattern = "dd.MM.yyyy"
 		cultureInfo.DateTimeFormat.ShortTimePattern = "HH:mm"
-		'Bug 1494: Установка глобальных настроек разделителей в региональных настройках на все разделители
+		'Установка глобальных настроек разделителей в региональных настройках на все разделители
 		cultureInfo.NumberFormat.CurrencyDecimalSeparator = ","
 		cultureInfo.NumberFormat.CurrencyGroupSeparator = " "
 		cultureInfo.NumberFormat.NumberDecimalSeparator = ","
