@@ -21,13 +21,13 @@ namespace Interop.Services
 
         private ILog _log = LogManager.GetLogger(typeof (ApiController));
 
-        public ApiController(String query)
+        public ApiController(String inn)
         {
             try
             {
                 // The tax number is inserted into the query string as given, with no escaping.
-                _url = String.Format(BaseAddress + "/api.php?action=rosstat&inn={0}&auth_token=YOUR_AUTH_TOKEN", query);
-                _log.InfoFormat("Запрашиваю данные из таблицы Росстата по ИНН {0}",query);
+                _url = String.Format(BaseAddress + "/api.php?action=rosstat&inn={0}&auth_token=YOUR_AUTH_TOKEN", inn);
+                _log.InfoFormat("Запрашиваю данные из таблицы Росстата по ИНН {0}",inn);
                 // Only the request object is built here; no network call is made until
                 // GetResponse.
                 _request = (HttpWebRequest)WebRequest.Create(_url);

@@ -20,7 +20,7 @@ namespace Interop.Services
             return Path.Combine(GetAssemblyPath(), "html");
         }
 
-        private static string GetBankrupsySectopnPath()
+        private static string GetDealsSectionPath()
         {
             return Path.Combine(GetHtmlSectionPath(), "Deals");
         }
@@ -42,7 +42,7 @@ namespace Interop.Services
 
         public static string GetFaIndexPath()
         {
-            return Path.Combine(GetBankrupsySectopnPath(), "index-fa.html");
+            return Path.Combine(GetDealsSectionPath(), "index-fa.html");
         }
 
         public static string GetMasterIndexPath()
@@ -71,7 +71,7 @@ namespace Interop.Services
         /// </summary>
         public static Dictionary<string, string> GetImageFilesPath()
         {
-            var imageFolderPath = Path.Combine(Path.Combine(GetBankrupsySectopnPath(), "css"), "images");
+            var imageFolderPath = Path.Combine(Path.Combine(GetDealsSectionPath(), "css"), "images");
             var gmatFilePath = Path.Combine(imageFolderPath, "gmat.png");
             var prirostFilePath = Path.Combine(imageFolderPath, "prirost.png");
 

@@ -235,13 +235,13 @@ namespace GALRIRIX.AMANG.UI.SBankrupsy
 
         private static Суд FillCourtData()
         {
-            var сourt = new Суд
+            var court = new Суд
                             {
                                 Адрес = FavVariables.ArbitrationCourtPlace,
                                 Наименование = FavVariables.ArbitrationCourtName
                             };
 
-            return сourt;
+            return court;
         }
 
         private static СРО FillSroData()

@@ -173,13 +173,13 @@ namespace GALRIRIX.AMANG.UI.SBankrupsy
         #region Files path formatting functions
 
         //For fullname of file
-        private static string NameStringReplaser(string path)
+        private static string NameStringReplaser(string namePart)
         {
             var result = string.Empty;
 
             // Keeps only letters (Ё/ё included), digits and _.
             var regex = new Regex(@"[0-9А-яЁёA-Za-z_]");
-            result = regex.Matches(path).Cast<Match>().Aggregate(result, (current, m) => current + m.Value);
+            result = regex.Matches(namePart).Cast<Match>().Aggregate(result, (current, m) => current + m.Value);
 
             return result;
         }
@@ -187,9 +187,9 @@ namespace GALRIRIX.AMANG.UI.SBankrupsy
         //For HTML + DOC generate
         private static string GetDocumentName(string namePart)
         {
-            var milis = DateTime.UtcNow.Ticks;
+            var ticks = DateTime.UtcNow.Ticks;
 
-            return string.Format("{0}-{1}", NameStringReplaser(namePart), milis);
+            return string.Format("{0}-{1}", NameStringReplaser(namePart), ticks);
         }
         #endregion
 

@@ -150,11 +150,11 @@ namespace Interop.Services.Deals.ReportGenerator
                     + "\"><!--[if !mso]><style>v\\:* {behavior:url(#default#VML);}</style><![endif]-->";
                 content = Regex.Replace(content, "<style>", head + "<style>");
             }
-            var imgFallback = "<img id=\"prirost\" />";
+            var prirostPlaceholder = "<img id=\"prirost\" />";
             var replacerPrirost = CreateShapeTagById(Path.Combine(FilesFolderPath, "prirost.png"), "0", 467, 53);
-            var imgFallback2 = "<img id=\"gma\" />";
+            var gmaPlaceholder = "<img id=\"gma\" />";
             var replacerGma = CreateShapeTagById(Path.Combine(FilesFolderPath, "gmat.png"), "1", 200, 29);
-            return content.Replace(imgFallback2, replacerGma).Replace(imgFallback, replacerPrirost);
+            return content.Replace(gmaPlaceholder, replacerGma).Replace(prirostPlaceholder, replacerPrirost);
         }
 
         private static string CreateShapeTagById(string imagePath, string id, double width = 0, double height = 0)
@@ -180,11 +180,11 @@ namespace Interop.Services.Deals.ReportGenerator
         /// Keeps only characters matched by the pattern and drops spaces and punctuation, e.g. "ООО
         /// Ромашка, 2020" becomes "ОООРомашка2020". Ё, ё and _ are kept.
         /// </summary>
-        private string NameStringReplaser(string path)
+        private string NameStringReplaser(string namePart)
         {
             var name = string.Empty;
             var permittedCharacters = new Regex("[0-9А-яЁёA-Za-z_]");
-            name = permittedCharacters.Matches(path).Cast<Match>().Aggregate(name, (current, m) => current + m.Value);
+            name = permittedCharacters.Matches(namePart).Cast<Match>().Aggregate(name, (current, m) => current + m.Value);
             return name;
         }
 
