@@ -102,9 +102,7 @@ namespace GALRIRIX.AMANG.UI.SBankrupsy
                             };
 
             var ss = new JavaScriptSerializer();
-            var json = ss.Serialize(model);
-
-            return json;
+            return ss.Serialize(model);
         }
 
         /// <summary>
@@ -131,9 +129,7 @@ namespace GALRIRIX.AMANG.UI.SBankrupsy
                             };
 
             var ss = new JavaScriptSerializer();
-            var json = ss.Serialize(model);
-
-            return json;
+            return ss.Serialize(model);
         }
 
         /// <summary>

@@ -10,22 +10,17 @@ namespace GALRIRIX.AMANG.UI.SBankrupsy
     {
         private static string GetAssemblyPath()
         {
-            var assemblyFolder = Path.GetDirectoryName(Assembly.GetExecutingAssembly().Location);
-            return assemblyFolder;
+            return Path.GetDirectoryName(Assembly.GetExecutingAssembly().Location);
         }
 
         private static string GetHtmlSectionPath()
         {
-            var htmlSectionPath = Path.Combine(GetAssemblyPath(), "html");
-
-            return htmlSectionPath;
+            return Path.Combine(GetAssemblyPath(), "html");
         }
 
         private static string GetBankrupsySectopnPath()
         {
-            var bankrupsySectionPath = Path.Combine(GetHtmlSectionPath(), "Bankrupsy");
-
-            return bankrupsySectionPath;
+            return Path.Combine(GetHtmlSectionPath(), "Bankrupsy");
         }
 
         /// <summary>
@@ -96,18 +91,12 @@ namespace GALRIRIX.AMANG.UI.SBankrupsy
         private static string GetPublicPath()
         {
             // %Public% where the system sets it (Windows), as FaSettings' storage folder does.
-            var publicPath = Environment.GetEnvironmentVariable("Public") ?? Path.Combine(GetUsersPath(), "Public");
-
-            return publicPath;
+            return Environment.GetEnvironmentVariable("Public") ?? Path.Combine(GetUsersPath(), "Public");
         }
 
         private static string GetDocumentsPath()
         {
-            var publicPath = GetPublicPath();
-
-            var documentPath = Path.Combine(publicPath, "Documents");
-
-            return documentPath;
+            return Path.Combine(GetPublicPath(), "Documents");
         }
 
         /// <summary>

@@ -165,9 +165,7 @@ namespace GALRIRIX.AMANG.UI.SBankrupsy
 
         private static string GetTempFolderPath()
         {
-            var tempPath = Path.GetTempPath();
-
-            return tempPath;
+            return Path.GetTempPath();
         }
 
         #region Files path formatting functions

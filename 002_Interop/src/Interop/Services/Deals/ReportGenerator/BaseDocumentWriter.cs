@@ -72,7 +72,7 @@ namespace Interop.Services.Deals.ReportGenerator
                 DocumentName = FormatDocumentName(DocumentName);
                 OutputFilePath = Path.Combine(Path.GetTempPath(), DocumentName);
                 FilesFolderPath = string.Format("{0}_files", OutputFilePath);
-                var folder = Directory.CreateDirectory(FilesFolderPath);
+                Directory.CreateDirectory(FilesFolderPath);
                 File.WriteAllText(OutputFilePath, OverrideImageTag(Content), Encoding.UTF8);
                 CopyImageFilesToTempFolder();
             }

@@ -33,14 +33,12 @@ namespace Interop.Services.Deals.ReportGenerator
                 document = documents.Open(ref path, ref missing, ref missing, ref missing, ref missing,
                     ref missing, ref missing, ref missing, ref missing, ref missing, ref missing, ref missing);
 
-                Word.Document doc = document;
                 object pathOfOutputFile = outputFile;
                 object htmlFormat = Word.WdSaveFormat.wdFormatHTML;
-                doc.SaveAs(ref pathOfOutputFile, ref htmlFormat, ref missing, ref missing, ref missing, ref missing, ref missing, ref missing, ref missing, ref missing, ref missing);
+                document.SaveAs(ref pathOfOutputFile, ref htmlFormat, ref missing, ref missing, ref missing, ref missing, ref missing, ref missing, ref missing, ref missing, ref missing);
 
 
-                Word.Document outputHtmlDocument = document;
-                outputHtmlDocument.Close(ref missing, ref missing, ref missing);             
+                document.Close(ref missing, ref missing, ref missing);             
                 // The file list is written only after Word has saved its HTML, into the _files
                 // folder the HTML refers to.
                 WriteToFileListXml(this.FilesFolderPath, this.DocumentName);
@@ -57,18 +55,16 @@ namespace Interop.Services.Deals.ReportGenerator
                 document = _documents.Open(ref htmlPath, ref missing, ref missing, ref missing, ref missing,
                    ref missing, ref missing, ref missing, ref missing, ref missing, ref missing, ref missing);
 
-                Word.Document doc1 = document;
                 object docPath = outputPath;
                 object docFormat = Word.WdSaveFormat.wdFormatDocument;
 
-                doc1.SaveAs(ref docPath, ref docFormat, ref missing, ref missing, ref missing, ref missing, ref missing, ref missing,
+                document.SaveAs(ref docPath, ref docFormat, ref missing, ref missing, ref missing, ref missing, ref missing, ref missing,
                      ref missing, ref missing, ref missing);
 
                 // The path Word reports for the saved document is what gets returned and opened.
                 outputPath = document.FullName;
-                Word.Document outputDocument = document;
 
-                outputDocument.Close(ref missing, ref missing, ref missing);
+                document.Close(ref missing, ref missing, ref missing);
 
                 if (File.Exists(outputFile))
                 {
@@ -84,8 +80,7 @@ namespace Interop.Services.Deals.ReportGenerator
             {
                 if (application != null)
                 {
-                    Word.Application application1 = application;
-                    application1.Quit(ref missing, ref missing, ref missing);
+                    application.Quit(ref missing, ref missing, ref missing);
                     if (document != null) Marshal.ReleaseComObject(document);
                     Marshal.ReleaseComObject(application);
                 }

@@ -39,14 +39,12 @@ namespace Interop.Services.Deals.ReportGenerator
                     document = documents.Open(ref path, ref missing, ref missing, ref missing, ref missing,
                         ref missing, ref missing, ref missing, ref missing, ref missing, ref missing, ref missing);
 
-                    Word.Document doc = document;
                     object pathOfOutputFile = outputFilePath;
                     object pdfFormat = Word.WdSaveFormat.wdFormatPDF;
-                    doc.SaveAs(ref pathOfOutputFile, ref pdfFormat, ref missing, ref missing, ref missing, ref missing, ref missing, ref missing, ref missing, ref missing, ref missing);
+                    document.SaveAs(ref pathOfOutputFile, ref pdfFormat, ref missing, ref missing, ref missing, ref missing, ref missing, ref missing, ref missing, ref missing, ref missing);
 
-                    Word.Document outputHtmlDocument = document;
                     object saveChanges = false;
-                    outputHtmlDocument.Close(ref saveChanges, ref missing, ref missing);
+                    document.Close(ref saveChanges, ref missing, ref missing);
 
                     if (File.Exists(OutputFilePath))
                     {
@@ -68,8 +66,7 @@ namespace Interop.Services.Deals.ReportGenerator
             {
                 if (application != null)
                 {
-                    Word.Application application1 = application;
-                    application1.Quit(ref missing, ref missing, ref missing);
+                    application.Quit(ref missing, ref missing, ref missing);
                     if (document != null) Marshal.ReleaseComObject(document);
                     Marshal.ReleaseComObject(application);
                 }
