@@ -137,13 +137,13 @@ Namespace GARTARO.Common
             ''' условия.  
             ''' </summary>
             ''' <param name="ctl">Контрол</param>
-            ''' <param name="okInvalid">Проверяемое условие</param>
+            ''' <param name="isInvalid">Проверяемое условие</param>
             ''' <param name="message">Сообщение об ошибке</param>
             ''' <remarks>Если условие выполнено, то вызывается метод MarkError, иначе
             ''' вызывается MarkValid</remarks>
-            Public Sub ValidateIf(ByVal ctl As Control, ByVal okInvalid As Boolean, ByVal message As String)
-                ' okInvalid is the failure condition, so pass True when the value is wrong.
-                If okInvalid Then
+            Public Sub ValidateIf(ByVal ctl As Control, ByVal isInvalid As Boolean, ByVal message As String)
+                ' isInvalid is the failure condition, so pass True when the value is wrong.
+                If isInvalid Then
                     ' проверка не прошла, отмечаем как ошибочное
                     MarkError(ctl, message)
                 Else
@@ -956,21 +956,21 @@ Namespace GARTARO.Common
                 End If
                 ' это правильный ИНН - проверяем контрольное число
                 Dim inn As String = ctl.Text
-                Dim ckcii As Integer
+                Dim checkSum As Integer
                 ' если начинается на F - убираем букву, ИНН по-иностранному
                 If inn.StartsWith("F") Then inn = Microsoft.VisualBasic.Mid(inn, 2)
                 If Len(inn) = 10 Then
                     ' целое (может быть у юр. лиц)
                     Dim q() As Integer = {2, 4, 10, 3, 5, 9, 4, 6, 8}
                     Dim i As Integer
-                    ckcii = 0
+                    checkSum = 0
                     ' умножения и сложения
                     For i = 1 To 9
-                        ckcii = ckcii + CInt(Microsoft.VisualBasic.Mid(inn, i, 1)) * q(i - 1)
+                        checkSum = checkSum + CInt(Microsoft.VisualBasic.Mid(inn, i, 1)) * q(i - 1)
                     Next i
-                    ckcii = (ckcii Mod 11) Mod 10
+                    checkSum = (checkSum Mod 11) Mod 10
                     ' сравнение контрольных чисел
-                    If ckcii.ToString <> Microsoft.VisualBasic.Right(inn, 1) Then
+                    If checkSum.ToString <> Microsoft.VisualBasic.Right(inn, 1) Then
                         MarkError(ctl, "Неправильный формат ИНН - контрольное число неверно")
                         Return
                     End If
@@ -978,25 +978,25 @@ Namespace GARTARO.Common
                     ' физ лицо
                     Dim q As Integer() = {7, 2, 4, 10, 3, 5, 9, 4, 6, 8}
                     Dim i As Integer
-                    ckcii = 0
+                    checkSum = 0
                     ' умножения и сложения
                     For i = 1 To 10
-                        ckcii = ckcii + CInt(Microsoft.VisualBasic.Mid(inn, i, 1)) * q(i - 1)
+                        checkSum = checkSum + CInt(Microsoft.VisualBasic.Mid(inn, i, 1)) * q(i - 1)
                     Next i
-                    ckcii = (ckcii Mod 11) Mod 10
+                    checkSum = (checkSum Mod 11) Mod 10
                     ' сравнение первого контрольного числа
-                    If ckcii.ToString <> Microsoft.VisualBasic.Mid$(inn, 11, 1) Then
+                    If checkSum.ToString <> Microsoft.VisualBasic.Mid$(inn, 11, 1) Then
                         MarkError(ctl, "Неправильный формат ИНН - контрольное число неверно")
                         Return
                     End If
                     ' сравнение второго контрольного числа
                     q = {3, 7, 2, 4, 10, 3, 5, 9, 4, 6, 8}
-                    ckcii = 0
+                    checkSum = 0
                     For i = 1 To 11
-                        ckcii = ckcii + CInt(Microsoft.VisualBasic.Mid(inn, i, 1)) * q(i - 1)
+                        checkSum = checkSum + CInt(Microsoft.VisualBasic.Mid(inn, i, 1)) * q(i - 1)
                     Next i
-                    ckcii = (ckcii Mod 11) Mod 10
-                    If ckcii.ToString <> Microsoft.VisualBasic.Right(inn, 1) Then
+                    checkSum = (checkSum Mod 11) Mod 10
+                    If checkSum.ToString <> Microsoft.VisualBasic.Right(inn, 1) Then
                         MarkError(ctl, "Неправильный формат ИНН - контрольное число неверно")
                         Return
                     End If
@@ -1027,7 +1027,7 @@ Namespace GARTARO.Common
                 End If
                 ' это правильный ИНН - проверяем контрольное число
                 Dim inn As String = text
-                Dim ckcii As Integer
+                Dim checkSum As Integer
                 ' если начинается на F - убираем букву, ИНН по-иностранному
                 If inn.StartsWith("F") Then
                     inn = Microsoft.VisualBasic.Mid(inn, 2)
@@ -1036,38 +1036,38 @@ Namespace GARTARO.Common
                     ' целое (может быть у юр. лиц)
                     Dim q() As Integer = {2, 4, 10, 3, 5, 9, 4, 6, 8}
                     Dim i As Integer
-                    ckcii = 0
+                    checkSum = 0
                     ' умножения и сложения
                     For i = 1 To 9
-                        ckcii = ckcii + CInt(Microsoft.VisualBasic.Mid(inn, i, 1)) * q(i - 1)
+                        checkSum = checkSum + CInt(Microsoft.VisualBasic.Mid(inn, i, 1)) * q(i - 1)
                     Next i
-                    ckcii = (ckcii Mod 11) Mod 10
+                    checkSum = (checkSum Mod 11) Mod 10
                     ' сравнение контрольных чисел
-                    If ckcii.ToString <> Microsoft.VisualBasic.Right(inn, 1) Then
+                    If checkSum.ToString <> Microsoft.VisualBasic.Right(inn, 1) Then
                         Return False
                     End If
                 ElseIf Len(inn) = 12 Then
                     ' физ лицо
                     Dim q As Integer() = {7, 2, 4, 10, 3, 5, 9, 4, 6, 8}
                     Dim i As Integer
-                    ckcii = 0
+                    checkSum = 0
                     ' умножения и сложения
                     For i = 1 To 10
-                        ckcii = ckcii + CInt(Microsoft.VisualBasic.Mid(inn, i, 1)) * q(i - 1)
+                        checkSum = checkSum + CInt(Microsoft.VisualBasic.Mid(inn, i, 1)) * q(i - 1)
                     Next i
-                    ckcii = (ckcii Mod 11) Mod 10
+                    checkSum = (checkSum Mod 11) Mod 10
                     ' сравнение первого контрольного числа
-                    If ckcii.ToString <> Microsoft.VisualBasic.Mid$(inn, 11, 1) Then
+                    If checkSum.ToString <> Microsoft.VisualBasic.Mid$(inn, 11, 1) Then
                         Return False
                     End If
                     ' сравнение второго контрольного числа
                     q = {3, 7, 2, 4, 10, 3, 5, 9, 4, 6, 8}
-                    ckcii = 0
+                    checkSum = 0
                     For i = 1 To 11
-                        ckcii = ckcii + CInt(Microsoft.VisualBasic.Mid(inn, i, 1)) * q(i - 1)
+                        checkSum = checkSum + CInt(Microsoft.VisualBasic.Mid(inn, i, 1)) * q(i - 1)
                     Next i
-                    ckcii = (ckcii Mod 11) Mod 10
-                    If ckcii.ToString <> Microsoft.VisualBasic.Right(inn, 1) Then
+                    checkSum = (checkSum Mod 11) Mod 10
+                    If checkSum.ToString <> Microsoft.VisualBasic.Right(inn, 1) Then
                         Return False
                     End If
                 End If
@@ -1097,9 +1097,9 @@ Namespace GARTARO.Common
                 If ctl.Text.Length = 13 Then
                     Dim ogrnText As String = ctl.Text
                     ' номер заканчивается последней цифрой остатка от деления 12-значного числа на 11
-                    Dim ckg As Integer = (CLng(Microsoft.VisualBasic.Left(ogrnText, 12)) Mod 11) Mod 10
+                    Dim checkDigit As Integer = (CLng(Microsoft.VisualBasic.Left(ogrnText, 12)) Mod 11) Mod 10
                     ' проверяем последнюю цифру
-                    If CInt((Microsoft.VisualBasic.Right(ogrnText, 1))) <> ckg Then
+                    If CInt((Microsoft.VisualBasic.Right(ogrnText, 1))) <> checkDigit Then
                         MarkError(ctl, "Неправильный ОГРН - контрольное число неверно")
                         Return
                     End If
@@ -1107,8 +1107,8 @@ Namespace GARTARO.Common
                     Dim ogrnText As String = ctl.Text
                     ' For fifteen digits, the first 14 are taken mod 13, then mod 10. For
                     ' 123456789012343, 12345678901234 mod 13 = 3, which matches the last digit.
-                    Dim ckg As Integer = (CLng(Microsoft.VisualBasic.Left(ogrnText, 14)) Mod 13) Mod 10
-                    If CInt((Microsoft.VisualBasic.Right(ogrnText, 1))) <> ckg Then
+                    Dim checkDigit As Integer = (CLng(Microsoft.VisualBasic.Left(ogrnText, 14)) Mod 13) Mod 10
+                    If CInt((Microsoft.VisualBasic.Right(ogrnText, 1))) <> checkDigit Then
                         MarkError(ctl, "Неправильный ОГРН - контрольное число неверно")
                         Return
                     End If
