@@ -17,7 +17,7 @@ Public Class CurrencyTextBox
     ''' <summary>
     ''' Guards against re-entry, because assigning Me.Text below raises TextChanged again.
     ''' </summary>
-    Private indateChange As Boolean = False
+    Private updatingText As Boolean = False
 
     Public Sub New()
         MyBase.New()
@@ -39,24 +39,24 @@ Public Class CurrencyTextBox
     End Property
 
     Private Sub CurrencyTextBox_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.TextChanged
-        If indateChange Then Return
+        If updatingText Then Return
         Dim inputText = Me.Text.Replace(".", ","), result As Decimal
         If Decimal.TryParse(inputText.Replace(" ", ""), result) Then
             ' i is the number of characters left of the caret, with group spaces removed.
-            Dim caretPos = Me.SelectionStart, leftPart As String = Mid(inputText, 1, caretPos).Replace(" ", ""), i As Integer = leftPart.Length, id As String
+            Dim caretPos = Me.SelectionStart, leftPart As String = Mid(inputText, 1, caretPos).Replace(" ", ""), i As Integer = leftPart.Length, formattedText As String
             If inputText.Contains(",") OrElse inputText.Contains(".") Then
                 ' Two decimals are kept only when a fraction mark was typed.
-                id = Format$(result, "#,###,###,###,##0.00")
+                formattedText = Format$(result, "#,###,###,###,##0.00")
             Else
-                id = Format$(result, "#,###,###,###,##0")
+                formattedText = Format$(result, "#,###,###,###,##0")
             End If
 
-            indateChange = True
-            Me.Text = id
-            indateChange = False
+            updatingText = True
+            Me.Text = formattedText
+            updatingText = False
 
             caretPos = i
-            Dim parts As String() = id.Split()
+            Dim parts As String() = formattedText.Split()
             Dim acc = 0, leftLen = leftPart.Length
 
             ' Each group passed adds one caret step for the separator after it. Example: the caret
