@@ -59,18 +59,18 @@ Public Class AMASettingsProvider
 
         Dim settingsPropertyValueCollection As New SettingsPropertyValueCollection()
 
-        For Each property_Renamed As SettingsProperty In collection
+        For Each settingProperty As SettingsProperty In collection
 
-            Dim pValue As New SettingsPropertyValue(property_Renamed)
-            Dim node As XmlNode = xmlDoc.DocumentElement.SelectSingleNode(property_Renamed.Name)
-            Dim value_Renamed As String = Nothing
+            Dim pValue As New SettingsPropertyValue(settingProperty)
+            Dim node As XmlNode = xmlDoc.DocumentElement.SelectSingleNode(settingProperty.Name)
+            Dim storedValue As String = Nothing
             If Not node Is Nothing Then
-                value_Renamed = node.InnerText
+                storedValue = node.InnerText
             End If
 
             ' Values just read from disk count as unchanged.
             pValue.IsDirty = False
-            pValue.SerializedValue = value_Renamed
+            pValue.SerializedValue = storedValue
             settingsPropertyValueCollection.Add(pValue)
 
         Next
@@ -81,20 +81,20 @@ Public Class AMASettingsProvider
 
     Public Overrides Sub SetPropertyValues(ByVal context As System.Configuration.SettingsContext, ByVal collection As System.Configuration.SettingsPropertyValueCollection)
 
-        For Each property_Renamed As SettingsPropertyValue In collection
+        For Each propertyValue As SettingsPropertyValue In collection
 
             ' A setting with no serialized value keeps whatever the file already holds.
-            If property_Renamed.SerializedValue Is Nothing Then
+            If propertyValue.SerializedValue Is Nothing Then
                 Continue For
             End If
-            Dim node As XmlNode = xmlDoc.DocumentElement.SelectSingleNode(property_Renamed.Name)
+            Dim node As XmlNode = xmlDoc.DocumentElement.SelectSingleNode(propertyValue.Name)
 
             If node Is Nothing Then
                 ' Setting names are used both as element names and as XPath, so they must be valid
                 ' XML names.
-                node = xmlDoc.CreateElement(property_Renamed.Name)
+                node = xmlDoc.CreateElement(propertyValue.Name)
             End If
-            node.InnerText = property_Renamed.SerializedValue.ToString()
+            node.InnerText = propertyValue.SerializedValue.ToString()
             ' For an existing element this moves it to the end. The whole file is rewritten on
             ' every save.
             xmlDoc.DocumentElement.AppendChild(node)
