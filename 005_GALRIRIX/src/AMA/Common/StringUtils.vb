@@ -399,23 +399,23 @@ Namespace AMA.Common
 
         End Function
 
-        Private Shared eq As ArrayList
+        Private Shared creditorQueueNames As ArrayList
         ''' <summary>
         ''' Built on the first call and cached. The same ArrayList instance is returned every time,
         ''' so a caller that changes it changes what later callers see. The labels are nominative
         ''' with no sub-part.
         ''' </summary>
         Public Shared Function ListCreditorQueueCur() As ArrayList
-            If eq Is Nothing Then
-                eq = New ArrayList
-                eq.Add(CreditorQueueName2(11, 0))
-                eq.Add(CreditorQueueName2(12, 0))
-                eq.Add(CreditorQueueName2(13, 0))
-                eq.Add(CreditorQueueName2(14, 0))
-                eq.Add(CreditorQueueName2(15, 0))
-                eq.Add(CreditorQueueName2(16, 0))
+            If creditorQueueNames Is Nothing Then
+                creditorQueueNames = New ArrayList
+                creditorQueueNames.Add(CreditorQueueName2(11, 0))
+                creditorQueueNames.Add(CreditorQueueName2(12, 0))
+                creditorQueueNames.Add(CreditorQueueName2(13, 0))
+                creditorQueueNames.Add(CreditorQueueName2(14, 0))
+                creditorQueueNames.Add(CreditorQueueName2(15, 0))
+                creditorQueueNames.Add(CreditorQueueName2(16, 0))
             End If
-            Return eq
+            Return creditorQueueNames
         End Function
 
         ''' <summary>
