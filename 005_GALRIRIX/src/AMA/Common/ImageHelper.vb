@@ -42,8 +42,7 @@ Public Class ImageHelper
         End If
         ' The stream is left open because an image from FromStream needs it for its whole
         ' lifetime.
-        Dim result As Image = Image.FromStream(imageStream)
-        Return result
+        Return Image.FromStream(imageStream)
     End Function
 End Class
 End Namespace

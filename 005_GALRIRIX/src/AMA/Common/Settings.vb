@@ -970,8 +970,7 @@ Public Class Settings
 	''' <value>The user template example folder.</value>
 	Public ReadOnly Property UserTemplateExampleFolder() As String
 		Get
-			Dim tmpDir As String = System.IO.Path.Combine(Global.GALRIRIX.ReportLib.Config.TheInstance.TplDir, "custom")
-			Return tmpDir
+			Return System.IO.Path.Combine(Global.GALRIRIX.ReportLib.Config.TheInstance.TplDir, "custom")
 		End Get
 	End Property
 

@@ -395,9 +395,7 @@ Public Class Parser
         ' as well.
         Dim numberRegex As String = "((\s|№|,|;|^)(?<value>\d{6,6}?)(\s|,|;|$))"
         Dim pr As Regex = New Regex(numberRegex)
-        Dim result As String = pr.Match(text).Groups("value").Value.Trim()
-
-        Return result
+        Return pr.Match(text).Groups("value").Value.Trim()
     End Function
 
     ''' <summary>
@@ -515,8 +513,7 @@ Public Class Parser
         If Not matchResult.Success Then
             Return String.Empty
         End If
-        Dim result As String = matchResult.Result("${bank}")
-        Return result
+        Return matchResult.Result("${bank}")
     End Function
 End Class
 End Namespace

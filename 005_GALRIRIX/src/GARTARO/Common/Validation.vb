@@ -578,12 +578,11 @@ Namespace GARTARO.Common
                 ' TryParseExact never throws. The parsed value is discarded and only success is
                 ' returned. Invariant culture keeps the result independent of regional settings,
                 ' and Nothing input gives False.
-                Dim result = DateTime.TryParseExact( _
+                Return DateTime.TryParseExact( _
                                                      dateStr, arr, _
                                                      System.Globalization.CultureInfo.InvariantCulture, _
                                                      Globalization.DateTimeStyles.None, _
                                                      Nothing)
-                Return result
             End Function
             ''' <summary>
             ''' Проверяет, что введённая в поле строка является датой
