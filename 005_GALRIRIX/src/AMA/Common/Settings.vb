@@ -1552,14 +1552,14 @@ Public Class Settings
 		AAskBeforeExit = CBool(reg.GetValue("AskBeforeExit", False))
 		AShowPanel = CBool(reg.GetValue("ShowPanel", True))
 		ARightPanel = CBool(reg.GetValue("CommandPanelRight", False))
-		APageTop = CDbl(reg.GetValue("PageTop", 1.5R))
-		APageLeft = CDbl(reg.GetValue("PageLeft", 2R))
-		APageBottom = CDbl(reg.GetValue("PageBottom", 1.5R))
-		APageRight = CDbl(reg.GetValue("PageRight", 1.5R))
-		APageHeader = CDbl(reg.GetValue("PageHeader", 0.0R))
-		APageFooter = CDbl(reg.GetValue("PageFooter", 0.0R))
+		APageTop = CDbl(reg.GetValue("PageTop", DEFAULT_PAGE_TOP))
+		APageLeft = CDbl(reg.GetValue("PageLeft", DEFAULT_PAGE_LEFT))
+		APageBottom = CDbl(reg.GetValue("PageBottom", DEFAULT_PAGE_BOTTOM))
+		APageRight = CDbl(reg.GetValue("PageRight", DEFAULT_PAGE_RIGHT))
+		APageHeader = CDbl(reg.GetValue("PageHeader", DEFAULT_PAGE_HEADER))
+		APageFooter = CDbl(reg.GetValue("PageFooter", DEFAULT_PAGE_FOOTER))
 
-		AFontSize = CInt(reg.GetValue("FontSize", 10))
+		AFontSize = CInt(reg.GetValue("FontSize", DEFAULT_FONT_SIZE))
 		AFontFamily = CStr(reg.GetValue("FontFamily", "Times New Roman"))
 
 		ALastDeptor = Util.ParseGuid(CStr(reg.GetValue("LastDebtorGuid", String.Empty)))
@@ -1573,7 +1573,7 @@ Public Class Settings
 		AAWWidth = CInt(reg.GetValue("AAWWidth", 0))
 		AAWHeight = CInt(reg.GetValue("AAWHeight", 0))
 		ASomeContactInPackage = CBool(reg.GetValue("ASomeContactInPackage", True))
-		AParagraphMargin = CInt(reg.GetValue("AParagraphMargin", 6))
+		AParagraphMargin = CInt(reg.GetValue("AParagraphMargin", DEFAULT_PARAGRAPH_MARGIN))
 
 		AAdvGraphicView = CBool(reg.GetValue("AAdvGraphicView", True))
 
