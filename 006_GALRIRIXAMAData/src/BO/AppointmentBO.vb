@@ -1299,8 +1299,8 @@ Namespace BO
 		Public Shared Sub SetSendToGoogleCalendarByTypes(sendToGoogleCalendar As Boolean, types As IEnumerable(Of AppointmentType), Optional ByVal tr As IDbTransaction = Nothing)
 			Try
 				Dim typesList = types.Select(Function(t) CType(t, Integer).ToString())
-				Dim inClouse = String.Format("IN ({0})", String.Join(",", typesList))
-				Dim filter As String = String.Format("type {0}", inClouse)
+				Dim inClause = String.Format("IN ({0})", String.Join(",", typesList))
+				Dim filter As String = String.Format("type {0}", inClause)
 
 				Call SetSendToGoogleCalendarByFilter(sendToGoogleCalendar, filter, tr)
 			Catch ex As Exception
@@ -1315,8 +1315,8 @@ Namespace BO
 		Public Shared Sub SetSendToGoogleCalendarExcludingTypes(sendToGoogleCalendar As Boolean, types As IEnumerable(Of AppointmentType), Optional ByVal tr As IDbTransaction = Nothing)
 			Try
 				Dim typesList = types.Select(Function(t) CType(t, Integer).ToString())
-				Dim inClouse = String.Format("IN ({0})", String.Join(",", typesList))
-				Dim filter As String = String.Format("type NOT {0}", inClouse)
+				Dim inClause = String.Format("IN ({0})", String.Join(",", typesList))
+				Dim filter As String = String.Format("type NOT {0}", inClause)
 
 				Call SetSendToGoogleCalendarByFilter(sendToGoogleCalendar, filter, tr)
 			Catch ex As Exception

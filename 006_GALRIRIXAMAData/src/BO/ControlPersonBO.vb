@@ -45,12 +45,12 @@ Namespace BO
 
             ' Only the Person contact type is handled as an individual; every other type takes the
             ' organization branch.
-            Dim physcaly As Boolean = (row.type_id = DBCommon.GetGuid(DBCommon.ContactType.Person))
+            Dim isPerson As Boolean = (row.type_id = DBCommon.GetGuid(DBCommon.ContactType.Person))
             Dim fullname = String.Empty
             Dim shortname = String.Empty
             Dim roditelnoe = String.Empty
             Dim dativnoe = String.Empty
-            If (physcaly) Then
+            If (isPerson) Then
                 fullname = StringUtils.FullName(row.firstname, row.middlename, row.lastname)
                 shortname = StringUtils.ShortName(row.firstname, row.middlename, row.lastname)
                 ' Declension is applied to the short form (surname with initials), not to the full
@@ -90,7 +90,7 @@ Namespace BO
             res.сокрИмя = shortname
             res.датаНачалаКонтроля = dateStart
             res.датаОкончанияКонтроля = dateFinish
-            res.физЛицо = physcaly
+            res.физЛицо = isPerson
             res.датаРождения = dateBirthday
             res.паспортСерия = row.passport_series
             res.паспортНомер = row.passport_number

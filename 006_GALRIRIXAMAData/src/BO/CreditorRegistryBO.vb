@@ -964,9 +964,9 @@ PERCENTS_ONLY:
     ''' <returns>Номер кредитора или 0, если не включенный.</returns>
     Public Shared Function GetCreditorNumber(ByVal ManProcID As Guid, ByVal CreditorID As Guid, Optional tr As IDbTransaction = Nothing) As Long
         Try
-            Dim doaRegistry = New CreditorRegistryDAO(g_Connection)
+            Dim daoRegistry = New CreditorRegistryDAO(g_Connection)
 
-            Dim selectCreditorNumberCmd = doaRegistry.selectCreditorNumberCommand
+            Dim selectCreditorNumberCmd = daoRegistry.selectCreditorNumberCommand
 
             Dim number = GetCreditorNumberByManprocIdAndCreditor(ManProcID, CreditorID, selectCreditorNumberCmd, tr)
             Return number
@@ -978,9 +978,9 @@ PERCENTS_ONLY:
 
     Public Shared Function GetCreditorNumberForOutOfRegister(ByVal manProcID As Guid, ByVal creditorId As Guid, Optional tr As IDbTransaction = Nothing) As Long
         Try
-            Dim doaRegistry = New CreditorRegistryDAO(g_Connection)
+            Dim daoRegistry = New CreditorRegistryDAO(g_Connection)
 
-            Dim selectCreditorNumberCmd = doaRegistry.selectCreditorNumberOutOfRegister
+            Dim selectCreditorNumberCmd = daoRegistry.selectCreditorNumberOutOfRegister
 
             Dim number = GetCreditorNumberByManprocIdAndCreditor(manProcID, creditorId, selectCreditorNumberCmd, tr)
             Return number
@@ -992,8 +992,8 @@ PERCENTS_ONLY:
 
     Public Shared Function GetCreditorNumberForPriorLiquidationQuota(ByVal manprocId As Guid, ByVal creditorId As Guid, Optional tr As IDbTransaction = Nothing) As Long
         Try
-            Dim doaRegistry = New CreditorRegistryDAO(g_Connection)
-            Dim selectCreditorNumberCmd = doaRegistry.selectCreditorNumberPriorLiquidationQuota
+            Dim daoRegistry = New CreditorRegistryDAO(g_Connection)
+            Dim selectCreditorNumberCmd = daoRegistry.selectCreditorNumberPriorLiquidationQuota
             Dim number = GetCreditorNumberByManprocIdAndCreditor(manprocId, creditorId, selectCreditorNumberCmd, tr)
             Return number
         Catch ex As Exception
@@ -1067,8 +1067,8 @@ PERCENTS_ONLY:
     ''' <param name="manprocId">Идентификаткор процедуры.</param>
     Public Shared Function GetNextCreditorNumber(manprocId As Guid, Optional tr As IDbTransaction = Nothing) As Long
         Try
-            Dim doaRegistry = New CreditorRegistryDAO(g_Connection)
-            Dim selectNextNumberCmd = doaRegistry.selectNextNumberCommand
+            Dim daoRegistry = New CreditorRegistryDAO(g_Connection)
+            Dim selectNextNumberCmd = daoRegistry.selectNextNumberCommand
 
             Return GetNextAvailableCreditorNumberFromDatabase(selectNextNumberCmd, manprocId, tr)
         Catch ex As Exception
@@ -1078,8 +1078,8 @@ PERCENTS_ONLY:
 
     Public Shared Function GetNextCreditorNumberForOutRegistry(manprocId As Guid, Optional tr As IDbTransaction = Nothing) As Long
         Try
-            Dim doaRegistry = New CreditorRegistryDAO(g_Connection)
-            Dim selectNextNumberCmd = doaRegistry.selectNextNumberForOutOfRegisterCommand
+            Dim daoRegistry = New CreditorRegistryDAO(g_Connection)
+            Dim selectNextNumberCmd = daoRegistry.selectNextNumberForOutOfRegisterCommand
 
             Return GetNextAvailableCreditorNumberFromDatabase(selectNextNumberCmd, manprocId, tr)
         Catch ex As Exception
@@ -1089,8 +1089,8 @@ PERCENTS_ONLY:
 
     Public Shared Function GetNextCreditorNumberForPriorLiquidationQuota(manprocId As Guid, Optional tr As IDbTransaction = Nothing) As Long
         Try
-            Dim doaRegistry = New CreditorRegistryDAO(g_Connection)
-            Dim selectNextNumberCmd = doaRegistry.selectNextNumberForPriorLiquidationQuotaCommand
+            Dim daoRegistry = New CreditorRegistryDAO(g_Connection)
+            Dim selectNextNumberCmd = daoRegistry.selectNextNumberForPriorLiquidationQuotaCommand
             Return GetNextAvailableCreditorNumberFromDatabase(selectNextNumberCmd, manprocId, tr)
         Catch ex As Exception
             Throw New BOException("Произошла ошибка при получении следующего номера кредитора для требований перед распределением ликвидационной квоты", ex)

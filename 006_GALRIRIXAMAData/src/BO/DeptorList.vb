@@ -56,9 +56,9 @@ Public Class GuidComparer
     ''' throws when its id is read.
     ''' </summary>
     Public Function Compare(x As Object, y As Object) As Integer Implements IComparer.Compare
-        Dim textX As DeptorInfo = DirectCast(x, DeptorInfo)
-        Dim textY As DeptorInfo = DirectCast(y, DeptorInfo)
-        Return textX.DeptorId.CompareTo(textY.DeptorId)
+        Dim deptorX As DeptorInfo = DirectCast(x, DeptorInfo)
+        Dim deptorY As DeptorInfo = DirectCast(y, DeptorInfo)
+        Return deptorX.DeptorId.CompareTo(deptorY.DeptorId)
     End Function
 End Class
 End Namespace

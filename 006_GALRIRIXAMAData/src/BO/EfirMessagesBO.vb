@@ -527,8 +527,8 @@ Public Class EfirMessagesBO
             ' searched for an offset. An offset anywhere in that rest is accepted, so trailing
             ' junk such as a letter does not block the parse.
             Dim tz = dateStr.Replace(localPart, String.Empty)
-            Dim patterTZ = "(([\+\-]\d{1,2}(\:\d{2})*)|Z)" 'проверка на таймзон +02:00, Z,  +02, -02
-            Dim rxTz = Regex.Match(tz, patterTZ)
+            Dim patternTZ = "(([\+\-]\d{1,2}(\:\d{2})*)|Z)" 'проверка на таймзон +02:00, Z,  +02, -02
+            Dim rxTz = Regex.Match(tz, patternTZ)
             If rxTz.Success Then
                 Dim dateString = ""
                 dateString = localPart + rxTz.Value

@@ -152,15 +152,15 @@ Public Class UserProcedureBO
 			Dim rowArr As UserProcedureDS.UserProcedureRow()
 			rowArr = newds.UserProcedure.Where(Function(r) r.manproc_id = manprocid).ToArray
 			If rowArr.Length = 1 Then
-				Dim newiniter As UserProcedureDS.UserProcedureRow
-				newiniter = rowArr(0)
+				Dim newRow As UserProcedureDS.UserProcedureRow
+				newRow = rowArr(0)
 				' Nothing is written when isassign is unchanged; true to false deletes the link,
 				' false to true adds it.
-				If newiniter.isassign <> row.isassign Then
-					If newiniter.isassign Then
-						addedProcedures.Add(newiniter.manproc_id)
+				If newRow.isassign <> row.isassign Then
+					If newRow.isassign Then
+						addedProcedures.Add(newRow.manproc_id)
 					Else
-						deletedProcedures.Add(newiniter.manproc_id)
+						deletedProcedures.Add(newRow.manproc_id)
 					End If
 				End If
 			End If
