@@ -160,14 +160,14 @@ Partial Public Class ManagerProcedureBO
             sProcStart = "«__» _____ 20__ г."
         End If
 
-        Dim sСompanyAndType As String
+        Dim sCompanyAndType As String
 
-        sСompanyAndType = String.Empty
+        sCompanyAndType = String.Empty
         Dim sProcName As String = String.Empty
         Dim psc As ProcedureDS = ProcedureBO.GetById(managerProc.procedure_id)
         ' With no procedure row, the title and the procedure phrase stay empty in the output.
         If psc.Procedure.Count > 0 Then
-            sСompanyAndType = psc.Procedure(0).managertitle.ToLower
+            sCompanyAndType = psc.Procedure(0).managertitle.ToLower
             ' UD takes a fixed genitive phrase instead of padezh_name. If no procedure row is
             ' found, both this and the manager title stay empty.
             If managerProc.procedure_id = DBCommon.GetGuid(DBCommon.ManagerProcedureType.UD) Then
@@ -216,7 +216,7 @@ Partial Public Class ManagerProcedureBO
             ' A worked result: "Организатор торгов - конкурсный управляющий <debtor> (<ids>,
             ' решением <court in genitive> от <start> по делу № <case> введена процедура
             ' <procedure>) – ".
-            sMain.Append(String.Format("Организатор торгов - {0} {1} ({2}, решением {3} от {4} по делу № {5} введена процедура {6}) – ", sСompanyAndType, deptorFIO, sb, verdictFIO, sProcStart, verdictID, sProcName))
+            sMain.Append(String.Format("Организатор торгов - {0} {1} ({2}, решением {3} от {4} по делу № {5} введена процедура {6}) – ", sCompanyAndType, deptorFIO, sb, verdictFIO, sProcStart, verdictID, sProcName))
 
             ' определение управляющего
             Dim manager As ManagerDS.ManagerRow = ManagerBO.GetById(managerProc.manager_id).Manager(0)
