@@ -640,7 +640,7 @@ Namespace BO
         End Sub
 
         ''' <summary>
-        ''' Update TFS 396    TFS 3991
+        ''' Writes the modified rows through Update396_3991Command, which sets only part of the columns.
         ''' </summary>
         ''' <param name="ds">DataSet</param>
         Public Overloads Shared Sub Update396_3991(ByVal ds As MailOutDS, Optional ByVal tr As IDbTransaction = Nothing)
@@ -881,7 +881,7 @@ Namespace BO
         End Sub
 
         ''' <summary>
-        ''' Получение общего количества исходящих по процедуре (TFS 3712)
+        ''' Получение общего количества исходящих по процедуре
         ''' </summary>
         ''' <param name="manProcID">ID процедуры</param>
         ''' <returns>максимальный номер исходящего по процедуре</returns>
