@@ -556,7 +556,7 @@ Namespace BO
                     End If
                 Else
                     'меняем реестр у требований с удалением старого реестра очереди
-                    Dim newRegistryRow = CType(newRegistry.CreditorRegistry.Item(0), CreditorRegistryDS.CreditorRegistryRow)
+                    Dim newRegistryRow = newRegistry.CreditorRegistry.Item(0)
 
                     'обновляем реестр на требованиях
                     UpdateRegistryIdInClaims(creditorClaimDAO, tran, claimRow.claim_id, newRegistryRow.registry_id)

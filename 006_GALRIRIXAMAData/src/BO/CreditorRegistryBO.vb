@@ -767,7 +767,7 @@ PERCENTS_ONLY:
             ' The relation name is fixed, so a DataSet that already has "RegistryClaims" makes Add
             ' throw.
             ds.Relations.Add("RegistryClaims", ds.CreditorRegistry.registry_idColumn, ds.CreditorClaim.registry_idColumn)
-            ds.CreditorClaim.Merge(DirectCast(dsClaim.CreditorClaim, DataTable))
+            ds.CreditorClaim.Merge(dsClaim.CreditorClaim)
 
             For Each row As CreditorRegistryDS.CreditorRegistryRow In ds.CreditorRegistry
                 Dim claimrows = New List(Of CreditorRegistryDS.CreditorClaimRow)(From rw As CreditorRegistryDS.CreditorClaimRow In row.GetChildRows("RegistryClaims") Select rw)

@@ -757,7 +757,7 @@ Public Class DeptorBO
         End If
         ' An unknown id gives an empty string.
         If _DeptorDS.Deptor.Count > 0 Then
-            Return (CType(_DeptorDS.Deptor(0), DeptorDS.DeptorRow)).name
+            Return _DeptorDS.Deptor(0).name
         Else
             Return String.Empty
         End If

@@ -1737,7 +1737,7 @@ Namespace BO
                         Dim iString As String = String.Empty
                         ' Days are counted between calendar dates. Example: a deadline two days
                         ' ahead gives "Через 2 ..." with the declined word form.
-                        Dim iDays As Int32 = CType(documentrow.a_deadline_date.Date.Subtract(Date.Now.Date).Days, Int32)
+                        Dim iDays As Int32 = documentrow.a_deadline_date.Date.Subtract(Date.Now.Date).Days
                         If iDays = 0 Then
                             iString = "<B>Сегодня</B>"
                         ElseIf iDays = 1 Then
