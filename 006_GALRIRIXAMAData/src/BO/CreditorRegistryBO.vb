@@ -968,8 +968,7 @@ PERCENTS_ONLY:
 
             Dim selectCreditorNumberCmd = daoRegistry.selectCreditorNumberCommand
 
-            Dim number = GetCreditorNumberByManprocIdAndCreditor(ManProcID, CreditorID, selectCreditorNumberCmd, tr)
-            Return number
+            Return GetCreditorNumberByManprocIdAndCreditor(ManProcID, CreditorID, selectCreditorNumberCmd, tr)
 
         Catch ex As Exception
             Throw New BOException("Ошибка при получении номера кредитора", ex)
@@ -982,8 +981,7 @@ PERCENTS_ONLY:
 
             Dim selectCreditorNumberCmd = daoRegistry.selectCreditorNumberOutOfRegister
 
-            Dim number = GetCreditorNumberByManprocIdAndCreditor(manProcID, creditorId, selectCreditorNumberCmd, tr)
-            Return number
+            Return GetCreditorNumberByManprocIdAndCreditor(manProcID, creditorId, selectCreditorNumberCmd, tr)
 
         Catch ex As Exception
             Throw New BOException("Ошибка при получении номера кредитора для требований за реестром", ex)
@@ -994,8 +992,7 @@ PERCENTS_ONLY:
         Try
             Dim daoRegistry = New CreditorRegistryDAO(g_Connection)
             Dim selectCreditorNumberCmd = daoRegistry.selectCreditorNumberPriorLiquidationQuota
-            Dim number = GetCreditorNumberByManprocIdAndCreditor(manprocId, creditorId, selectCreditorNumberCmd, tr)
-            Return number
+            Return GetCreditorNumberByManprocIdAndCreditor(manprocId, creditorId, selectCreditorNumberCmd, tr)
         Catch ex As Exception
             Throw New BOException("Ошибка при получении номера кредитора для требований очереди предшествующей выплате ликвидационной квоты", ex)
         End Try

@@ -346,8 +346,7 @@ Namespace BO
       If Not efirMessageRow.Ismessage_numberNull Then
         messageNumber = efirMessageRow.message_number
       End If
-      Dim result As String = String.Format("сообщ. ""{0}"" {1} {2} №{3}", messageType, publishDay, publishMonth, messageNumber)
-      Return result
+      Return String.Format("сообщ. ""{0}"" {1} {2} №{3}", messageType, publishDay, publishMonth, messageNumber)
     End Function
 
 #End Region

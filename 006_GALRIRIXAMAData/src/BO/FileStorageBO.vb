@@ -524,8 +524,7 @@ Namespace BO
 				rootPath = Path.Combine(Path.GetDirectoryName(Assembly.GetExecutingAssembly().Location), rootPath)
 			End If
 			Dim folderName As String = "Журналы обновлений"
-			Dim fullPath As String = Path.Combine(rootPath, folderName)
-			Return fullPath
+			Return Path.Combine(rootPath, folderName)
 		End Function
 
 		''' <summary>
