@@ -27,19 +27,19 @@ Public Class AssemblyAppointmentBO
       ' meetingTitle is the genitive form used in the registration text, and meetingTitle2 is the
       ' dative form used in the document-review text. A type outside 0–4 leaves both empty, and
       ' the texts are still built with an empty slot.
-      If (assemblyRow.type = 0 OrElse assemblyRow.type = 1) Then
+      If (assemblyRow.type = AssemblyType.Creditors OrElse assemblyRow.type = AssemblyType.Builders) Then
          meetingTitle = "собрания кредиторов"
          meetingTitle2 = "собранию кредиторов"
       End If
-      If (assemblyRow.type = 2) Then
+      If (assemblyRow.type = AssemblyType.Committee) Then
          meetingTitle = "заседания комитета кредиторов"
          meetingTitle2 = "заседанию комитета кредиторов"
       End If
-      If (assemblyRow.type = 3) Then
+      If (assemblyRow.type = AssemblyType.Worker) Then
          meetingTitle = "собрания работников"
          meetingTitle2 = "собранию работников"
       End If
-      If (assemblyRow.type = 4) Then
+      If (assemblyRow.type = AssemblyType.Developers) Then
          meetingTitle = "собрания дольщиков"
          meetingTitle2 = "собранию дольщиков"
       End If
@@ -95,7 +95,7 @@ Public Class AssemblyAppointmentBO
 
          ' Type 3 gets no document-review task. The update method only edits existing tasks, so
          ' none appears for this type later either.
-         If (assemblyRow.type <> 3) Then
+         If (assemblyRow.type <> AssemblyType.Worker) Then
             'мероприятие - ознакомление
             note = String.Format(MEETING_DOCUMENT_DESC_FORMAT, _
                                  meetingTitle2,
@@ -146,19 +146,19 @@ Public Class AssemblyAppointmentBO
       Dim meetingInfo As Meeting = JsonConvert.DeserializeObject(Of Meeting)(assemblyRow.json)
       Dim meetingTitle As String = String.Empty
       Dim meetingTitle2 As String = String.Empty
-      If (assemblyRow.type = 0 OrElse assemblyRow.type = 1) Then
+      If (assemblyRow.type = AssemblyType.Creditors OrElse assemblyRow.type = AssemblyType.Builders) Then
          meetingTitle = "собрания кредиторов"
          meetingTitle2 = "собранию кредиторов"
       End If
-      If (assemblyRow.type = 2) Then
+      If (assemblyRow.type = AssemblyType.Committee) Then
          meetingTitle = "заседания комитета кредиторов"
          meetingTitle2 = "заседанию комитета кредиторов"
       End If
-      If (assemblyRow.type = 3) Then
+      If (assemblyRow.type = AssemblyType.Worker) Then
          meetingTitle = "собрания работников"
          meetingTitle2 = "собранию работников"
       End If
-      If (assemblyRow.type = 4) Then
+      If (assemblyRow.type = AssemblyType.Developers) Then
          meetingTitle = "собрания дольщиков"
          meetingTitle2 = "собранию дольщиков"
       End If
