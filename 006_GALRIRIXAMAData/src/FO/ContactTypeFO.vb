@@ -98,7 +98,7 @@ Namespace FO
         End Property
 
         Public Sub New()
-            'L5 фильтр "Все" (ставится по умолчанию при открытии формы)
+            'фильтр "Все" (ставится по умолчанию при открытии формы)
             AllFilter = New Global.AMA.Filters.Core.NamedCustomDBFilter(F, "Все почтовые реестры")
             ' заполнение списка предопределённых фильтров
             m_PredefinedFilters.Add(AllFilter)

@@ -45,7 +45,7 @@ Namespace FO
 
 
         Protected Sub New()
-            'L5 фильтр "Все" (ставится по умолчанию при открытии формы)
+            'фильтр "Все" (ставится по умолчанию при открытии формы)
             AllFilter = New Global.AMA.Filters.Core.NamedCustomDBFilter(F, "Все очереди")
 
             ' заполнение списка предопределённых фильтров
@@ -125,7 +125,7 @@ Namespace FO
         ''' which leaves duplicates in both lists.
         ''' </summary>
         Protected Sub InitBaseFilters()
-            'L5 фильтр "Все" (ставится по умолчанию при открытии формы)
+            'фильтр "Все" (ставится по умолчанию при открытии формы)
             AllFilter = New Global.AMA.Filters.Core.NamedCustomDBFilter(F, "Все")
 
             ' заполнение списка предопределённых фильтров
