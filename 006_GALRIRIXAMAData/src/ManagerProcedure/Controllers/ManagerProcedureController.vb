@@ -10,12 +10,12 @@ Namespace ManagerProcedure.Controllers
         ''' Index 0 assumes the id exists, so an unknown id throws instead of returning Nothing.
         ''' </summary>
         Public Shared Function GetManagerProcedureInfo(manProcId As Guid) As Domain.ManagerProcedure.ManagerProcedureInfo
-            Dim macProcRow As ManagerProcedureDS.ManagerProcedureRow = ManagerProcedureBO.GetByManProcId(manProcId).ManagerProcedure(0)
+            Dim manProcRow As ManagerProcedureDS.ManagerProcedureRow = ManagerProcedureBO.GetByManProcId(manProcId).ManagerProcedure(0)
             Dim procedureType As String = String.Empty
             ' Matches only the built-in procedure GUIDs and does not follow a custom procedure's
             ' parent as ManagerTitleController.GetProcedureType does. Any other id leaves
             ' procedureType empty.
-            Select Case macProcRow.procedure_id
+            Select Case manProcRow.procedure_id
                 Case DBCommon.GetGuid(DBCommon.ManagerProcedureType.KPN), DBCommon.GetGuid(DBCommon.ManagerProcedureType.KP)
                     procedureType = "конкурсное производство"
                 Case DBCommon.GetGuid(DBCommon.ManagerProcedureType.N), DBCommon.GetGuid(DBCommon.ManagerProcedureType.NN)
@@ -31,37 +31,37 @@ Namespace ManagerProcedure.Controllers
                 Case DBCommon.GetGuid(DBCommon.ManagerProcedureType.UD)
                     procedureType = "умерший должник"
             End Select
-            Dim IO As Boolean = macProcRow.is_iomanager
+            Dim IO As Boolean = manProcRow.is_iomanager
             Dim rosreestrInfo As String = String.Empty
             Dim rosreestrAddress As String = String.Empty
             Dim rosreestrShortName As String = String.Empty
             ' The three registry office fields stay empty when no office is linked or its contact
             ' is not found.
-            If Not macProcRow.Isrosreestr_idNull() Then
-                Dim rosteestrContact As ContactDS = ContactBO.GetById(macProcRow.rosreestr_id, Nothing, Nothing)
-                If rosteestrContact.Contact.Count > 0 Then
-                    rosreestrInfo = rosteestrContact.Contact(0).ContactFullName
-                    Dim rosteestrPostIndex As String = String.Empty
+            If Not manProcRow.Isrosreestr_idNull() Then
+                Dim rosreestrContact As ContactDS = ContactBO.GetById(manProcRow.rosreestr_id, Nothing, Nothing)
+                If rosreestrContact.Contact.Count > 0 Then
+                    rosreestrInfo = rosreestrContact.Contact(0).ContactFullName
+                    Dim rosreestrPostIndex As String = String.Empty
                     Dim rosreestrAddress1 As String = String.Empty
                     Dim rosreestrRegion As String = String.Empty
                     Dim rosreestrCity As String = String.Empty
-                    If Not rosteestrContact.Contact(0).Ispost_indexNull() And Not String.IsNullOrEmpty(rosteestrContact.Contact(0).post_index) Then rosteestrPostIndex = rosteestrContact.Contact(0).post_index
-                    If Not rosteestrContact.Contact(0).Isa_addressNull() And Not String.IsNullOrEmpty(rosteestrContact.Contact(0).a_address) Then rosreestrAddress1 = rosteestrContact.Contact(0).a_address
-                    If Not rosteestrContact.Contact(0).Isregion1Null() And Not String.IsNullOrEmpty(rosteestrContact.Contact(0).region1) Then rosreestrRegion = rosteestrContact.Contact(0).region1
-                    If Not rosteestrContact.Contact(0).IscityNull() And Not String.IsNullOrEmpty(rosteestrContact.Contact(0).city) Then rosreestrCity = rosteestrContact.Contact(0).city
-                    rosreestrAddress = StringUtils.Address(rosteestrPostIndex, rosreestrRegion, rosreestrCity, rosreestrAddress1, CType(2, StringUtils.AddressForm))
+                    If Not rosreestrContact.Contact(0).Ispost_indexNull() And Not String.IsNullOrEmpty(rosreestrContact.Contact(0).post_index) Then rosreestrPostIndex = rosreestrContact.Contact(0).post_index
+                    If Not rosreestrContact.Contact(0).Isa_addressNull() And Not String.IsNullOrEmpty(rosreestrContact.Contact(0).a_address) Then rosreestrAddress1 = rosreestrContact.Contact(0).a_address
+                    If Not rosreestrContact.Contact(0).Isregion1Null() And Not String.IsNullOrEmpty(rosreestrContact.Contact(0).region1) Then rosreestrRegion = rosreestrContact.Contact(0).region1
+                    If Not rosreestrContact.Contact(0).IscityNull() And Not String.IsNullOrEmpty(rosreestrContact.Contact(0).city) Then rosreestrCity = rosreestrContact.Contact(0).city
+                    rosreestrAddress = StringUtils.Address(rosreestrPostIndex, rosreestrRegion, rosreestrCity, rosreestrAddress1, CType(2, StringUtils.AddressForm))
                     ' A blank short name falls back to the full contact name.
-                    If Not String.IsNullOrEmpty(rosteestrContact.Contact(0).shortname) Then
-                        rosreestrShortName = rosteestrContact.Contact(0).shortname
+                    If Not String.IsNullOrEmpty(rosreestrContact.Contact(0).shortname) Then
+                        rosreestrShortName = rosreestrContact.Contact(0).shortname
                     Else
-                        rosreestrShortName = rosteestrContact.Contact(0).ContactFullName
+                        rosreestrShortName = rosreestrContact.Contact(0).ContactFullName
                     End If
                 End If
             End If
             ' The court address joins post index, region, city and street address in that order.
             ' It adds ", " only when something already precedes the part and skips empty parts.
             ' For example, no post index with region "R" and city "C" gives "R, C".
-            Dim contact As ContactDS = ContactBO.GetById(macProcRow.contact_id, Nothing, Nothing)
+            Dim contact As ContactDS = ContactBO.GetById(manProcRow.contact_id, Nothing, Nothing)
             Dim arbitrInfo As String = String.Empty
             Dim arbitrAddress As String = String.Empty
             If contact.Contact.Count > 0 Then
@@ -87,7 +87,7 @@ Namespace ManagerProcedure.Controllers
             ' This title comes from the stored procedure record, lowercased. It feeds
             ' managerTitleRodPad and managerTitleTvorPad, while the managerTitles set is built
             ' separately from the procedure type.
-            Dim procedureDS As ProcedureDS = ProcedureBO.GetById(macProcRow.procedure_id, Nothing, Nothing)
+            Dim procedureDS As ProcedureDS = ProcedureBO.GetById(manProcRow.procedure_id, Nothing, Nothing)
             If procedureDS.Procedure.Count > 0 Then
                 managerTitle = procedureDS.Procedure(0).managertitle.ToLower
             End If
@@ -96,7 +96,7 @@ Namespace ManagerProcedure.Controllers
             Dim nextSessionTimeStr As String = String.Empty
             ' The session time is filled only when the stored value parses as a date. Otherwise it
             ' stays empty.
-            If Not IsDBNull(macProcRow("next_session_date")) AndAlso DateTime.TryParse(macProcRow("next_session_date").ToString(), nextSessionTime) Then
+            If Not IsDBNull(manProcRow("next_session_date")) AndAlso DateTime.TryParse(manProcRow("next_session_date").ToString(), nextSessionTime) Then
                 nextSessionTimeStr = Common.Util.GetTime(nextSessionTime)
             End If
 
@@ -106,13 +106,13 @@ Namespace ManagerProcedure.Controllers
             ' БезИО variants omit the prefix even for an acting manager, so their title stays in
             ' the requested case instead of switching to genitive.
             Return New Domain.ManagerProcedure.ManagerProcedureInfo With {
-                .номерОпределения = If(IsDBNull(macProcRow("verdict_def_id")), String.Empty, macProcRow("verdict_def_id")),
-                .датаВведенияПроцедуры = If(IsDBNull(macProcRow("procedure_start")), String.Empty, DBCommon.StringDBValue(macProcRow, "procedure_start", DBCommon.DBTypeEnum.TypeDate)),
-                .датаЗаседания = If(IsDBNull(macProcRow("next_session_date")), String.Empty, DBCommon.StringDBValue(macProcRow, "next_session_date", DBCommon.DBTypeEnum.TypeDate)),
-                .датаПриемаЗаявления = If(IsDBNull(macProcRow("declaration_date")), String.Empty, DBCommon.StringDBValue(macProcRow, "declaration_date", DBCommon.DBTypeEnum.TypeDate)),
-                .датаУтвержденияАУ = If(IsDBNull(macProcRow("assigned_manager_date")), String.Empty, DBCommon.StringDBValue(macProcRow, "assigned_manager_date", DBCommon.DBTypeEnum.TypeDate)),
-                .датаЗакрытияРеестра = If(IsDBNull(macProcRow("registryclose_date")), String.Empty, DBCommon.StringDBValue(macProcRow, "registryclose_date", DBCommon.DBTypeEnum.TypeDate)),
-                .датаОкончанияПроцедуры = If(IsDBNull(macProcRow("procedure_continue")), If(IsDBNull(macProcRow("procedure_finish")), String.Empty, DBCommon.StringDBValue(macProcRow, "procedure_finish", DBCommon.DBTypeEnum.TypeDate)), DBCommon.StringDBValue(macProcRow, "procedure_continue", DBCommon.DBTypeEnum.TypeDate)),
+                .номерОпределения = If(IsDBNull(manProcRow("verdict_def_id")), String.Empty, manProcRow("verdict_def_id")),
+                .датаВведенияПроцедуры = If(IsDBNull(manProcRow("procedure_start")), String.Empty, DBCommon.StringDBValue(manProcRow, "procedure_start", DBCommon.DBTypeEnum.TypeDate)),
+                .датаЗаседания = If(IsDBNull(manProcRow("next_session_date")), String.Empty, DBCommon.StringDBValue(manProcRow, "next_session_date", DBCommon.DBTypeEnum.TypeDate)),
+                .датаПриемаЗаявления = If(IsDBNull(manProcRow("declaration_date")), String.Empty, DBCommon.StringDBValue(manProcRow, "declaration_date", DBCommon.DBTypeEnum.TypeDate)),
+                .датаУтвержденияАУ = If(IsDBNull(manProcRow("assigned_manager_date")), String.Empty, DBCommon.StringDBValue(manProcRow, "assigned_manager_date", DBCommon.DBTypeEnum.TypeDate)),
+                .датаЗакрытияРеестра = If(IsDBNull(manProcRow("registryclose_date")), String.Empty, DBCommon.StringDBValue(manProcRow, "registryclose_date", DBCommon.DBTypeEnum.TypeDate)),
+                .датаОкончанияПроцедуры = If(IsDBNull(manProcRow("procedure_continue")), If(IsDBNull(manProcRow("procedure_finish")), String.Empty, DBCommon.StringDBValue(manProcRow, "procedure_finish", DBCommon.DBTypeEnum.TypeDate)), DBCommon.StringDBValue(manProcRow, "procedure_continue", DBCommon.DBTypeEnum.TypeDate)),
                 .времяЗаседания = nextSessionTimeStr,
                 .видПроцедуры = procedureType,
                 .видПроцедурыРодПадеж = GALRIRIX.AMA.Common.StringUtils.GetTextToPadezh(procedureType, GALRIRIX.AMA.Domain.Declension.Padezh.РодительныйПадеж),
@@ -122,34 +122,34 @@ Namespace ManagerProcedure.Controllers
                 .адресСуд = arbitrAddress,
                 .managerTitle = managerTitle,
                 .managerTitles = New Domain.ManagerProcedure.ManagerTitles With {
-                    .ИменПадежКрат = ManagerTitleController.GetTitle(macProcRow, , True, True, True),
-                    .ВинитПадежКрат = ManagerTitleController.GetTitle(macProcRow, Domain.Declension.Padezh.ВинительныйПадеж, True, True, True),
-                    .ДателПадежКрат = ManagerTitleController.GetTitle(macProcRow, Domain.Declension.Padezh.ДательныйПадеж, True, True, True),
-                    .РодитПадежКрат = ManagerTitleController.GetTitle(macProcRow, Domain.Declension.Padezh.РодительныйПадеж, True, True, True),
-                    .ТворПадежКрат = ManagerTitleController.GetTitle(macProcRow, Domain.Declension.Padezh.ТворительныйПадеж, True, True, True),
-                    .ИменПадеж = ManagerTitleController.GetTitle(macProcRow, , True, , True),
-                    .ВинитПадеж = ManagerTitleController.GetTitle(macProcRow, Domain.Declension.Padezh.ВинительныйПадеж, True, , True),
-                    .ДателПадеж = ManagerTitleController.GetTitle(macProcRow, Domain.Declension.Padezh.ДательныйПадеж, True, , True),
-                    .РодитПадеж = ManagerTitleController.GetTitle(macProcRow, Domain.Declension.Padezh.РодительныйПадеж, True, , True),
-                    .ТворПадеж = ManagerTitleController.GetTitle(macProcRow, Domain.Declension.Padezh.ТворительныйПадеж, True, , True),
-                    .ИменПадежБезИО = ManagerTitleController.GetTitle(macProcRow, , True, , False),
-                    .ВинитПадежБезИО = ManagerTitleController.GetTitle(macProcRow, Domain.Declension.Padezh.ВинительныйПадеж, True, , False),
-                    .ДателПадежБезИО = ManagerTitleController.GetTitle(macProcRow, Domain.Declension.Padezh.ДательныйПадеж, True, , False),
-                    .РодитПадежБезИО = ManagerTitleController.GetTitle(macProcRow, Domain.Declension.Padezh.РодительныйПадеж, True, , False),
-                    .ТворПадежБезИО = ManagerTitleController.GetTitle(macProcRow, Domain.Declension.Padezh.ТворительныйПадеж, True, , False)
+                    .ИменПадежКрат = ManagerTitleController.GetTitle(manProcRow, , True, True, True),
+                    .ВинитПадежКрат = ManagerTitleController.GetTitle(manProcRow, Domain.Declension.Padezh.ВинительныйПадеж, True, True, True),
+                    .ДателПадежКрат = ManagerTitleController.GetTitle(manProcRow, Domain.Declension.Padezh.ДательныйПадеж, True, True, True),
+                    .РодитПадежКрат = ManagerTitleController.GetTitle(manProcRow, Domain.Declension.Padezh.РодительныйПадеж, True, True, True),
+                    .ТворПадежКрат = ManagerTitleController.GetTitle(manProcRow, Domain.Declension.Padezh.ТворительныйПадеж, True, True, True),
+                    .ИменПадеж = ManagerTitleController.GetTitle(manProcRow, , True, , True),
+                    .ВинитПадеж = ManagerTitleController.GetTitle(manProcRow, Domain.Declension.Padezh.ВинительныйПадеж, True, , True),
+                    .ДателПадеж = ManagerTitleController.GetTitle(manProcRow, Domain.Declension.Padezh.ДательныйПадеж, True, , True),
+                    .РодитПадеж = ManagerTitleController.GetTitle(manProcRow, Domain.Declension.Padezh.РодительныйПадеж, True, , True),
+                    .ТворПадеж = ManagerTitleController.GetTitle(manProcRow, Domain.Declension.Padezh.ТворительныйПадеж, True, , True),
+                    .ИменПадежБезИО = ManagerTitleController.GetTitle(manProcRow, , True, , False),
+                    .ВинитПадежБезИО = ManagerTitleController.GetTitle(manProcRow, Domain.Declension.Padezh.ВинительныйПадеж, True, , False),
+                    .ДателПадежБезИО = ManagerTitleController.GetTitle(manProcRow, Domain.Declension.Padezh.ДательныйПадеж, True, , False),
+                    .РодитПадежБезИО = ManagerTitleController.GetTitle(manProcRow, Domain.Declension.Padezh.РодительныйПадеж, True, , False),
+                    .ТворПадежБезИО = ManagerTitleController.GetTitle(manProcRow, Domain.Declension.Padezh.ТворительныйПадеж, True, , False)
                 },
-                .isIOManager = macProcRow.is_iomanager,
+                .isIOManager = manProcRow.is_iomanager,
                 .managerTitleRodPad = GALRIRIX.AMA.Common.StringUtils.GetTextToPadezh(managerTitle, GALRIRIX.AMA.Domain.Declension.Padezh.РодительныйПадеж),
                 .managerTitleTvorPad = GALRIRIX.AMA.Common.StringUtils.GetTextToPadezh(managerTitle, GALRIRIX.AMA.Domain.Declension.Padezh.ТворительныйПадеж),
-                .датаРезолютивнойЧасти = CStr(If(IsDBNull(macProcRow("proc_start_resolute")), String.Empty, macProcRow("proc_start_resolute"))),
-                .датаРезолютивнойЧастиАУ = CStr(If(IsDBNull(macProcRow("assigned_manager_resolute")), String.Empty, macProcRow("assigned_manager_resolute"))),
-                .типДокументаОснованияОВведенииПроцедуры = macProcRow.GetBeginFoundationInfo(),
-                .типДокументаОснованияУтвержденияАУ = macProcRow.GetAppointFoundationInfo(),
+                .датаРезолютивнойЧасти = CStr(If(IsDBNull(manProcRow("proc_start_resolute")), String.Empty, manProcRow("proc_start_resolute"))),
+                .датаРезолютивнойЧастиАУ = CStr(If(IsDBNull(manProcRow("assigned_manager_resolute")), String.Empty, manProcRow("assigned_manager_resolute"))),
+                .типДокументаОснованияОВведенииПроцедуры = manProcRow.GetBeginFoundationInfo(),
+                .типДокументаОснованияУтвержденияАУ = manProcRow.GetAppointFoundationInfo(),
                 .росреестр = New Domain.ManagerProcedure.ДанныеОРосреестре With {.FullName = rosreestrInfo, .ShortName = rosreestrShortName, .Address = rosreestrAddress},
                 .данныеОСмерти = New Domain.ManagerProcedure.ДанныеОСмерти With {
-                    .ТипДокументаОПримененииПравил = macProcRow.GetDeceasedFoundationInfo(),
-                    .ДатаОснования = If(IsDBNull(macProcRow("deceased_foundation_date")), String.Empty, DBCommon.StringDBValue(macProcRow, "deceased_foundation_date", DBCommon.DBTypeEnum.TypeDate)),
-                    .ДатаРезолютивнойЧасти = If(IsDBNull(macProcRow("deceased_resolution_date")), String.Empty, DBCommon.StringDBValue(macProcRow, "deceased_resolution_date", DBCommon.DBTypeEnum.TypeDate))
+                    .ТипДокументаОПримененииПравил = manProcRow.GetDeceasedFoundationInfo(),
+                    .ДатаОснования = If(IsDBNull(manProcRow("deceased_foundation_date")), String.Empty, DBCommon.StringDBValue(manProcRow, "deceased_foundation_date", DBCommon.DBTypeEnum.TypeDate)),
+                    .ДатаРезолютивнойЧасти = If(IsDBNull(manProcRow("deceased_resolution_date")), String.Empty, DBCommon.StringDBValue(manProcRow, "deceased_resolution_date", DBCommon.DBTypeEnum.TypeDate))
                 }
             }
         End Function

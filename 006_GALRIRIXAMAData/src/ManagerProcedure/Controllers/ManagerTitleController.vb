@@ -10,10 +10,10 @@ Namespace ManagerProcedure.Controllers
         ''' dereference it. The acting prefix appears only when showIO is set and the row marks an
         ''' acting manager, so showIO False gives the plain title even for an acting manager.
         ''' </summary>
-        Public Shared Function GetTitle(macProcRow As ManagerProcedureDS.ManagerProcedureRow, Optional padezh As Domain.Declension.Padezh = Domain.Declension.Padezh.ИменнойПадеж,
+        Public Shared Function GetTitle(manProcRow As ManagerProcedureDS.ManagerProcedureRow, Optional padezh As Domain.Declension.Padezh = Domain.Declension.Padezh.ИменнойПадеж,
                                                               Optional uplow As Boolean = False, Optional isShort As Boolean = False, Optional showIO As Boolean = True) As String
-            If macProcRow Is Nothing Then Return String.Empty
-            Return GetTitle(macProcRow.procedure_id, showIO And macProcRow.is_iomanager, padezh, uplow, isShort)
+            If manProcRow Is Nothing Then Return String.Empty
+            Return GetTitle(manProcRow.procedure_id, showIO And manProcRow.is_iomanager, padezh, uplow, isShort)
         End Function
         Public Shared Function GetTitle(procedure_id As Guid, isIOManager As Boolean,
                                                               Optional padezh As Domain.Declension.Padezh = Domain.Declension.Padezh.ИменнойПадеж,
@@ -139,11 +139,11 @@ Namespace ManagerProcedure.Controllers
         ''' <summary>
         ''' Dereferences the row, so passing Nothing raises NullReferenceException.
         ''' </summary>
-        Public Shared Function GetProcedureType(macProcRow As ManagerProcedureDS.ManagerProcedureRow) As DBCommon.ManagerProcedureType
-            Return GetProcedureType(macProcRow.procedure_id)
+        Public Shared Function GetProcedureType(manProcRow As ManagerProcedureDS.ManagerProcedureRow) As DBCommon.ManagerProcedureType
+            Return GetProcedureType(manProcRow.procedure_id)
         End Function
-        Public Shared Function GetIO(macProcRow As ManagerProcedureDS.ManagerProcedureRow, Optional padezh As Domain.Declension.Padezh = Domain.Declension.Padezh.ИменнойПадеж, Optional shortio As Boolean = False, Optional space As Boolean = True) As String
-            Return GetIO(macProcRow.is_iomanager, padezh, shortio, space)
+        Public Shared Function GetIO(manProcRow As ManagerProcedureDS.ManagerProcedureRow, Optional padezh As Domain.Declension.Padezh = Domain.Declension.Padezh.ИменнойПадеж, Optional shortio As Boolean = False, Optional space As Boolean = True) As String
+            Return GetIO(manProcRow.is_iomanager, padezh, shortio, space)
         End Function
         ''' <summary>
         ''' Returns an empty string, with no trailing space, for a manager who is not acting, so
