@@ -186,7 +186,7 @@ Public Class AnalyticsQueryBO
     End Sub
 
     Public Shared Sub FillNewRequest(email As String, newRequest As AnalyticsQueryDS.AnalyticsQueryRow, oldRequest As Request, currentUserId As Guid)
-        newRequest.access = CInt(oldRequest.access)
+        newRequest.access = oldRequest.access
         ' Integer.Parse throws on a code that is not a plain integer or does not fit Int32. That
         ' ends the whole check before anything is saved.
         newRequest.code = Integer.Parse(oldRequest.code)
@@ -196,7 +196,7 @@ Public Class AnalyticsQueryBO
         newRequest.inn = oldRequest.inn
         newRequest.name = oldRequest.name
         newRequest.ogrn = oldRequest.ogrn
-        newRequest.status = CInt(oldRequest.status)
+        newRequest.status = oldRequest.status
         newRequest.type = oldRequest.type
         newRequest.user_id_creator = currentUserId
         newRequest.user_email = email

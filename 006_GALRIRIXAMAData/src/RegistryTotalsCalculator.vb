@@ -120,8 +120,7 @@ Public Class RegistryTotalsCalculator
         list.AddRange(_regFacade.GetCreditors(44, 4, ToDate, isAll))
         ' A creditor present in several queues or parts is counted once by contact_id. The note
         ' and is_moved filter of the per-queue overload is not applied here.
-        Dim result = list.Select(Function(row) row.contact_id).Distinct().Count
-        Return result
+        Return list.Select(Function(row) row.contact_id).Distinct().Count
     End Function
 
     ''' <summary>
@@ -139,8 +138,7 @@ Public Class RegistryTotalsCalculator
         list.AddRange(_regFacade.GetCreditors(10, 2, ToDate, False))
         list.AddRange(_regFacade.GetCreditors(10, 3, ToDate, False))
         list.AddRange(_regFacade.GetCreditors(10, 4, ToDate, False))
-        Dim result = list.Select(Function(row) row.contact_id).Distinct().Count
-        Return result
+        Return list.Select(Function(row) row.contact_id).Distinct().Count
     End Function
 
     Public Function TotalSumClaim(ByVal QueueNo As Byte, ByVal Part As Byte,

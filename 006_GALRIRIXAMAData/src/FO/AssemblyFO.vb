@@ -72,7 +72,7 @@ Public Class AssemblyFO
             filter.Name = InAgendaFilter.Name AndAlso _
             filter.FieldFilters.Count = InAgendaFilter.FieldFilters.Count Then
             ' Exact type match, so a subclass of BooleanFieldFilter is not accepted.
-            If CType(filter.FieldFilters.Item(0).GetType, System.Type) Is GetType(BooleanFieldFilter) Then
+            If filter.FieldFilters.Item(0).GetType Is GetType(BooleanFieldFilter) Then
                 Dim ff As BooleanFieldFilter = CType(filter.FieldFilters.Item(0), BooleanFieldFilter)
                 If ff.Title = ff_inagenda.Title AndAlso ff.IsFilled AndAlso ff.ValueToCompareWith = True Then Return True
             End If
