@@ -30,7 +30,7 @@ Public Class AssemblyBuilderFacade
 		' With a repr_id the answer is that row's _canvote flag; without one, the creditor votes
 		' directly only if it has no representative in this assembly.
 		Return If(repr_id <> Guid.Empty, ds.AssemblyRepresentative.Where(Function(r) r.repr_id = repr_id And r._canvote).Count > 0, _
-			   If((ds.AssemblyRepresentative.Where(Function(r) r.manproc_id = manproc_id).Count() = 0) AndAlso GetIsCanvoteByCreditor(manproc_id, contact_id, 8), True, False))
+			   If((ds.AssemblyRepresentative.Where(Function(r) r.manproc_id = manproc_id).Count() = 0) AndAlso GetIsCanvoteByCreditor(manproc_id, contact_id, StatusRepr.party_building), True, False))
 	End Function
 
 	Private Shared Function GetIsCanvoteByRepr(ByVal ds As AssemblyRepresentativeDS, ByVal repr_id As Guid, ByVal repr_status As Long, ByVal manproc_id As Guid, ByVal contact_id As Guid) As Boolean
@@ -44,12 +44,12 @@ Public Class AssemblyBuilderFacade
 		' With no flagged representative, fall back to whether the creditor itself may vote,
 		' checked as status 8.
 		If reprList.Count = 0 Then
-			Return GetIsCanvoteByCreditor(manproc_id, contact_id, 8)
+			Return GetIsCanvoteByCreditor(manproc_id, contact_id, StatusRepr.party_building)
 		End If
 
 		' Among the flagged representatives only one votes: the lowest repr_id with status 8,
 		' otherwise the first flagged row in table order.
-		Dim repr As AssemblyRepresentativeDS.AssemblyRepresentativeRow = reprList.Where(Function(r) r.status = 8).OrderBy(Function(r) r.repr_id).FirstOrDefault()
+		Dim repr As AssemblyRepresentativeDS.AssemblyRepresentativeRow = reprList.Where(Function(r) r.status = StatusRepr.party_building).OrderBy(Function(r) r.repr_id).FirstOrDefault()
 
 		If repr Is Nothing Then
 			Return repr_id = reprList(0).repr_id
@@ -60,7 +60,7 @@ Public Class AssemblyBuilderFacade
 
 	Private Shared Function GetIsCanvoteByCreditor(ByVal manproc_id As Guid, ByVal contact_id As Guid, ByVal repr_status As Long) As Boolean
 		' Only status 8 can vote; any other status returns False without a query.
-		If repr_status <> 8 Then
+		If repr_status <> StatusRepr.party_building Then
 			Return False
 		End If
 

@@ -49,7 +49,7 @@ Namespace ManagerProcedure.Controllers
                     If Not rosreestrContact.Contact(0).Isa_addressNull() And Not String.IsNullOrEmpty(rosreestrContact.Contact(0).a_address) Then rosreestrAddress1 = rosreestrContact.Contact(0).a_address
                     If Not rosreestrContact.Contact(0).Isregion1Null() And Not String.IsNullOrEmpty(rosreestrContact.Contact(0).region1) Then rosreestrRegion = rosreestrContact.Contact(0).region1
                     If Not rosreestrContact.Contact(0).IscityNull() And Not String.IsNullOrEmpty(rosreestrContact.Contact(0).city) Then rosreestrCity = rosreestrContact.Contact(0).city
-                    rosreestrAddress = StringUtils.Address(rosreestrPostIndex, rosreestrRegion, rosreestrCity, rosreestrAddress1, CType(2, StringUtils.AddressForm))
+                    rosreestrAddress = StringUtils.Address(rosreestrPostIndex, rosreestrRegion, rosreestrCity, rosreestrAddress1, StringUtils.AddressForm.GlobalSettings)
                     ' A blank short name falls back to the full contact name.
                     If Not String.IsNullOrEmpty(rosreestrContact.Contact(0).shortname) Then
                         rosreestrShortName = rosreestrContact.Contact(0).shortname
