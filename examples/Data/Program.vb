@@ -72,8 +72,8 @@ Module Program
         meeting.manproc_id = manProcId : meeting.assembly_date = Date.Today.AddDays(14) : meeting.type = AssemblyType.Creditors : meeting.is_absentee = False
         asm.Assembly.AddAssemblyRow(meeting)
         AssemblyBO.Create(asm)
-        Dim card4 = ManagerProcedureBO.GetByManProcId(manProcId)   ' the procedure card names its current meeting
-        card4.ManagerProcedure(0).assembly_id = meeting.assembly_id : ManagerProcedureBO.Update(card4)
+        Dim procCard = ManagerProcedureBO.GetByManProcId(manProcId)   ' the procedure card names its current meeting
+        procCard.ManagerProcedure(0).assembly_id = meeting.assembly_id : ManagerProcedureBO.Update(procCard)
         Dim reprs As New AssemblyRepresentativeDS
         Dim repr = AssemblyRepresentativeBO.NewAssemblyRepresentativeRow(reprs)
         repr.manproc_id = manProcId : repr.name = "Сидоров С.С." : repr.status = CInt(StatusRepr.competitive_creditor)
