@@ -141,8 +141,8 @@ namespace GALRIRIX.Tpl
         {
             using (System.IO.TextWriter textWriter = new System.IO.StreamWriter(xml_file_name))
             {
-                System.Xml.Serialization.XmlSerializer deserializer = new System.Xml.Serialization.XmlSerializer(typeof(Passport));
-                deserializer.Serialize(textWriter, this);
+                System.Xml.Serialization.XmlSerializer serializer = new System.Xml.Serialization.XmlSerializer(typeof(Passport));
+                serializer.Serialize(textWriter, this);
                 textWriter.Flush();
             }
         }

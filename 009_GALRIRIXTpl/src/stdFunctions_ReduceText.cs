@@ -29,15 +29,15 @@ namespace GALRIRIX.Tpl
                 Parameter.ITerminal par0 = (Parameter.ITerminal)pars[0];
                 Parameter.ITerminal par1 = (Parameter.ITerminal)pars[1];
 
-                string test = par0.Value.ToString();
+                string text = par0.Value.ToString();
                 // int.Parse throws on a non-numeric length.
                 int alloved_len = int.Parse(par1.Value.ToString());
 
-                if (test.Length <= alloved_len)
+                if (text.Length <= alloved_len)
                     return par0;
                 // Substring throws for any length from 0 through 2, because the start minus the
                 // postfix length is negative.
-                string new_value = test.Substring(0, alloved_len - TextLongPostfix.Length) + TextLongPostfix;
+                string new_value = text.Substring(0, alloved_len - TextLongPostfix.Length) + TextLongPostfix;
                 return new Parameter.Terminal(new_value);
             }
 

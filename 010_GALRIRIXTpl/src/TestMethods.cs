@@ -15,11 +15,11 @@ namespace GALRIRIX.Tpl
     static void DeleteFiles(String path, String mask)
     {
       String fn;
-      String[] pngs = Directory.GetFiles(path, mask);
+      String[] files = Directory.GetFiles(path, mask);
 
-      for (int i0 = 0; i0 < pngs.Length; i0++)
+      for (int i0 = 0; i0 < files.Length; i0++)
       {
-        fn = pngs[i0];
+        fn = files[i0];
         File.Delete(fn);
       }
     }
@@ -126,11 +126,11 @@ namespace GALRIRIX.Tpl
         return Test.State.Errors;
       }
 
-      String rtf_path = Path.Combine(dir_path, "doc.etalon.rtf");
-      String icd_path = test_case.ResultPath;
+      String etalon_rtf_path = Path.Combine(dir_path, "doc.etalon.rtf");
+      String result_rtf_path = test_case.ResultPath;
 
 
-      String etalon = IPackageMembers.ReloadFiles(test_case);
+      String result_text = IPackageMembers.ReloadFiles(test_case);
 
       ShowMessage("Сравниваем полученный документ с эталонным");
 
@@ -142,7 +142,7 @@ namespace GALRIRIX.Tpl
       }
       
 
-      if (etalon == test_case.EtalonResult)
+      if (result_text == test_case.EtalonResult)
       {
         ShowMessage("Документы совпадают..");
         // On a match the result is removed, leaving no result files and so GetState reports Ok.
@@ -154,13 +154,13 @@ namespace GALRIRIX.Tpl
         ShowMessage("Документы НЕ совпадают..");
       }
 
-      return DoXpsTest(rtf_path, icd_path, dir_path, ShowMessage);
+      return DoXpsTest(etalon_rtf_path, result_rtf_path, dir_path, ShowMessage);
     }
 
     /// <summary>
     /// The page (XPS) half of a check, kept apart so that the text half runs where WPF is absent.
     /// </summary>
-    private static Test.State DoXpsTest(String rtf_path, String icd_path, String dir_path, Action<String> ShowMessage)
+    private static Test.State DoXpsTest(String etalon_rtf_path, String result_rtf_path, String dir_path, Action<String> ShowMessage)
     {
       Size size = XpsUtil.Instance.GetDefaultPrinterDefaultPageAlbumSize();
 
@@ -174,7 +174,7 @@ namespace GALRIRIX.Tpl
 
       String etalonXps = Path.Combine(dir_path, "doc.etalon.xps");
       ShowMessage("Создаём xps по эталонному файлу..");
-      util.ConvertRtfToXps(rtf_path, etalonXps, size);
+      util.ConvertRtfToXps(etalon_rtf_path, etalonXps, size);
       ShowMessage("Разбиваем xps на растровые страницы..");
       // Reference pages are written as doc.page.<n>.etalon.png beside the result pages that the
       // checks compare them with.
@@ -182,7 +182,7 @@ namespace GALRIRIX.Tpl
 
       String resultXps = Path.Combine(dir_path, "doc.xps");
       ShowMessage("Создаём xps по файлу-результату..");
-      util.ConvertRtfToXps(icd_path, resultXps, size);
+      util.ConvertRtfToXps(result_rtf_path, resultXps, size);
 
 
       return DoTest(resultXps, dir_path, ShowMessage);

@@ -431,10 +431,10 @@ namespace GALRIRIX.Web {
         /// Конструктор по умолчанию
         /// </summary>
         /// <param name="name">Имя аргумента</param>
-        /// <param name="valuel">Значение аргумента</param>
-        public WebNewsArgumentInfo(string name, string valuel) {
+        /// <param name="value">Значение аргумента</param>
+        public WebNewsArgumentInfo(string name, string value) {
             _name = name;
-            _value = valuel;
+            _value = value;
         }
 	
         #endregion

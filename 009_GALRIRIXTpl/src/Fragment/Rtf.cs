@@ -163,7 +163,7 @@ namespace GALRIRIX.Tpl.Fragment
     }
 
 
-    private void StripSplashed(string text, ref int i, StringBuilder sb)
+    private void StripSlashed(string text, ref int i, StringBuilder sb)
     {
       i = i + 1;
       if (i >= text.Length)
@@ -191,7 +191,7 @@ namespace GALRIRIX.Tpl.Fragment
         char c = text[i];
         if ('\\' == c)
         {
-          StripSplashed(text, ref i, sb);
+          StripSlashed(text, ref i, sb);
           continue;
         }
         // Skipped symbols are dropped; a space outside a control word is text and is kept.

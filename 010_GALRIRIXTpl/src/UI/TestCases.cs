@@ -158,10 +158,10 @@ namespace GALRIRIX.Tpl.UI
         {
             ITestCase Case = row == null ? null : (ITestCase)row.Tag;
             Progress.ShowMessage("Проверяем результат для тестового набора \"{0}\"", Case.Name);
-            string ResultPath = Path.GetFileName(Case.ResultPath);
-            Progress.ShowMessage("Закрываем редактор результата \"{0}\"", ResultPath);
+            string ResultFileName = Path.GetFileName(Case.ResultPath);
+            Progress.ShowMessage("Закрываем редактор результата \"{0}\"", ResultFileName);
             // Windows are matched by bare file name, without the directory.
-            WinHelper.FindAndCloseWindowForFile(ResultPath);
+            WinHelper.FindAndCloseWindowForFile(ResultFileName);
             row.Cells[0].Value = TestMethods.ToReadableString(Test.State.Running);
             // The test runs on the UI thread. Update repaints the grid now, so the "running" state
             // shows before DoTest blocks.

@@ -43,10 +43,10 @@ namespace GALRIRIX.Tpl.Parameter.Expression
 
             private IObject m_Owner;
 
-            internal CanNotFindFieldException(IObject poowner, string FieldName)
+            internal CanNotFindFieldException(IObject owner, string FieldName)
                 :base(string.Format(txtMessageTemplate, FieldName))
             {
-                m_Owner = poowner;
+                m_Owner = owner;
             }
 
             public override string ToString()

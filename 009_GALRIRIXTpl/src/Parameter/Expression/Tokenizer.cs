@@ -186,9 +186,9 @@ namespace GALRIRIX.Tpl.Parameter.Expression {
 						}
 								// разбор оператора
 						else if (token is Token.IOperator) {
-							IToken fist_ready_token = ProcessNextOperatorCharReturnIfReady(expression_text, i, c, ref token, ref len);
-							if (fist_ready_token != null) {
-								yield return fist_ready_token;
+							IToken first_ready_token = ProcessNextOperatorCharReturnIfReady(expression_text, i, c, ref token, ref len);
+							if (first_ready_token != null) {
+								yield return first_ready_token;
 							}
 						}
 						else // не оператор и не число, ... длину подъедем на еще один символ
