@@ -104,7 +104,7 @@ namespace GALRIRIX.ReportLib
 			if(_excelApp==null) _CreateExcelApp();
 
 			string filename = template;
-			object freadonly_ = (object) freadonly;
+			object freadonly_ = freadonly;
 
 			_excelBook = _excelApp.Workbooks.Open(filename, MISSING, freadonly_, MISSING, MISSING, MISSING, MISSING, MISSING, MISSING, MISSING, MISSING, MISSING, MISSING);
 		}

@@ -82,7 +82,7 @@ namespace GALRIRIX.ReportLib
 			if(_wordApp==null) _CreateWordApp(true);
 
 			object filename = template;
-			object freadonly_ = (object) freadonly;
+			object freadonly_ = freadonly;
 
 			_wordDoc = _wordApp.Documents.Open(ref filename, ref MISSING, ref freadonly_, 
 				ref MISSING, ref MISSING, ref MISSING, ref MISSING, ref MISSING, 

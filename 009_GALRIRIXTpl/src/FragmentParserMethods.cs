@@ -8,8 +8,7 @@ namespace GALRIRIX.Tpl {
 		public static IEnumerable<IFragment> ParseFile(this Fragment.IParser parser
 		, string file_path) {
 			// Reads the whole file eagerly; parsing itself stays lazy.
-			string tpl_0 = File.ReadAllText(file_path);
-			return parser.Parse(tpl_0);
+			return parser.Parse(File.ReadAllText(file_path));
 		}
 	}
 }

@@ -179,8 +179,7 @@ namespace GALRIRIX.Tpl
             {
                 try
                 {
-                    IParameter[] pars = CheckArguments(arguments, x_argument_types, FunctionName);
-                    return pars;
+                    return CheckArguments(arguments, x_argument_types, FunctionName);
                 }
                 catch (Exception e)
                 {

@@ -36,8 +36,7 @@ namespace GALRIRIX.Tpl
                     return CreateEmptyParameter();
                 }
 
-                var value_arg0 = arguments["0"];
-                return applicator.Apply(cx, value_arg0);
+                return applicator.Apply(cx, arguments["0"]);
             }
         }
     } 

@@ -41,9 +41,7 @@ namespace GALRIRIX.Tpl
 
                 DateTime dt = print_time.Value;
 
-                string d = dt.ToString("D");
-
-                return new Parameter.Terminal(d);
+                return new Parameter.Terminal(dt.ToString("D"));
             }
         }
     }

@@ -37,8 +37,7 @@ namespace GALRIRIX.Tpl
                     return par0;
                 // Substring throws for any length from 0 through 2, because the start minus the
                 // postfix length is negative.
-                string new_value = text.Substring(0, alloved_len - TextLongPostfix.Length) + TextLongPostfix;
-                return new Parameter.Terminal(new_value);
+                return new Parameter.Terminal(text.Substring(0, alloved_len - TextLongPostfix.Length) + TextLongPostfix);
             }
 
         } 

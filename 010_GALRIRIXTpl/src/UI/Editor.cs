@@ -254,8 +254,7 @@ namespace GALRIRIX.Tpl.UI
             {
                 tvParameters.BeginUpdate();
                 tvParameters.Nodes.Clear();
-                IParameter par = m_CurrentTestCase.Parameters;
-                BuildParametersTree(par, tvParameters.Nodes);
+                BuildParametersTree(m_CurrentTestCase.Parameters, tvParameters.Nodes);
                 tvParameters.EndUpdate();
             }
         }

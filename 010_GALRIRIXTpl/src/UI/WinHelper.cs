@@ -40,8 +40,7 @@ namespace GALRIRIX.Tpl.UI
             // Word's caption character for character, including the Russian text.
             string caption = file_name + " [Режим ограниченной функциональности] - Microsoft Word";
             // FindWindow returns IntPtr.Zero when no top-level window has this class and caption.
-            IntPtr hwnd = FindWindow("OpusApp", caption);
-            return hwnd;
+            return FindWindow("OpusApp", caption);
         }
 
         public static void FindAndCloseWindowForFile(string file_name)

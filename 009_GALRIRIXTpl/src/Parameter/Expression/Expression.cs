@@ -258,8 +258,7 @@ namespace GALRIRIX.Tpl.Parameter.Expression
                 // "^" refers to the enclosing context rather than to a field name.
                 if (!("^" == Literal_text))
                 {
-                    IExpression cur = new Field(new GetCurrentParameter(), Literal_text);
-                    return cur;
+                    return new Field(new GetCurrentParameter(), Literal_text);
                 }
                 else
                 {
