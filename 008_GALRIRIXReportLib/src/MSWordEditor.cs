@@ -207,8 +207,8 @@ namespace GALRIRIX.ReportLib
 
 
 			object dstFullFName = dstFileName != string.Empty ? dstFileName : Document._GenTmpName("doc", "doc");
-			// Format 0 is wdFormatDocument, the binary .doc format.
-			object format = 0;
+			// wdFormatDocument is the binary .doc format.
+			object format = (int)Word.WdSaveFormat.wdFormatDocument;
 			object isLocked = false;
 
 			_wordDoc.SaveAs(ref dstFullFName, ref format, ref MISSING, ref MISSING, 

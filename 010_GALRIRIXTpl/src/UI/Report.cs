@@ -132,10 +132,10 @@ namespace GALRIRIX.Tpl.UI
                     // checked the value is 15. With none checked it is 0, and the report is still
                     // saved.
                     int include_parts = 0;
-                    if (this.cbIncludeDocument.Checked) include_parts |= 4;
-                    if (this.cbIncludeErrors.Checked) include_parts |= 8;
-                    if (this.cbIncludeParameters.Checked) include_parts |= 1;
-                    if (this.cbIncludeTemplate.Checked) include_parts |= 2;
+                    if (this.cbIncludeDocument.Checked) include_parts |= (int)Applicator.ReportOptions.IncludeDocument;
+                    if (this.cbIncludeErrors.Checked) include_parts |= (int)Applicator.ReportOptions.IncludeLog;
+                    if (this.cbIncludeParameters.Checked) include_parts |= (int)Applicator.ReportOptions.IncludeParameters;
+                    if (this.cbIncludeTemplate.Checked) include_parts |= (int)Applicator.ReportOptions.IncludeTemplate;
 
                     m_Applicator.SaveReport(dlg.FileName, this.txtUserNotes.Text, include_parts);
                 }
