@@ -11,9 +11,6 @@ Namespace AMA.Common
 
 		Public Shared ReadOnly Property Instance() As WeakReferences
 			Get
-				If _instance Is Nothing Then
-					_instance = New WeakReferences()
-				End If
 				Return _instance
 			End Get
 		End Property
