@@ -187,15 +187,9 @@ Namespace BO
         Public Shared Function FindByDebtorName(query As GALRIRIX.AMA.Domain.Efrsb.CreditorSelectForEfsrb.QueryManagerProcedure, Optional limit As Integer = 10) As IEnumerable(Of GALRIRIX.AMA.Domain.Efrsb.CreditorSelectForEfsrb.ManagerProcedureInfo)
             Try
                 If Not (query.QueryText Is Nothing) Then
-                    If DbConnectionUtils.GetConnectionTypeByConfig = "PG" Then
-                        ' ILIKE has no bracket syntax; backslash is its default escape character.
-                        query.QueryText = query.QueryText.Replace("\", "\\").Replace("%", "\%").Replace("_", "\_")
-                    Else
-                        ' Brackets wrap the characters that LIKE treats as pattern syntax so that they
-                        ' match literally. Each character is handled once, so the brackets added for
-                        ' one character are not escaped again.
-                        query.QueryText = String.Concat(query.QueryText.Select(Function(c) If("[]%_".IndexOf(c) >= 0, "[" & c & "]", c.ToString())))
-                    End If
+                    ' Escapes the LIKE wildcards of the connected database in one pass, so the text is
+                    ' matched as written.
+                    query.QueryText = DBCommon.DisableSystemCharsInSelectText(query.QueryText)
                 End If
                 ' Limit must be 0 to 255. A larger or negative value makes CType throw
                 ' OverflowException, which is surfaced as BOException.
