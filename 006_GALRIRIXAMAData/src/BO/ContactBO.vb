@@ -1,5 +1,6 @@
 Imports GALRIRIX.AMA.Data.DAO
 Imports System.Text
+Imports System.Text.RegularExpressions
 Imports GALRIRIX.AMA.Common
 
 Namespace BO
@@ -451,7 +452,7 @@ Public Class ContactBO
         If DB.GetConnectionType(DB.g_Connection) = DB.DBConnectionType.PostgreSQL Then
             searchQuery = searchQuery.Replace("\", "\\").Replace("%", "\%").Replace("_", "\_")
         Else
-            searchQuery = searchQuery.Replace("[", "[[]").Replace("]", "[]]").Replace("%", "[%]").Replace("_", "[_]")
+            searchQuery = Regex.Replace(searchQuery, "[\[\]%_]", "[$0]")
         End If
 
         Const maxNo As Integer = 10
@@ -505,7 +506,7 @@ Public Class ContactBO
         If DB.GetConnectionType(DB.g_Connection) = DB.DBConnectionType.PostgreSQL Then
             searchQuery = searchQuery.Replace("\", "\\").Replace("%", "\%").Replace("_", "\_")
         Else
-            searchQuery = searchQuery.Replace("[", "[[]").Replace("]", "[]]").Replace("%", "[%]").Replace("_", "[_]")
+            searchQuery = Regex.Replace(searchQuery, "[\[\]%_]", "[$0]")
         End If
 
         Const maxNo As Integer = 10
