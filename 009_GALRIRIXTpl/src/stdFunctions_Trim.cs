@@ -30,18 +30,17 @@ namespace GALRIRIX.Tpl
 				// tells which variant matched.
 				IParameter[] pars = CheckArguments(arguments, argument_types, GetType().Name);
 				Parameter.ITerminal par0 = (Parameter.ITerminal)pars[0];
-                string op = par0.Value == null ? null : par0.Value.ToString();
+                string op = par0.Value == null ? String.Empty : par0.Value.ToString();
 
                 if (1 == pars.Length)
                 {
-                    // A null value in op or tc reaches the string calls and throws
-                    // NullReferenceException.
+                    // A null value in op or tc is taken as empty text; an empty tc trims whitespace.
                     return new Parameter.Terminal(op.Trim());
                 }
                 else
                 {
                     Parameter.ITerminal par1 = (Parameter.ITerminal)pars[1];
-                    string tc = par1.Value == null ? null : par1.Value.ToString();
+                    string tc = par1.Value == null ? String.Empty : par1.Value.ToString();
                     return new Parameter.Terminal(op.Trim(tc.ToCharArray()));
                 }
 			}

@@ -30,6 +30,7 @@ namespace GALRIRIXTpl.Tests
             "Flag", new Terminal(true),
             "Name", new Terminal("Иванов Иван Петрович"),
             "Text", new Terminal("  x  "),
+            "None", null,
             "Items", new Collection(
                 new Object("N", new Terminal("b"), "On", new Terminal(true)),
                 new Object("N", new Terminal("a"), "On", new Terminal(false)),
@@ -46,6 +47,7 @@ namespace GALRIRIXTpl.Tests
         [InlineData("#PrintIf(Flag, Title)#", "T")]
         [InlineData("#ФорматФИО(\"Ф и.о.\", Name)#", "Иванов И.П.")]
         [InlineData("[#Trim(Text)#]]", "[x]")]                               // a single ] would open a final mark
+        [InlineData("[#Trim(None)#|#Trim(Text, None)#]]", "[|x]")]           // a null value trims as empty text
         [InlineData("#Safe(Missing, \"def\")#|#Safe(Missing)#|#Комментарий(Title)#", "def||")]
         [InlineData("#InWords(\"21\")#|#InWords(\"2.5\")#", "двадцать один|2.5")]
         [InlineData("#ShortMonthes(\"26\")#", "2 г.2 мес.")]
