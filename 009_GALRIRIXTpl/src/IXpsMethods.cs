@@ -17,7 +17,7 @@ namespace GALRIRIX.Tpl {
     /// </summary>
     public interface IXpsMethods {
         /// <summary>
-        /// The callback receives the oriented media height first and width second.
+        /// The callback receives the oriented media width first and height second.
         /// </summary>
         Size GetDefaultPrinterDefaultPageSize(XpsUtil.DelegateOrientationSize OrientationSize);
 		Size AlbomSize(double width, double height);

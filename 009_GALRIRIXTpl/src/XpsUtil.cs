@@ -65,9 +65,9 @@ namespace GALRIRIX.Tpl {
 		public delegate Size DelegateOrientationSize(double width, double height);
 		
 		/// <summary>
-		/// The callback receives the oriented media height first and width second. With
-		/// PortraitSize the result is therefore (height, width), and with AlbomSize it is (width,
-		/// height). Throws when there is no default print queue.
+		/// The callback receives the oriented media width first and height second. With
+		/// PortraitSize the result is therefore (width, height), and with AlbomSize it is (height,
+		/// width). Throws when there is no default print queue.
 		/// </summary>
 		public Size GetDefaultPrinterDefaultPageSize(DelegateOrientationSize OrientationSize) {
 			Size LocalDefaultPageMediaSize;
@@ -79,7 +79,7 @@ namespace GALRIRIX.Tpl {
 				PrintCapabilities printCapabilities = LocalPrinter.GetPrintCapabilities();
 				// Value is read without a null check, so a printer that does not report a media
 				// size throws InvalidOperationException here.
-				LocalDefaultPageMediaSize = OrientationSize(printCapabilities.OrientedPageMediaHeight.Value, printCapabilities.OrientedPageMediaWidth.Value);
+				LocalDefaultPageMediaSize = OrientationSize(printCapabilities.OrientedPageMediaWidth.Value, printCapabilities.OrientedPageMediaHeight.Value);
 			}
 			return LocalDefaultPageMediaSize;
 		}
