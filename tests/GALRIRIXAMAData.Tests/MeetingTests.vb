@@ -70,6 +70,8 @@ Public Class MeetingTests
         Dim nearest = NewMeeting(manProcId, Date.Today.AddDays(2))
         NewMeeting(manProcId, Date.Today.AddDays(9))
         Assert.Equal(nearest, AssemblyBO.GetCurrentAssemblyByType(manProcId, Date.Today).Assembly.First().assembly_id)
+        ' Seen from four days ago, the meeting held three days ago was still to come.
+        Assert.Equal(last, AssemblyBO.GetCurrentAssemblyByType(manProcId, Date.Today.AddDays(-4)).Assembly.First().assembly_id)
     End Sub
     <Fact>
     Public Sub BuildersMeetingSumsTheBuildingClaims()

@@ -158,13 +158,13 @@ Namespace BO
                 Dim RetDS As New AssemblyDS
                 If assDs.Assembly.Count > 0 Then
 
-                    ' Upcoming meetings are those dated today or later, compared with today's
+                    ' Upcoming meetings are those dated on assemblyDate or later, compared by
                     ' date. They are sorted newest first, so LastOrDefault picks the earliest one.
-                    ' For example, with meetings at today−5, today+2 and today+9, the result is
-                    ' today+2. A meeting dated today counts as upcoming. Rows with no date are
+                    ' For example, with meetings at day−5, day+2 and day+9, the result is
+                    ' day+2. A meeting dated on that day counts as upcoming. Rows with no date are
                     ' never chosen.
                     Dim sortedAssembly = From a In assDs.Assembly.Where(Function(a) _
-                    Not a.Isassembly_dateNull AndAlso a.assembly_date.Date >= DateTime.Now.Date _
+                    Not a.Isassembly_dateNull AndAlso a.assembly_date.Date >= assemblyDate.Date _
                     ).OrderByDescending(Function(a) a.assembly_date)
 
                     Dim ClosestAssembly = sortedAssembly.LastOrDefault
@@ -178,12 +178,12 @@ Namespace BO
                         ' insert it again.
                         RetDS.AcceptChanges()
                     Else
-                        ' Reached only when no meeting is dated today or later. Past meetings are
+                        ' Reached only when no meeting is dated on assemblyDate or later. Past meetings are
                         ' sorted oldest first, so LastOrDefault picks the latest one. With
-                        ' meetings at today−10 and today−3, the result is today−3. If every row
+                        ' meetings at day−10 and day−3, the result is day−3. If every row
                         ' has no date, RetDS is returned empty.
                         Dim sortedAssembly2 = From a In assDs.Assembly.Where(Function(a) _
-                                    Not a.Isassembly_dateNull AndAlso a.assembly_date.Date <= DateTime.Now.Date _
+                                    Not a.Isassembly_dateNull AndAlso a.assembly_date.Date <= assemblyDate.Date _
                                     ).OrderBy(Function(a) a.assembly_date)
 
                         Dim ClosestAssembly2 = sortedAssembly2.LastOrDefault
