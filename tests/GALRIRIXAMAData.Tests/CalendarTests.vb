@@ -86,7 +86,13 @@ Public Class CalendarTests
         Assert.Equal(#3/5/2024 10:00:00 AM#, row.appointment_date)
         Assert.Equal(Guid.Empty, AppointmentBO.UpdateAppointment(NewEntry(AppointmentBO.AppointmentType.Task, manproc)))
 
-        Assert.Equal(task, AppointmentBO.GetAppointmentsForDate(#3/5/2024 10:00:00 AM#).Single(Function(a) a.ManProcID = manproc).ID)
+        ' An entry of no procedure on that date, never edited, is listed beside it.
+        Dim free = NewEntry(AppointmentBO.AppointmentType.Task, manproc)
+        free.ManProcID = Nothing : free.AppointmentDate = #3/5/2024 10:00:00 AM#
+        Dim freeId = AppointmentBO.CreateAppointment(free)
+        Dim ofDay = AppointmentBO.GetAppointmentsForDate(#3/5/2024 10:00:00 AM#)
+        Assert.Equal(task, ofDay.Single(Function(a) a.ManProcID.Equals(manproc)).ID)
+        Assert.False(ofDay.Single(Function(a) a.ID = freeId).ManProcID.HasValue)
 
         Assert.True(AppointmentBO.DeleteByID(task))
         Assert.Equal(2, AppointmentBO.GetAppoinmentsByManProcIDAndPeriod(manproc, #3/1/2024#, #3/31/2024#).Appointments.Count)

@@ -515,12 +515,13 @@ Namespace BO
 
 				Dim list As New List(Of Appointment)
 				For Each row In AppointmentsDS.Appointments
-					Dim manProcRow As ManagerProcedureDS.ManagerProcedureRow = manProcDS.ManagerProcedure.FirstOrDefault(Function(mpr) mpr.manproc_id = row.manproc_id)
-					Dim appointment As Appointment = New Appointment With {.ManProcID = row.manproc_id,
+					' An entry without a procedure, or whose procedure is gone, gets no procedure fields.
+					Dim manProcRow As ManagerProcedureDS.ManagerProcedureRow = If(row.Ismanproc_idNull, Nothing, manProcDS.ManagerProcedure.FirstOrDefault(Function(mpr) mpr.manproc_id = row.manproc_id))
+					Dim appointment As Appointment = New Appointment With {.ManProcID = If(row.Ismanproc_idNull, New Guid?, row.manproc_id),
 					                                                       .DebtorID = row.debtor_id,
 					                                                       .Done = row.done,
 					                                                       .Type = row.type,
-					                                                       .ProcedureType = manProcRow.p_shortname,
+					                                                       .ProcedureType = If(manProcRow Is Nothing, Nothing, manProcRow.p_shortname),
 					                                                       .AppointmentDate = row.appointment_date,
 					                                                       .ShortDescription = row.short_description,
 					                                                       .Description = row.description,
@@ -535,13 +536,13 @@ Namespace BO
 					                                                       .IsUnread = row.is_unread,
 					                                                       .Url = row.url,
 					                                                       .Address = row.address,
-					                                                       .Casenumber = manProcRow.verdict_id,
+					                                                       .Casenumber = If(manProcRow Is Nothing, Nothing, manProcRow.verdict_id),
 					                                                       .Histories = row.histories,
 					                                                       .AuthorID = row.author_id,
 					                                                       .AssigneeId = row.assignee_id,
 					                                                       .ID = row.appointment_id,
 					                                                       .TaskStatus = row.task_status,
-					                                                       .UpdatedDate = row.updated_date}
+					                                                       .UpdatedDate = If(row.Isupdated_dateNull, Nothing, row.updated_date)}
 					If Not row.Ishearing_placeNull Then
 						appointment.HearingPlace = row.hearing_place
 					End If
