@@ -121,4 +121,19 @@ Public Class CalendarTests
         Next
         Assert.Equal(#3/22/2024#, tasks(workDays).appointment_date)
     End Sub
+    <Fact>
+    Public Sub ActionDoneBeforeItHasATaskGetsOneOnItsDeadline()
+        Pd4Db.Conn()
+        Dim manager = Pd4Db.NewManager(), procType As Guid
+        Dim manproc = NewPlanProcedure(manager, "ВУ", procType)
+        Dim action = NewAction(procType, 1, 1, 1, 10, False)
+        ActionStatusBO.InsertActionStatuses(Nothing, ActionBO.GetByProcedureId(procType), manproc)
+        ' The status has no planned date; the task takes the computed deadline.
+        Dim status = ActionStatusBO.GetByID(manproc, action).ActionStatus(0)
+        status.done_action = True
+        Dim id = AppointmentBO.UpdateAppointmentByAction(manproc, action, status, New Global.AMA.Domain.User With {.Id = manager, .FullName = "Петров П. П."})
+        Dim row = AppointmentBO.GetAppointmentByID(id).Appointments.Single()
+        Assert.Equal(#3/26/2024#, row.appointment_date)
+        Assert.True(row.done)
+    End Sub
 End Class

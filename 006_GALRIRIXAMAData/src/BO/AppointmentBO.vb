@@ -851,7 +851,7 @@ Namespace BO
 			' A date computed from the procedure wins over planned_date, even when the user set
 			' one. The planned date is used only when the action has no computable deadline or the
 			' procedure lacks the base date.
-			appointment.AppointmentDate = CalculateAppointmentDateByAction(manProcDS.ManagerProcedure(0), actionDS.Action(0), actionStatusRow.planned_date)
+			appointment.AppointmentDate = CalculateAppointmentDateByAction(manProcDS.ManagerProcedure(0), actionDS.Action(0), If(actionStatusRow.Isplanned_dateNull, Nothing, actionStatusRow.planned_date))
 			appointment.DebtorID = manProcDS.ManagerProcedure(0).deptor_id
 			appointment.Debtor = manProcDS.ManagerProcedure(0).d_name
 
