@@ -576,7 +576,7 @@ Namespace AMA.Common
                 End If
             Catch ex As Exception
                 log.ErrorFormat("Ошибка при склонении слова \""{0}\"", необходимо дополнить словарь исключений", [text])
-                Return [text]
+                Return txtOriginal
             End Try
 
             ' With no declension result, the placeholders go back into the undeclined text, so the
