@@ -40,6 +40,15 @@ Public Class BankCardTests
     End Sub
 
     <Fact>
+    Public Sub SavingCardsWithoutEditsIsNoError()
+        Pd4Db.Conn()
+        Dim debtor = Guid.NewGuid()
+        AddCard(debtor, "4276" & Guid.NewGuid().ToString("N").Substring(0, 12), Nothing)
+        DebtorBankCardBO.Update(DebtorBankCardBO.GetByDebtorId(debtor))
+        Assert.Single(DebtorBankCardBO.GetByDebtorId(debtor).DebtorBankCard)
+    End Sub
+
+    <Fact>
     Public Sub EfrsbMessagesBecomeOutcomesAndCurrentClaimsOnce()
         Pd4Db.Conn()
         Dim mp = PD3Db.NewProcedure(DBCommon.ManagerProcedureType.KP)

@@ -49,7 +49,8 @@ Public Class DebtorBankCardBO
       DAO.trans = DAO.conn.BeginTransaction(IsolationLevel.ReadCommitted)
       DAO.oleDBDA.UpdateCommand.Transaction = DAO.trans
       ' Only Modified rows are sent. Added or deleted rows in the dataset are ignored here.
-      DAO.oleDBDA.Update(ds.GetChanges(DataRowState.Modified))
+      Dim changes = ds.GetChanges(DataRowState.Modified)
+      If Not IsNothing(changes) Then DAO.oleDBDA.Update(changes)
       DAO.trans.Commit()
     Catch ex As Exception
       DAO.trans.Rollback()
