@@ -116,6 +116,18 @@ Public Class BankCardTests
         Assert.Equal("40702810000000000001", DeptorAccountBO.GetById(main).DeptorAccount(0)("account"))
     End Sub
 
+    <Fact>
+    Public Sub BankOfADeletedDebtorsAccountIsStillInUse()
+        Pd4Db.Conn()
+        Dim debtor = DebtorJobsDb.NewDebtor(DebtorJobsDb.NewManager("Счетов"), "Фиалка")
+        Dim bank = DebtorJobsDb.NewContact("ПАО Банк", DBCommon.ContactType.Company)
+        AddAccount(debtor, bank, "40702810000000000003", 0, True)
+        Assert.Equal({"Фиалка"}, DeptorAccountBO.GetProcedureNames(bank).ToArray())
+        DeptorBO.Delete(debtor)                   ' the debtor's accounts stay
+        Assert.Single(DeptorAccountBO.GetProcedureNames(bank))
+        Assert.Single(DeptorAccountBO.GetByDeptorId(debtor).DeptorAccount)
+    End Sub
+
     Private Shared Function AddCommitment(name As String, nonVoting As Boolean) As Guid
         Dim ds As New CommitmentDS
         Dim row = CommitmentBO.NewCommitmentRow(ds)

@@ -186,14 +186,15 @@ Public Class DeptorAccountBO
             Using cmd = DB.g_Connection.CreateCommand
                 cmd.CommandText = sql
                 cmd.AddWithValue("@contact_id", contactId)
-                Dim dr = cmd.ExecuteReader
+                Using dr = cmd.ExecuteReader
                 Dim result = New List(Of String)
                 While dr.Read
-                    Dim s = dr("name")
+                    ' An account whose debtor row is gone has no name; it still refers to the bank.
+                    Dim s = dr("name").ToString
                     result.Add(s)
                 End While
-                dr.Close()
                 Return result
+                End Using
             End Using
         Catch ex As Exception
             Throw New BOException("Произошла ошибка при имён должников у которых контрагент-кредитная организация используется в списке счетов", ex)
