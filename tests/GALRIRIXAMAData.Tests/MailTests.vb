@@ -209,6 +209,41 @@ Public Class MailTests
     End Sub
 
     <Fact>
+    Public Sub ProcedureNamesOfAContactCoverACloneAndFreeTheConnection()
+        Pd4Db.Conn()
+        Dim mp = PD3Db.NewProcedure(DBCommon.ManagerProcedureType.KP)
+        Dim clone = ProcedureBO.Clone(DBCommon.GetGuid(DBCommon.ManagerProcedureType.KP), "КП упрощённое", "КПу")
+        Pd4Db.Exec("UPDATE managerprocedure SET procedure_id = @p1 WHERE manproc_id = @p0", mp, clone)    ' a procedure of the clone (setup)
+        Dim sender = Guid.NewGuid()
+        Dim ds As New MailDS
+        Dim row = MailInBO.NewMailInRow(ds)
+        row.manproc_id = mp : row.mail_number = "1" : row.contact_id = sender
+        ds.MailIn.AddMailInRow(row)
+        MailInBO.Create(ds)
+
+        Assert.Equal({"ООО Ромашка, КП"}, MailInBO.GetProcedureNames(sender).ToArray())
+        Assert.Single(MailInBO.GetByManProcId(mp).MailIn)     ' the shared connection is free again
+    End Sub
+
+    <Fact>
+    Public Sub RepliesAreReadOnTheCallersConnection()
+        Pd4Db.Conn()
+        Dim mp = Guid.NewGuid()
+        Using conn = DB.GetConnectionByConfig()
+            conn.Open()
+            Using tr = conn.BeginTransaction()
+                Using cmd = conn.CreateCommand()       ' a letter written in the caller's transaction, not yet committed
+                    cmd.CommandText = "INSERT INTO mailin (mail_id, manproc_id, mail_number, reply_id) VALUES (@id, @mp, '1', @id)"
+                    cmd.AddWithValue("@id", Guid.NewGuid())
+                    cmd.AddWithValue("@mp", mp)
+                    cmd.ExecuteNonQuery()
+                End Using
+                Assert.Single(MailInBO.SelectWithReply(mp, conn).MailIn)
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub MaskWithBracketsAroundTheNumberReadsTheNumber()
         Dim numbers = {"(12)"}
         Call New MailNumberMaskHelper().DoConvertMailNumberToLong(numbers, "(%ng%)")

@@ -47,15 +47,21 @@ Public Class MailInBO
             Using cmd As IDbCommand = DB.g_Connection.CreateCommand
                 cmd.CommandText = query
                 cmd.AddWithValue("@contact_id", contactId)
-                Dim reader As IDataReader = cmd.ExecuteReader()
+                ' The rows are read before the procedure types are looked up: the type of a custom
+                ' procedure is read by a query of its own, which cannot run while the reader is open.
+                Dim rows As New List(Of Object())
+                Using reader As IDataReader = cmd.ExecuteReader()
+                    While reader.Read()
+                        rows.Add({reader("name"), reader("procedure_id")})
+                    End While
+                End Using
                 Dim result As New List(Of String)
-                While reader.Read()
+                For Each row In rows
                     Dim procedureShortType As String = DBCommon.GetShortCurrentProcedureName(
-                        DBCommon.GetProcedureType(reader("procedure_id"), Nothing))
-                    Dim names = reader("name") + ", " + procedureShortType
+                        DBCommon.GetProcedureType(row(1), Nothing))
+                    Dim names = row(0) + ", " + procedureShortType
                     result.Add(names)
-                End While
-                reader.Close()
+                Next
                 Return result
             End Using
         Catch ex As Exception
@@ -178,7 +184,7 @@ Public Class MailInBO
             conn = DB.g_Connection
         End If
         Try
-            Dim dao As New MailDAO(DB.g_Connection)
+            Dim dao As New MailDAO(conn)
             Dim ds As New MailDS
             dao.oleDBDA.SelectCommand = dao.SelectWithReplyCommand
             DbCommandExtension.AddWithValue(dao.oleDBDA.SelectCommand, "@manproc_id", DBCommon.DBValue(manProcID))
