@@ -99,6 +99,31 @@ Public Class DebtorCardTests
     End Sub
 
     <Fact>
+    Public Sub RestoreRemovesEveryAddedDebtor()
+        Pd4Db.Conn()
+        Dim managerId = DebtorJobsDb.NewManager("Удалов")
+        Dim first = DebtorJobsDb.NewDebtor(managerId, "Лилия")
+        Dim second = DebtorJobsDb.NewDebtor(managerId, "Ирис")
+        DeptorBO.RestoreDeptors(managerId, New CorrectionInfo With {
+            .Added = New ArrayList From {New DeptorInfo("Лилия", "ООО Лилия", first), New DeptorInfo("Ирис", "ООО Ирис", second)},
+            .Changed = New ArrayList, .Deleted = New ArrayList})
+        Assert.Empty(DeptorBO.GetById(first).Deptor)
+        Assert.Empty(DeptorBO.GetById(second).Deptor)
+    End Sub
+
+    <Fact>
+    Public Sub DebtorWithoutManagerTypeIsHeadedByADirector()
+        Pd4Db.Conn()
+        Dim id = DebtorJobsDb.NewDebtor(DebtorJobsDb.NewManager("Типов"), "Гвоздика")
+        Dim ds = DeptorBO.GetById(id)
+        ds.Deptor(0).Setmanager_typeNull()
+        ds.Deptor(0).manager_lastname = "Сидоров" : ds.Deptor(0).manager_firstname = "Сидор"
+        DeptorBO.Update(ds)
+        Assert.Equal("Сидоров Сидор", DeptorBO.GetDeptorManagerName(id, Nothing, True))
+        Assert.Equal("Сидоров Сидор", DeptorBO.GetDebtorInfo(id).DirectorFullName)
+    End Sub
+
+    <Fact>
     Public Sub DebtorInfoTakesTheFamilyFromItsTable()
         Pd4Db.Conn()
         Dim managerId = DebtorJobsDb.NewManager("Семейкин")

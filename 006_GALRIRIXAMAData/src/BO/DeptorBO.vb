@@ -97,6 +97,7 @@ Public Class DeptorBO
             For Each info As DeptorInfo In ci.Added
                 _log.InfoFormat("Removing {0}", info.Name)
                 dao.DeleteCommand.Transaction = dao.trans
+                dao.DeleteCommand.Parameters.Clear()
                 dao.DeleteCommand.AddWithValue("@deptor_id", DBCommon.DBValue(info.DeptorId))
                 dao.DeleteCommand.ExecuteNonQuery()
             Next
@@ -766,7 +767,7 @@ Public Class DeptorBO
         Dim result As String = String.Empty
 
         'Вид руководителя 1-Директор, 2-Представитель учредителей
-        If debtorRow.manager_type = 2 Then
+        If Not debtorRow.Ismanager_typeNull AndAlso debtorRow.manager_type = 2 Then
             'Представитель учредителей.
             If Not debtorRow.Ismanager_firstnameNull Then result = debtorRow.manager_firstname
         Else
@@ -794,7 +795,7 @@ Public Class DeptorBO
         If _DeptorDS.Deptor.Count > 0 Then
             Dim _drD As DeptorDS.DeptorRow = _DeptorDS.Deptor(0)
             'Вид руководителя 1-Директор, 2-Представитель учредителей
-            If Not _drD.Ismanager_typeNull And _drD.manager_type = 2 Then
+            If Not _drD.Ismanager_typeNull AndAlso _drD.manager_type = 2 Then
                 'Представитель учредителей.
                 ret &= "Руководитель " & _drD.manager_firstname
             Else
