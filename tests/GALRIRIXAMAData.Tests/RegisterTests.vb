@@ -180,4 +180,12 @@ Public Class RegisterTests
         AddClaim(manProcId, "Совместный", 3, 2, 2000D, Guid.NewGuid())
         Assert.Equal(2L, CreditorClaimBO.GetIncludeClaimsCount(manProcId))
     End Sub
+    <Fact>
+    Public Sub ClaimLinesOfABuildingAreNumberedWithinIt()
+        Dim manProcId = NewProcedure()
+        Dim house = Guid.NewGuid()
+        AddClaim(manProcId, "Дольщик", 100, 1, 1000D, buildingId:=house)
+        Assert.Equal(2L, CreditorClaimBO.GetNextNumberLine(manProcId, 100, 1, house))
+        Assert.Equal(1L, CreditorClaimBO.GetNextNumberLine(manProcId, 100, 1, Guid.NewGuid()))
+    End Sub
 End Class

@@ -162,14 +162,9 @@ Partial Public Class CreditorClaimBO
         Try
             Dim useBuilding As Boolean = (BuildingID <> Nothing)
             ' Part is a Byte, so Nothing means 0. Part 0 always uses the general line query,
-            ' whatever the queue, and only this branch can add the building filter.
+            ' whatever the queue.
             If Part = Nothing Then
                 DAO.oleDBDA.SelectCommand = DAO.selectNextNumberLineCommand
-                If useBuilding Then
-                    ' The name @building_id does not matter to OleDb. The condition is appended
-                    ' last, so it lines up with the parameter added last below.
-                    DAO.oleDBDA.SelectCommand.CommandText &= " AND CR.building_id=@building_id"
-                End If
             Else
                 ' For queues 3, 10, 43, 44 and QUEUE_PRIOR_LIQUIDATION_QUOTA, part 3 takes its
                 ' line number from the percent-claims query. GoTo skip jumps past the queue-2
@@ -189,6 +184,12 @@ Partial Public Class CreditorClaimBO
                 End If
             End If
 skip:
+            If useBuilding Then
+                ' The name @building_id does not matter to OleDb. The condition is appended
+                ' last to whichever query was chosen, so it lines up with the parameter added
+                ' last below.
+                DAO.oleDBDA.SelectCommand.CommandText &= " AND CR.building_id=@building_id"
+            End If
             If Not (tr Is Nothing) Then
                 DAO.oleDBDA.SelectCommand.Transaction = tr
             End If
