@@ -188,4 +188,15 @@ Public Class RegisterTests
         Assert.Equal(2L, CreditorClaimBO.GetNextNumberLine(manProcId, 100, 1, house))
         Assert.Equal(1L, CreditorClaimBO.GetNextNumberLine(manProcId, 100, 1, Guid.NewGuid()))
     End Sub
+    <Fact>
+    Public Sub InterestForAPeriodBeforeJune2015EndsWithThePeriod()
+        Dim manProcId = NewProcedure()
+        Dim claimId = AddClaim(manProcId, "Банк", 3, 2, 100000D)
+        Dim ds As New CreditorRegistryDS
+        CreditorClaimBO.GetById(claimId, ds)
+        ds.CreditorClaim(0).claim_ref_id = claimId
+        Dim logFile As String = Nothing
+        ' 1 January to 30 April 2014 is 120 days: 100000 * 120 * 0.1 / 360
+        Assert.Equal(3333.33, Math.Round(CreditorClaimBO.PercentCalculate(New Date(2014, 1, 1), New Date(2014, 4, 30), 0.1D, ds, logFile), 2))
+    End Sub
 End Class

@@ -283,7 +283,7 @@ Namespace BO
                 'date_before_if 2015-06-01
                 'до 2015 года находим разницу дней и проценты 360
                 If datestart1 < New Date(2015, 6, 1) Then
-                    Day = DifferenceTwoDate(datestart1, New Date(2015, 5, 31))
+                    Day = DifferenceTwoDate(datestart1, If(DateTemp < New Date(2015, 5, 31), DateTemp, New Date(2015, 5, 31)))
                     totalSumm += (SummForPercent * Day * PercRate) / 360
                     datestart1 = New Date(2015, 6, 1)
                 End If
@@ -300,7 +300,7 @@ Namespace BO
                 End While
 
                 Day = DifferenceTwoDate(datestart1, DateTemp)
-                If Day > 0 Then
+                If Day > 0 AndAlso datestart1 <= DateTemp Then
                     totalSumm += (SummForPercent * Day * PercRate) / DaysInYear(datestart1.Year)
                 End If
                 'Считаем проплаты
