@@ -199,4 +199,17 @@ Public Class RegisterTests
         ' 1 January to 30 April 2014 is 120 days: 100000 * 120 * 0.1 / 360
         Assert.Equal(3333.33, Math.Round(CreditorClaimBO.PercentCalculate(New Date(2014, 1, 1), New Date(2014, 4, 30), 0.1D, ds, logFile), 2))
     End Sub
+    <Fact>
+    Public Sub PaymentOnAJointClaimBesideASingleOneMarksTheWholeGroupAsHistory()
+        Dim manProcId = NewProcedure()
+        Dim group = Guid.NewGuid()
+        Dim first = AddClaim(manProcId, "Созаёмщик 1", 3, 2, 300000D, group)
+        AddClaim(manProcId, "Созаёмщик 2", 3, 2, 300000D, group)
+        AddClaim(manProcId, "Кредитор", 3, 2, 50000D)
+        PayOff(manProcId, 3, 2, first)
+        Dim ds As New CreditorRegistryDS
+        CreditorClaimBO.GetList(manProcId, 3, 2, ds)
+        CreditorClaimBO.CalculateIsHistoryForBuilding(ds)
+        Assert.All(ds.CreditorClaim.Where(Function(c) Not c.Isclaim_group_idNull), Sub(c) Assert.True(c._is_hist))
+    End Sub
 End Class

@@ -95,9 +95,8 @@ Namespace BO
                 Dim anyHistorys As Boolean = False
                 If Not claim_row.Isclaim_group_idNull() Then
                     Dim claimGroupId As Guid = claim_row.claim_group_id
-                    Dim claimId As Guid = claim_row.claim_id
                     'проверяем, если один из корешков элементов группы в истории, то все в истории
-                    anyHistorys = claimGroupHistoryDS.CreditorClaimHistory.Any(Function(ch) ch._claim_group_id = claimGroupId AndAlso ch.claim_id = claimId)
+                    anyHistorys = claimGroupHistoryDS.CreditorClaimHistory.Any(Function(ch) ch._claim_group_id = claimGroupId)
                     If anyHistorys Then
                         claim_row._is_hist = True
                         Continue For
@@ -457,7 +456,7 @@ Namespace BO
                         Continue For
                     Else
                         groupClaims.Add(groupId)
-                        For Each cr In (From c In Ds.CreditorClaim Where c.claim_group_id = groupId Order By c._creditor_no).ToList()
+                        For Each cr In (From c In Ds.CreditorClaim Where Not c.Isclaim_group_idNull AndAlso c.claim_group_id = groupId Order By c._creditor_no).ToList()
                             If Not String.IsNullOrEmpty(claimName) Then
                                 claimName &= "; "
                             End If
