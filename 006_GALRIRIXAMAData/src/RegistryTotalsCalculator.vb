@@ -498,14 +498,13 @@ Public Class RegistryTotalsCalculator
                                               ByVal dateIn As Date, ByVal datePaid As Date) As Decimal
         _opLog.Warn("Начали подсчитывать оставшуюся сумму погашений CalcHistoryRestSum")
         Dim claims As IEnumerable(Of CreditorRegistryDS.CreditorClaimRow) = Nothing
-        ' Same claim selection as GetRestSumByHistoryId, except that here a row with null date_in
-        ' is not kept by the last branch.
+        ' Same claim selection as GetRestSumByHistoryId, rows with null date_in included.
         If claimsByRootId.Count > 0 AndAlso claimsByRootId(0).include = False Then
             claims = claimsByRootId
         ElseIf claimsByRootId.Count > 0 AndAlso (CreditorClaimBO.IsQueueCurrent(claimsByRootId(0)._queue)) Then
             claims = claimsByRootId.Where(Function(c) c.claim_date <= dateIn)
         Else
-            claims = claimsByRootId.Where(Function(c) c.date_in <= dateIn)
+            claims = claimsByRootId.Where(Function(c) c.Isdate_inNull OrElse c.date_in <= dateIn)
         End If
         Dim allRoots As List(Of CreditorRegistryDS.CreditorClaimRow) = RegistryFacade.GetRootClaims(claims).ToList()
         Dim claim As CreditorRegistryDS.CreditorClaimRow = allRoots.ElementAtOrDefault(0)
@@ -603,10 +602,10 @@ Public Class RegistryTotalsCalculator
         Dim includeBound = pawn.date_in
         Dim claims = allClaims.Where(Function(c) Not c.Isclaim_group_idNull AndAlso c.claim_group_id = claimGroupId)
         ' When the group's first claim is included, only claims with date_in up to the pledge's
-        ' date_in are considered, so a later co-creditor entry does not change an earlier pledge's
-        ' share.
+        ' date_in, or with none, are considered, so a later co-creditor entry does not change an
+        ' earlier pledge's share.
         If claims.Count > 0 AndAlso claims(0).include = True Then
-            claims = claims.Where(Function(c) c.date_in <= includeBound)
+            claims = claims.Where(Function(c) c.Isdate_inNull OrElse c.date_in <= includeBound)
         End If
         Dim claim As CreditorRegistryDS.CreditorClaimRow = RegistryFacade.GetRootClaims(claims).ElementAtOrDefault(0)
         Dim percent = 0.0

@@ -90,4 +90,21 @@ Public Class RegisterRuleTests
         empty.SetSums(0, 0)
         Assert.Equal(100.0, empty.RestPercent)
     End Sub
+
+    <Fact>
+    Public Sub RestSumAndPledgeShareKeepAClaimRecordWithoutDateIn()
+        Dim ds As New CreditorRegistryDS
+        Dim group = Guid.NewGuid()
+        For Each dateIn In {CType(New Date(2024, 1, 1), Date?), Nothing}
+            Dim c = CreditorClaimBO.NewCreditorClaimRow(ds)
+            c.include = True : c.is_archive = False : c._queue = 3 : c.claim_sum = 1000D : c.claim_group_id = group
+            If dateIn.HasValue Then c.date_in = dateIn.Value
+            ds.CreditorClaim.AddCreditorClaimRow(c)
+        Next
+        Assert.Equal(1000D, RegistryTotalsCalculator.CalcHistoryRestSum(ds.CreditorClaimHistory, ds.CreditorClaim, New Date(2024, 2, 1), New Date(2024, 2, 1)))
+        Dim pawn = ds.CreditorClaimPawn.NewCreditorClaimPawnRow()
+        pawn.date_in = New Date(2024, 2, 1) : pawn.pawn_sum = 250D
+        RegistryTotalsCalculator.CalcPawnPercentForCoCreditors(pawn, group, ds.CreditorClaim)
+        Assert.Equal(0.25, pawn._percent)
+    End Sub
 End Class
