@@ -212,4 +212,11 @@ Public Class RegisterTests
         CreditorClaimBO.CalculateIsHistoryForBuilding(ds)
         Assert.All(ds.CreditorClaim.Where(Function(c) Not c.Isclaim_group_idNull), Sub(c) Assert.True(c._is_hist))
     End Sub
+    <Fact>
+    Public Sub IncludedCreditorsAreThoseOfTheQueueAsked()
+        Dim manProcId = NewProcedure()
+        AddClaim(manProcId, "ФНС", 2, 1, 40000D)
+        AddClaim(manProcId, "Банк", 3, 1, 700000D)
+        Assert.Equal({"ФНС"}, CreditorRegistryBO.GetListCreditorsIncluded(manProcId, 2, DayIn).Select(Function(c) c.lastname))
+    End Sub
 End Class

@@ -1985,7 +1985,7 @@ PERCENTS_ONLY:
         Dim dsc As ContactDS
         Dim lst As New List(Of ContactDS.ContactRow)
         CreditorClaimBO.GetListByDate(ManProcID,
-                                      QueueNumberEnum.Queue3_2,
+                                      QueueNo,
                                       ToDate,
                                       0, 0, ds)
         ' One contact lookup runs per claim. Contacts already listed are not added again.
