@@ -184,10 +184,11 @@ Partial Public Class CreditorClaimBO
                 End If
             End If
 skip:
-            If useBuilding Then
+            If useBuilding AndAlso DAO.oleDBDA.SelectCommand Is DAO.selectNextNumberLineCommand Then
                 ' The name @building_id does not matter to OleDb. The condition is appended
-                ' last to whichever query was chosen, so it lines up with the parameter added
-                ' last below.
+                ' last to the general query, whose three placeholders take manproc_id, queue
+                ' and part, so it lines up with the parameter added last below. The queue-2 and
+                ' percent-claims queries have fewer placeholders and number across buildings.
                 DAO.oleDBDA.SelectCommand.CommandText &= " AND CR.building_id=@building_id"
             End If
             If Not (tr Is Nothing) Then
