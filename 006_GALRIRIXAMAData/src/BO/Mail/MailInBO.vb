@@ -47,22 +47,16 @@ Public Class MailInBO
             Using cmd As IDbCommand = DB.g_Connection.CreateCommand
                 cmd.CommandText = query
                 cmd.AddWithValue("@contact_id", contactId)
-                ' The rows are read before the procedure types are looked up: the type of a custom
-                ' procedure is read by a query of its own, which cannot run while the reader is open.
-                Dim rows As New List(Of Object())
                 Using reader As IDataReader = cmd.ExecuteReader()
-                    While reader.Read()
-                        rows.Add({reader("name"), reader("procedure_id")})
-                    End While
-                End Using
                 Dim result As New List(Of String)
-                For Each row In rows
+                While reader.Read()
                     Dim procedureShortType As String = DBCommon.GetShortCurrentProcedureName(
-                        DBCommon.GetProcedureType(row(1), Nothing))
-                    Dim names = row(0) + ", " + procedureShortType
+                        DBCommon.GetProcedureType(reader("procedure_id"), Nothing))
+                    Dim names = reader("name") + ", " + procedureShortType
                     result.Add(names)
-                Next
+                End While
                 Return result
+                End Using
             End Using
         Catch ex As Exception
             Throw New BOException("Произошла ошибка при получении имён процедур, в которых есть входящие сообщения по контрагенту", ex)
