@@ -96,6 +96,15 @@ Public Class CalendarTests
 
         Assert.True(AppointmentBO.DeleteByID(task))
         Assert.Equal(2, AppointmentBO.GetAppoinmentsByManProcIDAndPeriod(manproc, #3/1/2024#, #3/31/2024#).Appointments.Count)
+
+        ' Reads and an update under the caller's transaction leave it to the caller, whose rollback undoes the update.
+        Dim tr = DB.g_Connection.BeginTransaction()
+        Dim ofProc = AppointmentBO.GetAppoinmentsByManProcID(manproc, tr)
+        ofProc.Appointments(0).description = "Отменены"
+        AppointmentBO.Update(ofProc, tr)
+        Assert.Equal(2, AppointmentBO.GetAppointmentsForPeriod(#3/1/2024#, #3/31/2024#, ManagerProcedureBO.GetAll(True), tr).Where(Function(a) a.ManProcID.Equals(manproc)).Count())
+        tr.Rollback()
+        Assert.DoesNotContain("Отменены", AppointmentBO.GetAppoinmentsByManProcID(manproc).Appointments.Select(Function(a) a.description))
     End Sub
     <Fact>
     Public Sub TasksFromThePlanFallOnTheActionsDeadlines()

@@ -393,7 +393,7 @@ Namespace BO
 				appointments.oleDBDA.SelectCommand.AddWithValue("@finish_date", DBCommon.DBValue(finishDate))
 				appointments.oleDBDA.Fill(AppointmentsDS)
 
-				appointments.oleDBDA.SelectCommand.Transaction.Commit()
+				If tr Is Nothing Then appointments.oleDBDA.SelectCommand.Transaction.Commit()
 
 				If AppointmentsDS Is Nothing Then
 					Return ListNew
@@ -614,10 +614,10 @@ Namespace BO
 				appointments.oleDBDA.DeleteCommand.Transaction = appointments.trans
 				appointments.oleDBDA.DeleteCommand.AddWithValue("@appointment_id", DBCommon.DBValue(appointmentID))
 				appointments.oleDBDA.DeleteCommand.ExecuteNonQuery()
-				appointments.trans.Commit()
+				If tr Is Nothing Then appointments.trans.Commit()
 				Return True
 			Catch ex As Exception
-				appointments.trans.Rollback()
+				If tr Is Nothing Then appointments.trans.Rollback()
 				Throw New BOException("Ошибка при удалении мероприятия из календаря", ex)
 			End Try
 		End Function
@@ -637,10 +637,10 @@ Namespace BO
 				appointments.oleDBDA.DeleteCommand.AddWithValue("@manproc_id", DBCommon.DBValue(manProcID))
 				appointments.oleDBDA.DeleteCommand.AddWithValue("@ref_id", DBCommon.DBValue(actionID))
 				appointments.oleDBDA.DeleteCommand.ExecuteNonQuery()
-				appointments.trans.Commit()
+				If tr Is Nothing Then appointments.trans.Commit()
 				Return True
 			Catch ex As Exception
-				appointments.trans.Rollback()
+				If tr Is Nothing Then appointments.trans.Rollback()
 				Throw New BOException("Ошибка при удалении мероприятия из календаря", ex)
 			End Try
 		End Function
@@ -959,11 +959,11 @@ Namespace BO
 				appointments.oleDBDA.SelectCommand.AddWithValue("@manproc_id", manProcID)
 				appointments.oleDBDA.SelectCommand.AddWithValue("@ref_id", actionID)
 				appointments.oleDBDA.Fill(appointmentDS)
-				appointments.trans.Commit()
+				If tr Is Nothing Then appointments.trans.Commit()
 
 				Return appointmentDS
 			Catch ex As Exception
-				appointments.trans.Rollback()
+				If tr Is Nothing Then appointments.trans.Rollback()
 				Throw New BOException("Ошибка при получении данных по мероприятию", ex)
 			End Try
 		End Function
@@ -985,11 +985,11 @@ Namespace BO
 				appointments.oleDBDA.SelectCommand.Transaction = appointments.trans
 				appointments.oleDBDA.SelectCommand.AddWithValue("@appointment_id", appointmentID)
 				appointments.oleDBDA.Fill(appointmentDS)
-				appointments.trans.Commit()
+				If tr Is Nothing Then appointments.trans.Commit()
 
 				Return appointmentDS
 			Catch ex As Exception
-				appointments.trans.Rollback()
+				If tr Is Nothing Then appointments.trans.Rollback()
 				Throw New BOException("Ошибка при получении данных по мероприятию", ex)
 			End Try
 		End Function
@@ -1074,19 +1074,19 @@ Namespace BO
 				appointments.oleDBDA.SelectCommand.Transaction = appointments.trans
 				appointments.oleDBDA.SelectCommand.AddWithValue("@manproc_id", manProcID)
 				appointments.oleDBDA.Fill(appointmentDS)
-				appointments.trans.Commit()
+				If tr Is Nothing Then appointments.trans.Commit()
 
 				Return appointmentDS
 			Catch ex As Exception
-				appointments.trans.Rollback()
+				If tr Is Nothing Then appointments.trans.Rollback()
 				Throw New BOException("Ошибка при получении данных по мероприятию", ex)
 			End Try
 		End Function
 
 		''' <summary>
 		''' Only Modified rows are sent; added or deleted rows in ds are ignored. An empty change
-		''' set is replaced by an empty dataset, so nothing is sent and the transaction still
-		''' commits.
+		''' set is replaced by an empty dataset, so nothing is sent and a transaction opened here
+		''' still commits. A caller's tr is left to the caller to commit or roll back.
 		''' </summary>
 		Public Shared Sub Update(ds As AppointmentDS, Optional ByVal tr As IDbTransaction = Nothing)
 			Dim appointments As New DAO.AppointmentsDAO(DB.g_Connection)
@@ -1103,9 +1103,9 @@ Namespace BO
 					changes = New AppointmentDS()
 				End If
 				appointments.oleDBDA.Update(changes)
-				appointments.trans.Commit()
+				If tr Is Nothing Then appointments.trans.Commit()
 			Catch ex As Exception
-				appointments.trans.Rollback()
+				If tr Is Nothing Then appointments.trans.Rollback()
 				Throw New BOException("Ошибка обновлении данных по мероприятиям", ex)
 			End Try
 		End Sub
@@ -1167,11 +1167,11 @@ Namespace BO
 				appointments.oleDBDA.SelectCommand.AddWithValue("@start_date", DBCommon.DBValue(startDate))
 				appointments.oleDBDA.SelectCommand.AddWithValue("@finish_date", DBCommon.DBValue(finishDate))
 				appointments.oleDBDA.Fill(appointmentDS)
-				appointments.trans.Commit()
+				If tr Is Nothing Then appointments.trans.Commit()
 
 				Return appointmentDS
 			Catch ex As Exception
-				appointments.trans.Rollback()
+				If tr Is Nothing Then appointments.trans.Rollback()
 				Throw New BOException("Ошибка при получении данных по мероприятию", ex)
 			End Try
 		End Function
@@ -1192,11 +1192,11 @@ Namespace BO
 				appointments.oleDBDA.SelectCommand.AddWithValue("@start_date", DBCommon.DBValue(startDate))
 				appointments.oleDBDA.SelectCommand.AddWithValue("@finish_date", DBCommon.DBValue(finishDate))
 				appointments.oleDBDA.Fill(appointmentDS)
-				appointments.trans.Commit()
+				If tr Is Nothing Then appointments.trans.Commit()
 
 				Return appointmentDS
 			Catch ex As Exception
-				appointments.trans.Rollback()
+				If tr Is Nothing Then appointments.trans.Rollback()
 				Throw New BOException("Ошибка при получении данных по мероприятию", ex)
 			End Try
 		End Function
