@@ -12,6 +12,7 @@ Public Class BudgetTests
         Dim budgetId = BudgetBO.CreateByManProcID(mp)
         Dim budget = BudgetBO.GetByManProcId(mp)
         Assert.Equal(New Date(2024, 7, 10), budget.Budget(0).date_planned)
+        BudgetBO.Update(budget)                                 ' saving an unchanged budget is no error
 
         BudgetItemBO.PrepareSystemType(budget)
         Dim items = BudgetItemBO.GetByBudgetId(budgetId)

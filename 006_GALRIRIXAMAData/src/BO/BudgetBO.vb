@@ -66,7 +66,8 @@ Public Class BudgetBO
             DA.oleDBDA.UpdateCommand.Transaction = DA.trans
 
             ' Only Modified rows are sent; added or deleted rows in ds are ignored here.
-            DA.oleDBDA.Update(ds.GetChanges(DataRowState.Modified))
+            Dim changes = ds.GetChanges(DataRowState.Modified)
+            If Not IsNothing(changes) Then DA.oleDBDA.Update(changes)
 
             DA.trans.Commit()
 
