@@ -82,6 +82,10 @@ Public Class EstateTests
         Assert.Equal(2100.0, AssetsTotals.ExtrafloatingAssets(groups).ItogBalancedInc)
         Assert.Equal(150.0, AssetsTotals.FloatingAssets(groups).ItogBalancedInc)
         Assert.Equal(1000.0, AssetsTotals.CreateDepositTotals(ds).priceBalancedInc)
+
+        ' A building moved into the custom group takes the vehicles' category of its parent group.
+        ItemListBO.ChangeGroup(ds, ds.ItemList(0).item_id, g.group_id, DBCommon.AssetsTag.None)
+        Assert.Equal(CShort(ItemListDS.BiddingCategories.Vehicles), ds.ItemList(0).category_id)
     End Sub
 
     <Fact>

@@ -197,10 +197,10 @@ Namespace BO
             Dim item As ItemListDS.ItemListRow = DirectCast(ds.ItemList.Select([String].Format("item_id='{0}'", ItemId))(0), ItemListDS.ItemListRow)
 
             item.group_id = NewGroupId
-            ' These Guid overloads do not resolve a custom group to its parent. A custom
-            ' NewGroupId therefore lands in the default branches ("99" and OtherAssets).
-            item.fedresurs_class_json = GetFedresursClassJsonByGroup(NewGroupId)
-            item.category_id = GetBiddingCategoryByGroup(NewGroupId)
+            ' The group row overloads give a custom group its parent group's values.
+            Dim group As ItemGroupDS.ItemGroupRow = ItemGroupBO.GetById(NewGroupId).ItemGroup(0)
+            item.fedresurs_class_json = GetFedresursClassJsonByGroup(group)
+            item.category_id = GetBiddingCategoryByGroup(group)
             item.tag = CShort(NewAssestTag)
 
         End Sub
