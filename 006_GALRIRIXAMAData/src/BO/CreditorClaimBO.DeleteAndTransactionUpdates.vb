@@ -86,13 +86,14 @@ Namespace BO
                     deleteList.Add(claim)
                 Next
 
+                DAO.trans = DAO.conn.BeginTransaction
+
                 If deleteList.Count > 0 Then
                     ' The procedure is looked up from the first claim only, so all claims in the
                     ' list are taken to belong to that procedure.
                     Dim ManProcId As Guid = GetManProcIdByClaimId(CType(deleteList(0), CreditorRegistryDS.CreditorClaimRow).claim_id)
-                    ' These item-list and EFRSB deletions pass no transaction and run before the
-                    ' transaction below is opened, so a rollback there does not undo them. An
-                    ' empty procedure id skips them.
+                    ' These item-list and EFRSB deletions run in the same transaction, so a rollback
+                    ' undoes them too. An empty procedure id skips them.
                     If ManProcId <> Guid.Empty Then
                         Dim dao_efrsbDemand As New EfrsbDemandDAO(g_Connection)
                         For Each claim As CreditorRegistryDS.CreditorClaimRow In deleteList
@@ -101,14 +102,14 @@ Namespace BO
                             ' removed.
                             If claim.root_id = claim.claim_id Then
                                 Dim ds = New CreditorRegistryDS
-                                GetByRootId(claim.root_id, ds, Nothing)
+                                GetByRootId(claim.root_id, ds, DAO.trans)
                                 For Each cr As CreditorRegistryDS.CreditorClaimRow In ds.CreditorClaim
-                                    ItemListBO.CleanClaimIdByClaimId(ManProcId, cr.claim_id, Nothing)
-                                    dao_efrsbDemand.DoDeleteCommandByItemIdAndManProcId(cr.claim_id, ManProcId, Nothing)
+                                    ItemListBO.CleanClaimIdByClaimId(ManProcId, cr.claim_id, DAO.trans)
+                                    dao_efrsbDemand.DoDeleteCommandByItemIdAndManProcId(cr.claim_id, ManProcId, DAO.trans)
                                 Next
                             Else
-                                ItemListBO.CleanClaimIdByClaimId(ManProcId, claim.claim_id, Nothing)
-                                dao_efrsbDemand.DoDeleteCommandByItemIdAndManProcId(claim.claim_id, ManProcId, Nothing)
+                                ItemListBO.CleanClaimIdByClaimId(ManProcId, claim.claim_id, DAO.trans)
+                                dao_efrsbDemand.DoDeleteCommandByItemIdAndManProcId(claim.claim_id, ManProcId, DAO.trans)
                             End If
                         Next
                     End If
@@ -116,8 +117,6 @@ Namespace BO
 
 
                 Dim ds1 As CreditorRegistryDS
-
-                DAO.trans = DAO.conn.BeginTransaction
 
                 ' Every command used by the loop below must share this transaction, or it fails or
                 ' runs outside the rollback.
