@@ -1,6 +1,8 @@
 using System.Collections.Generic;
 
 namespace GALRIRIX.Tpl.Fragment {
+	// GALRIRIX.Tpl.Fragment.IParser
+
     /// <summary>
     /// Фрагментирует шаблон
     /// </summary>
@@ -8,6 +10,7 @@ namespace GALRIRIX.Tpl.Fragment {
 
         /// <summary>
         /// Разбивает входной текст шаблона на фрагменты.
+        /// Yields fragments lazily, so the work happens during enumeration.
         /// </summary>
         /// <param name="template">Текст шаблона</param>
         /// <returns>Список фрагментов</returns>
